@@ -1,0 +1,55 @@
+Partial Class AcadiaR2PowerSaving
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents nudLoop1NiThresh As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents lblLoop1NiThresh As System.Windows.Forms.Label
+    Friend WithEvents nudLoop1LeTh As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents lblLoop1LeTh As System.Windows.Forms.Label
+    Friend WithEvents chkLoop1AutoPsMode As System.Windows.Forms.CheckBox
+    Friend WithEvents btnApply As System.Windows.Forms.Button
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents tssMessage As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents btnHelp As System.Windows.Forms.Button
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnOK As System.Windows.Forms.Button
+    Friend WithEvents radLoop1ActiveTriLevel As System.Windows.Forms.RadioButton
+    Friend WithEvents radLoop1TriState As System.Windows.Forms.RadioButton
+    Friend WithEvents lblDriverType As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents tkbLoop2Phase3Delta As System.Windows.Forms.TrackBar
+    Friend WithEvents tkbLoop2Phase2Delta As System.Windows.Forms.TrackBar
+    Friend WithEvents lblLoop2Phase3Delta As System.Windows.Forms.Label
+    Friend WithEvents lblLoop2Phase2Delta As System.Windows.Forms.Label
+    Friend WithEvents lblLoop2Vout As System.Windows.Forms.Label
+    Friend WithEvents lblLoop2Vin As System.Windows.Forms.Label
+    Friend WithEvents lblLoop1Vout As System.Windows.Forms.Label
+    Friend WithEvents lblLoop1Vin As System.Windows.Forms.Label
+    Friend WithEvents picHelpPowerSavingDynamicPhaseControl As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelpPowerSavingDiodeEmulation As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelpPowerSavingPowerState As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop1Phase1Thresh As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop2Phase3Delta As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop2Phase2Delta As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop2Phase1Thresh As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop1Phase7Delta As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop1Phase6Delta As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop1Phase5Delta As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop1Phase4Delta As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop1Phase3Delta As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop1Phase2Delta As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop1DeThresh As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop1OffTimeAdj As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop1DePw As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop2DePw As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop2DeThresh As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop2OffTimeAdj As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop1AutoPsMode As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop2AutoPsMode As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop1LeTh As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop1NiThresh As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop2NiThresh As System.Windows.Forms.PictureBox
+    Friend WithEvents picLoop2LeTh As System.Windows.Forms.PictureBox
+End Class

@@ -1,0 +1,240 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class AcadieR0Checker
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.btnCheck = New System.Windows.Forms.Button
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip
+        Me.tssMessage = New System.Windows.Forms.ToolStripStatusLabel
+        Me.btnFixX = New System.Windows.Forms.Button
+        Me.btnFixAll = New System.Windows.Forms.Button
+        Me.lvwChecker = New System.Windows.Forms.ListView
+        Me.No = New System.Windows.Forms.ColumnHeader
+        Me.Register = New System.Windows.Forms.ColumnHeader
+        Me.Address = New System.Windows.Forms.ColumnHeader
+        Me.CurrentValue = New System.Windows.Forms.ColumnHeader
+        Me.NewValue = New System.Windows.Forms.ColumnHeader
+        Me.Explained = New System.Windows.Forms.ColumnHeader
+        Me.MarkX = New System.Windows.Forms.ColumnHeader
+        Me.radIR3521561VR13 = New System.Windows.Forms.RadioButton
+        Me.radIR3521251VR13 = New System.Windows.Forms.RadioButton
+        Me.radIR3520731VDDVPPVR13 = New System.Windows.Forms.RadioButton
+        Me.radIR3521541PMBUSPOL = New System.Windows.Forms.RadioButton
+        Me.StatusStrip1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'btnCheck
+        '
+        Me.btnCheck.Anchor = System.Windows.Forms.AnchorStyles.Right
+        Me.btnCheck.Location = New System.Drawing.Point(811, 178)
+        Me.btnCheck.Name = "btnCheck"
+        Me.btnCheck.Size = New System.Drawing.Size(75, 23)
+        Me.btnCheck.TabIndex = 909
+        Me.btnCheck.Text = "Check"
+        Me.btnCheck.UseVisualStyleBackColor = True
+        '
+        'StatusStrip1
+        '
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tssMessage})
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 417)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(972, 22)
+        Me.StatusStrip1.SizingGrip = False
+        Me.StatusStrip1.TabIndex = 908
+        Me.StatusStrip1.Text = "StatusStrip1"
+        '
+        'tssMessage
+        '
+        Me.tssMessage.AutoSize = False
+        Me.tssMessage.BackColor = System.Drawing.Color.White
+        Me.tssMessage.Name = "tssMessage"
+        Me.tssMessage.Size = New System.Drawing.Size(900, 17)
+        Me.tssMessage.Text = "Ready"
+        Me.tssMessage.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'btnFixX
+        '
+        Me.btnFixX.Anchor = System.Windows.Forms.AnchorStyles.Right
+        Me.btnFixX.Location = New System.Drawing.Point(811, 218)
+        Me.btnFixX.Name = "btnFixX"
+        Me.btnFixX.Size = New System.Drawing.Size(75, 23)
+        Me.btnFixX.TabIndex = 907
+        Me.btnFixX.Text = "Fix X"
+        Me.btnFixX.UseVisualStyleBackColor = True
+        '
+        'btnFixAll
+        '
+        Me.btnFixAll.Anchor = System.Windows.Forms.AnchorStyles.Right
+        Me.btnFixAll.BackColor = System.Drawing.SystemColors.Control
+        Me.btnFixAll.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnFixAll.Location = New System.Drawing.Point(811, 258)
+        Me.btnFixAll.Name = "btnFixAll"
+        Me.btnFixAll.Size = New System.Drawing.Size(75, 24)
+        Me.btnFixAll.TabIndex = 906
+        Me.btnFixAll.Text = "Fix All"
+        Me.btnFixAll.UseVisualStyleBackColor = False
+        '
+        'lvwChecker
+        '
+        Me.lvwChecker.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lvwChecker.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.No, Me.Register, Me.Address, Me.CurrentValue, Me.NewValue, Me.Explained, Me.MarkX})
+        Me.lvwChecker.FullRowSelect = True
+        Me.lvwChecker.GridLines = True
+        Me.lvwChecker.Location = New System.Drawing.Point(1, 2)
+        Me.lvwChecker.Name = "lvwChecker"
+        Me.lvwChecker.Size = New System.Drawing.Size(750, 412)
+        Me.lvwChecker.TabIndex = 905
+        Me.lvwChecker.UseCompatibleStateImageBehavior = False
+        Me.lvwChecker.View = System.Windows.Forms.View.Details
+        '
+        'No
+        '
+        Me.No.Text = "No."
+        Me.No.Width = 29
+        '
+        'Register
+        '
+        Me.Register.Text = "Register"
+        Me.Register.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.Register.Width = 190
+        '
+        'Address
+        '
+        Me.Address.Text = "Address"
+        Me.Address.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.Address.Width = 71
+        '
+        'CurrentValue
+        '
+        Me.CurrentValue.Text = "Val"
+        Me.CurrentValue.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.CurrentValue.Width = 45
+        '
+        'NewValue
+        '
+        Me.NewValue.Text = "New"
+        Me.NewValue.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.NewValue.Width = 45
+        '
+        'Explained
+        '
+        Me.Explained.Text = "Explained"
+        Me.Explained.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.Explained.Width = 345
+        '
+        'MarkX
+        '
+        Me.MarkX.Text = "X"
+        Me.MarkX.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.MarkX.Width = 20
+        '
+        'radIR3521561VR13
+        '
+        Me.radIR3521561VR13.Anchor = System.Windows.Forms.AnchorStyles.Right
+        Me.radIR3521561VR13.AutoSize = True
+        Me.radIR3521561VR13.Checked = True
+        Me.radIR3521561VR13.Location = New System.Drawing.Point(772, 109)
+        Me.radIR3521561VR13.Name = "radIR3521561VR13"
+        Me.radIR3521561VR13.Size = New System.Drawing.Size(151, 17)
+        Me.radIR3521561VR13.TabIndex = 913
+        Me.radIR3521561VR13.TabStop = True
+        Me.radIR3521561VR13.Text = "IR35215 6+1 VR13 Server"
+        Me.radIR3521561VR13.UseVisualStyleBackColor = True
+        '
+        'radIR3521251VR13
+        '
+        Me.radIR3521251VR13.Anchor = System.Windows.Forms.AnchorStyles.Right
+        Me.radIR3521251VR13.AutoSize = True
+        Me.radIR3521251VR13.Location = New System.Drawing.Point(772, 86)
+        Me.radIR3521251VR13.Name = "radIR3521251VR13"
+        Me.radIR3521251VR13.Size = New System.Drawing.Size(151, 17)
+        Me.radIR3521251VR13.TabIndex = 914
+        Me.radIR3521251VR13.Text = "IR35212 5+1 VR13 Server"
+        Me.radIR3521251VR13.UseVisualStyleBackColor = True
+        '
+        'radIR3520731VDDVPPVR13
+        '
+        Me.radIR3520731VDDVPPVR13.Anchor = System.Windows.Forms.AnchorStyles.Right
+        Me.radIR3520731VDDVPPVR13.AutoSize = True
+        Me.radIR3520731VDDVPPVR13.Location = New System.Drawing.Point(772, 63)
+        Me.radIR3520731VDDVPPVR13.Name = "radIR3520731VDDVPPVR13"
+        Me.radIR3520731VDDVPPVR13.Size = New System.Drawing.Size(167, 17)
+        Me.radIR3520731VDDVPPVR13.TabIndex = 915
+        Me.radIR3520731VDDVPPVR13.Text = "IR35207 3+1 VDD VPP VR13"
+        Me.radIR3520731VDDVPPVR13.UseVisualStyleBackColor = True
+        '
+        'radIR3521541PMBUSPOL
+        '
+        Me.radIR3521541PMBUSPOL.Anchor = System.Windows.Forms.AnchorStyles.Right
+        Me.radIR3521541PMBUSPOL.AutoSize = True
+        Me.radIR3521541PMBUSPOL.Location = New System.Drawing.Point(772, 132)
+        Me.radIR3521541PMBUSPOL.Name = "radIR3521541PMBUSPOL"
+        Me.radIR3521541PMBUSPOL.Size = New System.Drawing.Size(152, 17)
+        Me.radIR3521541PMBUSPOL.TabIndex = 916
+        Me.radIR3521541PMBUSPOL.Text = "IR35215 4+1 PMBUS POL"
+        Me.radIR3521541PMBUSPOL.UseVisualStyleBackColor = True
+        '
+        'AcadieR0Checker
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(972, 439)
+        Me.Controls.Add(Me.radIR3521541PMBUSPOL)
+        Me.Controls.Add(Me.radIR3520731VDDVPPVR13)
+        Me.Controls.Add(Me.radIR3521251VR13)
+        Me.Controls.Add(Me.radIR3521561VR13)
+        Me.Controls.Add(Me.btnCheck)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.btnFixX)
+        Me.Controls.Add(Me.btnFixAll)
+        Me.Controls.Add(Me.lvwChecker)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "AcadieR0Checker"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "AcadieR0 Configuration Checker"
+        Me.StatusStrip1.ResumeLayout(False)
+        Me.StatusStrip1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents btnCheck As System.Windows.Forms.Button
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents tssMessage As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents btnFixX As System.Windows.Forms.Button
+    Friend WithEvents btnFixAll As System.Windows.Forms.Button
+    Friend WithEvents lvwChecker As System.Windows.Forms.ListView
+    Friend WithEvents No As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Register As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Address As System.Windows.Forms.ColumnHeader
+    Friend WithEvents CurrentValue As System.Windows.Forms.ColumnHeader
+    Friend WithEvents NewValue As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Explained As System.Windows.Forms.ColumnHeader
+    Friend WithEvents MarkX As System.Windows.Forms.ColumnHeader
+    Friend WithEvents radIR3521561VR13 As System.Windows.Forms.RadioButton
+    Friend WithEvents radIR3521251VR13 As System.Windows.Forms.RadioButton
+    Friend WithEvents radIR3520731VDDVPPVR13 As System.Windows.Forms.RadioButton
+    Friend WithEvents radIR3521541PMBUSPOL As System.Windows.Forms.RadioButton
+End Class

@@ -1,0 +1,139 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class C28UC
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.txtHelp = New System.Windows.Forms.RichTextBox()
+        Me.nudVoutDroop = New System.Windows.Forms.NumericUpDown()
+        Me.Label13 = New System.Windows.Forms.Label()
+        Me.picWrite = New System.Windows.Forms.PictureBox()
+        Me.picRead = New System.Windows.Forms.PictureBox()
+        Me.btnWrite = New System.Windows.Forms.Button()
+        Me.btnRead = New System.Windows.Forms.Button()
+        CType(Me.nudVoutDroop, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picWrite, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picRead, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'txtHelp
+        '
+        Me.txtHelp.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtHelp.Location = New System.Drawing.Point(10, 63)
+        Me.txtHelp.Name = "txtHelp"
+        Me.txtHelp.ScrollBars = System.Windows.Forms.RichTextBoxScrollBars.Vertical
+        Me.txtHelp.Size = New System.Drawing.Size(241, 337)
+        Me.txtHelp.TabIndex = 929
+        Me.txtHelp.Text = ""
+        '
+        'nudVoutDroop
+        '
+        Me.nudVoutDroop.DecimalPlaces = 3
+        Me.nudVoutDroop.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.nudVoutDroop.Increment = New Decimal(New Integer() {2, 0, 0, 131072})
+        Me.nudVoutDroop.Location = New System.Drawing.Point(50, 14)
+        Me.nudVoutDroop.Maximum = New Decimal(New Integer() {10, 0, 0, 0})
+        Me.nudVoutDroop.Name = "nudVoutDroop"
+        Me.nudVoutDroop.Size = New System.Drawing.Size(110, 29)
+        Me.nudVoutDroop.TabIndex = 927
+        Me.nudVoutDroop.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'Label13
+        '
+        Me.Label13.AutoSize = True
+        Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label13.ForeColor = System.Drawing.Color.Black
+        Me.Label13.Location = New System.Drawing.Point(163, 16)
+        Me.Label13.Name = "Label13"
+        Me.Label13.Size = New System.Drawing.Size(43, 24)
+        Me.Label13.TabIndex = 926
+        Me.Label13.Text = "mΩ"
+        Me.Label13.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        '
+        'picWrite
+        '
+        Me.picWrite.Location = New System.Drawing.Point(206, 417)
+        Me.picWrite.Name = "picWrite"
+        Me.picWrite.Size = New System.Drawing.Size(22, 22)
+        Me.picWrite.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.picWrite.TabIndex = 933
+        Me.picWrite.TabStop = False
+        '
+        'picRead
+        '
+        Me.picRead.Location = New System.Drawing.Point(96, 417)
+        Me.picRead.Name = "picRead"
+        Me.picRead.Size = New System.Drawing.Size(22, 22)
+        Me.picRead.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.picRead.TabIndex = 932
+        Me.picRead.TabStop = False
+        '
+        'btnWrite
+        '
+        Me.btnWrite.BackColor = System.Drawing.SystemColors.Control
+        Me.btnWrite.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnWrite.Location = New System.Drawing.Point(142, 415)
+        Me.btnWrite.Name = "btnWrite"
+        Me.btnWrite.Size = New System.Drawing.Size(59, 27)
+        Me.btnWrite.TabIndex = 931
+        Me.btnWrite.Text = "Write"
+        Me.btnWrite.UseVisualStyleBackColor = False
+        '
+        'btnRead
+        '
+        Me.btnRead.BackColor = System.Drawing.SystemColors.Control
+        Me.btnRead.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnRead.Location = New System.Drawing.Point(32, 415)
+        Me.btnRead.Name = "btnRead"
+        Me.btnRead.Size = New System.Drawing.Size(59, 27)
+        Me.btnRead.TabIndex = 930
+        Me.btnRead.Text = "Read"
+        Me.btnRead.UseVisualStyleBackColor = False
+        '
+        'C28UC
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.Gainsboro
+        Me.Controls.Add(Me.picWrite)
+        Me.Controls.Add(Me.picRead)
+        Me.Controls.Add(Me.btnWrite)
+        Me.Controls.Add(Me.btnRead)
+        Me.Controls.Add(Me.txtHelp)
+        Me.Controls.Add(Me.nudVoutDroop)
+        Me.Controls.Add(Me.Label13)
+        Me.Name = "C28UC"
+        Me.Size = New System.Drawing.Size(260, 455)
+        CType(Me.nudVoutDroop, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picWrite, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picRead, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents txtHelp As System.Windows.Forms.RichTextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents picWrite As System.Windows.Forms.PictureBox
+    Friend WithEvents picRead As System.Windows.Forms.PictureBox
+    Friend WithEvents btnWrite As System.Windows.Forms.Button
+    Friend WithEvents btnRead As System.Windows.Forms.Button
+    Friend WithEvents nudVoutDroop As System.Windows.Forms.NumericUpDown
+End Class

@@ -1,0 +1,136 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class ComanchePID
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.cboLoop = New System.Windows.Forms.ComboBox
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip
+        Me.tssMessage = New System.Windows.Forms.ToolStripStatusLabel
+        Me.btnHelp = New System.Windows.Forms.Button
+        Me.btnApply = New System.Windows.Forms.Button
+        Me.btnCancel = New System.Windows.Forms.Button
+        Me.btnOK = New System.Windows.Forms.Button
+        Me.StatusStrip1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(42, 508)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(64, 13)
+        Me.Label1.TabIndex = 896
+        Me.Label1.Text = "Select Loop"
+        '
+        'cboLoop
+        '
+        Me.cboLoop.FormattingEnabled = True
+        Me.cboLoop.Location = New System.Drawing.Point(24, 524)
+        Me.cboLoop.Name = "cboLoop"
+        Me.cboLoop.Size = New System.Drawing.Size(104, 21)
+        Me.cboLoop.TabIndex = 895
+        '
+        'StatusStrip1
+        '
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tssMessage})
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 555)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(581, 22)
+        Me.StatusStrip1.TabIndex = 894
+        Me.StatusStrip1.Text = "StatusStrip1"
+        '
+        'tssMessage
+        '
+        Me.tssMessage.AutoSize = False
+        Me.tssMessage.Name = "tssMessage"
+        Me.tssMessage.Size = New System.Drawing.Size(560, 17)
+        Me.tssMessage.Text = "Ready"
+        Me.tssMessage.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'btnHelp
+        '
+        Me.btnHelp.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnHelp.Location = New System.Drawing.Point(470, 517)
+        Me.btnHelp.Name = "btnHelp"
+        Me.btnHelp.Size = New System.Drawing.Size(70, 24)
+        Me.btnHelp.TabIndex = 893
+        Me.btnHelp.Text = "Help"
+        '
+        'btnApply
+        '
+        Me.btnApply.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnApply.Location = New System.Drawing.Point(342, 517)
+        Me.btnApply.Name = "btnApply"
+        Me.btnApply.Size = New System.Drawing.Size(70, 24)
+        Me.btnApply.TabIndex = 892
+        Me.btnApply.Text = "Apply"
+        '
+        'btnCancel
+        '
+        Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnCancel.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnCancel.Location = New System.Drawing.Point(248, 517)
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.Size = New System.Drawing.Size(70, 24)
+        Me.btnCancel.TabIndex = 891
+        Me.btnCancel.Text = "Cancel"
+        '
+        'btnOK
+        '
+        Me.btnOK.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnOK.Location = New System.Drawing.Point(154, 517)
+        Me.btnOK.Name = "btnOK"
+        Me.btnOK.Size = New System.Drawing.Size(70, 24)
+        Me.btnOK.TabIndex = 890
+        Me.btnOK.Text = "OK"
+        '
+        'ComanchePID
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(581, 577)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.cboLoop)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.btnHelp)
+        Me.Controls.Add(Me.btnApply)
+        Me.Controls.Add(Me.btnCancel)
+        Me.Controls.Add(Me.btnOK)
+        Me.Name = "ComanchePID"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Comanche PID"
+        Me.StatusStrip1.ResumeLayout(False)
+        Me.StatusStrip1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cboLoop As System.Windows.Forms.ComboBox
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents tssMessage As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents btnHelp As System.Windows.Forms.Button
+    Friend WithEvents btnApply As System.Windows.Forms.Button
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnOK As System.Windows.Forms.Button
+End Class

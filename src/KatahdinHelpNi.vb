@@ -1,0 +1,6 @@
+''' <summary>
+''' All text and the image are set in the designer.
+''' </summary>
+Public Class KatahdinHelpNi
+
+End Class

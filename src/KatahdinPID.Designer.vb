@@ -1,0 +1,1852 @@
+Partial Class KatahdinPID
+    Inherits System.Windows.Forms.Form
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.tbcPID = New System.Windows.Forms.TabControl()
+        Me.tabBodePlot = New System.Windows.Forms.TabPage()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.nudPole1 = New System.Windows.Forms.NumericUpDown()
+        Me.nudPole2 = New System.Windows.Forms.NumericUpDown()
+        Me.Label648 = New System.Windows.Forms.Label()
+        Me.nudPoleZeroGain = New System.Windows.Forms.NumericUpDown()
+        Me.Label79 = New System.Windows.Forms.Label()
+        Me.Label89 = New System.Windows.Forms.Label()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.Label70 = New System.Windows.Forms.Label()
+        Me.nudZero1 = New System.Windows.Forms.NumericUpDown()
+        Me.nudZero2 = New System.Windows.Forms.NumericUpDown()
+        Me.Label132 = New System.Windows.Forms.Label()
+        Me.picBodePlot = New System.Windows.Forms.PictureBox()
+        Me.Label131 = New System.Windows.Forms.Label()
+        Me.txtPhaseMargin = New System.Windows.Forms.TextBox()
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox()
+        Me.radKpole00 = New System.Windows.Forms.RadioButton()
+        Me.radKpole01 = New System.Windows.Forms.RadioButton()
+        Me.chkBypassPole2 = New System.Windows.Forms.CheckBox()
+        Me.Label19 = New System.Windows.Forms.Label()
+        Me.chkTuningOn = New System.Windows.Forms.CheckBox()
+        Me.lblKpole2 = New System.Windows.Forms.Label()
+        Me.lblKpole1 = New System.Windows.Forms.Label()
+        Me.nudKpole2 = New System.Windows.Forms.NumericUpDown()
+        Me.nudKpole1 = New System.Windows.Forms.NumericUpDown()
+        Me.Label35 = New System.Windows.Forms.Label()
+        Me.lblKd = New System.Windows.Forms.Label()
+        Me.nudKd = New System.Windows.Forms.NumericUpDown()
+        Me.lblKi = New System.Windows.Forms.Label()
+        Me.nudKi = New System.Windows.Forms.NumericUpDown()
+        Me.lblKp = New System.Windows.Forms.Label()
+        Me.nudKp = New System.Windows.Forms.NumericUpDown()
+        Me.Label71 = New System.Windows.Forms.Label()
+        Me.Label66 = New System.Windows.Forms.Label()
+        Me.Label65 = New System.Windows.Forms.Label()
+        Me.txtCrossOverFreq = New System.Windows.Forms.TextBox()
+        Me.Label32 = New System.Windows.Forms.Label()
+        Me.txtGainMargin = New System.Windows.Forms.TextBox()
+        Me.btnBodePlot = New System.Windows.Forms.Button()
+        Me.Label251 = New System.Windows.Forms.Label()
+        Me.btnPid2PoleZero = New System.Windows.Forms.Button()
+        Me.Label250 = New System.Windows.Forms.Label()
+        Me.btnPoleZero2Pid = New System.Windows.Forms.Button()
+        Me.Label252 = New System.Windows.Forms.Label()
+        Me.tabLoadModel = New System.Windows.Forms.TabPage()
+        Me.lblDCR = New System.Windows.Forms.Label()
+        Me.lblInductor = New System.Windows.Forms.Label()
+        Me.cboHsMosfet = New System.Windows.Forms.ComboBox()
+        Me.cboLsMosfet = New System.Windows.Forms.ComboBox()
+        Me.Label15 = New System.Windows.Forms.Label()
+        Me.nudLpcb = New System.Windows.Forms.NumericUpDown()
+        Me.Label16 = New System.Windows.Forms.Label()
+        Me.nudRpcb = New System.Windows.Forms.NumericUpDown()
+        Me.Label17 = New System.Windows.Forms.Label()
+        Me.Label18 = New System.Windows.Forms.Label()
+        Me.GroupBox3 = New System.Windows.Forms.GroupBox()
+        Me.nudBank3ESL = New System.Windows.Forms.NumericUpDown()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.nudBank3ESR = New System.Windows.Forms.NumericUpDown()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.nudBank3Cap = New System.Windows.Forms.NumericUpDown()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.Label11 = New System.Windows.Forms.Label()
+        Me.Label12 = New System.Windows.Forms.Label()
+        Me.nudBank3Quantity = New System.Windows.Forms.NumericUpDown()
+        Me.lblFsw = New System.Windows.Forms.Label()
+        Me.lblNumberOfPhases = New System.Windows.Forms.Label()
+        Me.nudVin = New System.Windows.Forms.NumericUpDown()
+        Me.Label535 = New System.Windows.Forms.Label()
+        Me.Label536 = New System.Windows.Forms.Label()
+        Me.lblHsMosfet = New System.Windows.Forms.Label()
+        Me.nudVout = New System.Windows.Forms.NumericUpDown()
+        Me.lblLsMosfet = New System.Windows.Forms.Label()
+        Me.Label523 = New System.Windows.Forms.Label()
+        Me.Label526 = New System.Windows.Forms.Label()
+        Me.grpMLCC1 = New System.Windows.Forms.GroupBox()
+        Me.nudBank4ESL = New System.Windows.Forms.NumericUpDown()
+        Me.Label98 = New System.Windows.Forms.Label()
+        Me.Label99 = New System.Windows.Forms.Label()
+        Me.nudBank4ESR = New System.Windows.Forms.NumericUpDown()
+        Me.Label101 = New System.Windows.Forms.Label()
+        Me.Label102 = New System.Windows.Forms.Label()
+        Me.nudBank4Cap = New System.Windows.Forms.NumericUpDown()
+        Me.Label103 = New System.Windows.Forms.Label()
+        Me.Label104 = New System.Windows.Forms.Label()
+        Me.Label105 = New System.Windows.Forms.Label()
+        Me.nudBank4Quantity = New System.Windows.Forms.NumericUpDown()
+        Me.grpBulk = New System.Windows.Forms.GroupBox()
+        Me.Label110 = New System.Windows.Forms.Label()
+        Me.Label97 = New System.Windows.Forms.Label()
+        Me.nudBank1ESL = New System.Windows.Forms.NumericUpDown()
+        Me.Label100 = New System.Windows.Forms.Label()
+        Me.nudBank1ESR = New System.Windows.Forms.NumericUpDown()
+        Me.Label107 = New System.Windows.Forms.Label()
+        Me.Label108 = New System.Windows.Forms.Label()
+        Me.nudBank1Cap = New System.Windows.Forms.NumericUpDown()
+        Me.Label109 = New System.Windows.Forms.Label()
+        Me.Label111 = New System.Windows.Forms.Label()
+        Me.nudBank1Quantity = New System.Windows.Forms.NumericUpDown()
+        Me.grpMLCC2 = New System.Windows.Forms.GroupBox()
+        Me.nudBank2ESL = New System.Windows.Forms.NumericUpDown()
+        Me.Label96 = New System.Windows.Forms.Label()
+        Me.Label113 = New System.Windows.Forms.Label()
+        Me.nudBank2ESR = New System.Windows.Forms.NumericUpDown()
+        Me.Label115 = New System.Windows.Forms.Label()
+        Me.Label145 = New System.Windows.Forms.Label()
+        Me.nudBank2Cap = New System.Windows.Forms.NumericUpDown()
+        Me.Label159 = New System.Windows.Forms.Label()
+        Me.Label185 = New System.Windows.Forms.Label()
+        Me.Label186 = New System.Windows.Forms.Label()
+        Me.nudBank2Quantity = New System.Windows.Forms.NumericUpDown()
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox()
+        Me.btnHelp = New System.Windows.Forms.Button()
+        Me.btnApply = New System.Windows.Forms.Button()
+        Me.btnCancel = New System.Windows.Forms.Button()
+        Me.btnOK = New System.Windows.Forms.Button()
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
+        Me.tssMessage = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.tbcPID.SuspendLayout()
+        Me.tabBodePlot.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        CType(Me.nudPole1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudPole2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudPoleZeroGain, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudZero1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudZero2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picBodePlot, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupBox2.SuspendLayout()
+        CType(Me.nudKpole2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudKpole1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudKd, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudKi, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudKp, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.tabLoadModel.SuspendLayout()
+        CType(Me.nudLpcb, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudRpcb, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupBox3.SuspendLayout()
+        CType(Me.nudBank3ESL, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudBank3ESR, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudBank3Cap, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudBank3Quantity, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudVin, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudVout, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.grpMLCC1.SuspendLayout()
+        CType(Me.nudBank4ESL, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudBank4ESR, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudBank4Cap, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudBank4Quantity, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.grpBulk.SuspendLayout()
+        CType(Me.nudBank1ESL, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudBank1ESR, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudBank1Cap, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudBank1Quantity, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.grpMLCC2.SuspendLayout()
+        CType(Me.nudBank2ESL, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudBank2ESR, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudBank2Cap, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudBank2Quantity, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.StatusStrip1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'tbcPID
+        '
+        Me.tbcPID.Controls.Add(Me.tabBodePlot)
+        Me.tbcPID.Controls.Add(Me.tabLoadModel)
+        Me.tbcPID.Location = New System.Drawing.Point(0, 0)
+        Me.tbcPID.Name = "tbcPID"
+        Me.tbcPID.SelectedIndex = 0
+        Me.tbcPID.Size = New System.Drawing.Size(579, 501)
+        Me.tbcPID.TabIndex = 744
+        '
+        'tabBodePlot
+        '
+        Me.tabBodePlot.Controls.Add(Me.GroupBox1)
+        Me.tabBodePlot.Controls.Add(Me.Label132)
+        Me.tabBodePlot.Controls.Add(Me.picBodePlot)
+        Me.tabBodePlot.Controls.Add(Me.Label131)
+        Me.tabBodePlot.Controls.Add(Me.txtPhaseMargin)
+        Me.tabBodePlot.Controls.Add(Me.GroupBox2)
+        Me.tabBodePlot.Controls.Add(Me.txtCrossOverFreq)
+        Me.tabBodePlot.Controls.Add(Me.Label32)
+        Me.tabBodePlot.Controls.Add(Me.txtGainMargin)
+        Me.tabBodePlot.Controls.Add(Me.btnBodePlot)
+        Me.tabBodePlot.Controls.Add(Me.Label251)
+        Me.tabBodePlot.Controls.Add(Me.btnPid2PoleZero)
+        Me.tabBodePlot.Controls.Add(Me.Label250)
+        Me.tabBodePlot.Controls.Add(Me.btnPoleZero2Pid)
+        Me.tabBodePlot.Controls.Add(Me.Label252)
+        Me.tabBodePlot.Location = New System.Drawing.Point(4, 22)
+        Me.tabBodePlot.Name = "tabBodePlot"
+        Me.tabBodePlot.Padding = New System.Windows.Forms.Padding(3)
+        Me.tabBodePlot.Size = New System.Drawing.Size(571, 475)
+        Me.tabBodePlot.TabIndex = 0
+        Me.tabBodePlot.Text = "Bode Plot"
+        Me.tabBodePlot.UseVisualStyleBackColor = True
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.BackColor = System.Drawing.Color.PaleGoldenrod
+        Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Controls.Add(Me.Label2)
+        Me.GroupBox1.Controls.Add(Me.Label3)
+        Me.GroupBox1.Controls.Add(Me.Label4)
+        Me.GroupBox1.Controls.Add(Me.nudPole1)
+        Me.GroupBox1.Controls.Add(Me.nudPole2)
+        Me.GroupBox1.Controls.Add(Me.Label648)
+        Me.GroupBox1.Controls.Add(Me.nudPoleZeroGain)
+        Me.GroupBox1.Controls.Add(Me.Label79)
+        Me.GroupBox1.Controls.Add(Me.Label89)
+        Me.GroupBox1.Controls.Add(Me.Label6)
+        Me.GroupBox1.Controls.Add(Me.Label70)
+        Me.GroupBox1.Controls.Add(Me.nudZero1)
+        Me.GroupBox1.Controls.Add(Me.nudZero2)
+        Me.GroupBox1.Location = New System.Drawing.Point(390, 267)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(175, 202)
+        Me.GroupBox1.TabIndex = 506
+        Me.GroupBox1.TabStop = False
+        Me.GroupBox1.Text = "Poles && Zeroes"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label1.Location = New System.Drawing.Point(127, 70)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(30, 15)
+        Me.Label1.TabIndex = 385
+        Me.Label1.Text = "KHz"
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label2.Location = New System.Drawing.Point(127, 97)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(30, 15)
+        Me.Label2.TabIndex = 384
+        Me.Label2.Text = "KHz"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label3.Location = New System.Drawing.Point(17, 97)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(49, 15)
+        Me.Label3.TabIndex = 383
+        Me.Label3.Text = "Pole #2"
+        Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label4.Location = New System.Drawing.Point(17, 70)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(49, 15)
+        Me.Label4.TabIndex = 382
+        Me.Label4.Text = "Pole #1"
+        Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudPole1
+        '
+        Me.nudPole1.AllowDrop = True
+        Me.nudPole1.Location = New System.Drawing.Point(68, 68)
+        Me.nudPole1.Maximum = New Decimal(New Integer() {3000, 0, 0, 0})
+        Me.nudPole1.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudPole1.Name = "nudPole1"
+        Me.nudPole1.Size = New System.Drawing.Size(56, 20)
+        Me.nudPole1.TabIndex = 381
+        Me.nudPole1.Tag = ""
+        Me.nudPole1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudPole1.Value = New Decimal(New Integer() {200, 0, 0, 0})
+        '
+        'nudPole2
+        '
+        Me.nudPole2.AllowDrop = True
+        Me.nudPole2.Location = New System.Drawing.Point(68, 95)
+        Me.nudPole2.Maximum = New Decimal(New Integer() {3000, 0, 0, 0})
+        Me.nudPole2.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudPole2.Name = "nudPole2"
+        Me.nudPole2.Size = New System.Drawing.Size(56, 20)
+        Me.nudPole2.TabIndex = 380
+        Me.nudPole2.Tag = ""
+        Me.nudPole2.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudPole2.Value = New Decimal(New Integer() {200, 0, 0, 0})
+        '
+        'Label648
+        '
+        Me.Label648.AutoSize = True
+        Me.Label648.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label648.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label648.Location = New System.Drawing.Point(33, 43)
+        Me.Label648.Name = "Label648"
+        Me.Label648.Size = New System.Drawing.Size(33, 15)
+        Me.Label648.TabIndex = 379
+        Me.Label648.Text = "Gain"
+        Me.Label648.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudPoleZeroGain
+        '
+        Me.nudPoleZeroGain.AllowDrop = True
+        Me.nudPoleZeroGain.Increment = New Decimal(New Integer() {1, 0, 0, 65536})
+        Me.nudPoleZeroGain.Location = New System.Drawing.Point(68, 41)
+        Me.nudPoleZeroGain.Minimum = New Decimal(New Integer() {1, 0, 0, 196608})
+        Me.nudPoleZeroGain.Name = "nudPoleZeroGain"
+        Me.nudPoleZeroGain.Size = New System.Drawing.Size(56, 20)
+        Me.nudPoleZeroGain.TabIndex = 378
+        Me.nudPoleZeroGain.Tag = ""
+        Me.nudPoleZeroGain.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudPoleZeroGain.Value = New Decimal(New Integer() {2, 0, 0, 0})
+        '
+        'Label79
+        '
+        Me.Label79.AutoSize = True
+        Me.Label79.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label79.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label79.Location = New System.Drawing.Point(127, 124)
+        Me.Label79.Name = "Label79"
+        Me.Label79.Size = New System.Drawing.Size(30, 15)
+        Me.Label79.TabIndex = 377
+        Me.Label79.Text = "KHz"
+        Me.Label79.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label89
+        '
+        Me.Label89.AutoSize = True
+        Me.Label89.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label89.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label89.Location = New System.Drawing.Point(127, 152)
+        Me.Label89.Name = "Label89"
+        Me.Label89.Size = New System.Drawing.Size(30, 15)
+        Me.Label89.TabIndex = 376
+        Me.Label89.Text = "KHz"
+        Me.Label89.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label6.Location = New System.Drawing.Point(18, 151)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(49, 15)
+        Me.Label6.TabIndex = 375
+        Me.Label6.Text = "Zero #2"
+        Me.Label6.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label70
+        '
+        Me.Label70.AutoSize = True
+        Me.Label70.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label70.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label70.Location = New System.Drawing.Point(18, 124)
+        Me.Label70.Name = "Label70"
+        Me.Label70.Size = New System.Drawing.Size(49, 15)
+        Me.Label70.TabIndex = 374
+        Me.Label70.Text = "Zero #1"
+        Me.Label70.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudZero1
+        '
+        Me.nudZero1.AllowDrop = True
+        Me.nudZero1.Location = New System.Drawing.Point(68, 122)
+        Me.nudZero1.Maximum = New Decimal(New Integer() {3000, 0, 0, 0})
+        Me.nudZero1.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudZero1.Name = "nudZero1"
+        Me.nudZero1.Size = New System.Drawing.Size(56, 20)
+        Me.nudZero1.TabIndex = 373
+        Me.nudZero1.Tag = ""
+        Me.nudZero1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudZero1.Value = New Decimal(New Integer() {88, 0, 0, 0})
+        '
+        'nudZero2
+        '
+        Me.nudZero2.AllowDrop = True
+        Me.nudZero2.Location = New System.Drawing.Point(68, 149)
+        Me.nudZero2.Maximum = New Decimal(New Integer() {3000, 0, 0, 0})
+        Me.nudZero2.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudZero2.Name = "nudZero2"
+        Me.nudZero2.Size = New System.Drawing.Size(56, 20)
+        Me.nudZero2.TabIndex = 372
+        Me.nudZero2.Tag = ""
+        Me.nudZero2.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudZero2.Value = New Decimal(New Integer() {1822, 0, 0, 0})
+        '
+        'Label132
+        '
+        Me.Label132.AutoSize = True
+        Me.Label132.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label132.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label132.Location = New System.Drawing.Point(215, 266)
+        Me.Label132.Name = "Label132"
+        Me.Label132.Size = New System.Drawing.Size(84, 15)
+        Me.Label132.TabIndex = 346
+        Me.Label132.Text = "Phase Margin"
+        Me.Label132.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'picBodePlot
+        '
+        Me.picBodePlot.BackColor = System.Drawing.Color.Transparent
+        Me.picBodePlot.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.picBodePlot.Location = New System.Drawing.Point(3, 3)
+        Me.picBodePlot.Name = "picBodePlot"
+        Me.picBodePlot.Size = New System.Drawing.Size(564, 248)
+        Me.picBodePlot.TabIndex = 2
+        Me.picBodePlot.TabStop = False
+        '
+        'Label131
+        '
+        Me.Label131.AutoSize = True
+        Me.Label131.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label131.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label131.Location = New System.Drawing.Point(210, 318)
+        Me.Label131.Name = "Label131"
+        Me.Label131.Size = New System.Drawing.Size(89, 15)
+        Me.Label131.TabIndex = 347
+        Me.Label131.Text = "Crossover Freq"
+        Me.Label131.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'txtPhaseMargin
+        '
+        Me.txtPhaseMargin.BackColor = System.Drawing.Color.Gainsboro
+        Me.txtPhaseMargin.Location = New System.Drawing.Point(301, 264)
+        Me.txtPhaseMargin.Name = "txtPhaseMargin"
+        Me.txtPhaseMargin.ReadOnly = True
+        Me.txtPhaseMargin.Size = New System.Drawing.Size(47, 20)
+        Me.txtPhaseMargin.TabIndex = 348
+        Me.txtPhaseMargin.Text = "---"
+        Me.txtPhaseMargin.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'GroupBox2
+        '
+        Me.GroupBox2.BackColor = System.Drawing.Color.PaleGoldenrod
+        Me.GroupBox2.Controls.Add(Me.radKpole00)
+        Me.GroupBox2.Controls.Add(Me.radKpole01)
+        Me.GroupBox2.Controls.Add(Me.chkBypassPole2)
+        Me.GroupBox2.Controls.Add(Me.Label19)
+        Me.GroupBox2.Controls.Add(Me.chkTuningOn)
+        Me.GroupBox2.Controls.Add(Me.lblKpole2)
+        Me.GroupBox2.Controls.Add(Me.lblKpole1)
+        Me.GroupBox2.Controls.Add(Me.nudKpole2)
+        Me.GroupBox2.Controls.Add(Me.nudKpole1)
+        Me.GroupBox2.Controls.Add(Me.Label35)
+        Me.GroupBox2.Controls.Add(Me.lblKd)
+        Me.GroupBox2.Controls.Add(Me.nudKd)
+        Me.GroupBox2.Controls.Add(Me.lblKi)
+        Me.GroupBox2.Controls.Add(Me.nudKi)
+        Me.GroupBox2.Controls.Add(Me.lblKp)
+        Me.GroupBox2.Controls.Add(Me.nudKp)
+        Me.GroupBox2.Controls.Add(Me.Label71)
+        Me.GroupBox2.Controls.Add(Me.Label66)
+        Me.GroupBox2.Controls.Add(Me.Label65)
+        Me.GroupBox2.Location = New System.Drawing.Point(7, 267)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Size = New System.Drawing.Size(197, 202)
+        Me.GroupBox2.TabIndex = 507
+        Me.GroupBox2.TabStop = False
+        Me.GroupBox2.Text = "PID && Low Pass Filter"
+        '
+        'radKpole00
+        '
+        Me.radKpole00.AutoSize = True
+        Me.radKpole00.Checked = True
+        Me.radKpole00.Location = New System.Drawing.Point(64, 98)
+        Me.radKpole00.Name = "radKpole00"
+        Me.radKpole00.Size = New System.Drawing.Size(65, 17)
+        Me.radKpole00.TabIndex = 837
+        Me.radKpole00.TabStop = True
+        Me.radKpole00.Text = "1.1 MHz"
+        Me.radKpole00.UseVisualStyleBackColor = True
+        '
+        'radKpole01
+        '
+        Me.radKpole01.AutoSize = True
+        Me.radKpole01.Location = New System.Drawing.Point(129, 98)
+        Me.radKpole01.Name = "radKpole01"
+        Me.radKpole01.Size = New System.Drawing.Size(65, 17)
+        Me.radKpole01.TabIndex = 838
+        Me.radKpole01.Text = "2.2 MHz"
+        Me.radKpole01.UseVisualStyleBackColor = True
+        '
+        'chkBypassPole2
+        '
+        Me.chkBypassPole2.AutoSize = True
+        Me.chkBypassPole2.Checked = True
+        Me.chkBypassPole2.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.chkBypassPole2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkBypassPole2.Location = New System.Drawing.Point(6, 148)
+        Me.chkBypassPole2.Name = "chkBypassPole2"
+        Me.chkBypassPole2.Size = New System.Drawing.Size(58, 19)
+        Me.chkBypassPole2.TabIndex = 508
+        Me.chkBypassPole2.Text = "LPF 2"
+        Me.chkBypassPole2.UseVisualStyleBackColor = True
+        '
+        'Label19
+        '
+        Me.Label19.AutoSize = True
+        Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label19.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label19.Location = New System.Drawing.Point(23, 98)
+        Me.Label19.Name = "Label19"
+        Me.Label19.Size = New System.Drawing.Size(39, 15)
+        Me.Label19.TabIndex = 744
+        Me.Label19.Text = "LPF 0"
+        Me.Label19.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'chkTuningOn
+        '
+        Me.chkTuningOn.AutoSize = True
+        Me.chkTuningOn.Location = New System.Drawing.Point(43, 179)
+        Me.chkTuningOn.Name = "chkTuningOn"
+        Me.chkTuningOn.Size = New System.Drawing.Size(110, 17)
+        Me.chkTuningOn.TabIndex = 743
+        Me.chkTuningOn.Text = "Real Time Tuning"
+        Me.chkTuningOn.UseVisualStyleBackColor = True
+        '
+        'lblKpole2
+        '
+        Me.lblKpole2.AutoSize = True
+        Me.lblKpole2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblKpole2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblKpole2.Location = New System.Drawing.Point(122, 150)
+        Me.lblKpole2.Name = "lblKpole2"
+        Me.lblKpole2.Size = New System.Drawing.Size(30, 15)
+        Me.lblKpole2.TabIndex = 369
+        Me.lblKpole2.Text = "KHz"
+        Me.lblKpole2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'lblKpole1
+        '
+        Me.lblKpole1.AutoSize = True
+        Me.lblKpole1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblKpole1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblKpole1.Location = New System.Drawing.Point(122, 124)
+        Me.lblKpole1.Name = "lblKpole1"
+        Me.lblKpole1.Size = New System.Drawing.Size(30, 15)
+        Me.lblKpole1.TabIndex = 368
+        Me.lblKpole1.Text = "KHz"
+        Me.lblKpole1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudKpole2
+        '
+        Me.nudKpole2.AllowDrop = True
+        Me.nudKpole2.Location = New System.Drawing.Point(64, 148)
+        Me.nudKpole2.Maximum = New Decimal(New Integer() {15, 0, 0, 0})
+        Me.nudKpole2.Name = "nudKpole2"
+        Me.nudKpole2.Size = New System.Drawing.Size(56, 20)
+        Me.nudKpole2.TabIndex = 367
+        Me.nudKpole2.Tag = ""
+        Me.nudKpole2.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudKpole2.Value = New Decimal(New Integer() {13, 0, 0, 0})
+        '
+        'nudKpole1
+        '
+        Me.nudKpole1.AllowDrop = True
+        Me.nudKpole1.Location = New System.Drawing.Point(64, 122)
+        Me.nudKpole1.Maximum = New Decimal(New Integer() {15, 0, 0, 0})
+        Me.nudKpole1.Name = "nudKpole1"
+        Me.nudKpole1.Size = New System.Drawing.Size(56, 20)
+        Me.nudKpole1.TabIndex = 366
+        Me.nudKpole1.Tag = ""
+        Me.nudKpole1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudKpole1.Value = New Decimal(New Integer() {11, 0, 0, 0})
+        '
+        'Label35
+        '
+        Me.Label35.AutoSize = True
+        Me.Label35.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label35.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label35.Location = New System.Drawing.Point(23, 124)
+        Me.Label35.Name = "Label35"
+        Me.Label35.Size = New System.Drawing.Size(39, 15)
+        Me.Label35.TabIndex = 364
+        Me.Label35.Text = "LPF 1"
+        Me.Label35.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'lblKd
+        '
+        Me.lblKd.AutoSize = True
+        Me.lblKd.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblKd.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblKd.Location = New System.Drawing.Point(122, 73)
+        Me.lblKd.Name = "lblKd"
+        Me.lblKd.Size = New System.Drawing.Size(47, 14)
+        Me.lblKd.TabIndex = 363
+        Me.lblKd.Text = "0.0 dB"
+        Me.lblKd.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'nudKd
+        '
+        Me.nudKd.AllowDrop = True
+        Me.nudKd.Location = New System.Drawing.Point(64, 70)
+        Me.nudKd.Maximum = New Decimal(New Integer() {63, 0, 0, 0})
+        Me.nudKd.Name = "nudKd"
+        Me.nudKd.Size = New System.Drawing.Size(56, 20)
+        Me.nudKd.TabIndex = 362
+        Me.nudKd.Tag = ""
+        Me.nudKd.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudKd.Value = New Decimal(New Integer() {23, 0, 0, 0})
+        '
+        'lblKi
+        '
+        Me.lblKi.AutoSize = True
+        Me.lblKi.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblKi.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblKi.Location = New System.Drawing.Point(122, 47)
+        Me.lblKi.Name = "lblKi"
+        Me.lblKi.Size = New System.Drawing.Size(47, 14)
+        Me.lblKi.TabIndex = 361
+        Me.lblKi.Text = "0.0 dB"
+        Me.lblKi.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'nudKi
+        '
+        Me.nudKi.AllowDrop = True
+        Me.nudKi.Location = New System.Drawing.Point(64, 44)
+        Me.nudKi.Maximum = New Decimal(New Integer() {63, 0, 0, 0})
+        Me.nudKi.Name = "nudKi"
+        Me.nudKi.Size = New System.Drawing.Size(56, 20)
+        Me.nudKi.TabIndex = 360
+        Me.nudKi.Tag = ""
+        Me.nudKi.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudKi.Value = New Decimal(New Integer() {20, 0, 0, 0})
+        '
+        'lblKp
+        '
+        Me.lblKp.AutoSize = True
+        Me.lblKp.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblKp.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblKp.Location = New System.Drawing.Point(122, 21)
+        Me.lblKp.Name = "lblKp"
+        Me.lblKp.Size = New System.Drawing.Size(47, 14)
+        Me.lblKp.TabIndex = 359
+        Me.lblKp.Text = "0.0 dB"
+        Me.lblKp.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'nudKp
+        '
+        Me.nudKp.AllowDrop = True
+        Me.nudKp.Location = New System.Drawing.Point(64, 18)
+        Me.nudKp.Maximum = New Decimal(New Integer() {63, 0, 0, 0})
+        Me.nudKp.Name = "nudKp"
+        Me.nudKp.Size = New System.Drawing.Size(56, 20)
+        Me.nudKp.TabIndex = 358
+        Me.nudKp.Tag = ""
+        Me.nudKp.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudKp.Value = New Decimal(New Integer() {24, 0, 0, 0})
+        '
+        'Label71
+        '
+        Me.Label71.AutoSize = True
+        Me.Label71.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label71.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label71.Location = New System.Drawing.Point(40, 20)
+        Me.Label71.Name = "Label71"
+        Me.Label71.Size = New System.Drawing.Size(22, 15)
+        Me.Label71.TabIndex = 355
+        Me.Label71.Text = "Kp"
+        Me.Label71.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label66
+        '
+        Me.Label66.AutoSize = True
+        Me.Label66.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label66.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label66.Location = New System.Drawing.Point(40, 71)
+        Me.Label66.Name = "Label66"
+        Me.Label66.Size = New System.Drawing.Size(22, 15)
+        Me.Label66.TabIndex = 357
+        Me.Label66.Text = "Kd"
+        Me.Label66.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label65
+        '
+        Me.Label65.AutoSize = True
+        Me.Label65.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label65.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label65.Location = New System.Drawing.Point(44, 46)
+        Me.Label65.Name = "Label65"
+        Me.Label65.Size = New System.Drawing.Size(18, 15)
+        Me.Label65.TabIndex = 356
+        Me.Label65.Text = "Ki"
+        Me.Label65.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'txtCrossOverFreq
+        '
+        Me.txtCrossOverFreq.BackColor = System.Drawing.Color.Gainsboro
+        Me.txtCrossOverFreq.Location = New System.Drawing.Point(301, 316)
+        Me.txtCrossOverFreq.Name = "txtCrossOverFreq"
+        Me.txtCrossOverFreq.Size = New System.Drawing.Size(47, 20)
+        Me.txtCrossOverFreq.TabIndex = 349
+        Me.txtCrossOverFreq.Text = "---"
+        Me.txtCrossOverFreq.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'Label32
+        '
+        Me.Label32.AutoSize = True
+        Me.Label32.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label32.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label32.Location = New System.Drawing.Point(224, 292)
+        Me.Label32.Name = "Label32"
+        Me.Label32.Size = New System.Drawing.Size(75, 15)
+        Me.Label32.TabIndex = 350
+        Me.Label32.Text = "Gain Margin"
+        Me.Label32.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'txtGainMargin
+        '
+        Me.txtGainMargin.BackColor = System.Drawing.Color.Gainsboro
+        Me.txtGainMargin.Location = New System.Drawing.Point(301, 290)
+        Me.txtGainMargin.Name = "txtGainMargin"
+        Me.txtGainMargin.Size = New System.Drawing.Size(47, 20)
+        Me.txtGainMargin.TabIndex = 351
+        Me.txtGainMargin.Text = "---"
+        Me.txtGainMargin.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'btnBodePlot
+        '
+        Me.btnBodePlot.BackColor = System.Drawing.Color.DarkKhaki
+        Me.btnBodePlot.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnBodePlot.Location = New System.Drawing.Point(252, 428)
+        Me.btnBodePlot.Name = "btnBodePlot"
+        Me.btnBodePlot.Size = New System.Drawing.Size(91, 27)
+        Me.btnBodePlot.TabIndex = 345
+        Me.btnBodePlot.Text = "Draw Bode Plot"
+        Me.btnBodePlot.UseVisualStyleBackColor = False
+        '
+        'Label251
+        '
+        Me.Label251.AutoSize = True
+        Me.Label251.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label251.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label251.Location = New System.Drawing.Point(350, 265)
+        Me.Label251.Name = "Label251"
+        Me.Label251.Size = New System.Drawing.Size(28, 15)
+        Me.Label251.TabIndex = 352
+        Me.Label251.Text = "deg"
+        Me.Label251.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'btnPid2PoleZero
+        '
+        Me.btnPid2PoleZero.BackColor = System.Drawing.Color.DarkKhaki
+        Me.btnPid2PoleZero.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnPid2PoleZero.Location = New System.Drawing.Point(252, 387)
+        Me.btnPid2PoleZero.Name = "btnPid2PoleZero"
+        Me.btnPid2PoleZero.Size = New System.Drawing.Size(91, 27)
+        Me.btnPid2PoleZero.TabIndex = 387
+        Me.btnPid2PoleZero.Text = "==>"
+        Me.btnPid2PoleZero.UseVisualStyleBackColor = False
+        '
+        'Label250
+        '
+        Me.Label250.AutoSize = True
+        Me.Label250.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label250.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label250.Location = New System.Drawing.Point(351, 292)
+        Me.Label250.Name = "Label250"
+        Me.Label250.Size = New System.Drawing.Size(22, 15)
+        Me.Label250.TabIndex = 353
+        Me.Label250.Text = "dB"
+        Me.Label250.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'btnPoleZero2Pid
+        '
+        Me.btnPoleZero2Pid.BackColor = System.Drawing.Color.DarkKhaki
+        Me.btnPoleZero2Pid.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnPoleZero2Pid.Location = New System.Drawing.Point(252, 358)
+        Me.btnPoleZero2Pid.Name = "btnPoleZero2Pid"
+        Me.btnPoleZero2Pid.Size = New System.Drawing.Size(91, 27)
+        Me.btnPoleZero2Pid.TabIndex = 386
+        Me.btnPoleZero2Pid.Text = "<=="
+        Me.btnPoleZero2Pid.UseVisualStyleBackColor = False
+        '
+        'Label252
+        '
+        Me.Label252.AutoSize = True
+        Me.Label252.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label252.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label252.Location = New System.Drawing.Point(351, 318)
+        Me.Label252.Name = "Label252"
+        Me.Label252.Size = New System.Drawing.Size(30, 15)
+        Me.Label252.TabIndex = 354
+        Me.Label252.Text = "KHz"
+        Me.Label252.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'tabLoadModel
+        '
+        Me.tabLoadModel.Controls.Add(Me.lblDCR)
+        Me.tabLoadModel.Controls.Add(Me.lblInductor)
+        Me.tabLoadModel.Controls.Add(Me.cboHsMosfet)
+        Me.tabLoadModel.Controls.Add(Me.cboLsMosfet)
+        Me.tabLoadModel.Controls.Add(Me.Label15)
+        Me.tabLoadModel.Controls.Add(Me.nudLpcb)
+        Me.tabLoadModel.Controls.Add(Me.Label16)
+        Me.tabLoadModel.Controls.Add(Me.nudRpcb)
+        Me.tabLoadModel.Controls.Add(Me.Label17)
+        Me.tabLoadModel.Controls.Add(Me.Label18)
+        Me.tabLoadModel.Controls.Add(Me.GroupBox3)
+        Me.tabLoadModel.Controls.Add(Me.lblFsw)
+        Me.tabLoadModel.Controls.Add(Me.lblNumberOfPhases)
+        Me.tabLoadModel.Controls.Add(Me.nudVin)
+        Me.tabLoadModel.Controls.Add(Me.Label535)
+        Me.tabLoadModel.Controls.Add(Me.Label536)
+        Me.tabLoadModel.Controls.Add(Me.lblHsMosfet)
+        Me.tabLoadModel.Controls.Add(Me.nudVout)
+        Me.tabLoadModel.Controls.Add(Me.lblLsMosfet)
+        Me.tabLoadModel.Controls.Add(Me.Label523)
+        Me.tabLoadModel.Controls.Add(Me.Label526)
+        Me.tabLoadModel.Controls.Add(Me.grpMLCC1)
+        Me.tabLoadModel.Controls.Add(Me.grpBulk)
+        Me.tabLoadModel.Controls.Add(Me.grpMLCC2)
+        Me.tabLoadModel.Controls.Add(Me.PictureBox1)
+        Me.tabLoadModel.Location = New System.Drawing.Point(4, 22)
+        Me.tabLoadModel.Name = "tabLoadModel"
+        Me.tabLoadModel.Padding = New System.Windows.Forms.Padding(3)
+        Me.tabLoadModel.Size = New System.Drawing.Size(571, 475)
+        Me.tabLoadModel.TabIndex = 1
+        Me.tabLoadModel.Text = "Load Model"
+        Me.tabLoadModel.UseVisualStyleBackColor = True
+        '
+        'lblDCR
+        '
+        Me.lblDCR.AutoSize = True
+        Me.lblDCR.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDCR.ForeColor = System.Drawing.Color.Blue
+        Me.lblDCR.Location = New System.Drawing.Point(104, 270)
+        Me.lblDCR.Name = "lblDCR"
+        Me.lblDCR.Size = New System.Drawing.Size(90, 15)
+        Me.lblDCR.TabIndex = 576
+        Me.lblDCR.Text = "DCR : 0.39 mΩ"
+        Me.lblDCR.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'lblInductor
+        '
+        Me.lblInductor.AutoSize = True
+        Me.lblInductor.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblInductor.ForeColor = System.Drawing.Color.Blue
+        Me.lblInductor.Location = New System.Drawing.Point(123, 248)
+        Me.lblInductor.Name = "lblInductor"
+        Me.lblInductor.Size = New System.Drawing.Size(63, 15)
+        Me.lblInductor.TabIndex = 575
+        Me.lblInductor.Text = "L : 400 nH"
+        Me.lblInductor.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'cboHsMosfet
+        '
+        Me.cboHsMosfet.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboHsMosfet.FormattingEnabled = True
+        Me.cboHsMosfet.Location = New System.Drawing.Point(107, 407)
+        Me.cboHsMosfet.Name = "cboHsMosfet"
+        Me.cboHsMosfet.Size = New System.Drawing.Size(95, 21)
+        Me.cboHsMosfet.TabIndex = 574
+        Me.cboHsMosfet.Tag = ""
+        '
+        'cboLsMosfet
+        '
+        Me.cboLsMosfet.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboLsMosfet.FormattingEnabled = True
+        Me.cboLsMosfet.Location = New System.Drawing.Point(107, 434)
+        Me.cboLsMosfet.Name = "cboLsMosfet"
+        Me.cboLsMosfet.Size = New System.Drawing.Size(95, 21)
+        Me.cboLsMosfet.TabIndex = 573
+        Me.cboLsMosfet.Tag = ""
+        '
+        'Label15
+        '
+        Me.Label15.AutoSize = True
+        Me.Label15.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label15.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label15.Location = New System.Drawing.Point(172, 325)
+        Me.Label15.Name = "Label15"
+        Me.Label15.Size = New System.Drawing.Size(28, 15)
+        Me.Label15.TabIndex = 572
+        Me.Label15.Text = "mΩ"
+        Me.Label15.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudLpcb
+        '
+        Me.nudLpcb.AllowDrop = True
+        Me.nudLpcb.Location = New System.Drawing.Point(107, 297)
+        Me.nudLpcb.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
+        Me.nudLpcb.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudLpcb.Name = "nudLpcb"
+        Me.nudLpcb.Size = New System.Drawing.Size(63, 20)
+        Me.nudLpcb.TabIndex = 571
+        Me.nudLpcb.Tag = ""
+        Me.nudLpcb.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudLpcb.Value = New Decimal(New Integer() {64, 0, 0, 0})
+        '
+        'Label16
+        '
+        Me.Label16.AutoSize = True
+        Me.Label16.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label16.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label16.Location = New System.Drawing.Point(172, 299)
+        Me.Label16.Name = "Label16"
+        Me.Label16.Size = New System.Drawing.Size(23, 15)
+        Me.Label16.TabIndex = 570
+        Me.Label16.Text = "pH"
+        Me.Label16.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudRpcb
+        '
+        Me.nudRpcb.AllowDrop = True
+        Me.nudRpcb.DecimalPlaces = 1
+        Me.nudRpcb.Increment = New Decimal(New Integer() {1, 0, 0, 65536})
+        Me.nudRpcb.Location = New System.Drawing.Point(107, 323)
+        Me.nudRpcb.Maximum = New Decimal(New Integer() {1000, 0, 0, 0})
+        Me.nudRpcb.Name = "nudRpcb"
+        Me.nudRpcb.Size = New System.Drawing.Size(63, 20)
+        Me.nudRpcb.TabIndex = 569
+        Me.nudRpcb.Tag = ""
+        Me.nudRpcb.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudRpcb.Value = New Decimal(New Integer() {3, 0, 0, 65536})
+        '
+        'Label17
+        '
+        Me.Label17.AutoSize = True
+        Me.Label17.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label17.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label17.Location = New System.Drawing.Point(71, 299)
+        Me.Label17.Name = "Label17"
+        Me.Label17.Size = New System.Drawing.Size(34, 15)
+        Me.Label17.TabIndex = 568
+        Me.Label17.Text = "Lpcb"
+        Me.Label17.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label18
+        '
+        Me.Label18.AutoSize = True
+        Me.Label18.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label18.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label18.Location = New System.Drawing.Point(69, 325)
+        Me.Label18.Name = "Label18"
+        Me.Label18.Size = New System.Drawing.Size(36, 15)
+        Me.Label18.TabIndex = 567
+        Me.Label18.Text = "Rpcb"
+        Me.Label18.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'GroupBox3
+        '
+        Me.GroupBox3.Controls.Add(Me.nudBank3ESL)
+        Me.GroupBox3.Controls.Add(Me.Label5)
+        Me.GroupBox3.Controls.Add(Me.Label7)
+        Me.GroupBox3.Controls.Add(Me.nudBank3ESR)
+        Me.GroupBox3.Controls.Add(Me.Label8)
+        Me.GroupBox3.Controls.Add(Me.Label9)
+        Me.GroupBox3.Controls.Add(Me.nudBank3Cap)
+        Me.GroupBox3.Controls.Add(Me.Label10)
+        Me.GroupBox3.Controls.Add(Me.Label11)
+        Me.GroupBox3.Controls.Add(Me.Label12)
+        Me.GroupBox3.Controls.Add(Me.nudBank3Quantity)
+        Me.GroupBox3.Location = New System.Drawing.Point(398, 191)
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.Size = New System.Drawing.Size(151, 126)
+        Me.GroupBox3.TabIndex = 563
+        Me.GroupBox3.TabStop = False
+        Me.GroupBox3.Text = "Bank 3 Capacitors"
+        '
+        'nudBank3ESL
+        '
+        Me.nudBank3ESL.AllowDrop = True
+        Me.nudBank3ESL.Location = New System.Drawing.Point(58, 74)
+        Me.nudBank3ESL.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
+        Me.nudBank3ESL.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudBank3ESL.Name = "nudBank3ESL"
+        Me.nudBank3ESL.Size = New System.Drawing.Size(55, 20)
+        Me.nudBank3ESL.TabIndex = 289
+        Me.nudBank3ESL.Tag = ""
+        Me.nudBank3ESL.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudBank3ESL.Value = New Decimal(New Integer() {40, 0, 0, 0})
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label5.Location = New System.Drawing.Point(114, 74)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(23, 15)
+        Me.Label5.TabIndex = 288
+        Me.Label5.Text = "pH"
+        Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label7.Location = New System.Drawing.Point(115, 50)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(28, 15)
+        Me.Label7.TabIndex = 287
+        Me.Label7.Text = "mΩ"
+        Me.Label7.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudBank3ESR
+        '
+        Me.nudBank3ESR.AllowDrop = True
+        Me.nudBank3ESR.DecimalPlaces = 1
+        Me.nudBank3ESR.Increment = New Decimal(New Integer() {1, 0, 0, 65536})
+        Me.nudBank3ESR.Location = New System.Drawing.Point(58, 48)
+        Me.nudBank3ESR.Maximum = New Decimal(New Integer() {1000, 0, 0, 0})
+        Me.nudBank3ESR.Minimum = New Decimal(New Integer() {1, 0, 0, 65536})
+        Me.nudBank3ESR.Name = "nudBank3ESR"
+        Me.nudBank3ESR.Size = New System.Drawing.Size(55, 20)
+        Me.nudBank3ESR.TabIndex = 286
+        Me.nudBank3ESR.Tag = ""
+        Me.nudBank3ESR.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudBank3ESR.Value = New Decimal(New Integer() {2, 0, 0, 0})
+        '
+        'Label8
+        '
+        Me.Label8.AutoSize = True
+        Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label8.Location = New System.Drawing.Point(26, 76)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(30, 15)
+        Me.Label8.TabIndex = 285
+        Me.Label8.Text = "ESL"
+        Me.Label8.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label9
+        '
+        Me.Label9.AutoSize = True
+        Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label9.Location = New System.Drawing.Point(24, 50)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(32, 15)
+        Me.Label9.TabIndex = 284
+        Me.Label9.Text = "ESR"
+        Me.Label9.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudBank3Cap
+        '
+        Me.nudBank3Cap.AllowDrop = True
+        Me.nudBank3Cap.BackColor = System.Drawing.Color.White
+        Me.nudBank3Cap.Location = New System.Drawing.Point(58, 22)
+        Me.nudBank3Cap.Maximum = New Decimal(New Integer() {3300, 0, 0, 0})
+        Me.nudBank3Cap.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudBank3Cap.Name = "nudBank3Cap"
+        Me.nudBank3Cap.Size = New System.Drawing.Size(55, 20)
+        Me.nudBank3Cap.TabIndex = 283
+        Me.nudBank3Cap.Tag = ""
+        Me.nudBank3Cap.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudBank3Cap.Value = New Decimal(New Integer() {22, 0, 0, 0})
+        '
+        'Label10
+        '
+        Me.Label10.AutoSize = True
+        Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label10.Location = New System.Drawing.Point(5, 102)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(51, 15)
+        Me.Label10.TabIndex = 282
+        Me.Label10.Text = "Quantity"
+        Me.Label10.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label11
+        '
+        Me.Label11.AutoSize = True
+        Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label11.Location = New System.Drawing.Point(115, 24)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(21, 15)
+        Me.Label11.TabIndex = 281
+        Me.Label11.Text = "µF"
+        Me.Label11.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label12
+        '
+        Me.Label12.AutoSize = True
+        Me.Label12.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label12.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label12.Location = New System.Drawing.Point(18, 24)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(38, 15)
+        Me.Label12.TabIndex = 280
+        Me.Label12.Text = "Value"
+        Me.Label12.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudBank3Quantity
+        '
+        Me.nudBank3Quantity.AllowDrop = True
+        Me.nudBank3Quantity.Location = New System.Drawing.Point(58, 100)
+        Me.nudBank3Quantity.Maximum = New Decimal(New Integer() {200, 0, 0, 0})
+        Me.nudBank3Quantity.Name = "nudBank3Quantity"
+        Me.nudBank3Quantity.Size = New System.Drawing.Size(55, 20)
+        Me.nudBank3Quantity.TabIndex = 279
+        Me.nudBank3Quantity.Tag = ""
+        Me.nudBank3Quantity.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'lblFsw
+        '
+        Me.lblFsw.AutoSize = True
+        Me.lblFsw.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblFsw.ForeColor = System.Drawing.Color.Blue
+        Me.lblFsw.Location = New System.Drawing.Point(109, 226)
+        Me.lblFsw.Name = "lblFsw"
+        Me.lblFsw.Size = New System.Drawing.Size(85, 15)
+        Me.lblFsw.TabIndex = 555
+        Me.lblFsw.Text = "Fsw : 400 KHz"
+        Me.lblFsw.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'lblNumberOfPhases
+        '
+        Me.lblNumberOfPhases.AutoSize = True
+        Me.lblNumberOfPhases.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblNumberOfPhases.ForeColor = System.Drawing.Color.Blue
+        Me.lblNumberOfPhases.Location = New System.Drawing.Point(55, 204)
+        Me.lblNumberOfPhases.Name = "lblNumberOfPhases"
+        Me.lblNumberOfPhases.Size = New System.Drawing.Size(99, 15)
+        Me.lblNumberOfPhases.TabIndex = 552
+        Me.lblNumberOfPhases.Text = "No. of Phases : 1"
+        Me.lblNumberOfPhases.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudVin
+        '
+        Me.nudVin.DecimalPlaces = 1
+        Me.nudVin.Increment = New Decimal(New Integer() {1, 0, 0, 65536})
+        Me.nudVin.Location = New System.Drawing.Point(107, 349)
+        Me.nudVin.Maximum = New Decimal(New Integer() {30, 0, 0, 0})
+        Me.nudVin.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudVin.Name = "nudVin"
+        Me.nudVin.Size = New System.Drawing.Size(63, 20)
+        Me.nudVin.TabIndex = 548
+        Me.nudVin.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudVin.Value = New Decimal(New Integer() {12, 0, 0, 0})
+        '
+        'Label535
+        '
+        Me.Label535.AutoSize = True
+        Me.Label535.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label535.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label535.Location = New System.Drawing.Point(172, 351)
+        Me.Label535.Name = "Label535"
+        Me.Label535.Size = New System.Drawing.Size(14, 15)
+        Me.Label535.TabIndex = 547
+        Me.Label535.Text = "V"
+        Me.Label535.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label536
+        '
+        Me.Label536.AutoSize = True
+        Me.Label536.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label536.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label536.Location = New System.Drawing.Point(81, 351)
+        Me.Label536.Name = "Label536"
+        Me.Label536.Size = New System.Drawing.Size(24, 15)
+        Me.Label536.TabIndex = 546
+        Me.Label536.Text = "Vin"
+        Me.Label536.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'lblHsMosfet
+        '
+        Me.lblHsMosfet.AutoSize = True
+        Me.lblHsMosfet.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblHsMosfet.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblHsMosfet.Location = New System.Drawing.Point(28, 409)
+        Me.lblHsMosfet.Name = "lblHsMosfet"
+        Me.lblHsMosfet.Size = New System.Drawing.Size(77, 15)
+        Me.lblHsMosfet.TabIndex = 544
+        Me.lblHsMosfet.Text = "HS MOSFET"
+        Me.lblHsMosfet.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudVout
+        '
+        Me.nudVout.DecimalPlaces = 3
+        Me.nudVout.Increment = New Decimal(New Integer() {1, 0, 0, 65536})
+        Me.nudVout.Location = New System.Drawing.Point(107, 377)
+        Me.nudVout.Maximum = New Decimal(New Integer() {10, 0, 0, 0})
+        Me.nudVout.Minimum = New Decimal(New Integer() {1, 0, 0, 196608})
+        Me.nudVout.Name = "nudVout"
+        Me.nudVout.Size = New System.Drawing.Size(63, 20)
+        Me.nudVout.TabIndex = 542
+        Me.nudVout.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudVout.Value = New Decimal(New Integer() {1000, 0, 0, 196608})
+        '
+        'lblLsMosfet
+        '
+        Me.lblLsMosfet.AutoSize = True
+        Me.lblLsMosfet.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblLsMosfet.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblLsMosfet.Location = New System.Drawing.Point(30, 437)
+        Me.lblLsMosfet.Name = "lblLsMosfet"
+        Me.lblLsMosfet.Size = New System.Drawing.Size(75, 15)
+        Me.lblLsMosfet.TabIndex = 539
+        Me.lblLsMosfet.Text = "LS MOSFET"
+        Me.lblLsMosfet.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label523
+        '
+        Me.Label523.AutoSize = True
+        Me.Label523.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label523.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label523.Location = New System.Drawing.Point(172, 379)
+        Me.Label523.Name = "Label523"
+        Me.Label523.Size = New System.Drawing.Size(14, 15)
+        Me.Label523.TabIndex = 538
+        Me.Label523.Text = "V"
+        Me.Label523.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label526
+        '
+        Me.Label526.AutoSize = True
+        Me.Label526.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label526.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label526.Location = New System.Drawing.Point(74, 379)
+        Me.Label526.Name = "Label526"
+        Me.Label526.Size = New System.Drawing.Size(31, 15)
+        Me.Label526.TabIndex = 537
+        Me.Label526.Text = "Vout"
+        Me.Label526.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'grpMLCC1
+        '
+        Me.grpMLCC1.Controls.Add(Me.nudBank4ESL)
+        Me.grpMLCC1.Controls.Add(Me.Label98)
+        Me.grpMLCC1.Controls.Add(Me.Label99)
+        Me.grpMLCC1.Controls.Add(Me.nudBank4ESR)
+        Me.grpMLCC1.Controls.Add(Me.Label101)
+        Me.grpMLCC1.Controls.Add(Me.Label102)
+        Me.grpMLCC1.Controls.Add(Me.nudBank4Cap)
+        Me.grpMLCC1.Controls.Add(Me.Label103)
+        Me.grpMLCC1.Controls.Add(Me.Label104)
+        Me.grpMLCC1.Controls.Add(Me.Label105)
+        Me.grpMLCC1.Controls.Add(Me.nudBank4Quantity)
+        Me.grpMLCC1.Location = New System.Drawing.Point(398, 337)
+        Me.grpMLCC1.Name = "grpMLCC1"
+        Me.grpMLCC1.Size = New System.Drawing.Size(151, 126)
+        Me.grpMLCC1.TabIndex = 387
+        Me.grpMLCC1.TabStop = False
+        Me.grpMLCC1.Text = "Bank 4 Capacitors"
+        '
+        'nudBank4ESL
+        '
+        Me.nudBank4ESL.AllowDrop = True
+        Me.nudBank4ESL.Location = New System.Drawing.Point(58, 74)
+        Me.nudBank4ESL.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
+        Me.nudBank4ESL.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudBank4ESL.Name = "nudBank4ESL"
+        Me.nudBank4ESL.Size = New System.Drawing.Size(55, 20)
+        Me.nudBank4ESL.TabIndex = 289
+        Me.nudBank4ESL.Tag = ""
+        Me.nudBank4ESL.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudBank4ESL.Value = New Decimal(New Integer() {40, 0, 0, 0})
+        '
+        'Label98
+        '
+        Me.Label98.AutoSize = True
+        Me.Label98.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label98.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label98.Location = New System.Drawing.Point(114, 74)
+        Me.Label98.Name = "Label98"
+        Me.Label98.Size = New System.Drawing.Size(23, 15)
+        Me.Label98.TabIndex = 288
+        Me.Label98.Text = "pH"
+        Me.Label98.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label99
+        '
+        Me.Label99.AutoSize = True
+        Me.Label99.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label99.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label99.Location = New System.Drawing.Point(115, 50)
+        Me.Label99.Name = "Label99"
+        Me.Label99.Size = New System.Drawing.Size(28, 15)
+        Me.Label99.TabIndex = 287
+        Me.Label99.Text = "mΩ"
+        Me.Label99.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudBank4ESR
+        '
+        Me.nudBank4ESR.AllowDrop = True
+        Me.nudBank4ESR.DecimalPlaces = 1
+        Me.nudBank4ESR.Increment = New Decimal(New Integer() {1, 0, 0, 65536})
+        Me.nudBank4ESR.Location = New System.Drawing.Point(58, 48)
+        Me.nudBank4ESR.Maximum = New Decimal(New Integer() {1000, 0, 0, 0})
+        Me.nudBank4ESR.Minimum = New Decimal(New Integer() {1, 0, 0, 65536})
+        Me.nudBank4ESR.Name = "nudBank4ESR"
+        Me.nudBank4ESR.Size = New System.Drawing.Size(55, 20)
+        Me.nudBank4ESR.TabIndex = 286
+        Me.nudBank4ESR.Tag = ""
+        Me.nudBank4ESR.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudBank4ESR.Value = New Decimal(New Integer() {2, 0, 0, 0})
+        '
+        'Label101
+        '
+        Me.Label101.AutoSize = True
+        Me.Label101.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label101.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label101.Location = New System.Drawing.Point(26, 76)
+        Me.Label101.Name = "Label101"
+        Me.Label101.Size = New System.Drawing.Size(30, 15)
+        Me.Label101.TabIndex = 285
+        Me.Label101.Text = "ESL"
+        Me.Label101.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label102
+        '
+        Me.Label102.AutoSize = True
+        Me.Label102.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label102.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label102.Location = New System.Drawing.Point(24, 50)
+        Me.Label102.Name = "Label102"
+        Me.Label102.Size = New System.Drawing.Size(32, 15)
+        Me.Label102.TabIndex = 284
+        Me.Label102.Text = "ESR"
+        Me.Label102.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudBank4Cap
+        '
+        Me.nudBank4Cap.AllowDrop = True
+        Me.nudBank4Cap.BackColor = System.Drawing.Color.White
+        Me.nudBank4Cap.Location = New System.Drawing.Point(58, 22)
+        Me.nudBank4Cap.Maximum = New Decimal(New Integer() {3300, 0, 0, 0})
+        Me.nudBank4Cap.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudBank4Cap.Name = "nudBank4Cap"
+        Me.nudBank4Cap.Size = New System.Drawing.Size(55, 20)
+        Me.nudBank4Cap.TabIndex = 283
+        Me.nudBank4Cap.Tag = ""
+        Me.nudBank4Cap.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudBank4Cap.Value = New Decimal(New Integer() {22, 0, 0, 0})
+        '
+        'Label103
+        '
+        Me.Label103.AutoSize = True
+        Me.Label103.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label103.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label103.Location = New System.Drawing.Point(5, 102)
+        Me.Label103.Name = "Label103"
+        Me.Label103.Size = New System.Drawing.Size(51, 15)
+        Me.Label103.TabIndex = 282
+        Me.Label103.Text = "Quantity"
+        Me.Label103.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label104
+        '
+        Me.Label104.AutoSize = True
+        Me.Label104.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label104.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label104.Location = New System.Drawing.Point(115, 24)
+        Me.Label104.Name = "Label104"
+        Me.Label104.Size = New System.Drawing.Size(21, 15)
+        Me.Label104.TabIndex = 281
+        Me.Label104.Text = "µF"
+        Me.Label104.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label105
+        '
+        Me.Label105.AutoSize = True
+        Me.Label105.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label105.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label105.Location = New System.Drawing.Point(18, 24)
+        Me.Label105.Name = "Label105"
+        Me.Label105.Size = New System.Drawing.Size(38, 15)
+        Me.Label105.TabIndex = 280
+        Me.Label105.Text = "Value"
+        Me.Label105.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudBank4Quantity
+        '
+        Me.nudBank4Quantity.AllowDrop = True
+        Me.nudBank4Quantity.Location = New System.Drawing.Point(58, 100)
+        Me.nudBank4Quantity.Maximum = New Decimal(New Integer() {200, 0, 0, 0})
+        Me.nudBank4Quantity.Name = "nudBank4Quantity"
+        Me.nudBank4Quantity.Size = New System.Drawing.Size(55, 20)
+        Me.nudBank4Quantity.TabIndex = 279
+        Me.nudBank4Quantity.Tag = ""
+        Me.nudBank4Quantity.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'grpBulk
+        '
+        Me.grpBulk.Controls.Add(Me.Label110)
+        Me.grpBulk.Controls.Add(Me.Label97)
+        Me.grpBulk.Controls.Add(Me.nudBank1ESL)
+        Me.grpBulk.Controls.Add(Me.Label100)
+        Me.grpBulk.Controls.Add(Me.nudBank1ESR)
+        Me.grpBulk.Controls.Add(Me.Label107)
+        Me.grpBulk.Controls.Add(Me.Label108)
+        Me.grpBulk.Controls.Add(Me.nudBank1Cap)
+        Me.grpBulk.Controls.Add(Me.Label109)
+        Me.grpBulk.Controls.Add(Me.Label111)
+        Me.grpBulk.Controls.Add(Me.nudBank1Quantity)
+        Me.grpBulk.Location = New System.Drawing.Point(230, 191)
+        Me.grpBulk.Name = "grpBulk"
+        Me.grpBulk.Size = New System.Drawing.Size(145, 126)
+        Me.grpBulk.TabIndex = 388
+        Me.grpBulk.TabStop = False
+        Me.grpBulk.Text = "Bank 1 Capacitors"
+        '
+        'Label110
+        '
+        Me.Label110.AutoSize = True
+        Me.Label110.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label110.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label110.Location = New System.Drawing.Point(113, 24)
+        Me.Label110.Name = "Label110"
+        Me.Label110.Size = New System.Drawing.Size(21, 15)
+        Me.Label110.TabIndex = 289
+        Me.Label110.Text = "µF"
+        Me.Label110.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label97
+        '
+        Me.Label97.AutoSize = True
+        Me.Label97.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label97.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label97.Location = New System.Drawing.Point(113, 50)
+        Me.Label97.Name = "Label97"
+        Me.Label97.Size = New System.Drawing.Size(28, 15)
+        Me.Label97.TabIndex = 288
+        Me.Label97.Text = "mΩ"
+        Me.Label97.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudBank1ESL
+        '
+        Me.nudBank1ESL.AllowDrop = True
+        Me.nudBank1ESL.Location = New System.Drawing.Point(56, 74)
+        Me.nudBank1ESL.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
+        Me.nudBank1ESL.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudBank1ESL.Name = "nudBank1ESL"
+        Me.nudBank1ESL.Size = New System.Drawing.Size(55, 20)
+        Me.nudBank1ESL.TabIndex = 278
+        Me.nudBank1ESL.Tag = ""
+        Me.nudBank1ESL.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudBank1ESL.Value = New Decimal(New Integer() {40, 0, 0, 0})
+        '
+        'Label100
+        '
+        Me.Label100.AutoSize = True
+        Me.Label100.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label100.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label100.Location = New System.Drawing.Point(112, 74)
+        Me.Label100.Name = "Label100"
+        Me.Label100.Size = New System.Drawing.Size(23, 15)
+        Me.Label100.TabIndex = 277
+        Me.Label100.Text = "pH"
+        Me.Label100.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudBank1ESR
+        '
+        Me.nudBank1ESR.AllowDrop = True
+        Me.nudBank1ESR.DecimalPlaces = 1
+        Me.nudBank1ESR.Increment = New Decimal(New Integer() {1, 0, 0, 65536})
+        Me.nudBank1ESR.Location = New System.Drawing.Point(56, 48)
+        Me.nudBank1ESR.Maximum = New Decimal(New Integer() {1000, 0, 0, 0})
+        Me.nudBank1ESR.Name = "nudBank1ESR"
+        Me.nudBank1ESR.Size = New System.Drawing.Size(55, 20)
+        Me.nudBank1ESR.TabIndex = 275
+        Me.nudBank1ESR.Tag = ""
+        Me.nudBank1ESR.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudBank1ESR.Value = New Decimal(New Integer() {2, 0, 0, 0})
+        '
+        'Label107
+        '
+        Me.Label107.AutoSize = True
+        Me.Label107.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label107.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label107.Location = New System.Drawing.Point(24, 76)
+        Me.Label107.Name = "Label107"
+        Me.Label107.Size = New System.Drawing.Size(30, 15)
+        Me.Label107.TabIndex = 274
+        Me.Label107.Text = "ESL"
+        Me.Label107.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label108
+        '
+        Me.Label108.AutoSize = True
+        Me.Label108.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label108.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label108.Location = New System.Drawing.Point(22, 50)
+        Me.Label108.Name = "Label108"
+        Me.Label108.Size = New System.Drawing.Size(32, 15)
+        Me.Label108.TabIndex = 273
+        Me.Label108.Text = "ESR"
+        Me.Label108.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudBank1Cap
+        '
+        Me.nudBank1Cap.AllowDrop = True
+        Me.nudBank1Cap.BackColor = System.Drawing.Color.White
+        Me.nudBank1Cap.Location = New System.Drawing.Point(56, 22)
+        Me.nudBank1Cap.Maximum = New Decimal(New Integer() {3300, 0, 0, 0})
+        Me.nudBank1Cap.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudBank1Cap.Name = "nudBank1Cap"
+        Me.nudBank1Cap.Size = New System.Drawing.Size(55, 20)
+        Me.nudBank1Cap.TabIndex = 272
+        Me.nudBank1Cap.Tag = ""
+        Me.nudBank1Cap.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudBank1Cap.Value = New Decimal(New Integer() {22, 0, 0, 0})
+        '
+        'Label109
+        '
+        Me.Label109.AutoSize = True
+        Me.Label109.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label109.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label109.Location = New System.Drawing.Point(4, 102)
+        Me.Label109.Name = "Label109"
+        Me.Label109.Size = New System.Drawing.Size(51, 15)
+        Me.Label109.TabIndex = 271
+        Me.Label109.Text = "Quantity"
+        Me.Label109.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label111
+        '
+        Me.Label111.AutoSize = True
+        Me.Label111.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label111.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label111.Location = New System.Drawing.Point(16, 24)
+        Me.Label111.Name = "Label111"
+        Me.Label111.Size = New System.Drawing.Size(38, 15)
+        Me.Label111.TabIndex = 268
+        Me.Label111.Text = "Value"
+        Me.Label111.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudBank1Quantity
+        '
+        Me.nudBank1Quantity.AllowDrop = True
+        Me.nudBank1Quantity.Location = New System.Drawing.Point(57, 100)
+        Me.nudBank1Quantity.Maximum = New Decimal(New Integer() {200, 0, 0, 0})
+        Me.nudBank1Quantity.Name = "nudBank1Quantity"
+        Me.nudBank1Quantity.Size = New System.Drawing.Size(55, 20)
+        Me.nudBank1Quantity.TabIndex = 267
+        Me.nudBank1Quantity.Tag = ""
+        Me.nudBank1Quantity.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'grpMLCC2
+        '
+        Me.grpMLCC2.Controls.Add(Me.nudBank2ESL)
+        Me.grpMLCC2.Controls.Add(Me.Label96)
+        Me.grpMLCC2.Controls.Add(Me.Label113)
+        Me.grpMLCC2.Controls.Add(Me.nudBank2ESR)
+        Me.grpMLCC2.Controls.Add(Me.Label115)
+        Me.grpMLCC2.Controls.Add(Me.Label145)
+        Me.grpMLCC2.Controls.Add(Me.nudBank2Cap)
+        Me.grpMLCC2.Controls.Add(Me.Label159)
+        Me.grpMLCC2.Controls.Add(Me.Label185)
+        Me.grpMLCC2.Controls.Add(Me.Label186)
+        Me.grpMLCC2.Controls.Add(Me.nudBank2Quantity)
+        Me.grpMLCC2.Location = New System.Drawing.Point(227, 337)
+        Me.grpMLCC2.Name = "grpMLCC2"
+        Me.grpMLCC2.Size = New System.Drawing.Size(148, 126)
+        Me.grpMLCC2.TabIndex = 389
+        Me.grpMLCC2.TabStop = False
+        Me.grpMLCC2.Text = "Bank 2 Capacitors"
+        '
+        'nudBank2ESL
+        '
+        Me.nudBank2ESL.AllowDrop = True
+        Me.nudBank2ESL.Location = New System.Drawing.Point(58, 74)
+        Me.nudBank2ESL.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
+        Me.nudBank2ESL.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudBank2ESL.Name = "nudBank2ESL"
+        Me.nudBank2ESL.Size = New System.Drawing.Size(55, 20)
+        Me.nudBank2ESL.TabIndex = 289
+        Me.nudBank2ESL.Tag = ""
+        Me.nudBank2ESL.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudBank2ESL.Value = New Decimal(New Integer() {40, 0, 0, 0})
+        '
+        'Label96
+        '
+        Me.Label96.AutoSize = True
+        Me.Label96.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label96.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label96.Location = New System.Drawing.Point(114, 74)
+        Me.Label96.Name = "Label96"
+        Me.Label96.Size = New System.Drawing.Size(23, 15)
+        Me.Label96.TabIndex = 288
+        Me.Label96.Text = "pH"
+        Me.Label96.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label113
+        '
+        Me.Label113.AutoSize = True
+        Me.Label113.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label113.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label113.Location = New System.Drawing.Point(115, 50)
+        Me.Label113.Name = "Label113"
+        Me.Label113.Size = New System.Drawing.Size(28, 15)
+        Me.Label113.TabIndex = 287
+        Me.Label113.Text = "mΩ"
+        Me.Label113.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudBank2ESR
+        '
+        Me.nudBank2ESR.AllowDrop = True
+        Me.nudBank2ESR.DecimalPlaces = 1
+        Me.nudBank2ESR.Increment = New Decimal(New Integer() {1, 0, 0, 65536})
+        Me.nudBank2ESR.Location = New System.Drawing.Point(58, 48)
+        Me.nudBank2ESR.Maximum = New Decimal(New Integer() {1000, 0, 0, 0})
+        Me.nudBank2ESR.Minimum = New Decimal(New Integer() {1, 0, 0, 65536})
+        Me.nudBank2ESR.Name = "nudBank2ESR"
+        Me.nudBank2ESR.Size = New System.Drawing.Size(55, 20)
+        Me.nudBank2ESR.TabIndex = 286
+        Me.nudBank2ESR.Tag = ""
+        Me.nudBank2ESR.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudBank2ESR.Value = New Decimal(New Integer() {2, 0, 0, 0})
+        '
+        'Label115
+        '
+        Me.Label115.AutoSize = True
+        Me.Label115.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label115.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label115.Location = New System.Drawing.Point(26, 76)
+        Me.Label115.Name = "Label115"
+        Me.Label115.Size = New System.Drawing.Size(30, 15)
+        Me.Label115.TabIndex = 285
+        Me.Label115.Text = "ESL"
+        Me.Label115.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label145
+        '
+        Me.Label145.AutoSize = True
+        Me.Label145.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label145.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label145.Location = New System.Drawing.Point(24, 50)
+        Me.Label145.Name = "Label145"
+        Me.Label145.Size = New System.Drawing.Size(32, 15)
+        Me.Label145.TabIndex = 284
+        Me.Label145.Text = "ESR"
+        Me.Label145.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudBank2Cap
+        '
+        Me.nudBank2Cap.AllowDrop = True
+        Me.nudBank2Cap.BackColor = System.Drawing.Color.White
+        Me.nudBank2Cap.Location = New System.Drawing.Point(58, 22)
+        Me.nudBank2Cap.Maximum = New Decimal(New Integer() {3300, 0, 0, 0})
+        Me.nudBank2Cap.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudBank2Cap.Name = "nudBank2Cap"
+        Me.nudBank2Cap.Size = New System.Drawing.Size(55, 20)
+        Me.nudBank2Cap.TabIndex = 283
+        Me.nudBank2Cap.Tag = ""
+        Me.nudBank2Cap.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudBank2Cap.Value = New Decimal(New Integer() {22, 0, 0, 0})
+        '
+        'Label159
+        '
+        Me.Label159.AutoSize = True
+        Me.Label159.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label159.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label159.Location = New System.Drawing.Point(5, 102)
+        Me.Label159.Name = "Label159"
+        Me.Label159.Size = New System.Drawing.Size(51, 15)
+        Me.Label159.TabIndex = 282
+        Me.Label159.Text = "Quantity"
+        Me.Label159.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label185
+        '
+        Me.Label185.AutoSize = True
+        Me.Label185.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label185.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label185.Location = New System.Drawing.Point(115, 24)
+        Me.Label185.Name = "Label185"
+        Me.Label185.Size = New System.Drawing.Size(21, 15)
+        Me.Label185.TabIndex = 281
+        Me.Label185.Text = "µF"
+        Me.Label185.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label186
+        '
+        Me.Label186.AutoSize = True
+        Me.Label186.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label186.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label186.Location = New System.Drawing.Point(18, 24)
+        Me.Label186.Name = "Label186"
+        Me.Label186.Size = New System.Drawing.Size(38, 15)
+        Me.Label186.TabIndex = 280
+        Me.Label186.Text = "Value"
+        Me.Label186.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'nudBank2Quantity
+        '
+        Me.nudBank2Quantity.AllowDrop = True
+        Me.nudBank2Quantity.Location = New System.Drawing.Point(58, 100)
+        Me.nudBank2Quantity.Maximum = New Decimal(New Integer() {200, 0, 0, 0})
+        Me.nudBank2Quantity.Name = "nudBank2Quantity"
+        Me.nudBank2Quantity.Size = New System.Drawing.Size(55, 20)
+        Me.nudBank2Quantity.TabIndex = 279
+        Me.nudBank2Quantity.Tag = ""
+        Me.nudBank2Quantity.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudBank2Quantity.Value = New Decimal(New Integer() {24, 0, 0, 0})
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.BackColor = System.Drawing.Color.White
+        Me.PictureBox1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PictureBox1.Image = My.Resources.Resources.Load_Model
+        Me.PictureBox1.Location = New System.Drawing.Point(3, 3)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(565, 182)
+        Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.PictureBox1.TabIndex = 3
+        Me.PictureBox1.TabStop = False
+        '
+        'btnHelp
+        '
+        Me.btnHelp.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnHelp.Location = New System.Drawing.Point(416, 516)
+        Me.btnHelp.Name = "btnHelp"
+        Me.btnHelp.Size = New System.Drawing.Size(80, 24)
+        Me.btnHelp.TabIndex = 748
+        Me.btnHelp.Text = "Help"
+        '
+        'btnApply
+        '
+        Me.btnApply.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnApply.Location = New System.Drawing.Point(289, 516)
+        Me.btnApply.Name = "btnApply"
+        Me.btnApply.Size = New System.Drawing.Size(80, 24)
+        Me.btnApply.TabIndex = 747
+        Me.btnApply.Text = "Apply"
+        '
+        'btnCancel
+        '
+        Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnCancel.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnCancel.Location = New System.Drawing.Point(186, 516)
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.Size = New System.Drawing.Size(80, 24)
+        Me.btnCancel.TabIndex = 746
+        Me.btnCancel.Text = "Cancel"
+        '
+        'btnOK
+        '
+        Me.btnOK.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnOK.Location = New System.Drawing.Point(83, 516)
+        Me.btnOK.Name = "btnOK"
+        Me.btnOK.Size = New System.Drawing.Size(80, 24)
+        Me.btnOK.TabIndex = 745
+        Me.btnOK.Text = "OK"
+        '
+        'StatusStrip1
+        '
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tssMessage})
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 554)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(578, 22)
+        Me.StatusStrip1.TabIndex = 749
+        Me.StatusStrip1.Text = "StatusStrip1"
+        '
+        'tssMessage
+        '
+        Me.tssMessage.AutoSize = False
+        Me.tssMessage.Name = "tssMessage"
+        Me.tssMessage.Size = New System.Drawing.Size(560, 17)
+        Me.tssMessage.Text = "Ready"
+        Me.tssMessage.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'KatahdinPID
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(578, 576)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.btnHelp)
+        Me.Controls.Add(Me.btnApply)
+        Me.Controls.Add(Me.btnCancel)
+        Me.Controls.Add(Me.btnOK)
+        Me.Controls.Add(Me.tbcPID)
+        Me.MaximizeBox = False
+        Me.MaximumSize = New System.Drawing.Size(594, 690)
+        Me.MinimizeBox = False
+        Me.Name = "KatahdinPID"
+        Me.Text = "Katahdin PID"
+        Me.tbcPID.ResumeLayout(False)
+        Me.tabBodePlot.ResumeLayout(False)
+        Me.tabBodePlot.PerformLayout()
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        CType(Me.nudPole1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudPole2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudPoleZeroGain, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudZero1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudZero2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picBodePlot, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupBox2.ResumeLayout(False)
+        Me.GroupBox2.PerformLayout()
+        CType(Me.nudKpole2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudKpole1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudKd, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudKi, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudKp, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.tabLoadModel.ResumeLayout(False)
+        Me.tabLoadModel.PerformLayout()
+        CType(Me.nudLpcb, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudRpcb, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupBox3.ResumeLayout(False)
+        Me.GroupBox3.PerformLayout()
+        CType(Me.nudBank3ESL, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudBank3ESR, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudBank3Cap, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudBank3Quantity, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudVin, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudVout, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.grpMLCC1.ResumeLayout(False)
+        Me.grpMLCC1.PerformLayout()
+        CType(Me.nudBank4ESL, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudBank4ESR, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudBank4Cap, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudBank4Quantity, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.grpBulk.ResumeLayout(False)
+        Me.grpBulk.PerformLayout()
+        CType(Me.nudBank1ESL, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudBank1ESR, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudBank1Cap, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudBank1Quantity, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.grpMLCC2.ResumeLayout(False)
+        Me.grpMLCC2.PerformLayout()
+        CType(Me.nudBank2ESL, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudBank2ESR, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudBank2Cap, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudBank2Quantity, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.StatusStrip1.ResumeLayout(False)
+        Me.StatusStrip1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+End Class

@@ -1,0 +1,52 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tsmIR3566B As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR3567B As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR3570B As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR3588 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR3596 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbPopulateDevice As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbReadBoard As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmAcadia As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSalem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35201 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmASP1405I As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35203 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35204 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPowerUser As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmBaxterDebug As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmShowFloatingStatus As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR3591 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuIntelSVID As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAMDSVI2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSvidMFEmulator As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSvidDFEmulator As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmSvidSniffer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmAmdSvi2Emulator As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35211 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmLucase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR3590 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR3595 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR3590B As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR3595B As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmAutomaticallyWriteConfigFileAfterLoading As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmIR35218 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR3585B As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35217 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmLoadPreviousDesignWhenGUIStarts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmShowRegisterMapFirst As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSaveRegisterMapInCsv As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tssMode As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tsbLCRipple As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsmAcadiaR0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35207 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35209 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35210 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35212 As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,56 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tsmIR35215 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmAcadiaR1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35207R1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35209R1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35210R1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35212R1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35215R1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmRockyR0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIRPS5401R0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmRockyR2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIRPS5401 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmSvpPMBus As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSvpProtection As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAVSBus As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmAVSEmulator As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ManhattanSVIDPOL6A35AToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmManhattanSVIDR0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSVIDR0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38165R0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38365R0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSVIDPMBusR0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38163R0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38363R0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmPVIDR0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38265R0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmPVIDPMBusR0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38263R0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmManhattanSVIDR1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSVIDR1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38165R1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38365R1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSVIDPMBusR1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38163R1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38363R1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmPVIDR1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38265R1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmPVIDPMBusR1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38263R1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmM2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmCHL8225G As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmCHL8228G As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFAE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmBravelixDDRShutdown As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38060 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38062 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38063 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38064 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmAcadiaR2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35209R2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35210R2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35212R2 As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,56 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tsmIR3570A As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbConfigFileConverter As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsmTerminator As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmTERMINATORFPGA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFATool As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmFATool As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR3541 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmUpdateFirmware As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmrLicenseWarning As System.Windows.Forms.Timer
+    Friend WithEvents tsmAcadie As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmXDPE11280AR0_deprecated As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbCRC8Calculator As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmAcadiaR3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmAcadiaR4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmAcadiaR5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35207R3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35215R3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35209R4_Hide As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35210R4_Hide As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35212R4_Hide As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35207R5_Hide As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35215R5_Hide As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmManhattanSVIDR2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSVIDR2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38165R2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38365R2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSVIDPMBusR2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38163R2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38363R2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmPVIDR2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38265R2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmPVIDPMBusR2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38263R2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmManhattanSVIDR3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSVIDR3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38165R3Old As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38365R3Old As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSVIDPMBusR3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38163R3Old As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38363R3Old As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmPVIDR3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38265R3Old As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmPVIDPMBusR3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38263R3Old As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmManhattanSVIDR4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSVIDPMBusR4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR38164R4Old As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbManhattanSVIDFileConverter As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tssBusVoltage As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents tssEnable As System.Windows.Forms.ToolStripStatusLabel
+End Class
