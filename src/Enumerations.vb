@@ -79,4 +79,11 @@ Public Module Enumerations
         FREQUENCY_SWITCH = &H33
     End Enum
 
+    ''' <summary>
+    ''' Index of a buck loop in DeviceClass.LoopNumber.
+    ''' </summary>
+    Public Enum BuckLoopIndex As Integer
+        Loop2 = 1
+    End Enum
+
 End Module

@@ -140,7 +140,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Dim g = e.Graphics
             Dim top = 0
             For Each t In Titles
-                g.DrawString(t.Text, Font, Brushes.Black, 4, top)
+                g.DrawString(If(t.Text = "", t.Name, t.Text), If(t.Font, Font), Brushes.Black, 4, top)
                 top += Font.Height
             Next
             Dim height = (ClientSize.Height - top) \ areas.Count
@@ -149,31 +149,36 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 g.DrawRectangle(Pens.Black, box)
                 Dim area = areas(a)
                 Dim mine = Series.Where(Function(s) s.ChartArea = area.Name OrElse (s.ChartArea = "" AndAlso a = 0)).ToList()
-                Dim pts = mine.SelectMany(Function(s) s.Points).Where(Function(p) p.YValues.Length > 0).ToList()
-                If pts.Count = 0 Then Continue For
-                Dim xMin = If(Double.IsNaN(area.AxisX.Minimum), pts.Min(Function(p) p.XValue), area.AxisX.Minimum)
-                Dim xMax = If(Double.IsNaN(area.AxisX.Maximum), pts.Max(Function(p) p.XValue), area.AxisX.Maximum)
-                Dim yMin = If(Double.IsNaN(area.AxisY.Minimum), pts.Min(Function(p) p.YValues(0)), area.AxisY.Minimum)
-                Dim yMax = If(Double.IsNaN(area.AxisY.Maximum), pts.Max(Function(p) p.YValues(0)), area.AxisY.Maximum)
-                If xMax = xMin Then xMax = xMin + 1
-                If yMax = yMin Then yMax = yMin + 1
-                g.DrawString(yMax.ToString("G4"), Font, Brushes.Black, 0, box.Top)
-                g.DrawString(yMin.ToString("G4"), Font, Brushes.Black, 0, box.Bottom - Font.Height)
-                g.DrawString(xMin.ToString("G4"), Font, Brushes.Black, box.Left, box.Bottom)
-                g.DrawString(xMax.ToString("G4"), Font, Brushes.Black, box.Right - 40, box.Bottom)
-                For i = 0 To mine.Count - 1
-                    Dim s = mine(i)
-                    Dim c = If(s.Color.IsEmpty, BrightColors(Series.IndexOf(s) Mod BrightColors.Length), s.Color)
-                    Using pen As New Pen(c, Math.Max(1, s.BorderWidth))
-                        If s.BorderDashStyle = ChartDashStyle.Dash Then pen.DashStyle = Drawing2D.DashStyle.Dash
-                        Dim line = s.Points.Where(Function(p) p.YValues.Length > 0).Select(Function(p) New PointF(
-                            CSng(box.Left + (p.XValue - xMin) / (xMax - xMin) * box.Width),
-                            CSng(box.Bottom - (p.YValues(0) - yMin) / (yMax - yMin) * box.Height))).ToArray()
-                        Dim oldClip = g.Clip
-                        g.SetClip(box)
-                        If line.Length > 1 Then g.DrawLines(pen, line) Else g.DrawEllipse(pen, line(0).X - 2, line(0).Y - 2, 4, 4)
-                        g.Clip = oldClip
-                    End Using
+                For Each secondary In {False, True}
+                    Dim onAxis = mine.Where(Function(s) (s.YAxisType = AxisType.Secondary) = secondary).ToList()
+                    Dim pts = onAxis.SelectMany(Function(s) s.Points).Where(Function(p) p.YValues.Length > 0).ToList()
+                    If pts.Count = 0 Then Continue For
+                    Dim yAxis = If(secondary, area.AxisY2, area.AxisY)
+                    Dim xMin = If(Double.IsNaN(area.AxisX.Minimum), pts.Min(Function(p) p.XValue), area.AxisX.Minimum)
+                    Dim xMax = If(Double.IsNaN(area.AxisX.Maximum), pts.Max(Function(p) p.XValue), area.AxisX.Maximum)
+                    Dim yMin = If(Double.IsNaN(yAxis.Minimum), pts.Min(Function(p) p.YValues(0)), yAxis.Minimum)
+                    Dim yMax = If(Double.IsNaN(yAxis.Maximum), pts.Max(Function(p) p.YValues(0)), yAxis.Maximum)
+                    If xMax = xMin Then xMax = xMin + 1
+                    If yMax = yMin Then yMax = yMin + 1
+                    Dim labelX = If(secondary, box.Right + 2, 0)
+                    g.DrawString(yMax.ToString("G4"), Font, Brushes.Black, labelX, box.Top)
+                    g.DrawString(yMin.ToString("G4"), Font, Brushes.Black, labelX, box.Bottom - Font.Height)
+                    g.DrawString(xMin.ToString("G4"), Font, Brushes.Black, box.Left, box.Bottom)
+                    g.DrawString(xMax.ToString("G4"), Font, Brushes.Black, box.Right - 40, box.Bottom)
+                    For Each s In onAxis
+                        Dim c = If(s.Color.IsEmpty, BrightColors(Series.IndexOf(s) Mod BrightColors.Length), s.Color)
+                        Using pen As New Pen(c, Math.Max(1, s.BorderWidth))
+                            If s.BorderDashStyle = ChartDashStyle.Dash Then pen.DashStyle = Drawing2D.DashStyle.Dash
+                            Dim line = s.Points.Where(Function(p) p.YValues.Length > 0).Select(Function(p) New PointF(
+                                CSng(box.Left + (p.XValue - xMin) / (xMax - xMin) * box.Width),
+                                CSng(box.Bottom - (p.YValues(0) - yMin) / (yMax - yMin) * box.Height))).ToArray()
+                            If line.Length = 0 Then Continue For
+                            Dim oldClip = g.Clip
+                            g.SetClip(box)
+                            If line.Length > 1 Then g.DrawLines(pen, line) Else g.DrawEllipse(pen, line(0).X - 2, line(0).Y - 2, 4, 4)
+                            g.Clip = oldClip
+                        End Using
+                    Next
                 Next
             Next
         End Sub
@@ -295,6 +300,17 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Property BorderDashStyle As ChartDashStyle = ChartDashStyle.Solid
         Public Property YAxisType As AxisType
         Public ReadOnly Property Points As New DataPointCollection
+        Private ReadOnly custom As New Dictionary(Of String, String)
+
+        ''' <summary>The series' custom properties (pie label style and the like).</summary>
+        Default Public Property Item(name As String) As String
+            Get
+                Return If(custom.ContainsKey(name), custom(name), "")
+            End Get
+            Set(value As String)
+                custom(name) = value
+            End Set
+        End Property
 
         Public Sub New()
             Points.Owner = Me
