@@ -191,7 +191,7 @@ Public Class AcadiaChecker
         End If
     End Sub
 
-    Private Sub ConfigurationChecker_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ConfigurationChecker_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim index As Integer
         Dim ConfigItem As ListViewItem
         Dim Register As String

@@ -5,6 +5,33 @@ Partial Public Class AcadiaPowerSaving
 
 #Region "Loop 1 Change Events"
 
+    Private Sub tkbLoop1Phase1Thresh_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tkbLoop1Phase1Thresh.Scroll
+        lblLoop1Phase1Thresh.Text = (tkbLoop1Phase1Thresh.Value * 2).ToString + " A"
+        lblLoop1Phase2Delta.Text = ((tkbLoop1Phase1Thresh.Value + tkbLoop1Phase2Delta.Value) * 2).ToString + " A"
+        lblLoop1Phase3Delta.Text = ((tkbLoop1Phase1Thresh.Value + tkbLoop1Phase2Delta.Value + tkbLoop1Phase3Delta.Value) * 2).ToString + " A"
+        lblLoop1Phase4Delta.Text = ((tkbLoop1Phase1Thresh.Value + tkbLoop1Phase2Delta.Value + tkbLoop1Phase3Delta.Value + tkbLoop1Phase4Delta.Value) * 2).ToString + " A"
+        lblLoop1Phase5Delta.Text = ((tkbLoop1Phase1Thresh.Value + tkbLoop1Phase2Delta.Value + tkbLoop1Phase3Delta.Value + tkbLoop1Phase4Delta.Value + tkbLoop1Phase5Delta.Value) * 2).ToString + " A"
+        lblLoop1Phase6Delta.Text = ((tkbLoop1Phase1Thresh.Value + tkbLoop1Phase2Delta.Value + tkbLoop1Phase3Delta.Value + tkbLoop1Phase4Delta.Value + tkbLoop1Phase5Delta.Value + tkbLoop1Phase6Delta.Value) * 2).ToString + " A"
+        lblLoop1Phase7Delta.Text = ((tkbLoop1Phase1Thresh.Value + tkbLoop1Phase2Delta.Value + tkbLoop1Phase3Delta.Value + tkbLoop1Phase4Delta.Value + tkbLoop1Phase5Delta.Value + tkbLoop1Phase6Delta.Value + tkbLoop1Phase7Delta.Value) * 2).ToString + " A"
+    End Sub
+
+    Private Sub tkbLoop1Phase2Delta_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tkbLoop1Phase2Delta.Scroll
+        lblLoop1Phase2Delta.Text = ((tkbLoop1Phase1Thresh.Value + tkbLoop1Phase2Delta.Value) * 2).ToString + " A"
+        lblLoop1Phase3Delta.Text = ((tkbLoop1Phase1Thresh.Value + tkbLoop1Phase2Delta.Value + tkbLoop1Phase3Delta.Value) * 2).ToString + " A"
+        lblLoop1Phase4Delta.Text = ((tkbLoop1Phase1Thresh.Value + tkbLoop1Phase2Delta.Value + tkbLoop1Phase3Delta.Value + tkbLoop1Phase4Delta.Value) * 2).ToString + " A"
+        lblLoop1Phase5Delta.Text = ((tkbLoop1Phase1Thresh.Value + tkbLoop1Phase2Delta.Value + tkbLoop1Phase3Delta.Value + tkbLoop1Phase4Delta.Value + tkbLoop1Phase5Delta.Value) * 2).ToString + " A"
+        lblLoop1Phase6Delta.Text = ((tkbLoop1Phase1Thresh.Value + tkbLoop1Phase2Delta.Value + tkbLoop1Phase3Delta.Value + tkbLoop1Phase4Delta.Value + tkbLoop1Phase5Delta.Value + tkbLoop1Phase6Delta.Value) * 2).ToString + " A"
+        lblLoop1Phase7Delta.Text = ((tkbLoop1Phase1Thresh.Value + tkbLoop1Phase2Delta.Value + tkbLoop1Phase3Delta.Value + tkbLoop1Phase4Delta.Value + tkbLoop1Phase5Delta.Value + tkbLoop1Phase6Delta.Value + tkbLoop1Phase7Delta.Value) * 2).ToString + " A"
+    End Sub
+
+    Private Sub tkbLoop1Phase3Delta_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tkbLoop1Phase3Delta.Scroll
+        lblLoop1Phase3Delta.Text = ((tkbLoop1Phase1Thresh.Value + tkbLoop1Phase2Delta.Value + tkbLoop1Phase3Delta.Value) * 2).ToString + " A"
+        lblLoop1Phase4Delta.Text = ((tkbLoop1Phase1Thresh.Value + tkbLoop1Phase2Delta.Value + tkbLoop1Phase3Delta.Value + tkbLoop1Phase4Delta.Value) * 2).ToString + " A"
+        lblLoop1Phase5Delta.Text = ((tkbLoop1Phase1Thresh.Value + tkbLoop1Phase2Delta.Value + tkbLoop1Phase3Delta.Value + tkbLoop1Phase4Delta.Value + tkbLoop1Phase5Delta.Value) * 2).ToString + " A"
+        lblLoop1Phase6Delta.Text = ((tkbLoop1Phase1Thresh.Value + tkbLoop1Phase2Delta.Value + tkbLoop1Phase3Delta.Value + tkbLoop1Phase4Delta.Value + tkbLoop1Phase5Delta.Value + tkbLoop1Phase6Delta.Value) * 2).ToString + " A"
+        lblLoop1Phase7Delta.Text = ((tkbLoop1Phase1Thresh.Value + tkbLoop1Phase2Delta.Value + tkbLoop1Phase3Delta.Value + tkbLoop1Phase4Delta.Value + tkbLoop1Phase5Delta.Value + tkbLoop1Phase6Delta.Value + tkbLoop1Phase7Delta.Value) * 2).ToString + " A"
+    End Sub
+
     Private Sub tkbLoop1Phase4Delta_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tkbLoop1Phase4Delta.Scroll
         ' Each phase threshold is cumulative: the phase 1 threshold plus every delta up to that
         ' phase, at 2 A per step. For example, threshold 5 and deltas 3 and 2 show phase 3 at (5 +
@@ -69,7 +96,7 @@ Partial Public Class AcadiaPowerSaving
         lblLoop1DeThresh.Text = (nudLoop1DeThresh.Value * 3).ToString + " mV"
     End Sub
 
-    Private Sub nudLeTh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudLeTh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLoop1LeTh.ValueChanged
         ' Code 15 is reserved for disabled. Other codes map to (n + 2) * 4 mV, so 0 gives 8 mV and
         ' 14 gives 64 mV.
         If nudLoop1LeTh.Value = 15 Then
@@ -79,7 +106,7 @@ Partial Public Class AcadiaPowerSaving
         End If
     End Sub
 
-    Private Sub nudNiThresh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudNiThresh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLoop1NiThresh.ValueChanged
         ' Each step is 0.25 A. For example, 6 gives 1.5 A.
         lblLoop1NiThresh.Text = (CType(nudLoop1NiThresh.Value, Double) * 0.25).ToString + " A"
     End Sub
@@ -98,12 +125,12 @@ Partial Public Class AcadiaPowerSaving
         lblLoop2Phase3Delta.Text = ((tkbLoop2Phase1Thresh.Value + tkbLoop2Phase2Delta.Value + tkbLoop2Phase3Delta.Value) * 2).ToString + " A"
     End Sub
 
-    Private Sub tkbLoop2Phase2Delta_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tkbLoop2Phase2Delta_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tkbLoop2Phase2Delta.Scroll
         lblLoop2Phase2Delta.Text = ((tkbLoop2Phase1Thresh.Value + tkbLoop2Phase2Delta.Value) * 2).ToString + " A"
         lblLoop2Phase3Delta.Text = ((tkbLoop2Phase1Thresh.Value + tkbLoop2Phase2Delta.Value + tkbLoop2Phase3Delta.Value) * 2).ToString + " A"
     End Sub
 
-    Private Sub tkbLoop2Phase3Delta_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tkbLoop2Phase3Delta_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tkbLoop2Phase3Delta.Scroll
         lblLoop2Phase3Delta.Text = ((tkbLoop2Phase1Thresh.Value + tkbLoop2Phase2Delta.Value + tkbLoop2Phase3Delta.Value) * 2).ToString + " A"
     End Sub
 
@@ -151,7 +178,7 @@ Partial Public Class AcadiaPowerSaving
 
 #Region "measurements"
 
-    Private Sub radLoop1Driver_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub radLoop1Driver_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radLoop1ActiveTriLevel.CheckedChanged, radLoop1TriState.CheckedChanged
         ' The coordinates move the pulse-on label, spin box and value label so they sit over the
         ' matching spot in each diagram image. The image and the positions must change together.
         If radLoop1TriState.Checked = True Then

@@ -4,7 +4,7 @@ Imports IR_PIDComm
 Partial Public Class AcadiaR1Checker
     Inherits System.Windows.Forms.Form
 
-    Private Sub ConfigurationChecker_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ConfigurationChecker_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
         Dim item As ListViewItem
         Dim iHex, iOffset_a, iOffset_b As String

@@ -416,6 +416,22 @@ Partial Public Class AcadiaR1Checker
         Me.Close()
     End Sub
 
+    Private Sub AcadiaR1Checker_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ReDim columnWidthCoefficient(lvwChecker.Columns.Count - 1)
+        For i As Integer = 0 To lvwChecker.Columns.Count - 1
+            columnWidthCoefficient(i) = lvwChecker.Columns(i).Width / lvwChecker.Size.Width
+        Next
+        formLoaded = True
+    End Sub
+
+    Private Sub lvwChecker_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwChecker.SizeChanged
+        If formLoaded Then
+            For i As Integer = 0 To lvwChecker.Columns.Count - 1
+                lvwChecker.Columns(i).Width = CInt(columnWidthCoefficient(i) * lvwChecker.Size.Width)
+            Next
+        End If
+    End Sub
+
     Private Sub lvwChecker_click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwChecker.Click
         Dim item As ListViewItem
 

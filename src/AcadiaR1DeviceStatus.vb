@@ -275,10 +275,10 @@ Public Class AcadiaR1DeviceStatus
     Private Sub UpdateVoltage()
         Dim i As Integer
         For i = 0 To 1
-            lvwVoltage.Items(i).SubItems(1).Text = Format(Device(SelectedDeviceIndex).LoopNumber(i).VoutFeedback(0), "0.000") & " V"
+            lvwVoltage.Items(i).SubItems(1).Text = Format(Device(SelectedDeviceIndex).LoopNumber(i).Vout, "0.000") & " V"
         Next
         ' Vin is taken from loop 0 only.
-        lvwVoltage.Items(2).SubItems(1).Text = Format(Device(SelectedDeviceIndex).LoopNumber(0).VinFeedback(0), "#0.00") & " V"
+        lvwVoltage.Items(2).SubItems(1).Text = Format(Device(SelectedDeviceIndex).LoopNumber(0).Vin, "#0.00") & " V"
         lvwVoltage.Items(3).SubItems(1).Text = Format(Device(SelectedDeviceIndex).i2cVcc, "0.00") & " V"
         lvwVoltage.Items(4).SubItems(1).Text = Format(Device(SelectedDeviceIndex).Vaux, "0.00") & " V"
         lvwVoltage.Items(5).SubItems(1).Text = Format(Device(SelectedDeviceIndex).i2cTemp1, "##0") & "° C"

@@ -3,7 +3,7 @@ Imports ElviNex.UsbCommandModule
 Partial Public Class AcadiaR2Checker
     Inherits System.Windows.Forms.Form
 
-  Private Sub ConfigurationChecker_Load(ByVal sender As Object, ByVal e As EventArgs)
+  Private Sub ConfigurationChecker_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
     Dim i As Integer
 
     Dim alternateColor() As Color = {Color.White, Color.LightGray}

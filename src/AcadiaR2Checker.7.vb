@@ -88,11 +88,11 @@ Partial Public Class AcadiaR2Checker
 
         ' An unlisted part number leaves no radio button checked.
         Select Case Device(SelectedDeviceIndex).PartNumber
-            Case "IR35207R1"
+            Case "IR35207R1", "IR35207R2"
                 radIR3520731VDDVPPVR13.Checked = True
-            Case "IR35212R1"
+            Case "IR35212R1", "IR35212R2"
                 radIR3521251VR13.Checked = True
-            Case "IR35215R1"
+            Case "IR35215R1", "IR35215R2"
                 radIR3521561VR13.Checked = True
         End Select
 

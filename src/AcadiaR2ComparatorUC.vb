@@ -170,9 +170,9 @@ Public Class AcadiaR2ComparatorUC
 
         ' Orange on the status strip marks a read in progress, so clicks while it is set are
         ' ignored.
-        If AcadiaComparator.tssMessage.BackColor <> Color.Orange Then
-            AcadiaComparator.tssMessage.BackColor = Color.Orange
-            AcadiaComparator.tssMessage.Text = "Reading..."
+        If AcadiaR2Comparator.tssMessage.BackColor <> Color.Orange Then
+            AcadiaR2Comparator.tssMessage.BackColor = Color.Orange
+            AcadiaR2Comparator.tssMessage.Text = "Reading..."
 
             Dim Res As String
 
@@ -198,19 +198,19 @@ Public Class AcadiaR2ComparatorUC
                 ColorComRegmapR1()
                 ColorLoopRegmapR1()
 
-                AcadiaComparator.tssMessage.BackColor = Color.White
-                AcadiaComparator.tssMessage.ForeColor = Color.Black
-                AcadiaComparator.tssMessage.Text = "Ready"
+                AcadiaR2Comparator.tssMessage.BackColor = Color.White
+                AcadiaR2Comparator.tssMessage.ForeColor = Color.Black
+                AcadiaR2Comparator.tssMessage.Text = "Ready"
                 grp1.Text = Res
             ElseIf i2cResult = -1 Then
-                AcadiaComparator.tssMessage.BackColor = Color.White
-                AcadiaComparator.tssMessage.ForeColor = Color.Red
-                AcadiaComparator.tssMessage.Text = "Check USB cable connections"
+                AcadiaR2Comparator.tssMessage.BackColor = Color.White
+                AcadiaR2Comparator.tssMessage.ForeColor = Color.Red
+                AcadiaR2Comparator.tssMessage.Text = "Check USB cable connections"
                 grp1.Text = ""
             Else
-                AcadiaComparator.tssMessage.BackColor = Color.White
-                AcadiaComparator.tssMessage.ForeColor = Color.Red
-                AcadiaComparator.tssMessage.Text = "Check device 3.3V and i2c connection/address"
+                AcadiaR2Comparator.tssMessage.BackColor = Color.White
+                AcadiaR2Comparator.tssMessage.ForeColor = Color.Red
+                AcadiaR2Comparator.tssMessage.Text = "Check device 3.3V and i2c connection/address"
                 grp1.Text = ""
             End If
         End If

@@ -16,7 +16,7 @@ Partial Public Class AcadiaR2Protection
   ''' The summary is rebuilt on every call, so limits changed on another tab appear in it once the
   ''' user switches back. It keeps no state, so repeated calls are harmless.
   ''' </summary>
-  Private Sub tbcProtection_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub tbcProtection_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbcProtection.SelectedIndexChanged
     Call UpdateSummary()
   End Sub
 

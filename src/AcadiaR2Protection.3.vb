@@ -399,23 +399,23 @@ Partial Public Class AcadiaR2Protection
         LaunchHelpFile(AcadiaR2HelpDocuments.ProtectionSummary)
     End Sub
 
-    Private Sub picHelpProtectionVoutUVPOVP_Click(sender As Object, e As EventArgs)
+    Private Sub picHelpProtectionVoutUVPOVP_Click(sender As Object, e As EventArgs) Handles picHelpProtectionVoutUVPOVP.Click
         LaunchHelpFile(AcadiaR2HelpDocuments.ProtectionVoutUVPOVP)
     End Sub
 
-    Private Sub picHelpProtectionVinOVPUVP_Click(sender As Object, e As EventArgs)
+    Private Sub picHelpProtectionVinOVPUVP_Click(sender As Object, e As EventArgs) Handles picHelpProtectionVinOVPUVP.Click
         LaunchHelpFile(AcadiaR2HelpDocuments.ProtectionVinOVPUVP)
     End Sub
 
-    Private Sub picHelpProtectionOTP_Click(sender As Object, e As EventArgs)
+    Private Sub picHelpProtectionOTP_Click(sender As Object, e As EventArgs) Handles picHelpProtectionOTP.Click
         LaunchHelpFile(AcadiaR2HelpDocuments.ProtectionOTP)
     End Sub
 
-    Private Sub picHelpProtectionOCP_Click(sender As Object, e As EventArgs)
+    Private Sub picHelpProtectionOCP_Click(sender As Object, e As EventArgs) Handles picHelpProtectionOCP.Click
         LaunchHelpFile(AcadiaR2HelpDocuments.ProtectionOCP)
     End Sub
 
-    Private Sub picHelpProtectionVaux_Click(sender As Object, e As EventArgs)
+    Private Sub picHelpProtectionVaux_Click(sender As Object, e As EventArgs) Handles picHelpProtectionVaux.Click
         LaunchHelpFile(AcadiaR2HelpDocuments.ProtectionVaux)
     End Sub
 

@@ -48,12 +48,12 @@ Partial Public Class AcadieR0PowerSaving
         lblLoop2Phase3Delta.Text = CStr((tkbLoop2Phase1Thresh.Value + tkbLoop2Phase2Delta.Value + tkbLoop2Phase3Delta.Value) * iPhaseThreshScale) & " A"
     End Sub
 
-    Private Sub tkbLoop2Phase2Delta_Scroll(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tkbLoop2Phase2Delta_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tkbLoop2Phase2Delta.Scroll
         lblLoop2Phase2Delta.Text = CStr((tkbLoop2Phase1Thresh.Value + tkbLoop2Phase2Delta.Value) * iPhaseThreshScale) & " A"
         lblLoop2Phase3Delta.Text = CStr((tkbLoop2Phase1Thresh.Value + tkbLoop2Phase2Delta.Value + tkbLoop2Phase3Delta.Value) * iPhaseThreshScale) & " A"
     End Sub
 
-    Private Sub tkbLoop2Phase3Delta_Scroll(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tkbLoop2Phase3Delta_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tkbLoop2Phase3Delta.Scroll
         lblLoop2Phase3Delta.Text = CStr((tkbLoop2Phase1Thresh.Value + tkbLoop2Phase2Delta.Value + tkbLoop2Phase3Delta.Value) * iPhaseThreshScale) & " A"
     End Sub
 #End Region
@@ -100,7 +100,7 @@ Partial Public Class AcadieR0PowerSaving
 
 #Region "Phase Shedding Thresholds"
 
-    Private Sub nudLoop1LeTh_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudLoop1LeTh_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudLoop1LeTh.ValueChanged
         ' Code 15 means disabled. Every other code maps to (code + 2) * 4 mV, so 0 gives 8 mV and
         ' 14 gives 64 mV.
         If nudLoop1LeTh.Value = 15 Then
@@ -110,7 +110,7 @@ Partial Public Class AcadieR0PowerSaving
         End If
     End Sub
 
-    Private Sub nudLoop1NiThresh_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudLoop1NiThresh_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudLoop1NiThresh.ValueChanged
         ' Each step is 0.25 A, so a value of 6 shows 1.5 A.
         lblLoop1NiThresh.Text = (nudLoop1NiThresh.Value * 0.25).ToString & " A"
     End Sub
@@ -166,7 +166,7 @@ Partial Public Class AcadieR0PowerSaving
     ''' gives 4 A. Labels already on screen are not recomputed here and pick up the new scale on
     ''' their next update.
     ''' </summary>
-    Private Sub cboPhaseCurrentThreshScale_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboPhaseCurrentThreshScale_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboPhaseCurrentThreshScale.SelectedIndexChanged
         If cboPhaseCurrentThreshScale.SelectedIndex = 0 Then
             iPhaseThreshScale = 2
         Else

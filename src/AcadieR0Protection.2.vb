@@ -5,7 +5,7 @@ Partial Public Class AcadieR0Protection
   ''' Settings are restored before the summary is built, so the summary shows the saved values
   ''' rather than the controls' initial state.
   ''' </summary>
-  Private Sub ProtectionForm_Load(sender As System.Object, e As System.EventArgs)
+  Private Sub ProtectionForm_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
     RestoreSettings()
     UpdateSummary()
   End Sub

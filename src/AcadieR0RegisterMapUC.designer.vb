@@ -1,6 +1,21 @@
 Partial Class AcadieR0RegisterMapUC
     Inherits System.Windows.Forms.UserControl
 
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
@@ -598,5 +613,50 @@ Partial Class AcadieR0RegisterMapUC
         Me.PerformLayout()
 
     End Sub
+
+    Friend WithEvents trvRegisterLoop1 As System.Windows.Forms.TreeView
+    Friend WithEvents tabLoop1 As System.Windows.Forms.TabPage
+    Friend WithEvents trvRegisterLoop0 As System.Windows.Forms.TreeView
+    Friend WithEvents tabLoop0 As System.Windows.Forms.TabPage
+    Friend WithEvents trvRegisterCommon As System.Windows.Forms.TreeView
+    Friend WithEvents tabCommon As System.Windows.Forms.TabPage
+    Friend WithEvents tbcRegisterTree As System.Windows.Forms.TabControl
+    Friend WithEvents lblSelectedLoop As System.Windows.Forms.Label
+    Friend WithEvents dgvRegisterMap As System.Windows.Forms.DataGridView
+    Friend WithEvents tssMessage As System.Windows.Forms.Label
+    Friend WithEvents btnLoadConfigFile As System.Windows.Forms.Button
+    Friend WithEvents btnWriteAllRegister As System.Windows.Forms.Button
+    Friend WithEvents btnSaveRegisters As System.Windows.Forms.Button
+    Friend WithEvents btnReadAllRegister As System.Windows.Forms.Button
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents btnPackageConfig As System.Windows.Forms.Button
+    Friend WithEvents txtRegisterDecoder As System.Windows.Forms.TextBox
+    Friend WithEvents lblRegName As System.Windows.Forms.Label
+    Friend WithEvents lblValueHex As System.Windows.Forms.Label
+    Friend WithEvents btnTreeRead As System.Windows.Forms.Button
+    Friend WithEvents lblTreeAddress As System.Windows.Forms.Label
+    Friend WithEvents btnTreeWrite As System.Windows.Forms.Button
+    Friend WithEvents nudTreeValue As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtWordAddress As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents btnWordRead As System.Windows.Forms.Button
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents chkExpandAll As System.Windows.Forms.CheckBox
+    Friend WithEvents btnWordWrite As System.Windows.Forms.Button
+    Friend WithEvents txtWordData As System.Windows.Forms.TextBox
+    Friend WithEvents txtTreeDescription As System.Windows.Forms.TextBox
+    Friend WithEvents btnIscale As System.Windows.Forms.Button
+    Friend WithEvents btnLoadStandard As System.Windows.Forms.Button
+    Friend WithEvents cmsStandardDesign As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmIR35207Std31VDDQVPP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35212Std61VCOREVSA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35215Std61VCOREVSA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmIR35215Traveller61165WVR13Server As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsHelp As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tssSync As System.Windows.Forms.Label
+    Friend WithEvents btnWriteFT2 As System.Windows.Forms.Button
+    Friend WithEvents btnSaveHexFile As System.Windows.Forms.Button
 
 End Class

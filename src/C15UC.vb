@@ -1,4 +1,6 @@
 Public Class C15UC
+    ''' <summary>Command code of the reads and writes; a control that reuses this layout sets its own.</summary>
+    Protected CommandCode As Byte = &H15
 
     Sub New()
         ' This call is required by the designer.
@@ -25,7 +27,7 @@ Public Class C15UC
 
         ' 0x15 is STORE_USER_ALL and carries no data bytes. Any nonzero result shows the failure
         ' icon.
-        Res = pmbWriteCommand(PMBusAddress, &H15)
+        Res = pmbWriteCommand(PMBusAddress, CommandCode)
 
         If Res = 0 Then   'Correct
             picWrite.Image = My.Resources.Resources.Ok
@@ -35,7 +37,7 @@ Public Class C15UC
 
     End Sub
 
-    Sub CustomizeUC()
+    Overridable Sub CustomizeUC()
 
         ' Cleared first because the help text is only appended, so repeated calls would stack
         ' copies.

@@ -42,7 +42,7 @@ Public Class C21UC
                     ' Only the low byte of VOUT_SCALE_LOOP is used. Raw 8, 4, 2 or 1 times 0.125
                     ' gives the four scales below. Any other value leaves the previous increment
                     ' and maximum in place.
-                    Dim r() As Byte = UsbCommandModule.pmbReadWord(GlobalVariables.SelectedDeviceIndex, VOUT_SCALE_LOOP)
+                    Dim r() As Byte = UsbCommandModule.pmbReadWord(GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(GlobalVariables.SelectedLoopIndex).PMBusAddress * 2, cmdVOUT_SCALE_LOOP)
                     Dim Vout_Scale_Loop As Single = (r(0) * 0.125)
 
                     Select Case Vout_Scale_Loop
@@ -162,7 +162,7 @@ Public Class C21UC
         picRead.Image = Nothing
         picWrite.Image = Nothing
 
-        outValues = UsbCommandModule.pmbReadWord(Address, Vout_Command)
+        outValues = UsbCommandModule.pmbReadWord(Address, cmdVOUT_COMMAND)
 
         ' On failure only the icon changes. nudVout and its range keep their old values.
         If UsbCommandModule.UsbError = 0 Then
@@ -174,7 +174,7 @@ Public Class C21UC
             Select Case GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family
                 Case "Manhattan", "ManhattanSVID", "ManhattanSVIDR1"
 
-                    Dim r() As Byte = UsbCommandModule.pmbReadWord(GlobalVariables.SelectedDeviceIndex, VOUT_SCALE_LOOP)
+                    Dim r() As Byte = UsbCommandModule.pmbReadWord(Address, cmdVOUT_SCALE_LOOP)
                     Dim Vout_Scale_Loop As Single = (r(0) * 0.125)
 
                     Select Case Vout_Scale_Loop
@@ -285,7 +285,7 @@ Public Class C21UC
         LinVoutVal = CInt(nudVout.Value / (2 ^ exponent))
         ' The low byte goes first, then the high byte. Every Maximum set above keeps the count
         ' within 16 bits.
-        Outcome = UsbCommandModule.pmbWriteWord(Address, Vout_Command, LinVoutVal Mod 256S, LinVoutVal \ 256S)
+        Outcome = UsbCommandModule.pmbWriteWord(Address, cmdVOUT_COMMAND, LinVoutVal Mod 256S, LinVoutVal \ 256S)
 
 
         ' A zero return from pmbWriteWord means success. The read icon was cleared above so only

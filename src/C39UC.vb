@@ -2,6 +2,8 @@ Imports ElviNex.UsbCommandModule
 Imports ElviNex.UtilityModule
 
 Public Class C39UC
+    ''' <summary>Command code of the reads and writes; a control that reuses this layout sets its own.</summary>
+    Protected CommandCode As Byte = &H39
 
     Sub New()
         InitializeComponent()
@@ -55,7 +57,7 @@ Public Class C39UC
         picWrite.Image = Nothing
 
         ' 0x39 is the PMBus IOUT_CAL_OFFSET command code.
-        RegH = pmbReadWord(PmBusAddress, &H39)
+        RegH = pmbReadWord(PmBusAddress, CommandCode)
 
         ' On any nonzero UsbError the control keeps its previous value.
         If UsbError = 0 Then
@@ -187,7 +189,7 @@ Public Class C39UC
 
         End Select
 
-        Ret = pmbWriteWord(PmBusAddress, &H39, L_Byte, H_Byte)
+        Ret = pmbWriteWord(PmBusAddress, CommandCode, L_Byte, H_Byte)
 
         If Ret = 0 Then
 
@@ -205,7 +207,7 @@ Public Class C39UC
     ''' Sets range, step and help text for the selected family and loop; reads are clamped to this
     ''' range.
     ''' </summary>
-    Public Sub CustomizeUC()
+    Public Overridable Sub CustomizeUC()
         ' Cleared first because the help text is built by appending.
         txtHelp.Clear()
 

@@ -1,4 +1,6 @@
 Public Class C41UC
+    ''' <summary>Command code of the reads and writes; a control that reuses this layout sets its own.</summary>
+    Protected CommandCode As Byte = &H41
 
 #Region " Sub & Functions "
 
@@ -33,7 +35,7 @@ Public Class C41UC
         picRead.Image = Nothing
         picWrite.Image = Nothing
 
-        Data = UsbCommandModule.pmbReadByte(SlaveAddress, &H41)
+        Data = UsbCommandModule.pmbReadByte(SlaveAddress, CommandCode)
         ' The read call returns only the data byte, so success is judged by the module's error
         ' code. Data is ignored when that code is non-zero.
         ErrStatus = UsbCommandModule.UsbError
@@ -75,7 +77,7 @@ Public Class C41UC
 
         ' This writes command 0x41, the VOUT_OV_FAULT_RESPONSE register named in the help text,
         ' with 0x00 for ignore or 0x80 for shutdown.
-        ErrStatus = UsbCommandModule.pmbWriteByte(SlaveAddress, &H41, Data)
+        ErrStatus = UsbCommandModule.pmbWriteByte(SlaveAddress, CommandCode, Data)
 
         If ErrStatus = 0 Then
             picWrite.Image = My.Resources.Ok
@@ -91,7 +93,7 @@ Public Class C41UC
 
     End Sub
 
-    Public Sub CustomizeUC()
+    Public Overridable Sub CustomizeUC()
 
         ' Help is built with appends, so it must be cleared first or text from an earlier device
         ' would remain.

@@ -1,4 +1,6 @@
 Public Class C4AUC
+    ''' <summary>Command code of the reads and writes; a control that reuses this layout sets its own.</summary>
+    Protected CommandCode As Byte = &H4A
     ''' <summary>
     ''' Takes a raw IOUT_OC_WARN_LIMIT word with the low byte at index 0 and the high byte at index
     ''' 1. An array shorter than two bytes throws. Both status icons are cleared.
@@ -49,7 +51,7 @@ Public Class C4AUC
 
         ' &H4A is the PMBus IOUT_OC_WARN_LIMIT command code. btnWrite_Click writes to the same
         ' code.
-        retArray = pmbReadWord(byteAddress, CByte(&H4A))
+        retArray = pmbReadWord(byteAddress, CommandCode)
         ' retArray is decoded only when UsbError is 0 after the read.
         If UsbError = 0 Then
             PicRead.Image = My.Resources.Resources.Ok
@@ -127,7 +129,7 @@ Public Class C4AUC
                 byteLow = CType(Temp Mod 256, Byte)
                 byteHigh = CType(Bin2Byte("00001000") + CByte(Temp \ 256), Byte)
         End Select
-        status = pmbWriteWord(byteAddress, CByte(&H4A), byteLow, byteHigh)
+        status = pmbWriteWord(byteAddress, CommandCode, byteLow, byteHigh)
         ' Only a status of 0 counts as success.
         If status = 0 Then
             picWrite.Image = My.Resources.Resources.Ok
@@ -146,7 +148,7 @@ Public Class C4AUC
     ''' before Read or UpdateUC, because their clamping uses the Maximum set here. If Maximum is
     ''' lowered below the current Value, NumericUpDown pulls Value down to the new Maximum.
     ''' </summary>
-    Public Sub CustomizeUC()
+    Public Overridable Sub CustomizeUC()
         With Me.txtHelp
 
             ' Clearing first stops help text from an earlier family from building up across calls.

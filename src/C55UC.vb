@@ -155,7 +155,7 @@ Public Class C55UC
         highByte = CByte(256 + exponent * 8) + CByte(nBinVal \ 256)
 
         errStatus = pmbWriteWord(pmbAddress, CONST_VIN_OV_FAULT_LIMIT, lowByte, highByte)
-        If errStatus = USB_SUCCESS Then
+        If errStatus = 0 Then
             picWrite.Image = My.Resources.Ok
         Else
             picWrite.Image = My.Resources.Close

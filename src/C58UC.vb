@@ -1,9 +1,11 @@
 Public Class C58UC
+    ''' <summary>Command code of the reads and writes; a control that reuses this layout sets its own.</summary>
+    Protected CommandCode As Byte = &H58
 
 #Region " Properties "
 
     ''Customize the user control depending on the selected architecture and device.
-    Public Sub CustomizeUC()
+    Public Overridable Sub CustomizeUC()
         Dim stemp As String
         txtHelp.Clear()
         stemp = Device(SelectedDeviceIndex).Family
@@ -67,7 +69,7 @@ Public Class C58UC
         picRead.Image = Nothing
         picWrite.Image = Nothing
 
-        idata = pmbReadWord(data, &H58)
+        idata = pmbReadWord(data, CommandCode)
 
         If UsbError = 0 Then
             picRead.Image = My.Resources.Ok
@@ -121,7 +123,7 @@ Public Class C58UC
         ' it. Example: 12.5 V at exponent -4 gives a mantissa of 200, so ByteH = 28*8 + 0 = 224
         ' and ByteL = 200.
         ByteH = (32 + sExp) * 8 + CByte(iExp \ 256)
-        Udata = pmbWriteWord(data, &H58, ByteL, ByteH)
+        Udata = pmbWriteWord(data, CommandCode, ByteL, ByteH)
         If Udata = 0 Then
             picWrite.Image = My.Resources.Ok
         Else

@@ -1,4 +1,6 @@
 Public Class C5EUC
+    ''' <summary>Command code of the reads and writes; a control that reuses this layout sets its own.</summary>
+    Protected CommandCode As Byte = &H5E
     ''' <summary>
     ''' Set only by UpdateUC, and read and write both reuse the last value. Until UpdateUC runs it
     ''' is 0, so raw words are shown and written unscaled.
@@ -79,7 +81,7 @@ Public Class C5EUC
         picWrite.Image = Nothing
 
         'Read value
-        vout_sf_buffer = pmbReadWord(PMBusMasterAddress, &H5E)
+        vout_sf_buffer = pmbReadWord(PMBusMasterAddress, CommandCode)
 
         If UsbError = 0 Then
             picRead.Image = My.Resources.Ok
@@ -112,7 +114,7 @@ Public Class C5EUC
         vout = Math.Round(nudVout.Value / (2 ^ exponent))
 
         'Write value
-        result = pmbWriteWord(PMBusMasterAddress, &H5E, vout Mod 256, vout \ 256)
+        result = pmbWriteWord(PMBusMasterAddress, CommandCode, vout Mod 256, vout \ 256)
         If result = 0 Then
             picWrite.Image = My.Resources.Ok
         Else
@@ -121,7 +123,7 @@ Public Class C5EUC
     End Sub
 
 
-    Public Sub CustomizeUC()
+    Public Overridable Sub CustomizeUC()
         'Clear help active text box
         txtHelp.Clear()
 

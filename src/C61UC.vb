@@ -1,4 +1,6 @@
 Public Class C61UC
+    ''' <summary>Command code of the reads and writes; a control that reuses this layout sets its own.</summary>
+    Protected CommandCode As Byte = &H61
     Public Sub New()
 
         ' This call is required by the Windows Form Designer.
@@ -41,7 +43,7 @@ Public Class C61UC
         picWrite.Image = Nothing
 
         ' &H61 is the TON_RISE command code, the same one the write uses.
-        ioData = pmbReadWord(i2cSevenBitAddress, &H61)
+        ioData = pmbReadWord(i2cSevenBitAddress, CommandCode)
 
         ' UsbError is set by the read; zero means the returned bytes can be decoded.
         If UsbError = 0 Then  ' No Error
@@ -98,7 +100,7 @@ Public Class C61UC
         End Select
 
         ' Write command
-        error_cnt = pmbWriteWord(i2cSevenBitAddress, &H61, LSB, MSB)
+        error_cnt = pmbWriteWord(i2cSevenBitAddress, CommandCode, LSB, MSB)
 
         ' pmbWriteWord returns an error count; only zero counts as success.
         If error_cnt = 0 Then  ' No Error
@@ -117,7 +119,7 @@ Public Class C61UC
     ''' btnWrite_Click uses for the same family. Families not listed keep the previous limits and
     ''' get no help text.
     ''' </summary>
-    Public Sub CustomizeUC()
+    Public Overridable Sub CustomizeUC()
         txtHelp.Clear()
 
         Select Case Device(SelectedDeviceIndex).Family

@@ -1,4 +1,6 @@
 Public Class C7BUC
+    ''' <summary>Command code of the reads and writes; a control that reuses this layout sets its own.</summary>
+    Protected CommandCode As Byte = &H7B
 #Region "Variables"
     Dim lblStatus(7) As Label
 
@@ -99,7 +101,7 @@ Public Class C7BUC
 
         picRead.Image = Nothing
         ' 7Bh is the PMBus STATUS_IOUT command.
-        Value = pmbReadByte(PMBusAddress, &H7B)
+        Value = pmbReadByte(PMBusAddress, CommandCode)
 
         ' On failure the labels keep their previous colours and only the icon changes.
         If (UsbError = 0) Then

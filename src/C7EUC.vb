@@ -96,7 +96,7 @@ Public Class C7EUC
         picRead.Image = Nothing
 
         'Read data
-        CommandVal = pmbReadByte(SmbusAddress, Command.STATUS_CML)
+        CommandVal = pmbReadByte(SmbusAddress, cmdSTATUS_CML)
 
         'Action based on command execution outcome
         If UsbError = 0 Then

@@ -1,4 +1,7 @@
 Public Class C89UC
+    ''' <summary>Command code of the reads and writes; a control that reuses this layout sets its own.</summary>
+    Protected CommandCode As Byte = &H89
+    Protected Unit As String = " A"
     ''' <summary>
     ''' IB must hold at least two bytes, low byte first. The status icon is cleared because this
     ''' value did not come from this panel's own read.
@@ -14,7 +17,7 @@ Public Class C89UC
             mdbk = Val.Substring(5)
             fdbk = Val.Substring(0, 5)
 
-            lblVout.Text = Format(Sbin2Sng(mdbk) * 2 ^ Sbin2Sng(fdbk), "#0.000") & " A"
+            lblVout.Text = Format(Sbin2Sng(mdbk) * 2 ^ Sbin2Sng(fdbk), "#0.000") & Unit
 
             picRead.Image = Nothing
         End Set
@@ -30,7 +33,7 @@ Public Class C89UC
         picRead.Image = Nothing
 
         ' &H89 is the PMBus READ_IIN command.
-        Bytes = pmbReadWord(SlaveAddress, &H89)
+        Bytes = pmbReadWord(SlaveAddress, CommandCode)
 
         ' On failure the label keeps the last value shown.
         If UsbError = 0 Then
@@ -42,13 +45,13 @@ Public Class C89UC
             mdbk = Val.Substring(5)
             fdbk = Val.Substring(0, 5)
 
-            lblVout.Text = Format(Sbin2Sng(mdbk) * 2 ^ Sbin2Sng(fdbk), "#0.000") & " A"
+            lblVout.Text = Format(Sbin2Sng(mdbk) * 2 ^ Sbin2Sng(fdbk), "#0.000") & Unit
         Else
             picRead.Image = My.Resources.Close
         End If
     End Sub
 
-    Public Sub CustomizeUC()
+    Public Overridable Sub CustomizeUC()
         Dim Selection As String
         Dim Value As Boolean
 

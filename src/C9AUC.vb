@@ -1,4 +1,6 @@
 Public Class C9AUC
+    ''' <summary>Command code of the reads and writes; a control that reuses this layout sets its own.</summary>
+    Protected CommandCode As Byte = &H9A
     Public WriteOnly Property UpdateUC As Byte()
         Set(value As Byte())
             Dim stringTemp As String
@@ -38,16 +40,16 @@ Public Class C9AUC
                 ' The ReDim is replaced by the array that pmbReadBlock returns. The byte count
                 ' passed to pmbReadBlock must match the indexes read below.
                 ReDim bReadTemp(1)
-                bReadTemp = pmbReadBlock(loop_pmb_addr, SelectedLoopIndex, &H9A, 2)
+                bReadTemp = pmbReadBlock(loop_pmb_addr, SelectedLoopIndex, CommandCode, 2)
             Case "ManhattanSVIDR1"
                 ReDim bReadTemp(2)
-                bReadTemp = pmbReadBlock(loop_pmb_addr, SelectedLoopIndex, &H9A, 3)
+                bReadTemp = pmbReadBlock(loop_pmb_addr, SelectedLoopIndex, CommandCode, 3)
             Case "RockyR2"
                 ReDim bReadTemp(3)
-                bReadTemp = pmbReadBlock(loop_pmb_addr, SelectedLoopIndex, &H9A, 4)
+                bReadTemp = pmbReadBlock(loop_pmb_addr, SelectedLoopIndex, CommandCode, 4)
             Case Else
                 ReDim bReadTemp(0)
-                bReadTemp = pmbReadBlock(loop_pmb_addr, SelectedLoopIndex, &H9A, 1)
+                bReadTemp = pmbReadBlock(loop_pmb_addr, SelectedLoopIndex, CommandCode, 1)
         End Select
 
         ' UsbError is checked after the read, and zero means success. On failure, the text box
@@ -103,7 +105,7 @@ Public Class C9AUC
                 bDataTemp(0) = CByte("&H" + txtMFRModel.Text.PadLeft(2, "0"))
         End Select
         ' A return value of zero means the write succeeded.
-        check = pmbWriteBlock(SelectedDeviceIndex, SelectedLoopIndex, &H9A, bDataTemp)
+        check = pmbWriteBlock(SelectedDeviceIndex, SelectedLoopIndex, CommandCode, bDataTemp)
 
         If check = 0 Then
             picWrite.Image = My.Resources.Resources.Ok
@@ -112,7 +114,7 @@ Public Class C9AUC
         End If
     End Sub
 
-    Public Sub CustomizeUC()
+    Public Overridable Sub CustomizeUC()
         txtHelp.Clear()
         btnWrite.Visible = True
         Select Case Device(SelectedDeviceIndex).Family

@@ -108,7 +108,7 @@ Public Class C9BUC
                 byteData(0) = CByte("&H" + txtMFRRev.Text.PadLeft(2, "0"))
         End Select
         ' A return of zero is shown as success and any other value as failure.
-        Dim obj As Integer = pmbWriteBlock(SelectedDeviceIndex, SelectedLoopIndex, &H9B, byteData)
+        Dim obj As Integer = pmbWriteBlock(SelectedDeviceIndex, SelectedLoopIndex, CByte(&H9B), byteData)
         If obj = 0 Then
             picWrite.Image = My.Resources.Ok
         Else

@@ -1,4 +1,6 @@
 Public Class CADUC
+    ''' <summary>Command code of the reads and writes; a control that reuses this layout sets its own.</summary>
+    Protected CommandCode As Byte = &HAD
     Public Sub New()
 
         ' This call is required by the designer.
@@ -25,7 +27,7 @@ Public Class CADUC
         picRead.Image = Nothing
 
         ' &HAD is the IC_DEVICE_ID command, and one byte is read back.
-        tmpValue = pmbReadBlock1(cmd, &HAD)
+        tmpValue = pmbReadBlock1(cmd, CommandCode)
         ' The byte is shown only when UsbError is zero after the read.
         If UsbError = 0 Then
             picRead.Image = My.Resources.Ok

@@ -307,7 +307,7 @@ Public Class DeviceClass
                         _productID = &H5D
                         _maxPhaseConfig(0) = 8
                         _maxPhaseConfig(1) = 4
-                        dfContainer.cboConfigFileSelector.Items.Add(IR35215_STD_6PLUS1_VCOREVSA)
+                        dfContainer.cboConfigFileSelector.Items.Add(IR35215_VCOREVSA_6PLUS1)
                         dfContainer.cboConfigFileSelector.Items.Add(IR35215_TRAVELLER_6PLUS1_165W_VR13_SERVER)
                         dfContainer.cboConfigFileSelector.Items.Add(IR35215_TDA21470_8PLUS0_PMBUS)
 
@@ -1852,6 +1852,10 @@ Public Class DeviceClass
             Me._cboAirFlow = value
         End Set
     End Property
+    ''' <summary>
+    ''' Power-stage channel type, "N Channel Mosfet" or another text for P channel. Nothing until set.
+    ''' </summary>
+    Public Property MosfetType() As String
 
 #Region "Nested class; LoopClass"
     ' LoopClass
@@ -2267,6 +2271,65 @@ Public Class DeviceClass
                 Me._pmbReadBuffer(listIndex, byteIndex) = value
             End Set
         End Property
+        ''' <summary>
+        ''' The value byte of a one-byte command, which its row keeps in slot 1.
+        ''' </summary>
+        Public ReadOnly Property PMBusReadBuffer(listIndex As Integer) As Byte
+            Get
+                Return Me._pmbReadBuffer(listIndex, 1)
+            End Get
+        End Property
+
+#Region "Telemetry by name"
+        ''' <summary>
+        ''' Reads of LoopStatus by name, in the LOOPSTATUS_* order that the status poll fills and
+        ''' the board status panel shows: 0 Vin, 1 Iin, 2 Vout, 3 Iout, 4 temperature, 5 Vcc.
+        ''' </summary>
+        Public Function Read(ByVal index As Integer) As Single
+            Return Me._loopStatus(index)
+        End Function
+        Public ReadOnly Property Vin() As Single
+            Get
+                Return Me._loopStatus(DeviceClassConstants.LOOPSTATUS_VIN)
+            End Get
+        End Property
+        Public ReadOnly Property Iin() As Single
+            Get
+                Return Me._loopStatus(DeviceClassConstants.LOOPSTATUS_IIN)
+            End Get
+        End Property
+        Public ReadOnly Property Vout() As Single
+            Get
+                Return Me._loopStatus(DeviceClassConstants.LOOPSTATUS_VOUT)
+            End Get
+        End Property
+        Public ReadOnly Property Iout() As Single
+            Get
+                Return Me._loopStatus(DeviceClassConstants.LOOPSTATUS_IOUT)
+            End Get
+        End Property
+        ''' <summary>
+        ''' Loop output current under the names the status pages of some families use.
+        ''' </summary>
+        Public ReadOnly Property outputCurrent() As Single
+            Get
+                Return Iout
+            End Get
+        End Property
+        Public ReadOnly Property IoutLSB() As Single
+            Get
+                Return Iout
+            End Get
+        End Property
+        ''' <summary>
+        ''' index is the LoopStatus slot and defaults to the temperature slot.
+        ''' </summary>
+        Public ReadOnly Property Temperature(Optional ByVal index As Integer = DeviceClassConstants.LOOPSTATUS_TEMP) As Single
+            Get
+                Return Me._loopStatus(index)
+            End Get
+        End Property
+#End Region
 
         Public Property Operation() As Byte
             Get

@@ -191,7 +191,7 @@ Public Class EvsanorChecker
         End If
     End Sub
 
-    Private Sub ConfigurationChecker_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ConfigurationChecker_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
 
         Dim itmX As ListViewItem

@@ -22,21 +22,6 @@ Partial Module GlobalVariables
         End Sub
     End Structure
 
-    ''' <summary>
-    ''' One row of a per-family command table. CommandCode2Structure returns a copy of the first row
-    ''' whose Code matches. A default instance has Code 0 and Name Nothing, which is also what a
-    ''' failed Manhattan-family lookup returns.
-    ''' </summary>
-    Public Structure stPMBusCommand
-        Dim Name As String
-        Dim Code As Byte
-        Dim DataSize As Integer
-        Dim DataFormat As String
-        Dim ReadWriteProperty As Char
-        Dim MinLimit As Integer
-        Dim MaxLimit As Integer
-    End Structure
-
 #End Region
 
 #Region "Registers Map Indexes"

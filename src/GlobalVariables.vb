@@ -85,6 +85,12 @@ Module GlobalVariables
 
 #End Region
 
+    ''' <summary>
+    ''' One row of a per-family command table. CommandCode2Structure returns a copy of the first row
+    ''' whose Code matches. A default instance has Code 0 and Command Nothing, which is also what a
+    ''' failed Manhattan-family lookup returns. Rows without data bytes ("W" commands) leave
+    ''' NumberOfBytes at 0.
+    ''' </summary>
     Public Structure stPMBusCommand
         Dim Code As Byte
         Dim Command As String
@@ -92,7 +98,7 @@ Module GlobalVariables
         Dim NumberOfBytes As Integer
 
 
-        Sub New(ByVal Code As Byte, ByVal Command As String, ByVal Type As String, ByVal NumberOfBytes As Integer)
+        Sub New(ByVal Code As Byte, ByVal Command As String, ByVal Type As String, Optional ByVal NumberOfBytes As Integer = 0)
             Me.Code = Code
             Me.Command = Command
             Me.Type = Type
@@ -127,6 +133,25 @@ Module GlobalVariables
         End Operator
 
 
+        ''' <summary>
+        ''' Predicate for Array.FindIndex over a command table: Command holds the two hex digits of
+        ''' a code read from a file, and a row matches when its Code has that value.
+        ''' </summary>
+        Public Function FindByCommand(ByVal row As stPMBusCommand) As Boolean
+            Return row.Code = Convert.ToInt32(Command, 16)
+        End Function
+    End Structure
+
+    ''' <summary>
+    ''' One SMBALERT_MASK entry of a PMBus configuration file: Command is the status command whose
+    ''' mask is set. FindByCommand is the predicate that finds it in a list of mask commands.
+    ''' </summary>
+    Public Structure stSmbAlertMask
+        Dim Command As Integer
+
+        Public Function FindByCommand(ByVal maskCommand As Byte) As Boolean
+            Return maskCommand = Command
+        End Function
     End Structure
 
     ''' <summary>
@@ -134,13 +159,13 @@ Module GlobalVariables
     ''' and the warning.
     ''' </summary>
     Public Structure stCheckerList
-        Dim Register As stRegisterList
+        Dim Register As Global.ElviNex.stRegisterList
         Dim Value As Integer
         Dim NewValue As Integer
         Dim Explained As String
         Dim Warning As String           ' It will be used as a warning (orange)
 
-        Sub New(ByVal register As stRegisterList, ByVal value As Integer, ByVal newValue As Integer, ByVal explained As String, ByVal warning As String)
+        Sub New(ByVal register As Global.ElviNex.stRegisterList, ByVal value As Integer, ByVal newValue As Integer, ByVal explained As String, ByVal warning As String)
             Me.Register = register
             Me.Value = value
             Me.NewValue = newValue
@@ -153,13 +178,13 @@ Module GlobalVariables
     ''' Same as stCheckerList but keeps both values as hex strings.
     ''' </summary>
     Public Structure stManhattanCheckerList
-        Dim Register As stRegisterList
+        Dim Register As Global.ElviNex.stRegisterList
         Dim ValueHex As String
         Dim NewValueHex As String
         Dim Explained As String
         Dim Warning As String           ' It will be used as a warning (orange)
 
-        Sub New(ByVal register As stRegisterList, ByVal valueHex As String, ByVal newValueHex As String, ByVal explained As String, ByVal warning As String)
+        Sub New(ByVal register As Global.ElviNex.stRegisterList, ByVal valueHex As String, ByVal newValueHex As String, ByVal explained As String, ByVal warning As String)
             Me.Register = register
             Me.ValueHex = valueHex
             Me.NewValueHex = newValueHex
@@ -252,4 +277,29 @@ Public Structure stRegisterList
         Me.Length = length
         Me.Name = name
     End Sub
+End Structure
+
+''' <summary>
+''' One MOSFET or power stage of the PID tools' loss model, as filled by their InitializeMosfet.
+''' </summary>
+Public Structure stMosfet
+    Dim PartNo As String
+    Dim Rds As Single
+    Dim Rds10v As Single
+    Dim Rg As Single
+    Dim Vsp As Single
+    Dim Vth As Single
+    Dim Ciss As Single
+    Dim Coss As Single
+    Dim Qg As Single
+    Dim Qgs As Single
+    Dim Qrr As Single
+End Structure
+
+''' <summary>
+''' One point of a Bode plot: phase in degrees and gain in dB.
+''' </summary>
+Public Structure stBode
+    Dim Phase As Single
+    Dim Gain As Single
 End Structure

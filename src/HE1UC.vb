@@ -1,6 +1,8 @@
 Imports System.Drawing
 
 Public Class HE1UC
+    ''' <summary>Command code of the reads and writes; a control that reuses this layout sets its own.</summary>
+    Protected CommandCode As Byte = &HE1
 
     ''' <summary>
     ''' Refreshes the values from the device. Unlike the Read button, it sets no status icon.
@@ -30,7 +32,7 @@ Public Class HE1UC
                 Dim SVID_DATA As Byte
 
                 ReDim ReadData(1)
-                ReadData = pmbReadWord(Address, SelectedLoopIndex, &HE1I) 'Read the last SVID command and associated DATA
+                ReadData = pmbReadWord(Address, SelectedLoopIndex, CommandCode) 'Read the last SVID command and associated DATA
 
                 ' When the read fails, the text boxes keep their previous values.
                 If UsbError = PlatformError.NoError Then
@@ -62,7 +64,7 @@ Public Class HE1UC
                 grpAcadiaR1BE1.Visible = True
                 ' The block read asks for 4 bytes. Indexing up to ReadData(3) needs all four to
                 ' come back.
-                ReadData = pmbReadBlock(Address, SelectedLoopIndex, &HE1I, 4) 'Read the last SVID command and associated DATA
+                ReadData = pmbReadBlock(Address, SelectedLoopIndex, CommandCode, 4) 'Read the last SVID command and associated DATA
 
                 If UsbError = PlatformError.NoError Then
                     BinValue = Byte2Bin(ReadData(1)) + Byte2Bin(ReadData(0))
@@ -102,7 +104,7 @@ Public Class HE1UC
                 Dim SVID_DATA As Byte
 
                 ReDim ReadData(1)
-                ReadData = pmbReadWord(Address, SelectedLoopIndex, &HE1I) 'Read the last SVID command and associated DATA
+                ReadData = pmbReadWord(Address, SelectedLoopIndex, CommandCode) 'Read the last SVID command and associated DATA
 
                 If UsbError = PlatformError.NoError Then
                     BinValue = Byte2Bin(ReadData(1)) + Byte2Bin(ReadData(0))
@@ -124,7 +126,7 @@ Public Class HE1UC
 
                 grpAcadiaR0AE1.Visible = False
                 grpAcadiaR1BE1.Visible = True
-                ReadData = pmbReadBlock(Address, SelectedLoopIndex, &HE1I, 4) 'Read the last SVID command and associated DATA
+                ReadData = pmbReadBlock(Address, SelectedLoopIndex, CommandCode, 4) 'Read the last SVID command and associated DATA
 
                 If UsbError = PlatformError.NoError Then
                     BinValue = Byte2Bin(ReadData(1)) + Byte2Bin(ReadData(0))
@@ -148,7 +150,7 @@ Public Class HE1UC
     ''' <summary>
     ''' Rebuilds the help text for the selected family. For an unlisted family the text stays empty.
     ''' </summary>
-    Public Sub CustomizeUC()
+    Public Overridable Sub CustomizeUC()
         txtHelp.Clear()
 
         '-----------------------------------------------------------------

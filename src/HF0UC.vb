@@ -1,4 +1,6 @@
 Public Class HF0UC
+    ''' <summary>Command code of the reads and writes; a control that reuses this layout sets its own.</summary>
+    Protected CommandCode As Byte = &HF0
 
     ''' <summary>
     ''' Same read and decode as btnRead, but leaves both status icons cleared.
@@ -18,12 +20,12 @@ Public Class HF0UC
 
             Case "Acadia"
 
-                rd = pmbReadWord(slaveAddress, &HF0)
+                rd = pmbReadWord(slaveAddress, CommandCode)
                 lblValue.Text = "A"
 
             Case "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
 
-                rd = pmbReadWord(slaveAddress, &HF0)
+                rd = pmbReadWord(slaveAddress, CommandCode)
                 lblValue.Text = "W"
 
         End Select
@@ -54,12 +56,12 @@ Public Class HF0UC
 
             Case "Acadia"
 
-                rd = pmbReadWord(slaveAddress, &HF0)
+                rd = pmbReadWord(slaveAddress, CommandCode)
                 lblValue.Text = "A"
 
             Case "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
 
-                rd = pmbReadWord(slaveAddress, &HF0)
+                rd = pmbReadWord(slaveAddress, CommandCode)
                 lblValue.Text = "W"
 
         End Select
@@ -89,13 +91,13 @@ Public Class HF0UC
 
             Case "Acadia"
 
-                writeResult = pmbWriteWord(slaveAddress, GlobalVariables.SelectedLoopIndex, &HF0, CByte(nudValue.Value), 0)
+                writeResult = pmbWriteWord(slaveAddress, GlobalVariables.SelectedLoopIndex, CommandCode, CByte(nudValue.Value), 0)
 
             Case "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
 
                 ' These families store 2 W per LSB in one byte, so 450 W is written as 225.
                 ' Integer division drops odd watts, and the spinner maximum of 510 maps to 255.
-                writeResult = pmbWriteWord(slaveAddress, &HF0, CByte(CLng(nudValue.Value) \ 2 Mod 256), 8)
+                writeResult = pmbWriteWord(slaveAddress, CommandCode, CByte(CLng(nudValue.Value) \ 2 Mod 256), 8)
 
         End Select
         If writeResult = 0 Then
@@ -110,7 +112,7 @@ Public Class HF0UC
     ''' <summary>
     ''' Rebuilds the help text for the selected family, then locks it against editing.
     ''' </summary>
-    Public Sub CustomizeUC()
+    Public Overridable Sub CustomizeUC()
 
         txtHelp.Clear()
         Select Case GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family

@@ -130,11 +130,11 @@ Public Class KatahdinDataLogger
         CurrentADCRes = (2 - GetRegisterValue(SelectedDeviceIndex, KatahdinRegisterList.Katahdin.CURRENT_REPORT_RES)) * 0.5
 
         ' Buffer holds hex text, hence the &H prefix when it is converted to a number.
-        Fail = "x" & Device(SelectedDeviceIndex).Buffer(KatahdinRegisterList.Katahdin.LOOP_1_FAIL_CODE_STICKY.Address, 1)
-        Temp = CInt("&H" & Device(SelectedDeviceIndex).Buffer(KatahdinRegisterList.Katahdin.TEMP_BYTE.Address, 1)).ToString
+        Fail = "x" & Device(SelectedDeviceIndex).Buffer(KatahdinRegisterList.Katahdin.LOOP_1_FAIL_CODE_STICKY.Address)
+        Temp = CInt("&H" & Device(SelectedDeviceIndex).Buffer(KatahdinRegisterList.Katahdin.TEMP_BYTE.Address)).ToString
         ' The raw value is 1/64 V per count; 0x4C is 76 and logs as 1.188.
-        Vcpu = Format(CSng("&H" & Device(SelectedDeviceIndex).Buffer(KatahdinRegisterList.Katahdin.LOOP_1_VCPU.Address, 1)) / 64, "0.000")
-        Iout = Format(CSng("&H" & Device(SelectedDeviceIndex).Buffer(KatahdinRegisterList.Katahdin.LOOP_1_OUTPUT_CURRENT_BYTE1.Address, 1)) * CurrentADCRes, "##0.0")
+        Vcpu = Format(CSng("&H" & Device(SelectedDeviceIndex).Buffer(KatahdinRegisterList.Katahdin.LOOP_1_VCPU.Address)) / 64, "0.000")
+        Iout = Format(CSng("&H" & Device(SelectedDeviceIndex).Buffer(KatahdinRegisterList.Katahdin.LOOP_1_OUTPUT_CURRENT_BYTE1.Address)) * CurrentADCRes, "##0.0")
 
         Loop1_PhaseCurrentBuf = CalculatePhaseCurrent()
 

@@ -1,9 +1,10 @@
 Public Class KatahdinHelpCapacitor
     ''' <summary>
-    ''' This must be set by whoever opens this form; while it is Nothing the bank buttons do
-    ''' nothing, not even update the status text.
+    ''' This must be set by whoever opens this form (the Katahdin PID form, or a Meldara PID panel
+    ''' through MeldaraPIDHelpCapacitor); while it is Nothing the bank buttons do nothing, not even
+    ''' update the status text.
     ''' </summary>
-    Public myCaller As KatahdinPID
+    Public myCaller As Object
     ''' <summary>
     ''' These hold the last clicked row and stay 0 until a row is clicked.
     ''' </summary>

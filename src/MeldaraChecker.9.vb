@@ -500,7 +500,7 @@ Partial Public Class MeldaraChecker
 
         ' The iscale LSB fields are rewritten as a full 8-bit byte, so their length on write
         ' differs from register.Length.
-        binaryvalue = Hex2Bin(Device(SelectedDeviceIndex).get_Buffer(register.Address), -1)
+        binaryvalue = Hex2Bin(Device(SelectedDeviceIndex).Buffer(register.Address), -1)
         '--- Spare LSB make it 8 bit register
         If register.Name = "loop_1_iscale_lsb" Or register.Name = "loop_2_iscale_lsb" Then
             regLength = 8
@@ -511,7 +511,7 @@ Partial Public Class MeldaraChecker
         ' characters are replaced, and the other bits at the same address are kept from the
         ' buffer.
         binaryvalue = binaryvalue.Substring(0, NewBuffer) & Int2Bin(registerValue, regLength) & binaryvalue.Substring(NewBuffer + regLength)
-        Device(SelectedDeviceIndex).set_Buffer(register.Address, Bin2Hex(binaryvalue))
+        Device(SelectedDeviceIndex).Buffer(register.Address) = Bin2Hex(binaryvalue)
 
     End Sub
 #End Region

@@ -1,7 +1,7 @@
 Partial Public Class MeldaraRegisterMapUC
     Inherits System.Windows.Forms.UserControl
 
-    Private Sub btnTreeWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnTreeWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTreeWrite.Click
         Dim i2cReply As Integer
         Dim regVal As String, STRING1 As String, strNp As String, strValue As String
         Dim Start As Integer, Len As Integer
@@ -267,7 +267,7 @@ Partial Public Class MeldaraRegisterMapUC
         tssMessage.BackColor = Color.White
     End Sub
 
-    Private Sub nudTreeValue_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub nudTreeValue_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles nudTreeValue.KeyPress
         ' Only Enter (character 13) refreshes the address, hex and decoded labels. Other keys pass
         ' through unchanged.
         If e.KeyChar = ChrW(13) Then

@@ -2,7 +2,7 @@ Partial Public Class MeldaraRegisterMapUC
     Inherits System.Windows.Forms.UserControl
 
 
-    Private Sub btnReadAllRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnReadAllRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReadAllRegister.Click
 
         Dim pmBusResult As Integer = 0
 
@@ -97,7 +97,7 @@ Partial Public Class MeldaraRegisterMapUC
         End If
 
     End Sub
-    Private Sub btnWriteAllRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnWriteAllRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWriteAllRegister.Click
         Dim pmBusResult As Integer = 0
         ' For a write-all the labels are the source. Their text replaces Buffer before anything is
         ' sent, even if the transfer is then skipped as busy.
@@ -160,7 +160,7 @@ Partial Public Class MeldaraRegisterMapUC
 
         End If
     End Sub
-    Private Sub btnWriteRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnWriteRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWriteRegister.Click
 
         Dim pmBusResult As Integer
         Dim address As Integer
@@ -229,7 +229,7 @@ Partial Public Class MeldaraRegisterMapUC
 
     End Sub
 
-    Private Sub btnReadRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnReadRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReadRegister.Click
         Dim pmBusResult As Integer
         Dim address As Integer
         address = CInt("&H" + txtRegisterAddress.Text)
@@ -278,7 +278,7 @@ Partial Public Class MeldaraRegisterMapUC
 
     End Sub
 
-    Private Sub btnLoadStandard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnLoadStandard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadStandard.Click
 
         ' Every standard item is hidden first so that only those for the selected part number
         ' show. An unlisted part number opens an empty menu.
@@ -314,7 +314,7 @@ Partial Public Class MeldaraRegisterMapUC
 
 
     End Sub
-    Private Sub tsmIR3590A1phase3p3V30ANoLLTOUTTsense_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmIR3590A1phase3p3V30ANoLLTOUTTsense_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmIR3590A1phase3p3V30ANoLLTOUTTsense.Click
 
         ' Each standard item sets the table and then loads it. The order matters because
         ' LoadStandardConfigFile reads standardFile.
@@ -322,13 +322,13 @@ Partial Public Class MeldaraRegisterMapUC
         LoadStandardConfigFile()
 
     End Sub
-    Private Sub tsmIR3590A3phase1p35V100ANoLLTOUTTsense_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmIR3590A3phase1p35V100ANoLLTOUTTsense_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmIR3590A3phase1p35V100ANoLLTOUTTsense.Click
 
         standardFile = StandardConfigFiles.IR3590A_3PHASE_1DOT35V_100A_NOLL_TOUT_TSENSE
         LoadStandardConfigFile()
 
     End Sub
-    Private Sub tsmIR3590A6phase200A0p5mLLTOUTTsense_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmIR3590A6phase200A0p5mLLTOUTTsense_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmIR3590A6phase200A0p5mLLTOUTTsense.Click
 
         standardFile = StandardConfigFiles.IR3590A_6PHASE_200A_0DOT5MLL_TOUT_TSENSE
         LoadStandardConfigFile()
@@ -336,43 +336,43 @@ Partial Public Class MeldaraRegisterMapUC
     End Sub
 
 
-    Private Sub tsmIR3595AMEM2bitPVID4Plus0132ANoLL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmIR3595AMEM2bitPVID4Plus0132ANoLL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmIR3595AMEM2bitPVID4Plus0132ANoLL.Click
 
         standardFile = StandardConfigFiles.IR3595A_MEM2BIT_PVID_4PLUS0_132A_NOLL
         LoadStandardConfigFile()
 
     End Sub
-    Private Sub tsmIR3595A6Plus21V200A0p5mLL1p35V60ANoLL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmIR3595A6Plus21V200A0p5mLL1p35V60ANoLL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmIR3595A6Plus21V200A0p5mLL1p35V60ANoLL.Click
 
         standardFile = StandardConfigFiles.IR3595A_6PLUS2_1V_200A_0DOT5MLL_1DOT35V_60A_NOLL
 
         LoadStandardConfigFile()
 
     End Sub
-    Private Sub tsmIR3595AGPU2bitPVID6Plus21V200A0p5mLL1p35V60ANoLL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmIR3595AGPU2bitPVID6Plus21V200A0p5mLL1p35V60ANoLL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmIR3595AGPU2bitPVID6Plus21V200A0p5mLL1p35V60ANoLL.Click
 
         standardFile = StandardConfigFiles.IR3595A_GPU2BIT_PVID_6PLUS2_1V_200A_0DOT5MLL_1DOT35V_60A_NOLL
         LoadStandardConfigFile()
 
     End Sub
-    Private Sub tsmIR3595AGPUPWMInterface6Plus21V200A0p5mLL1p35V60ANoLL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmIR3595AGPUPWMInterface6Plus21V200A0p5mLL1p35V60ANoLL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmIR3595AGPUPWMInterface6Plus21V200A0p5mLL1p35V60ANoLL.Click
 
         standardFile = StandardConfigFiles.IR3595A_GPUPWM_INTERFACE_6PLUS2_1V_200A_0DOT5MLL_1DOT35V_60A_NOLL
         LoadStandardConfigFile()
 
     End Sub
 
-    Private Sub tsmIR3595B6phase200A0p5mLLTOUTTsenseVboottoPVID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmIR3595B6phase200A0p5mLLTOUTTsenseVboottoPVID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmIR3595B6phase200A0p5mLLTOUTTsenseVboottoPVID.Click
         standardFile = StandardConfigFiles.IR3595B_6PHASE_200A_0DOT5MLL_TOUT_TSENSE_VBOOT_TO_PVID
         LoadStandardConfigFile()
 
     End Sub
-    Private Sub tsmIR3595B6phase200A0p5mLLTOUTTsenseVRRDYonPVID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmIR3595B6phase200A0p5mLLTOUTTsenseVRRDYonPVID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmIR3595B6phase200A0p5mLLTOUTTsenseVRRDYonPVID.Click
         standardFile = StandardConfigFiles.IR3595B_6PHASE_200A_0DOT5MLL_TOUT_TSENSE_VRRDY_ON_PVID
         LoadStandardConfigFile()
 
     End Sub
-    Private Sub tsmIR3595B8phase280A0p5mLLTOUTTsenseVRRDYonPVID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmIR3595B8phase280A0p5mLLTOUTTsenseVRRDYonPVID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmIR3595B8phase280A0p5mLLTOUTTsenseVRRDYonPVID.Click
         standardFile = StandardConfigFiles.IR3595B_8PHASE_280A_0DOT5MLL_TOUT_TSENSE_VRRDY_ON_PVID
         LoadStandardConfigFile()
 

@@ -3,7 +3,7 @@ Imports ElviNex.MeldaraRegisterList.Meldara
 Partial Public Class MeldaraRegisterMapUC
     Inherits System.Windows.Forms.UserControl
 
-    Private Sub btnIscale_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnIscale_Click(sender As System.Object, e As System.EventArgs) Handles btnIscale.Click
 
         ' The orange message background doubles as a busy flag, so a second click is ignored until
         ' it is set back to white at the end.
@@ -25,12 +25,12 @@ Partial Public Class MeldaraRegisterMapUC
             Dim iGain As Integer
 
             'Scale_i Register
-            IoutoCPu = GetRegisterValue(SelectedDeviceIndex, LOOP_1_OCP_THR) * 0.25
-            RDSon = GetRegisterValue(SelectedDeviceIndex, LOOP_1_LL_REG) * 0.05
+            IoutoCPu = GetRegisterValue(SelectedDeviceIndex, Meldara.LOOP_1_OCP_THR) * 0.25
+            RDSon = GetRegisterValue(SelectedDeviceIndex, Meldara.LOOP_1_LL_REG) * 0.05
             NumberOfPhases = Device(SelectedDeviceIndex).LoopNumber(0).NumberOfPhases
 
             ' Only scale settings 0 and 1 are mapped; any other value leaves ISense_Scale at 0.
-            Select Case GetRegisterValue(SelectedDeviceIndex, LOOP_1_VOUT_SCALE)
+            Select Case GetRegisterValue(SelectedDeviceIndex, Meldara.LOOP_1_VOUT_SCALE)
                 Case 0
                     ISense_Scale = 1
                 Case 1
@@ -53,9 +53,9 @@ Partial Public Class MeldaraRegisterMapUC
             End If
 
 
-            UpdateRegisterValue(LOOP_1_I_GAIN, iGain)
-            lblRegisterMap(LOOP_1_I_GAIN.Address).Text = Device(SelectedDeviceIndex).Buffer(LOOP_1_I_GAIN.Address)
-            lblRegisterMap(LOOP_1_I_GAIN.Address).BackColor = Color.YellowGreen
+            UpdateRegisterValue(Meldara.LOOP_1_I_GAIN, iGain)
+            lblRegisterMap(Meldara.LOOP_1_I_GAIN.Address).Text = Device(SelectedDeviceIndex).Buffer(Meldara.LOOP_1_I_GAIN.Address)
+            lblRegisterMap(Meldara.LOOP_1_I_GAIN.Address).BackColor = Color.YellowGreen
 
             'IScale_MSB & ISCALE_LSB
             '-------------------------
@@ -69,21 +69,21 @@ Partial Public Class MeldaraRegisterMapUC
             iscale_MSB = Bin2Int(Int2Bin(ISCALE, 13).Substring(0, 5), False)
             iscale_LSB = Bin2Int(Int2Bin(ISCALE, 13).Substring(5), False)
 
-            UpdateRegisterValue(LOOP_1_ISCALE_MSB, iscale_MSB)
-            lblRegisterMap(LOOP_1_ISCALE_MSB.Address).Text = Device(SelectedDeviceIndex).Buffer(LOOP_1_ISCALE_MSB.Address)
-            lblRegisterMap(LOOP_1_ISCALE_MSB.Address).BackColor = Color.YellowGreen
+            UpdateRegisterValue(Meldara.LOOP_1_ISCALE_MSB, iscale_MSB)
+            lblRegisterMap(Meldara.LOOP_1_ISCALE_MSB.Address).Text = Device(SelectedDeviceIndex).Buffer(Meldara.LOOP_1_ISCALE_MSB.Address)
+            lblRegisterMap(Meldara.LOOP_1_ISCALE_MSB.Address).BackColor = Color.YellowGreen
 
-            UpdateRegisterValue(LOOP_1_ISCALE_LSB, iscale_LSB)
-            lblRegisterMap(LOOP_1_ISCALE_LSB.Address).Text = Device(SelectedDeviceIndex).Buffer(LOOP_1_ISCALE_LSB.Address)
-            lblRegisterMap(LOOP_1_ISCALE_LSB.Address).BackColor = Color.YellowGreen
+            UpdateRegisterValue(Meldara.LOOP_1_ISCALE_LSB, iscale_LSB)
+            lblRegisterMap(Meldara.LOOP_1_ISCALE_LSB.Address).Text = Device(SelectedDeviceIndex).Buffer(Meldara.LOOP_1_ISCALE_LSB.Address)
+            lblRegisterMap(Meldara.LOOP_1_ISCALE_LSB.Address).BackColor = Color.YellowGreen
 
             If Device(SelectedDeviceIndex).NumberOfLoops = 2 Then
 
                 'Scale_i Register
-                IoutoCPu = GetRegisterValue(SelectedDeviceIndex, LOOP_2_OCP_THR) * 2
+                IoutoCPu = GetRegisterValue(SelectedDeviceIndex, Meldara.LOOP_2_OCP_THR) * 2
                 ' Loop 2 reads its threshold in steps of 2, and uses no VOUT scale factor in
                 ' either Ipeak or ISCALE.
-                RDSon = GetRegisterValue(SelectedDeviceIndex, LOOP_2_LL_REG) * 0.05
+                RDSon = GetRegisterValue(SelectedDeviceIndex, Meldara.LOOP_2_LL_REG) * 0.05
                 NumberOfPhases = Device(SelectedDeviceIndex).LoopNumber(1).NumberOfPhases
 
                 Ipeak = IoutoCPu * NumberOfPhases * RDSon
@@ -100,9 +100,9 @@ Partial Public Class MeldaraRegisterMapUC
                 End If
 
 
-                UpdateRegisterValue(LOOP_2_I_GAIN, iGain)
-                lblRegisterMap(LOOP_2_I_GAIN.Address).Text = Device(SelectedDeviceIndex).Buffer(LOOP_2_I_GAIN.Address)
-                lblRegisterMap(LOOP_2_I_GAIN.Address).BackColor = Color.YellowGreen
+                UpdateRegisterValue(Meldara.LOOP_2_I_GAIN, iGain)
+                lblRegisterMap(Meldara.LOOP_2_I_GAIN.Address).Text = Device(SelectedDeviceIndex).Buffer(Meldara.LOOP_2_I_GAIN.Address)
+                lblRegisterMap(Meldara.LOOP_2_I_GAIN.Address).BackColor = Color.YellowGreen
 
 
                 'IScale_MSB & ISCALE_LSB
@@ -111,14 +111,14 @@ Partial Public Class MeldaraRegisterMapUC
                 iscale_MSB = Bin2Int(Int2Bin(ISCALE, 13).Substring(0, 5), False)
                 iscale_LSB = Bin2Int(Int2Bin(ISCALE, 13).Substring(5), False)
 
-                UpdateRegisterValue(LOOP_2_ISCALE_MSB, iscale_MSB)
-                lblRegisterMap(LOOP_2_ISCALE_MSB.Address).Text = Device(SelectedDeviceIndex).Buffer(LOOP_2_ISCALE_MSB.Address)
-                lblRegisterMap(LOOP_2_ISCALE_MSB.Address).BackColor = Color.YellowGreen
+                UpdateRegisterValue(Meldara.LOOP_2_ISCALE_MSB, iscale_MSB)
+                lblRegisterMap(Meldara.LOOP_2_ISCALE_MSB.Address).Text = Device(SelectedDeviceIndex).Buffer(Meldara.LOOP_2_ISCALE_MSB.Address)
+                lblRegisterMap(Meldara.LOOP_2_ISCALE_MSB.Address).BackColor = Color.YellowGreen
 
 
-                UpdateRegisterValue(LOOP_2_ISCALE_LSB, iscale_LSB)
-                lblRegisterMap(LOOP_2_ISCALE_LSB.Address).Text = Device(SelectedDeviceIndex).Buffer(LOOP_2_ISCALE_LSB.Address)
-                lblRegisterMap(LOOP_2_ISCALE_LSB.Address).BackColor = Color.YellowGreen
+                UpdateRegisterValue(Meldara.LOOP_2_ISCALE_LSB, iscale_LSB)
+                lblRegisterMap(Meldara.LOOP_2_ISCALE_LSB.Address).Text = Device(SelectedDeviceIndex).Buffer(Meldara.LOOP_2_ISCALE_LSB.Address)
+                lblRegisterMap(Meldara.LOOP_2_ISCALE_LSB.Address).BackColor = Color.YellowGreen
 
             End If
 
@@ -135,12 +135,12 @@ Partial Public Class MeldaraRegisterMapUC
 
     End Sub
 
-    Private Sub cmsHelp_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmsHelp_Click(sender As System.Object, e As System.EventArgs) Handles cmsHelp.Click
         Dim form As New HelpMTP("Common")
         form.Show()
     End Sub
 
-    Private Sub MeldaraRegisterMapUC_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub MeldaraRegisterMapUC_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         If UsbOk Then
             ' The empty branch keeps InSync unchanged; this handler only ever clears it.

@@ -184,7 +184,7 @@ Public Class PMBusConfigComparison
                         deviceCompareSets.Add(newPMBusCompareSet)
                     Else
                         Do Until objWorksheet.Cells(rowIndex, nameIndex).value = ""
-                            deviceCompareSets(loopIndex)(rowIndex - 2)(0) = "0x" & objWorksheet.Cells(rowIndex, dataIndex).value
+                            deviceCompareSets(loopIndex)(rowIndex - 2).DataList(0) = "0x" & objWorksheet.Cells(rowIndex, dataIndex).value
                             deviceCompareSets(loopIndex)(rowIndex - 2).MeaningList(0) = objWorksheet.Cells(rowIndex, meaningIndex).value
                             rowIndex = rowIndex + 1
                         Loop
@@ -255,7 +255,7 @@ Public Class PMBusConfigComparison
                     Do Until objWorksheet.Cells(rowIndex, nameIndex).value = ""
                         ' Rows are matched by position only; the second sheet must have the same
                         ' command order and no more rows than the first.
-                        deviceCompareSets(loopIndex)(rowIndex - 2)(1) = "0x" & objWorksheet.Cells(rowIndex, dataIndex).value
+                        deviceCompareSets(loopIndex)(rowIndex - 2).DataList(1) = "0x" & objWorksheet.Cells(rowIndex, dataIndex).value
                         deviceCompareSets(loopIndex)(rowIndex - 2).MeaningList(1) = objWorksheet.Cells(rowIndex, meaningIndex).value
                         rowIndex = rowIndex + 1
                     Loop
@@ -417,7 +417,7 @@ Public Class PMBusConfigComparison
                 deviceCompareSets.Add(newPMBusCompareSet)
             Else
                 Do Until compareSet(commandNo, nameNo) = ""
-                    deviceCompareSets(loopIndex)(commandNo)(configIndex) = "0x" & compareSet(commandNo, dataNo)
+                    deviceCompareSets(loopIndex)(commandNo).DataList(configIndex) = "0x" & compareSet(commandNo, dataNo)
                     deviceCompareSets(loopIndex)(commandNo).MeaningList(configIndex) = compareSet(commandNo, meaningNo)
                     commandNo = commandNo + 1
                 Loop
@@ -531,10 +531,10 @@ Public Class PMBusConfigComparison
                 For Each aCommand In deviceCompareSets(loopIndex)
                     Dim newRow As ListViewItem = compareSummary(loopIndex).Items.Add(aCommand.CommandCode)
                     newRow.SubItems.Add(aCommand.CommandName)
-                    newRow.SubItems.Add(aCommand(config1Index))
+                    newRow.SubItems.Add(aCommand.DataList(config1Index))
                     newRow.SubItems.Add(aCommand.MeaningList(config1Index))
                     If Config2Loaded Then
-                        newRow.SubItems.Add(aCommand(config2Index))
+                        newRow.SubItems.Add(aCommand.DataList(config2Index))
                         newRow.SubItems.Add(aCommand.MeaningList(config2Index))
                         If aCommand.IsDifferent Then
                             For columnIndex = 0 To newRow.SubItems.Count - 1
@@ -556,9 +556,9 @@ Public Class PMBusConfigComparison
                     If aCommand.IsDifferent Then
                         Dim newRow As ListViewItem = compareSummary(loopIndex).Items.Add(aCommand.CommandCode)
                         newRow.SubItems.Add(aCommand.CommandName)
-                        newRow.SubItems.Add(aCommand(config1Index))
+                        newRow.SubItems.Add(aCommand.DataList(config1Index))
                         newRow.SubItems.Add(aCommand.MeaningList(config1Index))
-                        newRow.SubItems.Add(aCommand(config2Index))
+                        newRow.SubItems.Add(aCommand.DataList(config2Index))
                         newRow.SubItems.Add(aCommand.MeaningList(config2Index))
                         For columnIndex = 0 To newRow.SubItems.Count - 1
                             newRow.SubItems(columnIndex).BackColor = Color.AliceBlue
@@ -575,7 +575,7 @@ Public Class PMBusConfigComparison
     Private Sub PerformComparison()
         For loopIndex As Integer = 0 To Device(SelectedDeviceIndex).NumberOfLoops - 1
             For commandIndex As Integer = 0 To deviceCompareSets(loopIndex).Count - 1
-                If deviceCompareSets(loopIndex)(commandIndex)(config1Index) <> deviceCompareSets(loopIndex)(commandIndex)(config2Index) Then
+                If deviceCompareSets(loopIndex)(commandIndex).DataList(config1Index) <> deviceCompareSets(loopIndex)(commandIndex).DataList(config2Index) Then
                     deviceCompareSets(loopIndex)(commandIndex).IsDifferent = True
                 Else
                     If deviceCompareSets(loopIndex)(commandIndex).MeaningList(config1Index) <> deviceCompareSets(loopIndex)(commandIndex).MeaningList(config2Index) Then  '' For MFR_ID situation, when config_1 and config2 have same data for MFR_ID

@@ -56,7 +56,7 @@ Partial Public Class RockyR2VoutVinAdvancedDesignWizard
 
 #Region "Advanced"
 
-    Private Sub chkFollowAutoValuesVout_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub chkFollowAutoValuesVout_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkFollowAutoValuesVout.CheckedChanged
         ' Unchecking leaves the current values as they are.
         If chkFollowAutoValuesVout.Checked Then
             For i = SWITCHER_A To LoopNum - 1
@@ -65,7 +65,7 @@ Partial Public Class RockyR2VoutVinAdvancedDesignWizard
         End If
     End Sub
 
-    Private Sub chkFollowAutoValuesVin_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub chkFollowAutoValuesVin_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkFollowAutoValuesVin.CheckedChanged
         If chkFollowAutoValuesVin.Checked Then
             For i = SWITCHER_A To LoopNum - 1
                 AutoGenerateVinValues(i)
@@ -76,7 +76,7 @@ Partial Public Class RockyR2VoutVinAdvancedDesignWizard
 #End Region
 
 #Region "Final Touch"
-    Private Sub btnLoadValuesFromDevice_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnLoadValuesFromDevice_Click(sender As System.Object, e As System.EventArgs) Handles btnLoadValuesFromDevice.Click
         RestoreSettingsFromBuffers()
     End Sub
 #End Region

@@ -63,7 +63,7 @@ Partial Public Class SvidDFEmulator
             tmpSvidAddr = Int2Bin(CInt(nudLoop2SvidAddress.Value), 4)
             tmpVidStr = Int2Bin(CInt(nudLoop2Vid.Value), 8)
         End If
-        tmpParity = CalcParity(tmpSvidAddr & tmpCmd & tmpVidStr)
+        tmpParity = CalcSvidParity(tmpSvidAddr & tmpCmd & tmpVidStr)
         ' The 24-bit frame is "010", a 4-bit address, a 5-bit command, an 8-bit payload, one
         ' parity bit and "011", packed most significant first into index 2, then 1, then 0. Parity
         ' covers only the address, command and payload, 17 bits. Slow VID with address 0x0 and
@@ -115,7 +115,7 @@ Partial Public Class SvidDFEmulator
         tmpCmd = "00100"
         ' The power-state value goes in the 8-bit payload slot, the same slot a VID code uses.
         tmpVidStr = Int2Bin(CInt(nudSvidPS.Value), 8)
-        tmpParity = CalcParity(tmpSvidAddr & tmpCmd & tmpVidStr)
+        tmpParity = CalcSvidParity(tmpSvidAddr & tmpCmd & tmpVidStr)
         ' This frame layout and send sequence are repeated in all four send handlers, so a change
         ' to one must be made to the others too.
         FpgaTxFrame(0, 2) = CByte(Bin2Int("010" & tmpSvidAddr & tmpCmd.Substring(0, 1), False))
@@ -160,7 +160,7 @@ Partial Public Class SvidDFEmulator
         ' Padding turns a single hex digit into two, so the payload has the 8 bits that the
         ' Substring calls below need. An empty box is padded to "00".
         tmpVidStr = Hex2Bin(txtSvidADR.Text.ToUpper.PadLeft(2, "0"c), -1)
-        tmpParity = CalcParity(tmpSvidAddr & tmpCmd & tmpVidStr)
+        tmpParity = CalcSvidParity(tmpSvidAddr & tmpCmd & tmpVidStr)
         FpgaTxFrame(0, 2) = CByte(Bin2Int("010" & tmpSvidAddr & tmpCmd.Substring(0, 1), False))
         FpgaTxFrame(0, 1) = CByte(Bin2Int(tmpCmd.Substring(1, 4) & tmpVidStr.Substring(0, 4), False))
         FpgaTxFrame(0, 0) = CByte(Bin2Int(tmpVidStr.Substring(4, 4) & tmpParity & "011", False))
@@ -202,7 +202,7 @@ Partial Public Class SvidDFEmulator
         ' The data byte is padded the same way as the register address, and it needs the same
         ' 8-bit length for the split below.
         tmpVidStr = Hex2Bin(txtSvidDAT.Text.ToUpper.PadLeft(2, "0"c), -1)
-        tmpParity = CalcParity(tmpSvidAddr & tmpCmd & tmpVidStr)
+        tmpParity = CalcSvidParity(tmpSvidAddr & tmpCmd & tmpVidStr)
         FpgaTxFrame(0, 2) = CByte(Bin2Int("010" & tmpSvidAddr & tmpCmd.Substring(0, 1), False))
         FpgaTxFrame(0, 1) = CByte(Bin2Int(tmpCmd.Substring(1, 4) & tmpVidStr.Substring(0, 4), False))
         FpgaTxFrame(0, 0) = CByte(Bin2Int(tmpVidStr.Substring(4, 4) & tmpParity & "011", False))

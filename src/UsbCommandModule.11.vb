@@ -7,7 +7,6 @@ Imports System.Data.OleDb
 
 Partial Module UsbCommandModule
     
-    Public ManhattanSVIDR1AddressDict As Dictionary(Of Byte, Integer)
 
     Public Sub UpdateRegisterValue(ByRef configFile() As String, ByVal register As stRegisterList, ByVal registerValue As Integer)
 

@@ -6,8 +6,6 @@ Imports System.Diagnostics.Eventing.Reader
 
 Partial Module UsbCommandModule
 
-    Public ManhattanStatusMaskAddressDict As Dictionary(Of Byte, Integer)
-    Public ManhattanSVIDR1StatusMaskAddressDict As Dictionary(Of Byte, Integer)
 
 
     Public Function pmbBlockWriteBlockReadProcessCall(ByVal deviceIndex As Integer, ByVal loopIndex As Integer, ByVal commandCode As Byte,

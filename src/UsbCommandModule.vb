@@ -179,6 +179,7 @@ Partial Module UsbCommandModule
                     Catch ex As Exception
                         MsgBox(ex.ToString)
                     End Try
+                    CalranexPrebiasError = warning
                 End If
             End If
         Next

@@ -191,6 +191,7 @@ Partial Module UtilityModule
         End If
     End Function
 
+    <System.Runtime.CompilerServices.Extension()>
     Public Function SetValue(ByRef nud As NumericUpDown, ByVal value As Single) As String
         If value < nud.Minimum Then
             nud.Value = nud.Minimum

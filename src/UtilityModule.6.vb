@@ -170,11 +170,11 @@ Partial Module UtilityModule
                 strTemp = value.ToString & " A"
             Case "loop_1_ocp_thr"
                 Dim sngIcc_max As Single
-                sngIcc_max = KatahdinLoop1Phase.Item(GetRegisterValue(checkRegMap, KatahdinRegisterList.Katahdin.LOOPS_CONFIGURATION))
+                sngIcc_max = KatahdinLoop1Phase(GetRegisterValue(checkRegMap, KatahdinRegisterList.Katahdin.LOOPS_CONFIGURATION))
                 strTemp = (value * 2).ToString & " A"
             Case "loop_1_slow_iph_max"
                 Dim sngIcc_max As Single
-                sngIcc_max = KatahdinLoop1Phase.Item(GetRegisterValue(checkRegMap, KatahdinRegisterList.Katahdin.LOOPS_CONFIGURATION))
+                sngIcc_max = KatahdinLoop1Phase(GetRegisterValue(checkRegMap, KatahdinRegisterList.Katahdin.LOOPS_CONFIGURATION))
                 strTemp = (value * 2).ToString & " A"
             Case "loop_1_v_lift_err_th"
                 strTemp = (value * 8).ToString & " mV"
@@ -391,7 +391,7 @@ Partial Module UtilityModule
                 ' from LOOPS_CONFIGURATION.
                 sngRimax = GetRegisterValue(checkRegMap, KatahdinRegisterList.Katahdin.LOOP_1_OCP_THR)
                 sngRlli = (GetRegisterValue(checkRegMap, KatahdinRegisterList.Katahdin.LOOP_1_LL_REG) * .025)
-                sngIph_max = KatahdinLoop1Phase.Item(GetRegisterValue(checkRegMap, KatahdinRegisterList.Katahdin.LOOPS_CONFIGURATION))
+                sngIph_max = KatahdinLoop1Phase(GetRegisterValue(checkRegMap, KatahdinRegisterList.Katahdin.LOOPS_CONFIGURATION))
                 intAvp_np = CInt(sngRimax * sngIph_max * sngRlli)
                 ' The rounded product selects Imax: below 120 gives 8, from 120 to 239 gives 4,
                 ' and 240 or more gives 2.

@@ -1,0 +1,574 @@
+Imports System.IO
+
+''' <summary>
+''' Register map page of the AcadieR0 (XDPE11280A): the grid shows the device image
+''' (Device.Buffer, 3072 byte entries) as 16-bit words, 0xC0 rows of eight words; the three trees
+''' list the fields of AcadieR0RegisterDesigner by scope (Common, Loop0, Loop1) and group.
+''' </summary>
+Partial Public Class AcadieR0RegisterMapUC
+
+    Private LoopBase As Integer
+    Private registerMapLoaded As Boolean
+    Protected reg(,) As String
+    Private HashTableCommon As Hashtable
+    Private HashTableLoop0 As Hashtable
+    Private HashTableLoop1 As Hashtable
+    Private trvIndex As Integer = -1
+    Private recentlyLoadedRegMap As String
+    Private standardFile(,) As String
+
+    Public Sub New()
+        InitializeComponent()
+        reg = AcadieR0RegisterDesigner.AcadieR0RegDesigner
+        ' Package config, FT2 and standard designs are kept for the designer user levels.
+        Dim designer As Boolean = (Board.UserLevel = "FAE") Or (Board.UserLevel = "MOUNTAIN") Or (Board.UserLevel = "POWERUSER")
+        btnPackageConfig.Visible = designer
+        btnLoadStandard.Visible = designer
+        btnWriteFT2.Visible = designer
+        AddRegisterMap()
+        AddRegTreeNode()
+        RefreshRegMap()
+    End Sub
+
+    ''' <summary>
+    ''' Region bounds (ComUserStart, LoopROEnd …) of the family's register list.
+    ''' </summary>
+    Protected Overridable Function RegionList() As Object
+        Return AcadieR0RegisterList.AcadieR0
+    End Function
+
+    Protected Overridable Function ReadDevice() As Integer
+        Return i2cReadAcadieR0Device()
+    End Function
+
+    Private Function IsOnline() As Boolean
+        Return UsbOk And OnlineMode And (Device(SelectedDeviceIndex).i2cOK = 2 Or ForceI2cPMBusOk)
+    End Function
+
+    Private Sub RegisterMap_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If Not IsOnline() Then Device(SelectedDeviceIndex).InSync = False
+        ShowSync()
+        registerMapLoaded = True
+    End Sub
+
+    Private Sub ShowSync()
+        If Device(SelectedDeviceIndex).InSync Then
+            tssSync.BackColor = Color.YellowGreen
+            tssSync.Text = "In Sync"
+        Else
+            tssSync.BackColor = Color.Yellow
+            tssSync.Text = "Off Sync"
+        End If
+    End Sub
+
+    Private Sub ShowResult(ByVal result As Integer)
+        If result = 0 Then
+            tssMessage.Text = "Ready"
+            tssMessage.ForeColor = Color.Black
+        ElseIf result = -1 Then
+            tssMessage.Text = "Check USB cable connections"
+            tssMessage.ForeColor = Color.Red
+        Else
+            tssMessage.Text = "Check device 3.3V and i2c connection/address"
+            tssMessage.ForeColor = Color.Red
+        End If
+    End Sub
+
+#Region "Grid"
+    Private Sub AddRegisterMap()
+        Dim Column As DataGridViewTextBoxColumn
+        dgvRegisterMap.Columns.Clear()
+        Column = New DataGridViewTextBoxColumn()
+        Column.Width = 43 * Xscale
+        Column.SortMode = DataGridViewColumnSortMode.NotSortable
+        Column.Name = "Base16"
+        Column.HeaderText = ""
+        dgvRegisterMap.Columns.Add(Column)
+        For i As Integer = 0 To &HE Step 2
+            Column = New DataGridViewTextBoxColumn()
+            Column.SortMode = DataGridViewColumnSortMode.NotSortable
+            Column.Width = 46 * Xscale
+            Column.Name = "A" + i.ToString
+            Column.HeaderText = Hex(i + 1) & ":" & Hex(i)
+            dgvRegisterMap.Columns.Add(Column)
+        Next
+        For i As Integer = 0 To &HBF
+            dgvRegisterMap.Rows.Add(Hex(i * 16).PadLeft(4, "0"c))
+            dgvRegisterMap.Rows(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        Next
+        dgvRegisterMap.Columns(0).DefaultCellStyle.Font = New Font("Arial", 9, FontStyle.Bold)
+    End Sub
+
+    ''' <summary>
+    ''' Shows the image as words (high byte first), coloured by the region bounds of
+    ''' AcadieR0RegisterList; a word that differs from what the grid showed before is YellowGreen.
+    ''' </summary>
+    Public Sub RefreshRegMap()
+        Dim rl As Object = RegionList()
+        Dim value As String
+        For i As Integer = 0 To &HBF
+            For j As Integer = 0 To 7
+                Dim addr As Integer = i * 16 + j * 2
+                value = Device(SelectedDeviceIndex).Buffer(addr + 1) & Device(SelectedDeviceIndex).Buffer(addr)
+                Dim cell As DataGridViewCell = dgvRegisterMap.Item(j + 1, i)
+                Dim offset As Integer = addr Mod 1024
+                Dim back As Color = Color.WhiteSmoke
+                If addr < 1024 Then
+                    If offset <= rl.ComCnfgEnd Then
+                        back = Color.Aquamarine
+                    ElseIf offset >= rl.ComTrimStart And offset <= rl.ComTrimEnd Then
+                        back = Color.Khaki
+                    ElseIf offset >= rl.ComUserStart And offset <= rl.ComUserEnd Then
+                        back = Color.PeachPuff
+                    ElseIf offset >= rl.ComROStart And offset <= rl.ComROEnd Then
+                        back = Color.BurlyWood
+                    ElseIf offset >= rl.ComRWStart And offset <= rl.ComRWEnd Then
+                        back = Color.LightSteelBlue
+                    ElseIf offset >= rl.ComUserROStart And offset <= rl.ComUserROEnd Then
+                        back = Color.BurlyWood
+                    End If
+                Else
+                    If offset <= rl.LoopTrimEnd Then
+                        back = Color.Khaki
+                    ElseIf offset >= rl.LoopUserStart And offset <= rl.LoopUserEnd Then
+                        back = Color.PeachPuff
+                    ElseIf offset >= rl.LoopROStart And offset <= rl.LoopROEnd Then
+                        back = Color.BurlyWood
+                    ElseIf offset >= rl.LoopRWStart And offset <= rl.LoopRWEnd Then
+                        back = Color.LightSteelBlue
+                    ElseIf offset >= &H200 Then
+                        back = Color.LightSteelBlue
+                    End If
+                End If
+                If registerMapLoaded And cell.Value IsNot Nothing AndAlso CStr(cell.Value) <> value Then back = Color.YellowGreen
+                cell.Style.BackColor = back
+                cell.Value = value
+            Next
+        Next
+        registerMapLoaded = True
+    End Sub
+
+    Private Sub dgvRegisterMap_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvRegisterMap.CellClick
+        If e.RowIndex < 0 Or e.ColumnIndex < 1 Then Exit Sub
+        txtWordAddress.Text = Hex(e.RowIndex * 16 + (e.ColumnIndex - 1) * 2).PadLeft(4, "0"c)
+        txtWordData.Text = CStr(dgvRegisterMap.Item(e.ColumnIndex, e.RowIndex).Value)
+    End Sub
+#End Region
+
+#Region "Register tree"
+    ''' <summary>
+    ''' Fills the three trees from the designer table: one group node per change of column 1 and
+    ''' one leaf per field, keyed in the tree's hashtable by its display name.
+    ''' </summary>
+    Public Sub AddRegTreeNode()
+        HashTableCommon = New Hashtable
+        HashTableLoop0 = New Hashtable
+        HashTableLoop1 = New Hashtable
+        Dim trees() As TreeView = {trvRegisterCommon, trvRegisterLoop0, trvRegisterLoop1}
+        Dim tables() As Hashtable = {HashTableCommon, HashTableLoop0, HashTableLoop1}
+        Dim scopes() As String = {"Common", "Loop0", "Loop1"}
+        For t As Integer = 0 To 2
+            trees(t).BeginUpdate()
+            trees(t).Nodes.Clear()
+            Dim group As TreeNode = Nothing
+            For i As Integer = 0 To reg.GetUpperBound(0)
+                If reg(i, 0) = scopes(t) Then
+                    If group Is Nothing OrElse group.Text <> reg(i, 1) Then group = trees(t).Nodes.Add(reg(i, 1))
+                    group.Nodes.Add(reg(i, 2))
+                    tables(t)(reg(i, 2)) = i
+                End If
+            Next
+            trees(t).EndUpdate()
+        Next
+    End Sub
+
+    Private Sub chkExpandAll_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkExpandAll.CheckedChanged
+        For Each trv As TreeView In New TreeView() {trvRegisterCommon, trvRegisterLoop0, trvRegisterLoop1}
+            If chkExpandAll.Checked Then trv.ExpandAll() Else trv.CollapseAll()
+        Next
+    End Sub
+
+    Private Sub tbcRegisterTree_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbcRegisterTree.SelectedIndexChanged
+        lblSelectedLoop.Text = tbcRegisterTree.SelectedTab.Text
+        LoopBase = tbcRegisterTree.SelectedIndex * 1024
+    End Sub
+
+    Private Function SelectedField() As stRegisterList
+        Return New stRegisterList(reg(trvIndex, 3), CInt(reg(trvIndex, 4)), CInt(reg(trvIndex, 5)), CInt(reg(trvIndex, 6)))
+    End Function
+
+    Private Sub trvRegister_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs) Handles trvRegisterCommon.AfterSelect, trvRegisterLoop0.AfterSelect, trvRegisterLoop1.AfterSelect
+        If e.Node Is Nothing OrElse e.Node.Level = 0 Then Exit Sub
+        Dim table As Hashtable = HashTableCommon
+        If sender Is trvRegisterLoop0 Then table = HashTableLoop0
+        If sender Is trvRegisterLoop1 Then table = HashTableLoop1
+        trvIndex = CInt(table(e.Node.Text))
+        Dim field As stRegisterList = SelectedField()
+        lblRegName.Text = field.Name
+        Dim a As Integer = field.Address - field.Address Mod 2
+        lblTreeAddress.Text = "0x" & Hex(a) & "-" & Hex(a + 1) & "[" & (15 - field.Offset).ToString & ":" & (16 - field.Offset - field.Length).ToString & "]"
+        nudTreeValue.Minimum = 0
+        nudTreeValue.Maximum = CDec(Math.Pow(2, field.Length) - 1)
+        txtTreeDescription.Text = reg(trvIndex, 7)
+        btnTreeRead.Enabled = True
+        btnTreeWrite.Enabled = True
+        ShowTreeValue()
+    End Sub
+
+    Private Sub ShowTreeValue()
+        Dim field As stRegisterList = SelectedField()
+        Dim value As Integer = GetWordRegisterValue(SelectedDeviceIndex, field)
+        nudTreeValue.Value = Math.Min(value, nudTreeValue.Maximum)
+        lblValueHex.Text = "x" & Hex(value).PadLeft(4, "0"c)
+        txtRegisterDecoder.Text = Int2Bin(value, field.Length)
+    End Sub
+
+    Private Sub btnTreeRead_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTreeRead.Click
+        If trvIndex < 0 Then Exit Sub
+        Dim result As Integer = 0
+        If IsOnline() Then result = i2cReadWord(SelectedDeviceIndex, SelectedField().Address)
+        ShowResult(If(result < 0, result, 0))
+        ShowTreeValue()
+        RefreshRegMap()
+    End Sub
+
+    Private Sub btnTreeWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTreeWrite.Click
+        If trvIndex < 0 Then Exit Sub
+        Dim field As stRegisterList = SelectedField()
+        UpdateWordRegisterValue(SelectedDeviceIndex, field, CInt(nudTreeValue.Value))
+        If IsOnline() Then
+            ShowResult(If(i2cWriteWord(field.Address) < 0, -2, 0))
+        Else
+            Device(SelectedDeviceIndex).InSync = False
+        End If
+        ShowSync()
+        ShowTreeValue()
+        RefreshRegMap()
+    End Sub
+#End Region
+
+#Region "Word read/write"
+    Private Sub btnWordRead_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnWordRead.Click
+        Dim addr As Integer
+        Try
+            addr = CInt("&H" & txtWordAddress.Text) And &HFFE
+        Catch ex As Exception
+            MsgBox("Invalid address")
+            Exit Sub
+        End Try
+        If addr > 3070 Then Exit Sub
+        If IsOnline() Then i2cReadWord(SelectedDeviceIndex, addr)
+        txtWordData.Text = Device(SelectedDeviceIndex).Buffer(addr + 1) & Device(SelectedDeviceIndex).Buffer(addr)
+        RefreshRegMap()
+    End Sub
+
+    Private Sub btnWordWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnWordWrite.Click
+        Dim addr As Integer
+        Dim data As String
+        Try
+            addr = CInt("&H" & txtWordAddress.Text) And &HFFE
+            data = Hex(CInt("&H" & txtWordData.Text) And &HFFFF).PadLeft(4, "0"c)
+        Catch ex As Exception
+            MsgBox("Invalid address or data")
+            Exit Sub
+        End Try
+        If addr > 3070 Then Exit Sub
+        Device(SelectedDeviceIndex).Buffer(addr + 1) = data.Substring(0, 2)
+        Device(SelectedDeviceIndex).Buffer(addr) = data.Substring(2, 2)
+        If IsOnline() Then
+            i2cWriteWord(addr)
+        Else
+            Device(SelectedDeviceIndex).InSync = False
+        End If
+        ShowSync()
+        RefreshRegMap()
+    End Sub
+#End Region
+
+#Region "Whole image"
+    Private Sub btnReadAllRegister_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReadAllRegister.Click
+        If tssMessage.BackColor = Color.Orange Then Exit Sub
+        tssMessage.BackColor = Color.Orange
+        tssMessage.Text = "Reading..."
+        Dim result As Integer = 0
+        If IsOnline() Then
+            result = ReadDevice()
+            Device(SelectedDeviceIndex).InSync = (result = 0)
+        End If
+        ShowResult(result)
+        ShowSync()
+        RefreshRegMap()
+        tssMessage.BackColor = Color.White
+    End Sub
+
+    Private Sub btnWriteAllRegister_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnWriteAllRegister.Click
+        If tssMessage.BackColor = Color.Orange Then Exit Sub
+        tssMessage.BackColor = Color.Orange
+        tssMessage.Text = "Writing..."
+        Dim result As Integer = 0
+        If IsOnline() Then
+            result = i2cWriteAcadiaDevice()
+            Device(SelectedDeviceIndex).InSync = (result = 0)
+        End If
+        ShowResult(result)
+        ShowSync()
+        tssMessage.BackColor = Color.White
+    End Sub
+
+    ''' <summary>
+    ''' Reads a config file (lines "hex-address hex-byte", "//" comments) over a copy of the
+    ''' device's image and returns that copy, 3072 entries indexed by address; an empty array when
+    ''' the file is unreadable. The device itself is left unchanged.
+    ''' </summary>
+    Public Shared Function LoadAcadieR0ConfigFile(ByVal deviceIndex As Integer, ByVal fileName As String) As String()
+        Dim image(3071) As String
+        For i As Integer = 0 To 3071
+            image(i) = Device(deviceIndex).Buffer(i)
+        Next
+        Try
+            For Each line As String In File.ReadAllLines(fileName)
+                line = line.Trim
+                If line = "" OrElse line.StartsWith("//") Then Continue For
+                Dim parts() As String = line.Replace("0x", "").Split(New Char() {" "c, ControlChars.Tab}, StringSplitOptions.RemoveEmptyEntries)
+                Dim addr As Integer = CInt("&H" & parts(0))
+                If addr < 3072 Then image(addr) = parts(1).Substring(0, 2).ToUpper
+            Next
+        Catch ex As Exception
+            MsgBox("Invalid config file")
+            Return New String() {}
+        End Try
+        Return image
+    End Function
+
+    ''' <summary>
+    ''' Reads the images of a multi-image config file ("//CRC32 :" line, a "//" header with the
+    ''' family, then per image a "[Image xx" line, a name line and 0xC0 lines of 16 bytes, closed by
+    ''' "[End]"). The user picks one in AcadieR0MicFileSelector; its 3072 bytes are returned, or an
+    ''' empty array when the file is corrupt or nothing is picked.
+    ''' </summary>
+    Public Shared Function LoadAcadieR0MicFile(ByVal fileName As String) As String()
+        Dim lines() As String = File.ReadAllLines(fileName)
+        Dim images As New List(Of String())
+        Dim selector As New AcadieR0MicFileSelector
+        Try
+            Dim n As Integer = 0
+            While Not lines(n).Contains("//CRC32 :")
+                n += 1
+            End While
+            Dim crcText As String = lines(n).Substring(12)
+            Dim crcLines() As String = lines.Skip(n + 1).Take(Array.IndexOf(lines, "[End]") - n).ToArray
+            If Hex(CalculateCRC32(crcLines, crcLines.Length)).PadLeft(8, "0"c) <> crcText Then
+                MsgBox("Error: CRC32 verificatin failed.", MsgBoxStyle.Critical)
+                Return New String() {}
+            End If
+            While lines(n) <> "[End]"
+                If lines(n).StartsWith("[Image") Then
+                    Dim image(3071) As String
+                    selector.cboConfigSelector.Items.Add(lines(n).Substring(7, 2) + " " + lines(n + 1).Substring(14))
+                    For i As Integer = 0 To &HBF
+                        For j As Integer = 0 To 15
+                            image(i * 16 + j) = lines(n + 2 + i).Substring(j * 3, 2)
+                        Next
+                    Next
+                    images.Add(image)
+                    n += 2 + &HC0
+                Else
+                    n += 1
+                End If
+            End While
+        Catch ex As Exception
+            MsgBox("The config file is corrupted!", MsgBoxStyle.Critical)
+            Return New String() {}
+        End Try
+        If images.Count = 0 Then Return New String() {}
+        If selector.ShowDialog <> DialogResult.OK Then Return New String() {}
+        Return images(selector.SelectedMicIndex)
+    End Function
+
+    Private Sub btnLoadConfigFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLoadConfigFile.Click
+        Dim ofd As New OpenFileDialog
+        ofd.Filter = "Config File (*.txt)|*.txt|Multi-Image Config files (*.mic)|*.mic|All files (*.*)|*.*"
+        ofd.Title = "Open File"
+        If recentlyLoadedRegMap <> "" Then ofd.FileName = recentlyLoadedRegMap
+        If ofd.ShowDialog = DialogResult.OK Then
+            Dim image() As String
+            If ofd.FileName.ToLower.EndsWith(".mic") Then
+                image = LoadAcadieR0MicFile(ofd.FileName)
+            Else
+                image = LoadAcadieR0ConfigFile(SelectedDeviceIndex, ofd.FileName)
+            End If
+            If image.Length > 0 Then
+                recentlyLoadedRegMap = ofd.FileName
+                Device(SelectedDeviceIndex).ConfigFile = ofd.FileName
+                ApplyImage(image)
+            End If
+        End If
+        ofd.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Copies an image into the device buffer, writes it to the chip when AutoWrite is on and the
+    ''' link is up, and refreshes the page.
+    ''' </summary>
+    Private Sub ApplyImage(ByVal image() As String)
+        For i As Integer = 0 To Math.Min(image.Length, 3072) - 1
+            If image(i) IsNot Nothing Then Device(SelectedDeviceIndex).Buffer(i) = image(i)
+        Next
+        Device(SelectedDeviceIndex).InSync = False
+        If AutoWrite And IsOnline() Then
+            Dim result As Integer = i2cWriteAcadiaDevice()
+            Device(SelectedDeviceIndex).InSync = (result = 0)
+            ShowResult(result)
+        End If
+        ShowSync()
+        RefreshRegMap()
+        If trvIndex >= 0 Then ShowTreeValue()
+    End Sub
+
+    ''' <summary>
+    ''' Writes the image as "address byte" lines; user_password (0x5E) carries the value entered
+    ''' in AcadieR0RegMapPassword, the device image keeps its own.
+    ''' </summary>
+    Public Shared Sub SaveAcadieR0ConfigFile(ByVal deviceIndex As Integer, ByVal fileName As String, ByVal password As Integer)
+        Dim image(3071) As String
+        For i As Integer = 0 To 3071
+            image(i) = Device(deviceIndex).Buffer(i)
+        Next
+        UpdateWordRegisterValue(image, AcadieR0RegisterList.AcadieR0.USER_PASSWORD, password)
+        Using writer As New StreamWriter(fileName)
+            writer.WriteLine("//Part Number : " & Device(deviceIndex).PartNumber)
+            writer.WriteLine("//Date : " & Now.ToString)
+            For i As Integer = 0 To 3071
+                writer.WriteLine(Hex(i).PadLeft(4, "0"c) & " " & image(i))
+            Next
+        End Using
+    End Sub
+
+    Private Sub btnSaveRegisters_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSaveRegisters.Click
+        Dim password As Integer = GetWordRegisterValue(SelectedDeviceIndex, AcadieR0RegisterList.AcadieR0.USER_PASSWORD)
+        If Device(SelectedDeviceIndex).Family = "AcadieR0" Then
+            Dim frmPassword As New AcadieR0RegMapPassword("User Password =  0x" & Hex(password).PadLeft(4, "0"c))
+            frmPassword.txtPassword.Text = Hex(password).PadLeft(4, "0"c)
+            If frmPassword.ShowDialog <> DialogResult.OK Then Exit Sub
+            Try
+                password = CInt("&H" & frmPassword.txtPassword.Text) And &HFFFF
+            Catch ex As Exception
+                MsgBox("Invalid password")
+                Exit Sub
+            End Try
+        End If
+        Dim sfd As New SaveFileDialog
+        sfd.Filter = "Config File (*.txt)|*.txt|All files (*.*)|*.*"
+        sfd.Title = "Save File"
+        sfd.OverwritePrompt = True
+        If recentlyLoadedRegMap <> "" Then sfd.FileName = recentlyLoadedRegMap
+        If sfd.ShowDialog = DialogResult.OK Then
+            SaveAcadieR0ConfigFile(SelectedDeviceIndex, sfd.FileName, password)
+            recentlyLoadedRegMap = sfd.FileName
+            Device(SelectedDeviceIndex).ConfigFile = sfd.FileName
+        End If
+        sfd.Dispose()
+    End Sub
+
+    Private Sub btnSaveHexFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSaveHexFile.Click
+        Dim sfd As New SaveFileDialog
+        sfd.Filter = "Intel Hex Format (*.hex)|*.hex"
+        sfd.Title = "Save File"
+        If sfd.ShowDialog = DialogResult.OK Then
+            Using writer As New StreamWriter(sfd.FileName)
+                For offset As Integer = 0 To 3071 Step 16
+                    Dim line As String = ":10" & Hex(offset).PadLeft(4, "0"c) & "00"
+                    Dim checksum As Integer = 16 + (offset \ 256) + (offset Mod 256)
+                    For m As Integer = 0 To 15
+                        line &= Device(SelectedDeviceIndex).Buffer(offset + m)
+                        checksum += CInt("&H" & Device(SelectedDeviceIndex).Buffer(offset + m))
+                    Next
+                    writer.WriteLine(line & Hex((256 - checksum Mod 256) Mod 256).PadLeft(2, "0"c))
+                Next
+                writer.WriteLine(":00000001FF")
+            End Using
+        End If
+        sfd.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Decodes package_config (0x5A [3:0]) into the pin functions, and writes the chosen ones back.
+    ''' </summary>
+    Private Sub btnPackageConfig_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPackageConfig.Click
+        Dim value As Integer = GetWordRegisterValue(SelectedDeviceIndex, AcadieR0RegisterList.AcadieR0.PACKAGE_CONFIG)
+        Dim frmPackage As New AcadieR0PackageConfigSettings(Device(SelectedDeviceIndex).PartNumber, Int2Bin(value, 4))
+        If frmPackage.ShowDialog = DialogResult.OK Then
+            value = frmPackage.SaveSettings(Device(SelectedDeviceIndex).PartNumber)
+            If frmPackage.savedSuccess Then
+                UpdateWordRegisterValue(SelectedDeviceIndex, AcadieR0RegisterList.AcadieR0.PACKAGE_CONFIG, value)
+                If IsOnline() Then
+                    ShowResult(If(i2cWriteWord(AcadieR0RegisterList.AcadieR0.PACKAGE_CONFIG.Address) < 0, -2, 0))
+                Else
+                    Device(SelectedDeviceIndex).InSync = False
+                End If
+                ShowSync()
+                RefreshRegMap()
+            End If
+        End If
+        frmPackage.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Writes the FT2 register set of the image (WriteTahoeDevice) to the chip.
+    ''' </summary>
+    Private Sub btnWriteFT2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnWriteFT2.Click
+        If IsOnline() Then
+            WriteTahoeDevice(SelectedDeviceIndex)
+            ShowResult(0)
+        Else
+            tssMessage.Text = "I2C connection is not ready"
+            tssMessage.ForeColor = Color.Red
+        End If
+    End Sub
+#End Region
+
+#Region "Standard configurations and help"
+    Private Sub btnLoadStandard_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLoadStandard.Click
+        cmsStandardDesign.Show(btnLoadStandard, 0, 0)
+    End Sub
+
+    Private Sub tsmIR35207Std31VDDQVPP_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmIR35207Std31VDDQVPP.Click
+        standardFile = IR35207_STD_3PLUS1_VDDQVPP.ConfigurationFile
+        LoadStandardConfigFile()
+    End Sub
+
+    Private Sub tsmIR35212Std61VCOREVSA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmIR35212Std61VCOREVSA.Click
+        standardFile = IR35212_STD_6PLUS1_VCOREVSA.ConfigurationFile
+        LoadStandardConfigFile()
+    End Sub
+
+    Private Sub tsmIR35215Std61VCOREVSA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmIR35215Std61VCOREVSA.Click
+        standardFile = IR35215_VCOREVSA_6PLUS1.ConfigurationFile
+        LoadStandardConfigFile()
+    End Sub
+
+    Private Sub tsmIR35215Traveller61165WVR13Server_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmIR35215Traveller61165WVR13Server.Click
+        standardFile = IR35215_TRAVELLER_6PLUS1_165W_VR13_SERVER.ConfigurationFile
+        LoadStandardConfigFile()
+    End Sub
+
+    ''' <summary>
+    ''' standardFile rows are address (four hex digits), value, mask; each row's value goes into
+    ''' the image at its address.
+    ''' </summary>
+    Private Sub LoadStandardConfigFile()
+        Dim image(3071) As String
+        For i As Integer = 0 To standardFile.GetUpperBound(0)
+            Dim addr As Integer = CInt("&H" & standardFile(i, 0))
+            If addr < 3072 Then image(addr) = standardFile(i, 1)
+        Next
+        ApplyImage(image)
+    End Sub
+
+    Private Sub HelpToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HelpToolStripMenuItem.Click
+        Dim frmHelpMTP As New HelpMTP("Common")
+        frmHelpMTP.Show()
+    End Sub
+#End Region
+
+End Class

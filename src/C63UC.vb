@@ -1,0 +1,19 @@
+''' <summary>
+''' TON_MAX_FAULT_RESPONSE: the layout, data format and reads/writes of C41UC (VOUT_OV_FAULT_RESPONSE) with its own command code.
+''' </summary>
+Public Class C63UC
+    Inherits C41UC
+
+    Private Const Help As String = "The TON_MAX_FAULT_RESPONSE command tells the device what to do when the output has not reached regulation within TON_MAX_FAULT_LIMIT: ignore it, or shut down."
+
+    Public Sub New()
+        CommandCode = cmdTON_MAX_FAULT_RESPONSE
+        AppendRegularText(txtHelp, Help)
+    End Sub
+
+    Public Overrides Sub CustomizeUC()
+        MyBase.CustomizeUC()
+        txtHelp.Clear()
+        AppendRegularText(txtHelp, Help)
+    End Sub
+End Class

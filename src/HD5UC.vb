@@ -1,0 +1,11 @@
+''' <summary>
+''' PMBUS_SVID_VOUT_OFFSET (D5): 1 data byte, in the plain layout of DD2UC.
+''' </summary>
+Public Class HD5UC
+    Inherits DD2UC
+
+    Public Sub New()
+        CommandCode = &HD5
+        HelpText = "PMBUS_SVID_VOUT_OFFSET sets an offset added to the SVID output voltage target. One data byte, shown in hex."
+    End Sub
+End Class

@@ -1,0 +1,19 @@
+''' <summary>
+''' MFR_IOUT_MAX_2: the layout, data format and reads/writes of HF0UC (MFR_IOUT_MAX_8) with its own command code.
+''' </summary>
+Public Class HEAUC
+    Inherits HF0UC
+
+    Private Const Help As String = "Sets or reads the IOUT2_MAX (peak current) capability of the VRD 2-phase configuration."
+
+    Public Sub New()
+        CommandCode = &HEA
+        AppendRegularText(txtHelp, Help)
+    End Sub
+
+    Public Overrides Sub CustomizeUC()
+        MyBase.CustomizeUC()
+        txtHelp.Clear()
+        AppendRegularText(txtHelp, Help)
+    End Sub
+End Class

@@ -1,0 +1,19 @@
+''' <summary>
+''' MFR_IOUT_MAX_5: the layout, data format and reads/writes of HF0UC (MFR_IOUT_MAX_8) with its own command code.
+''' </summary>
+Public Class HEDUC
+    Inherits HF0UC
+
+    Private Const Help As String = "Sets or reads the IOUT5_MAX (peak current) capability of the VRD 5-phase configuration."
+
+    Public Sub New()
+        CommandCode = &HED
+        AppendRegularText(txtHelp, Help)
+    End Sub
+
+    Public Overrides Sub CustomizeUC()
+        MyBase.CustomizeUC()
+        txtHelp.Clear()
+        AppendRegularText(txtHelp, Help)
+    End Sub
+End Class

@@ -1,0 +1,13 @@
+''' <summary>
+''' Reduced Rocky register map shown to users without a licence: the field tree, read/write all
+''' and config files, without the word access by address.
+''' </summary>
+Public Class RockyRegisterMapPolUC
+    Inherits RockyRegisterMapUC
+
+    Public Sub New()
+        MyBase.New()
+        pnlRegisterRW.Visible = False
+    End Sub
+
+End Class
