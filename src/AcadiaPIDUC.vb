@@ -12,7 +12,6 @@ Partial Public Class AcadiaPIDUC
     ''' numbers, False for Booleans, and Nothing for arrays and objects.
     ''' </summary>
     Dim _loopNumber As Integer
-    Dim formLoaded As Boolean
     ''' <summary>
     ''' Visual Basic names ignore case, so ki here is the same name as Ki anywhere in this class. A
     ''' second member spelled Ki would clash with it.
@@ -28,24 +27,11 @@ Partial Public Class AcadiaPIDUC
     Dim loadlineBW As Single
     Dim loadlineEn As Boolean, loadline As Single
     ''' <summary>
-    ''' Arrays declared without bounds are Nothing until a ReDim or an assignment gives them
-    ''' storage. Indexing them or reading Length before that throws NullReferenceException. The
-    ''' three Single values beside them start at 0.
+    ''' The three Single values start at 0.
     ''' </summary>
     Dim bodeCrossoverFreq As Single
     Dim bodePhaseMargin As Single
     Dim bodeGainMargin As Single
-    Dim mosfetCount As Integer
-    ''' <summary>
-    ''' ArrayList stores Object, so each element needs a cast back when read, and a wrong element
-    ''' type only fails at run time. It is Nothing until an instance is created.
-    ''' </summary>
-    Dim powIRstages As ArrayList
-    ''' <summary>
-    ''' Both arrays are Nothing until assigned, so they must be filled or checked before reading
-    ''' Length or any element.
-    ''' </summary>
-    Dim hsMosfet As stMosfet(), lsMosfet As stMosfet()
     ''' <summary>
     ''' A Single constant, so 2.1 is held as about 2.0999999. Compared with a Double 2.1 it comes
     ''' out smaller, so a limit check mixing the two types can disagree with one done in Single.

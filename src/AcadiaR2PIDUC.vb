@@ -53,26 +53,17 @@ Partial Public Class AcadiaR2PIDUC
     Private bodeCrossoverFreq As Single
     Private bodePhaseMargin As Single
     Private bodeGainMargin As Single
-    Private mosfetCount As Integer
+    Private mosfetCount As Integer = 7
     ''' <summary>
     ''' ArrayList holds items as Object, so each element needs a cast or late binding when it is
     ''' read.
     ''' </summary>
-    Private powIRstages As ArrayList
+    Private powIRstages As New ArrayList
     ''' <summary>
-    ''' Both arrays stay Nothing until assigned.
+    ''' 51 entries each, filled by InitializeMosfet.
     ''' </summary>
-    Private hsMosfet As stMosfet()
-    Private lsMosfet As stMosfet()
-
-#Region "Constants"
-    ''' <summary>
-    ''' The F suffix keeps this a Single, matching the Single fields it sits beside. Widened to
-    ''' Double it becomes about 2.0999999046, so a boundary test against a Double value of 2.1
-    ''' behaves differently than one against a Single.
-    ''' </summary>
-    Const MAXLOADLINEVALUE As Single = 2.1F
-#End Region
+    Private hsMosfet(50) As stMosfet
+    Private lsMosfet(50) As stMosfet
 
     Private L As Single
     Private DCR As Single

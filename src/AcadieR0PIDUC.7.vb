@@ -50,7 +50,7 @@ Private Sub btnWriteToModelAT_Click(sender As System.Object, e As System.EventAr
         End If
 
         ' temp1 is the low byte and temp2 the high byte of the word.
-        errorCode = pmbWriteWord(pmbusAddress, Globals.PmbusCommand.ccFREQUENCY_SWITCH, temp1, temp2)
+        errorCode = pmbWriteWord(pmbusAddress, PMBusCommandConst.cmdFREQUENCY_SWITCH, temp1, temp2)
         If errorCode = 0 Then
             ' The text is in kHz, while the model and Fsw hold Hz.
             Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(_loopNumber).SwitchFrequency = CDbl(txtFswAT.Text * 1000)
@@ -75,7 +75,7 @@ Private Sub btnWriteToModelAT_Click(sender As System.Object, e As System.EventAr
         temp1 = valueInLSB Mod 256
         temp2 = valueInLSB \ 256
 
-        errorCode = pmbWriteWord(pmbusAddress, Globals.PmbusCommand.ccVOUT_DROOP, temp1, temp2)
+        errorCode = pmbWriteWord(pmbusAddress, PMBusCommandConst.cmdVOUT_DROOP, temp1, temp2)
 
         If errorCode = 0 Then
             ' The text is in mΩ, while the model and loadline hold ohms.

@@ -42,30 +42,26 @@ Partial Public Class AcadieR0PIDUC
     Private loadline As Single      'Loadline
 
     'Bode plot data
-    Private bodePhase() As Single 'Calculated open loop phase
+    Private bodePhase(270) As Single 'Calculated open loop phase
     ''' <summary>
-    ''' This array and bodePhase stay Nothing until a result is stored. Reading an element or its
-    ''' Length before the first calculation throws NullReferenceException.
+    ''' This array and bodePhase hold the 271 sweep points, indexed 0 to 270.
     ''' </summary>
-    Private bodeGain() As Single 'Calculated open loop gain
+    Private bodeGain(270) As Single 'Calculated open loop gain
     Private bodeCrossoverFreq As Single        'Crossover Frequency
     Private bodePhaseMargin As Single     'Phase Margin
     Private bodeGainMargin As Single       'Gain Margin
 
     'Mosfets in the power stage
-    Private mosfetCount As Integer
+    Private mosfetCount As Integer = 7
     ''' <summary>
     ''' This is an untyped ArrayList, so each item comes back as Object and must be cast before use.
-    ''' It is Nothing until an instance is created.
     ''' </summary>
-    Private powIRstages As ArrayList
+    Private powIRstages As New ArrayList
     ''' <summary>
-    ''' hsMosfet and lsMosfet are Nothing until assigned, and their lengths are not tied to
-    ''' mosfetCount. A loop running up to mosfetCount over a shorter array throws
-    ''' IndexOutOfRangeException.
+    ''' 51 entries each, filled by InitializeMosfet.
     ''' </summary>
-    Private hsMosfet() As stMosfet   'High side mosfet
-    Private lsMosfet() As stMosfet   'Low side mosfet
+    Private hsMosfet(50) As stMosfet   'High side mosfet
+    Private lsMosfet(50) As stMosfet   'Low side mosfet
     ''' <summary>
     ''' This is a Single constant. Widened to Double it reads about 2.0999999, so a Double value of
     ''' 2.1 compared against it counts as greater. Being a Const, it is fixed when the code is built
@@ -81,23 +77,23 @@ Partial Public Class AcadieR0PIDUC
     Private DCR As Single 'Inductor DC resistance
 
     'Zout tab
-    Private ZoutPhase() As Single        'Zout phase
+    Private ZoutPhase(270) As Single        'Zout phase
     ''' <summary>
-    ''' ZoutPhase, ZoutGain and ZoutOL are Nothing until filled. ZoutOLMax and ZoutMax are plain
+    ''' ZoutPhase, ZoutGain and ZoutOL hold the 271 sweep points. ZoutOLMax and ZoutMax are plain
     ''' Singles that start at 0.
     ''' </summary>
-    Private ZoutGain() As Single         'Zout gain
+    Private ZoutGain(270) As Single         'Zout gain
     Private ZoutOLMax As Single          'Zout open loop max
     Private ZoutMax As Single            'Zout closed loop max
-    Private ZoutOL() As Single           'Zout open loop array
+    Private ZoutOL(270) As Single           'Zout open loop array
 
     'Autotune (AT) plot data
-    Private ATbodePhase() As Single        'bodePhase saved for AT plot
+    Private ATbodePhase(270) As Single        'bodePhase saved for AT plot
     ''' <summary>
     ''' These fields are kept apart from bodePhase and bodeGain. Storing autotune curves here leaves
     ''' the manual plot data unchanged, and the reverse also holds.
     ''' </summary>
-    Private ATbodeGain() As Single         'bodeGain saved for AT plot
+    Private ATbodeGain(270) As Single         'bodeGain saved for AT plot
     Private ATCrossoverFreq As Single  'Crossover Frequency
     Private ATPhaseMargin As Single    'Phase Margin
     Private ATGainMargin As Single     'Gain Margin

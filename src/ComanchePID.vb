@@ -12,6 +12,13 @@ Public Class ComanchePID
     Private helpBodePlot1 As HelpBodePlot
 
     ''' <summary>
+    ''' i2cOK value of a device that answers on I2C.
+    ''' </summary>
+    Private Enum DeviceStatus
+        Normal = 2
+    End Enum
+
+    ''' <summary>
     ''' Both panels are always created, even when the device has only one loop, because SaveSettings
     ''' and UpdateRegister read f2 unconditionally.
     ''' </summary>
@@ -36,7 +43,7 @@ Public Class ComanchePID
         cboLoop.Items.Add("Loop 1")
         ' Loop 2 is offered only when LOOPS_CONFIGURATION is above 7; otherwise f2 stays hidden
         ' but still exists.
-        If GetRegisterValue(SelectedDeviceIndex, LOOPS_CONFIGURATION) > 7 Then
+        If GetRegisterValue(SelectedDeviceIndex, Comanche.LOOPS_CONFIGURATION) > 7 Then
             cboLoop.Items.Add("Loop 2")
         End If
 
@@ -156,16 +163,16 @@ Public Class ComanchePID
             tssMessage.BackColor = Color.Orange
 
             ' All ten coefficients for both loops are staged before the single block write below.
-            UpdateRegisterValue(LOOP_1_KP, f1.nudKp.Value)
-            UpdateRegisterValue(LOOP_1_KI, f1.nudKi.Value)
-            UpdateRegisterValue(LOOP_1_KD, f1.nudKd.Value)
-            UpdateRegisterValue(LOOP_1_KPOLE1, f1.nudKpole1.Value)
-            UpdateRegisterValue(LOOP_1_KPOLE2, f1.nudKpole2.Value)
-            UpdateRegisterValue(LOOP_2_KP, f2.nudKp.Value)
-            UpdateRegisterValue(LOOP_2_KI, f2.nudKi.Value)
-            UpdateRegisterValue(LOOP_2_KD, f2.nudKd.Value)
-            UpdateRegisterValue(LOOP_2_KPOLE1, f2.nudKpole1.Value)
-            UpdateRegisterValue(LOOP_2_KPOLE2, f2.nudKpole2.Value)
+            UpdateRegisterValue(Comanche.LOOP_1_KP, f1.nudKp.Value)
+            UpdateRegisterValue(Comanche.LOOP_1_KI, f1.nudKi.Value)
+            UpdateRegisterValue(Comanche.LOOP_1_KD, f1.nudKd.Value)
+            UpdateRegisterValue(Comanche.LOOP_1_KPOLE1, f1.nudKpole1.Value)
+            UpdateRegisterValue(Comanche.LOOP_1_KPOLE2, f1.nudKpole2.Value)
+            UpdateRegisterValue(Comanche.LOOP_2_KP, f2.nudKp.Value)
+            UpdateRegisterValue(Comanche.LOOP_2_KI, f2.nudKi.Value)
+            UpdateRegisterValue(Comanche.LOOP_2_KD, f2.nudKd.Value)
+            UpdateRegisterValue(Comanche.LOOP_2_KPOLE1, f2.nudKpole1.Value)
+            UpdateRegisterValue(Comanche.LOOP_2_KPOLE2, f2.nudKpole2.Value)
 
             ' When the link is not Normal, values are only staged and the status text is left
             ' unchanged.

@@ -50,6 +50,7 @@ Public Class ConfigFileConverter
                     Case "Salem"
                         SourceConfigFile = DeviceClassConstants.SalemDefaults
                 End Select
+                SourceConfigFile = CType(SourceConfigFile.Clone, String()) ' the family defaults stay unchanged
 
 
                 rdConfigFile = New System.IO.StreamReader(openFileDialog1.FileName)
@@ -353,6 +354,7 @@ Public Class ConfigFileConverter
                     Case "Salem"
                     Case "TerminatorR0"
                 End Select
+                If TargetConfigFile IsNot Nothing Then TargetConfigFile = CType(TargetConfigFile.Clone, String()) ' the family defaults stay unchanged
 
                 Select Case sourceDeviceFamily
                     Case "Acadia"

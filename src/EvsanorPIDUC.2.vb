@@ -33,24 +33,6 @@ Partial Public Class EvsanorPIDUC
     ''' tbcPID.
     ''' </summary>
     Dim hideTabs As List(Of TabPage) = New List(Of TabPage)
-    Structure stMosfet
-        Dim Name As String
-        Dim Channel As Integer
-        Dim Rthjc As Single
-        Dim RnomDit As Single
-        Dim Tjmax As Single
-        Dim Rdson25 As Single
-        Dim Rdson100 As Single
-        Dim Rth As Single
-        Dim Ciss As Single
-        Dim Coss As Single
-        Dim Qg As Single
-        Dim Qgd As Single
-        Dim Qgs As Single
-        Dim RgInt As Single
-        Dim VplateauHs As Single
-        Dim VplateauLs As Single
-    End Structure
 
     Dim ZoutPhase(270) As Single
     Dim ZoutGain(270) As Single

@@ -40,12 +40,6 @@ Partial Public Class EvsanorPIDUC
     Dim bodePhaseMargin As Single
     Dim bodeGainMargin As Single
 
-    ''' <summary>
-    ''' The F suffix makes the literal a Single. This matches loadline, so comparing the two does
-    ''' not widen either side to Double.
-    ''' </summary>
-    Const MAXLOADLINEVALUE As Single = 2.1F
-
     Dim L As Single
     Dim DCR As Single
 

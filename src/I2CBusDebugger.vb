@@ -19,7 +19,7 @@ Partial Public Class I2CBusDebugger
     Friend WithEvents Label51 As System.Windows.Forms.Label
     Friend WithEvents btnReadOTPCRC8 As System.Windows.Forms.Button
     Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
-    Friend WithEvents btnToddTest As System.Windows.Forms.Button
+    Friend WithEvents btnNorvetroTest As System.Windows.Forms.Button
     Friend WithEvents Label52 As System.Windows.Forms.Label
     Friend WithEvents lblTimeRemaining As System.Windows.Forms.Label
     Friend WithEvents Button8 As System.Windows.Forms.Button

@@ -195,7 +195,7 @@ Public Class KatahdinChecker
     ''' Fills the list from whatever CheckerList already holds, without running any check. The mark
     ''' column starts empty for every row.
     ''' </summary>
-    Private Sub ConfigurationChecker_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ConfigurationChecker_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
         Dim bgclr() As Color = {Color.White, Color.LightGray}
         Dim item As ListViewItem

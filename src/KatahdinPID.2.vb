@@ -142,8 +142,9 @@ Partial Public Class KatahdinPID
 
     Private Sub btnHelp_Click(sender As Object, e As System.EventArgs) Handles btnHelp.Click
 
-        ' Creates one help window on first use and shows the same one on later clicks.
-        If helpBodePlot1 Is Nothing Then
+        ' The help window closes itself once it has opened the document, so a closed one is
+        ' made again.
+        If helpBodePlot1 Is Nothing OrElse helpBodePlot1.IsDisposed Then
             helpBodePlot1 = New HelpBodePlot
         End If
         helpBodePlot1.Show()

@@ -693,7 +693,7 @@ Partial Public Class KatahdinPID
     ''' sender must be a ToolStripMenuItem owned by a ContextMenuStrip, or the casts below throw
     ''' InvalidCastException.
     ''' </summary>
-    Private Sub cmsHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmsHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmsHelp.Click
 
         ' Obtain a reference to the ContextMenuStrip that owns this ToolStripItem 
         Dim cms As ContextMenuStrip = DirectCast(DirectCast(sender, ToolStripMenuItem).Owner, ContextMenuStrip)

@@ -28,7 +28,7 @@ Public Class ManhattanMapViewComparator
         '------------------------------------------------------
     End Sub
     '===========================================================
-    Private Sub btnLoadConfig1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnLoadConfig1_Click(sender As System.Object, e As System.EventArgs) Handles btnLoadConfig1.Click
         Dim OpenFileDialog1 As New OpenFileDialog
         Dim data, DataSplit As String
         Dim i, Index, DirIndex, m As Integer
@@ -90,7 +90,7 @@ Public Class ManhattanMapViewComparator
         End If
     End Sub
     '===========================================================
-    Private Sub btnLoadConfig2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnLoadConfig2_Click(sender As System.Object, e As System.EventArgs) Handles btnLoadConfig2.Click
         Dim OpenFileDialog1 As New OpenFileDialog
         Dim data, DataSplit As String
         Dim i, Index, DirIndex, m As Integer
@@ -140,7 +140,7 @@ Public Class ManhattanMapViewComparator
         End If
     End Sub
     '===========================================================
-    Private Sub btnCompare_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnCompare_Click(sender As System.Object, e As System.EventArgs) Handles btnCompare.Click
         Dim i As Integer
         Dim InterfaceType As String
 
@@ -454,7 +454,7 @@ Public Class ManhattanMapViewComparator
     End Sub
 
     '===========================================================
-    Private Sub btnReadReg1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnReadReg1_Click(sender As System.Object, e As System.EventArgs) Handles btnReadReg1.Click
         Dim rVal As Integer
         Dim i As Integer
         Dim RegType As String
@@ -545,7 +545,7 @@ Public Class ManhattanMapViewComparator
         tssMessage.BackColor = Color.White
     End Sub
     '===========================================================
-    Private Sub btnReadReg2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnReadReg2_Click(sender As System.Object, e As System.EventArgs) Handles btnReadReg2.Click
         Dim rVal As Integer
         Dim i As Integer
         Dim RegType As String
@@ -628,7 +628,7 @@ Public Class ManhattanMapViewComparator
     End Sub
     '===========================================================
     '===========================================================
-    Private Sub btnLoadCRC321_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnLoadCRC321_Click(sender As System.Object, e As System.EventArgs) Handles btnLoadCRC321.Click
         ' Holds 213 bytes, indices 0 to 212, which is 71 lines of three bytes. A longer file
         ' overflows and ends the load in the Catch.
         Dim project(212) As Byte
@@ -719,7 +719,7 @@ Public Class ManhattanMapViewComparator
         End If
     End Sub
     '===========================================================
-    Private Sub btnLoadCRC322_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnLoadCRC322_Click(sender As System.Object, e As System.EventArgs) Handles btnLoadCRC322.Click
         Dim project(212) As Byte
         Dim data As String
         Dim openFile As New OpenFileDialog

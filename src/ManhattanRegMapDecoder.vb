@@ -13,7 +13,7 @@ Public Class ManhattanRegMapDecoder
 
         UsbCommandModule.ReadPMBusCommand(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex)
 
-        ' Families other than these two get no rows.
+        ' Families other than these three get no rows.
         Select Case GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family
             Case "Manhattan"
                 UpdateRegisterSummary()
@@ -25,6 +25,8 @@ Public Class ManhattanRegMapDecoder
                 Else
                     UpdateRegisterSummarySVIDR1()
                 End If
+            Case "ManhattanSVIDR1"
+                UpdateRegisterSummarySVIDR1()
         End Select
 
         ' The description column takes the remaining width. For example, 590 - 183 - 92 - 30 =
@@ -169,7 +171,7 @@ Public Class ManhattanRegMapDecoder
         End Try
     End Sub
 
-    Private Sub btnExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExport.Click
         Dim SaveFileDialog1 As New SaveFileDialog
         'Opens the File dialog
         With SaveFileDialog1

@@ -8,7 +8,8 @@ Public Class ManhattanRegisterMapUC
     Inherits ManhattanSVIDRegisterMapUC
 
     Public Sub New()
-        MyBase.New(If(IsPowerUser(True), ManhattanPVIDFAERegister.ManhattanPVIDFAEReg, ManhattanPVIDPMBusRegister.ManhattanPVIDPMBusReg), ManhattanLayout())
+        MyBase.New(If(IsPowerUser(True), ManhattanPVIDFAERegister.ManhattanPVIDFAEReg, ManhattanPVIDPMBusRegister.ManhattanPVIDPMBusReg), ManhattanLayout(),
+                   If(IsPowerUser(True), ManhattanPVIDFAERegisterComparator.ManhattanPVIDFAERegComparator, ManhattanPVIDPMBusRegisterComparator.ManhattanPVIDPMBusRegComparator))
     End Sub
 
     Public Shared Function ManhattanLayout() As ConfigLayout

@@ -6,8 +6,20 @@ Public Class ManhattanSVIDR1RegisterMapUC
     Inherits ManhattanSVIDRegisterMapUC
 
     Public Sub New()
-        MyBase.New(RegisterTable(Device(SelectedDeviceIndex).PartNumber), SVIDR1Layout())
+        MyBase.New(RegisterTable(Device(SelectedDeviceIndex).PartNumber), SVIDR1Layout(), ComparatorTable(Device(SelectedDeviceIndex).PartNumber))
     End Sub
+
+    ''' <summary>
+    ''' The R1 comparison table chosen as RegisterTable chooses the register table.
+    ''' </summary>
+    Public Shared Shadows Function ComparatorTable(ByVal partNumber As String) As String(,)
+        Dim pvid As Boolean = partNumber.StartsWith("IR382")
+        If IsPowerUser(True) Then Return If(pvid, ManhattanPVIDR1FAERegisterComparator.ManhattanPVIDR1FAERegComparator, ManhattanSVIDR1FAERegisterComparator.ManhattanSVIDR1FAERegComparator)
+        If partNumber = "IR38165R1" Or partNumber = "IR38265R1" Or partNumber = "IR38365R1" Then
+            Return If(pvid, ManhattanPVIDR1RegisterComparator.ManhattanPVIDR1RegComparator, ManhattanSVIDR1RegisterComparator.ManhattanSVIDR1RegComparator)
+        End If
+        Return If(pvid, ManhattanPVIDR1PMBusRegisterComparator.ManhattanPVIDR1PMBusRegComparator, ManhattanSVIDR1PMbusRegisterComparator.ManhattanSVIDR1PMBusRegComparator)
+    End Function
 
     ''' <summary>
     ''' FAE, MOUNTAIN and POWERUSER get the FAE table (PVID for IR382xxR1); other users the PMBus

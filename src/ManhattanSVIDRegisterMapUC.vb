@@ -46,6 +46,7 @@ Public Class ManhattanSVIDRegisterMapUC
     Friend WithEvents btnWriteAllRegister As New Button
     Friend WithEvents btnLoadConfigFile As New Button
     Friend WithEvents btnSaveConfigFile As New Button
+    Friend WithEvents btnCompareConfigFile As New Button With {.Text = "Compare Config File"}
     Friend WithEvents tssMessage As New Label
     Friend lblRegisterMap(255) As Label
 
@@ -54,16 +55,21 @@ Public Class ManhattanSVIDRegisterMapUC
     ''' 5 offset, 6 width, 7 help (HTML).
     ''' </summary>
     Protected reg(,) As String
+    ''' <summary>
+    ''' The comparison table of the part (same columns), whose fields Compare Config File checks.
+    ''' </summary>
+    Protected compareTable(,) As String
     Protected Layout As ConfigLayout
     Protected recentlyLoadedRegMap As String = ""
 
     Public Sub New()
-        Me.New(RegisterTable(Device(SelectedDeviceIndex).PartNumber), SVIDLayout())
+        Me.New(RegisterTable(Device(SelectedDeviceIndex).PartNumber), SVIDLayout(), ComparatorTable(Device(SelectedDeviceIndex).PartNumber))
     End Sub
 
-    Protected Sub New(ByVal registerTable As String(,), ByVal mapLayout As ConfigLayout)
+    Protected Sub New(ByVal registerTable As String(,), ByVal mapLayout As ConfigLayout, ByVal comparisonTable As String(,))
         reg = registerTable
         Layout = mapLayout
+        compareTable = comparisonTable
         AddControls()
         AddRegTreeNode()
         RefreshRegMapColor()
@@ -80,6 +86,18 @@ Public Class ManhattanSVIDRegisterMapUC
             Return If(pvid, ManhattanPVIDRegister.ManhattanPVIDReg, ManhattanSVIDRegister.ManhattanSVIDReg)
         End If
         Return If(pvid, ManhattanPVIDPMBusRegister.ManhattanPVIDPMBusReg, ManhattanSVIDPMbusRegister.ManhattanSVIDPMBusReg)
+    End Function
+
+    ''' <summary>
+    ''' The comparison table chosen as RegisterTable chooses the register table.
+    ''' </summary>
+    Public Shared Function ComparatorTable(ByVal partNumber As String) As String(,)
+        Dim pvid As Boolean = partNumber.StartsWith("IR382")
+        If IsPowerUser(True) Then Return If(pvid, ManhattanPVIDFAERegisterComparator.ManhattanPVIDFAERegComparator, ManhattanSVIDFAERegisterComparator.ManhattanSVIDFAERegComparator)
+        If partNumber.StartsWith("IR38165") Or partNumber.StartsWith("IR38265") Or partNumber.StartsWith("IR38365") Then
+            Return If(pvid, ManhattanPVIDRegisterComparator.ManhattanPVIDRegComparator, ManhattanSVIDRegisterComparator.ManhattanSVIDRegComparator)
+        End If
+        Return If(pvid, ManhattanPVIDPMBusRegisterComparator.ManhattanPVIDPMBusRegComparator, ManhattanSVIDPMbusRegisterComparator.ManhattanSVIDPMBusRegComparator)
     End Function
 
     ''' <summary>
@@ -149,6 +167,8 @@ Public Class ManhattanSVIDRegisterMapUC
         btnReadRegister.Location = New Point(422 * x, 433 * y)
         btnWriteRegister.Text = "Write"
         btnWriteRegister.Location = New Point(500 * x, 433 * y)
+        btnCompareConfigFile.Size = New Size(116 * x, 25 * y)
+        btnCompareConfigFile.Location = New Point(588 * x, 433 * y)
         Dim buttons() As Button = {btnReadAllRegister, btnWriteAllRegister, btnLoadConfigFile, btnSaveConfigFile}
         Dim texts() As String = {"Read All Registers", "Write All Registers", "Load Config File", "Save Config File"}
         For i As Integer = 0 To 3
@@ -159,7 +179,7 @@ Public Class ManhattanSVIDRegisterMapUC
         tssMessage.Location = New Point(264 * x, 500 * y)
         tssMessage.Size = New Size(440 * x, 30 * y)
         Me.Controls.AddRange(New Control() {chkExpandAll, trvRegister, lblRegName, lblTreeAddress, nudTreeValue, btnTreeRead, btnTreeWrite, txtTreeDescription,
-                                            txtRegisterAddress, txtRegisterData, btnReadRegister, btnWriteRegister,
+                                            txtRegisterAddress, txtRegisterData, btnReadRegister, btnWriteRegister, btnCompareConfigFile,
                                             btnReadAllRegister, btnWriteAllRegister, btnLoadConfigFile, btnSaveConfigFile, tssMessage})
     End Sub
 
@@ -500,7 +520,10 @@ Public Class ManhattanSVIDRegisterMapUC
         Using dlgSaveFile As New SaveFileDialog With {.DefaultExt = "txt", .Filter = ConfigFileFilter(), .FilterIndex = 1, .OverwritePrompt = True, .Title = "Save File", .FileName = fileName}
             If dlgSaveFile.ShowDialog() <> DialogResult.OK Then Return False
             fileName = dlgSaveFile.FileName
-            WriteConfigFile(Device(SelectedDeviceIndex).Buffer, fileName, dlgSaveFile.FilterIndex, mapLayout, IsPowerUser())
+            ' Without the HEX format the third filter is "All files", saved as a 3-column file.
+            Dim format As Integer = dlgSaveFile.FilterIndex
+            If format = CONST_INTEL_HEX_FILE And Not IsPowerUser() Then format = CONST_CONFIG_FILE
+            WriteConfigFile(Device(SelectedDeviceIndex).Buffer, fileName, format, mapLayout, IsPowerUser())
         End Using
         Device(SelectedDeviceIndex).ConfigFile = fileName
         Return True
@@ -522,6 +545,44 @@ Public Class ManhattanSVIDRegisterMapUC
 
     Private Sub btnLoadConfigFile_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnLoadConfigFile.Click
         If LoadConfigFile(Layout, recentlyLoadedRegMap) Then SyncingRegisterValues()
+    End Sub
+
+    ''' <summary>
+    ''' The fields of table whose value in regmap differs from the selected device's image: one row
+    ''' per field with its name, hex address, image value and file value.
+    ''' </summary>
+    Public Shared Function CompareFields(ByVal table As String(,), ByVal regmap() As String) As List(Of String())
+        Dim differences As New List(Of String())
+        For m As Integer = 0 To table.GetLength(0) - 1
+            Dim register As New stRegisterList(table(m, 3), CInt("&H" & table(m, 4)), CInt(table(m, 5)), CInt(table(m, 6)))
+            Dim deviceValue As Integer = GetRegisterValue(SelectedDeviceIndex, register)
+            Dim fileValue As Integer = GetRegisterValue(regmap, register)
+            If deviceValue <> fileValue Then differences.Add({table(m, 2), table(m, 4), deviceValue.ToString, fileValue.ToString})
+        Next
+        Return differences
+    End Function
+
+    ''' <summary>
+    ''' Compares a config file with the image field by field and lists the fields that differ.
+    ''' </summary>
+    Private Sub btnCompareConfigFile_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCompareConfigFile.Click
+        Dim fileName As String = recentlyLoadedRegMap
+        Dim regmap() As String = OpenConfigFile(Layout, fileName)
+        If regmap Is Nothing Then Exit Sub
+        Dim differences As List(Of String()) = CompareFields(compareTable, regmap)
+        tssMessage.Text = differences.Count & " field(s) differ from " & fileName
+        Using viewer As New Form With {.Text = "Compare Config File - " & fileName, .Size = New Size(560, 420), .StartPosition = FormStartPosition.CenterParent}
+            Dim list As New ListView With {.Dock = DockStyle.Fill, .View = View.Details, .FullRowSelect = True, .GridLines = True}
+            list.Columns.Add("Field", 220)
+            list.Columns.Add("Address", 70)
+            list.Columns.Add("Device", 100)
+            list.Columns.Add("File", 100)
+            For Each row As String() In differences
+                list.Items.Add(New ListViewItem(row))
+            Next
+            viewer.Controls.Add(list)
+            viewer.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btnSaveConfigFile_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSaveConfigFile.Click

@@ -122,6 +122,15 @@ Public Class MeldaraLoadlineNTCUC
     End Function
 
     Private Sub RestoreSettings()
+        ' The form builds a page for loop 2 even on a one-loop device, which has no settings for it.
+        If _loopNumber <= UBound(Device(SelectedDeviceIndex).LoopNumber) Then RestoreLoopSettings()
+        Dim registers() As stRegisterList = LoadlineRegisters()
+        SetValue(nudLoadline, GetRegisterValue(SelectedDeviceIndex, registers(0)))
+        chkDisableLoadline.Checked = GetRegisterValue(SelectedDeviceIndex, registers(1)) = 0
+        SenseMode_CheckedChanged(Nothing, Nothing)
+    End Sub
+
+    Private Sub RestoreLoopSettings()
         With Device(SelectedDeviceIndex).LoopNumber(_loopNumber)
             SetValue(nudBetaConst, .nudBetaConst)
             SetValue(nudRth, .nudRth)
@@ -138,10 +147,6 @@ Public Class MeldaraLoadlineNTCUC
             radRdsOn.Checked = .radRdsOn
             radDcr.Checked = Not radRdsOn.Checked
         End With
-        Dim registers() As stRegisterList = LoadlineRegisters()
-        SetValue(nudLoadline, GetRegisterValue(SelectedDeviceIndex, registers(0)))
-        chkDisableLoadline.Checked = GetRegisterValue(SelectedDeviceIndex, registers(1)) = 0
-        SenseMode_CheckedChanged(Nothing, Nothing)
     End Sub
 
     Private Sub SenseMode_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles radDcr.CheckedChanged, radRdsOn.CheckedChanged, chkEnableR2.CheckedChanged, chkDisableLoadline.CheckedChanged

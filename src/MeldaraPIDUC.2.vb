@@ -3,8 +3,8 @@ Partial Public Class MeldaraPIDUC
 
     ''' <summary>
     ''' Reloads the form for the loop in _loopNumber (0 is loop 1, any other value is loop 2), using
-    ''' device registers and the stored loop settings. Families other than "Meldara" and "MeldaraB" skip
-    ''' the register reads, so loadline, Fsw and the K controls keep their previous values. If any
+    ''' device registers and the stored loop settings (Salem registers for SalemPIDUC). Other families
+    ''' skip the register reads, so loadline, Fsw and the K controls keep their previous values. If any
     ''' step throws, the restore stops part way and the controls are left partly updated.
     ''' </summary>
     Private Sub RestoreSettings()
@@ -30,6 +30,16 @@ Partial Public Class MeldaraPIDUC
                     SetValue(nudKpole1, GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_1_KPOLE1))
                     SetValue(nudKpole2, GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_1_KPOLE2))
                     Fsw = SwitchingFrequencyMeldara(GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_1_SW_PERIOD))
+                ElseIf Device(SelectedDeviceIndex).Family = "Salem" Then
+                    ' SalemPIDUC: the same panel on the Salem registers.
+                    loadline = GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_1_LL_REG) * 0.000025
+                    loadlineEn = Str2Bln(CStr(GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_1_LL_EN)))
+                    SetValue(nudKp, GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_1_KP))
+                    SetValue(nudKi, GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_1_KI))
+                    SetValue(nudKd, GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_1_KD))
+                    SetValue(nudKpole1, GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_1_KPOLE1))
+                    SetValue(nudKpole2, GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_1_KPOLE2))
+                    Fsw = SwitchingFrequency(GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_1_SW_PERIOD))
                 End If
 
                 numberOfPhases = Device(SelectedDeviceIndex).LoopNumber(0).NumberOfPhases
@@ -149,6 +159,17 @@ Partial Public Class MeldaraPIDUC
                     SetValue(nudKpole2, GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_2_KPOLE2))
                     numberOfPhases = Device(SelectedDeviceIndex).LoopNumber(1).NumberOfPhases
                     Fsw = SwitchingFrequencyMeldara(GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_2_SW_PERIOD))
+                ElseIf Device(SelectedDeviceIndex).Family = "Salem" Then
+                    ' SalemPIDUC: the same panel on the Salem registers.
+                    loadline = GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_2_LL_REG) * 0.00005
+                    loadlineEn = Str2Bln(CStr(GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_2_LL_EN)))
+                    SetValue(nudKp, GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_2_KP))
+                    SetValue(nudKi, GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_2_KI))
+                    SetValue(nudKd, GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_2_KD))
+                    SetValue(nudKpole1, GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_2_KPOLE1))
+                    SetValue(nudKpole2, GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_2_KPOLE2))
+                    numberOfPhases = Device(SelectedDeviceIndex).LoopNumber(1).NumberOfPhases
+                    Fsw = SwitchingFrequency(GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_2_SW_PERIOD))
                 End If
 
                 lblFsw.Text = "Fsw : " & Format(Fsw * 0.001, "#000") & " KHz"
@@ -240,7 +261,7 @@ Partial Public Class MeldaraPIDUC
 
     End Sub
 
-    Private Sub cmsHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmsHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmsHelp.Click
         ' Only valid for items on a ContextMenuStrip. Any other sender or owner makes CType throw
         ' InvalidCastException.
         Dim menuItem As ToolStripMenuItem = CType(sender, ToolStripMenuItem)

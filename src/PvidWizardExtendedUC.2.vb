@@ -315,7 +315,7 @@ Partial Public Class PvidWizardExtendedUC
     ''' Index n gives step 2^-n. For indices 0..3 the maximum is 128 minus the step (127, 127.5,
     ''' 127.75, 127.875). Index 4 halves the range to 64 - 0.0625 = 63.9375.
     ''' </summary>
-    Private Sub cboResolution_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboResolution_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboResolution.SelectedIndexChanged
         Select Case cboResolution.SelectedIndex
             Case 0
                 nudTransitionRate.Maximum = 127D
@@ -672,7 +672,7 @@ Partial Public Class PvidWizardExtendedUC
     End Sub
 
     ''' <summary>Calculate Vboot part.</summary>
-    Private Sub nudVboot_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudVboot_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudVboot.ValueChanged
 
         ' The step is read again from the radio, so it follows the user's current choice and not
         ' the restored register value.
@@ -759,7 +759,7 @@ Partial Public Class PvidWizardExtendedUC
         End If
     End Function
 
-    Private Sub chkAddressOffset_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkAddressOffset_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkAddressOffset.CheckedChanged
         If chkAddressOffset.Checked = True Then
             pnlAddrOffset.Enabled = True
 

@@ -44,7 +44,8 @@ Partial Public Class RockyR2LoopGainUC
     ''' Loop gain at no load of a buck switcher with a digital PI controller: plant
     ''' Vin (1 + sC·ESR) / (1 + sC(ESR + DCR) + s²LC), feedback scale, PI kp + ki·fsw/s and a delay
     ''' of 1.5 switching periods. Fills freq (Hz, log sweep from 1 kHz to fsw/2), magnitude (dB) and
-    ''' phase (deg); returns the crossover frequency (Hz, 0 if none) and its phase margin.
+    ''' phase (deg, unwrapped); returns the highest crossover frequency (Hz, 0 if none) and its phase
+    ''' margin.
     ''' </summary>
     Friend Shared Function LoopGain(ByVal vin As Double, ByVal scale As Double, ByVal L As Double, ByVal C As Double, ByVal esr As Double, ByVal dcr As Double,
                                     ByVal fsw As Double, ByVal kp As Double, ByVal ki As Double,
@@ -61,7 +62,11 @@ Partial Public Class RockyR2LoopGainUC
             freq(i) = CInt(f)
             magDB(i) = CSng(20 * Math.Log10(t.Magnitude))
             phaseDeg(i) = CSng(t.Phase * 180 / Math.PI)
-            If i > 0 AndAlso crossover = 0 AndAlso magDB(i - 1) >= 0 AndAlso magDB(i) < 0 Then
+            If i > 0 Then
+                While phaseDeg(i) - phaseDeg(i - 1) > 180 : phaseDeg(i) -= 360 : End While
+                While phaseDeg(i) - phaseDeg(i - 1) < -180 : phaseDeg(i) += 360 : End While
+            End If
+            If i > 0 AndAlso magDB(i - 1) >= 0 AndAlso magDB(i) < 0 Then
                 crossover = CSng(f)
                 phaseMargin = CSng(180 + phaseDeg(i))
             End If
