@@ -15,6 +15,9 @@ Public Class BaxterDeviceUC
         tabRegisterMap.Controls.Add(ucRegisterMap)
         tabDesignTools.Controls.Add(ucDesignTools)
         tabUtilities.Controls.Add(ucUtilities)
+        For Each tilePart As Control In New Control() {ucUtilities.PicBox(BaxterUtilitiesUC.SpreadSpectrumTile), ucUtilities.IconHeader(BaxterUtilitiesUC.SpreadSpectrumTile), ucUtilities.IconSubheader(BaxterUtilitiesUC.SpreadSpectrumTile)}
+            AddHandler tilePart.Click, AddressOf btnSpreadSpectrum_Click
+        Next
 
         If GlobalVariables.ShowRegisterMapFirst = True Then tbcBaxterDeviceUC.SelectTab("tabRegisterMap") Else tbcBaxterDeviceUC.SelectTab("tabDesignTools")
         UpdateDeviceModel() 'called here to update model on device changed by HB or coded system bus device change
@@ -56,7 +59,29 @@ Public Class BaxterDeviceUC
         UtilityModule.UpdateVRMode(GlobalVariables.SelectedDeviceIndex)
     End Sub
 
+    ''' <summary>
+    ''' Turns the switching-frequency spread spectrum of the selected device on or off through the
+    ''' dongle (FswSpreadSpectrum), with an interval of 1 between frequency jumps.
+    ''' </summary>
     Private Sub btnSpreadSpectrum_Click(sender As System.Object, e As System.EventArgs)
-
+        Dim fssOn As Byte
+        Select Case MsgBox("Turn the Fsw spread spectrum on? (No turns it off)", MsgBoxStyle.YesNoCancel, "Spread Spectrum")
+            Case MsgBoxResult.Yes
+                fssOn = 1
+            Case MsgBoxResult.No
+                fssOn = 0
+            Case Else
+                Exit Sub
+        End Select
+        If Not UsbOk Then
+            ucUtilities.IconSubheader(BaxterUtilitiesUC.SpreadSpectrumTile).Text = "USB dongle not connected"
+            Exit Sub
+        End If
+        FswSpreadSpectrum(GlobalVariables.SelectedDeviceIndex, fssOn, 1)
+        If UsbError = 0 Then
+            ucUtilities.IconSubheader(BaxterUtilitiesUC.SpreadSpectrumTile).Text = "Spread spectrum " & If(fssOn = 1, "on", "off")
+        Else
+            ucUtilities.IconSubheader(BaxterUtilitiesUC.SpreadSpectrumTile).Text = "Check USB and i2c connection/address"
+        End If
     End Sub
 End Class

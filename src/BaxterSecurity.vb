@@ -1,6 +1,6 @@
 Public Class BaxterSecurity
 
-    Private Sub DeviceModeForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeviceModeForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' display security settings
 
         ' set READ PROTECTION radio buttons based on read protection register value

@@ -2324,11 +2324,9 @@ Public Class DeviceClass
         ''' <summary>
         ''' index is the LoopStatus slot and defaults to the temperature slot.
         ''' </summary>
-        Public ReadOnly Property Temperature(Optional ByVal index As Integer = DeviceClassConstants.LOOPSTATUS_TEMP) As Single
-            Get
-                Return Me._loopStatus(index)
-            End Get
-        End Property
+        Public Function Temperature(Optional ByVal index As Integer = DeviceClassConstants.LOOPSTATUS_TEMP) As Single
+            Return Me._loopStatus(index)
+        End Function
 #End Region
 
         Public Property Operation() As Byte

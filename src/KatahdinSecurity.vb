@@ -4,7 +4,7 @@ Public Class KatahdinSecurity
     ''' Sets each radio group from its register field. Values outside 0 to 3 leave the group as it
     ''' was.
     ''' </summary>
-    Private Sub DeviceModeForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeviceModeForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Select Case UsbCommandModule.GetRegisterValue(SelectedDeviceIndex, KatahdinRegisterList.Katahdin.READ_PROTECT_SECTION)
             Case 0

@@ -494,7 +494,7 @@ Partial Public Class MainForm
                         currentCulture = Thread.CurrentThread.CurrentCulture
                         Dim cultInfo As New CultureInfo(currentCulture.Name)
                         Dim numInfo As NumberFormatInfo = cultInfo.NumberFormat
-                        currentCultureUse = Line.Substring(Line.IndexOf("Culture ") + 8)
+                        currentCultureUse = Line.Substring(Line.IndexOf("Culture ") + 8).TrimEnd(StrReverse(Line).Chars(0))
                         Dim enUS As CultureInfo = CultureInfo.CreateSpecificCulture(currentCultureUse)
                         enUS.NumberFormat.NumberDecimalSeparator = StrReverse(Line).Substring(0, 1)
                         ' Restored after the last device when foreignCultureFlag is set.
@@ -502,8 +502,8 @@ Partial Public Class MainForm
                         foreignCultureFlag = True
                     End If
                     InitializeDevMgr()
-                    ' The board name comes from the same line that was checked for the culture.
-                    ' Version 4 skips no blank or comment lines before it.
+                    ' The board name follows the culture line (or the "//" line of wizard files).
+                    If Not Line.StartsWith("Board") Then Line = s.ReadLine
                     trvDeviceMgr.Nodes.Item("Board").Text = Line.Substring(Line.IndexOf(":") + 2)
                     Line = s.ReadLine
                     While s.Peek <> -1

@@ -56,7 +56,7 @@ Partial Public Class MainForm
 
             ' The CultureInfo argument selects the WriteLine(format, arg0) overload, so each
             ' written text is treated as a format string and must not contain braces.
-            writeToDesignFile.WriteLine("// IXLAVO PowIRCenter Design File - Version 4", ic)
+            writeToDesignFile.WriteLine("// IXLAVO GardeTo Design File - Version 4", ic)
 
             ' Records the culture name followed directly by its decimal separator, e.g. "//
             ' Culture en-US." or "// Culture de-DE,". Values below are converted by ToString in
@@ -327,7 +327,8 @@ Partial Public Class MainForm
         End If
     End Sub
     Private Sub tsmSVIDSniffer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmSvidSniffer.Click
-
+        Dim sniffer As New SVIDSniffer
+        sniffer.Show()
     End Sub
     Private Sub tsbfrmAmdSvi2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmAmdSvi2Emulator.Click
 
@@ -383,6 +384,7 @@ Partial Public Class MainForm
                 frmDownload.ShowDialog()
             Else
                 MsgBox(DonglePN & "_PowIRCenter.hex is missing", MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly)
+                tsmDownloadFirmware_Click(sender, e) ' lets the user pick the .hex file instead
             End If
         End If
     End Sub

@@ -33,6 +33,46 @@ Partial Public Class MainForm
         Public pmbAddress2 As Byte
         Public siliconVersion As Byte
     End Class
+
+    ' The three right-hand panels; CurrentPanel is the one on show.
+    Private pnlBoardStatus As Panel
+    Private pnlDevice As Panel
+    Private pnlPMBus As Panel
+    Private CurrentPanel As Panel
+    Friend PMBusLoop As PMBusLoopUC
+    Private DeviceChange As Boolean
+    Friend TotalOutputPower As Single
+    Private CurrentRegMap As String = ""
+    ' Continuous PMBus update of the selected loop, and per loop index.
+    Friend EnableReadPMBus As Boolean
+    Friend EnableLoopReadPMBus(MAXLOOPS) As Boolean
+    Private TreeViewExpand As Boolean = True
+    Private OptionsFile As String = IO.Path.Combine(Application.StartupPath, "Options.txt")
+
+    ' The device panel shown for the selected device, one field per family control.
+    Private ManhattanDevice As ManhattanDeviceUC
+    Private ManhattanBlankDevice As ManhattanRegisterMapPolUC
+    Private ManhattanSVIDDevice As ManhattanSVIDDeviceUC
+    Private ManhattanSVIDNonPMBusDevice As ManhattanSVIDRegMapNonPMBusUC
+    Private ManhattanSVIDPolDevice As ManhattanSVIDRegisterMapPolUC
+    Private ManhattanSVIDR1Device As ManhattanSVIDR1DeviceUC
+    Private ManhattanSVIDR1NonPMBusDevice As ManhattanSVIDR1RegMapNonPMBusUC
+    Private ManhattanSVIDR1PolDevice As ManhattanSVIDR1RegisterMapPolUC
+    Private RockyDevice As RockyDeviceUC
+    Private RockyBlankDevice As RockyRegisterMapPolUC
+    Private RockyR2Device As RockyR2DeviceUC
+    Private ComancheDevice As ComancheDeviceUC
+    Private BaxterDevice As BaxterDeviceUC
+    Private KatahdinDevice As KatahdinDeviceUC
+    Private AcadiaDevice As AcadiaDeviceUC
+    Private AcadiaR1Device As AcadiaR1DeviceUC
+    Private AcadiaR2Device As AcadiaR2DeviceUC
+    Private AcadieR0Device As AcadieR0DeviceUC
+    Private EvsanorDevice As EvsanorDeviceUC
+    Private SalemDevice As SalemDeviceUC
+    Private TerminatorR0Device As TerminatorR0DeviceUC
+    Private MeldaraDevice As MeldaraDeviceUC
+    Private M2Device As M2DeviceUC
 #End Region
 
 End Class

@@ -788,13 +788,15 @@ Public Class ManhattanSVIDRegMapNonPMBusUC
 
         Dim SVIDWizard As New System.Windows.Forms.Form
 
-        ' Only these six part numbers set Showform. Any other leaves it Nothing, and ShowDialog
-        ' below then throws.
+        ' Only these part numbers set Showform (the Manhattan parts of ManhattanRegisterMapPolUC open
+        ' the Manhattan design wizard). Any other leaves it Nothing, and ShowDialog below then throws.
         Select Case GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).PartNumber
             Case "IR38165", "IR38163", "IR38363", "IR38365"
                 Showform = New SvidWizard
             Case "IR38263", "IR38265"
                 Showform = New PvidWizard
+            Case "IR38060", "IR38062", "IR38063", "IR38064", "IR38060R3", "IR38062R3", "IR38063R3", "IR38064R3"
+                Showform = New ManhattanDesignWizardOld
         End Select
 
         ' The warning comes before the wizard opens; No returns without showing it.

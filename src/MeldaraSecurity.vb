@@ -4,7 +4,7 @@ Public Class MeldaraSecurity
     ''' <summary>
     ''' Fills the controls from the register buffer of the selected device.
     ''' </summary>
-    Private Sub DeviceModeForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeviceModeForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim ReadSection As Integer
         Dim ReadMode As Integer

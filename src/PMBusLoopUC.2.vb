@@ -527,7 +527,7 @@ Partial Public Class PMBusLoopUC
     ''' directly. A slow read here stalls the UI for that long. The order is fixed: readings first,
     ''' then status, then PVID/PMBus mode, then the button states.
     ''' </summary>
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         RefreshSummary()
         RefreshStatus()
         '20140604 added for R1 family - PMBUS_ADDR for Tj,Ta sweep and PMBUS mode

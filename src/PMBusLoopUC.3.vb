@@ -165,7 +165,7 @@ Partial Public Class PMBusLoopUC
         End If
     End Sub
 
-    Private Sub btnWirteAllPMBus_Click(sender As Object, e As EventArgs)
+    Private Sub btnWirteAllPMBus_Click(sender As Object, e As EventArgs) Handles btnWirteAllPMBus.Click
         Dim tempPMBusCommand As stPMBusCommand
 
         ' The mask count and list are refreshed first so that the SMBALERT_MASK entries match the

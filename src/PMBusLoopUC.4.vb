@@ -66,14 +66,14 @@ Partial Public Class PMBusLoopUC
         End Select
     End Sub
 
-    Private Sub btnCompareConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCompareConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCompareConfig.Click
         Dim frm As New Form
         ' The comparison window opens modeless, so each click opens another window.
         frm = New PMBusConfigComparison
         frm.Show()
     End Sub
 
-    Private Sub btnPVIDPMBusMode_Click(sender As Object, e As EventArgs)
+    Private Sub btnPVIDPMBusMode_Click(sender As Object, e As EventArgs) Handles btnPVIDPMBusMode.Click
         ' The timer stays stopped until the register write returns, then restarts whatever the
         ' part number.
         Timer1.Stop()

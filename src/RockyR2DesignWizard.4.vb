@@ -120,7 +120,7 @@ Partial Public Class RockyR2DesignWizard
             ReadDesignFile = File.OpenText(designFile)
 
             Line = ReadDesignFile.ReadLine 'Reads first line of design file to check if file is recognized
-            If Line.Contains("IXLAVO PowIRCenter Design File") = False Then
+            If Line.Contains("IXLAVO GardeTo Design File") = False Then
                 MsgBox("Incorrect design file.", MsgBoxStyle.Information)
                 ReadDesignFile.Close()
                 Exit Sub

@@ -536,7 +536,7 @@ Partial Public Class RockyR2DesignWizard
         picDesginSteps.BackgroundImage = WizardStepImage(tabDesignWizard.SelectedIndex)
     End Sub
 
-    Private Sub btnStartANewDesign_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnStartANewDesign_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStartANewDesign.Click
         LoadDefaultDesign()
         ' The wizard goes to the second tab and shows Next only when the load succeeded.
         If DesignLoaded Then
@@ -546,7 +546,7 @@ Partial Public Class RockyR2DesignWizard
         End If
     End Sub
 
-    Private Sub btnLoadExistingDesignFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnLoadExistingDesignFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadExistingDesignFile.Click
         LoadSelectedDesign()
         If DesignLoaded Then
             StartDesign()
@@ -555,7 +555,7 @@ Partial Public Class RockyR2DesignWizard
         End If
     End Sub
 
-    Private Sub btnQuit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnQuit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuit.Click
         Dim myMsg As String = "All your settings will be lost. Do you want to quit now?"
         Dim myStyle As MsgBoxStyle = MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2
         Dim myResponse As MsgBoxResult

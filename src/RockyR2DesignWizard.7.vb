@@ -2,7 +2,7 @@ Partial Public Class RockyR2DesignWizard
     Inherits System.Windows.Forms.Form
 
     '--- Programming ---'
-    Private Sub btnWriteToDevice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnWriteToDevice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWriteToDevice.Click
         Dim result As Integer = 0
         picWriteToDevice.Image = Nothing
 
@@ -89,10 +89,10 @@ Partial Public Class RockyR2DesignWizard
             ToolTip1.SetToolTip(Me.picWriteToDevice, "Write failed! Please check device Vcc and i2c")
         End If
     End Sub
-    Private Sub nudSWAL_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudSWAL_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudSWAL.ValueChanged
     End Sub
 
-    Private Sub btnProgramToDevice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnProgramToDevice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProgramToDevice.Click
         ' Only one programmer dialog is open at a time. ShowDialog blocks, so programOk is read
         ' after the dialog closes.
         If programmer Is Nothing OrElse programmer.IsDisposed Then

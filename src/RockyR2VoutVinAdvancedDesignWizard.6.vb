@@ -85,13 +85,14 @@ Partial Public Class RockyR2VoutVinAdvancedDesignWizard
     End Sub
 
     ''' <summary>
-    ''' Fills the controls from the image: VOUT_MODE, VOUT_SCALE_LOOP, DAC resolution, the Vout values
-    ''' (Linear16 with the loop's VOUT_MODE exponent) and the Vin values (Linear11).
+    ''' Fills the controls from the image: VOUT_MODE (-8 unless it holds -9 or -12), VOUT_SCALE_LOOP,
+    ''' DAC resolution, the Vout values (Linear16 with that exponent) and the Vin values (Linear11).
     ''' </summary>
     Private Sub RestoreSettingsFromBuffers()
         formLoaded = False
         For i As Integer = SWITCHER_A To LoopNum - 1
             VoutMode(i) = Bin2Int(Int2Bin(GetWordRegisterValue(SelectedDeviceIndex, regVoutMode(i)), 5), True)
+            If VoutMode(i) <> VOUT_MODE_NEG9 And VoutMode(i) <> VOUT_MODE_NEG12 Then VoutMode(i) = VOUT_MODE_NEG8
             radVoutMode8(i).Checked = (VoutMode(i) = VOUT_MODE_NEG8)
             radVoutMode9(i).Checked = (VoutMode(i) = VOUT_MODE_NEG9)
             radVoutMode12(i).Checked = (VoutMode(i) = VOUT_MODE_NEG12)
@@ -133,7 +134,8 @@ Partial Public Class RockyR2VoutVinAdvancedDesignWizard
 
     ''' <summary>
     ''' Writes the controls into the image (Vout values with the loop's VOUT_MODE exponent, Vin values
-    ''' in Linear11 keeping each register's exponent), then to the chip when online.
+    ''' in Linear11 with the exponents the design wizard checks: -2 for VIN_ON/OFF, -4 for the limits),
+    ''' then to the chip when online.
     ''' </summary>
     Private Sub SaveSettings()
         For i As Integer = SWITCHER_A To LoopNum - 1
@@ -145,12 +147,10 @@ Partial Public Class RockyR2VoutVinAdvancedDesignWizard
                 Device(SelectedDeviceIndex).Buffer(VoutBufferIndex(i, k)) = Hex(mantissa And &HFF).PadLeft(2, "0"c)
                 Device(SelectedDeviceIndex).Buffer(VoutBufferIndex(i, k) + 1) = Hex(mantissa >> 8).PadLeft(2, "0"c)
             Next
-            For Each pair As Tuple(Of stRegisterList, NumericUpDown) In {Tuple.Create(regVinOn(i), nudVinOn(i)), Tuple.Create(regVinOff(i), nudVinOff(i)),
-                                                                         Tuple.Create(regVinUVWarnLimit(i), nudVinUVWarnLimit(i)), Tuple.Create(regVinOVFaultLimit(i), nudVinOVFaultLimit(i))}
-                Dim word As Integer = GetWordRegisterValue(SelectedDeviceIndex, pair.Item1)
-                Dim exponent As Integer = If((word >> 11) > 15, (word >> 11) - 32, word >> 11)
-                UpdateWordRegisterValue(SelectedDeviceIndex, pair.Item1, EncodeLinear11(CSng(pair.Item2.Value), exponent))
-            Next
+            UpdateWordRegisterValue(SelectedDeviceIndex, regVinOn(i), EncodeLinear11(CSng(nudVinOn(i).Value), -2))
+            UpdateWordRegisterValue(SelectedDeviceIndex, regVinOff(i), EncodeLinear11(CSng(nudVinOff(i).Value), -2))
+            UpdateWordRegisterValue(SelectedDeviceIndex, regVinUVWarnLimit(i), EncodeLinear11(CSng(nudVinUVWarnLimit(i).Value), -4))
+            UpdateWordRegisterValue(SelectedDeviceIndex, regVinOVFaultLimit(i), EncodeLinear11(CSng(nudVinOVFaultLimit(i).Value), -4))
         Next
     End Sub
 

@@ -10,7 +10,7 @@ Partial Public Class SalemSecurity
     ''' This fills the radio buttons from the buffered register values. A value outside 0-3 leaves
     ''' the previous or designer default selection.
     ''' </summary>
-    Private Sub DeviceModeForm_Load(sender As Object, e As EventArgs)
+    Private Sub DeviceModeForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         'Load the default screen
         Select Case GetRegisterValue(SelectedDeviceIndex, Salem.READ_PROTECT_SECTION)
             Case 0

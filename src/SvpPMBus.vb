@@ -134,7 +134,7 @@ Public Class SvpPMBus
                     ' Indexing AcadiaPMBusCommandSwitcher by combo position holds because Load
                     ' filled the box from that list for both Acadia families. This path runs
                     ' valid-data tests only, whatever the check boxes say.
-                    For command = 0 To cboPMBusCommands.Items.Count - 1
+                    For command As Integer = 0 To cboPMBusCommands.Items.Count - 1
                         Dim GoodData = PMBusDataGenerator.GenerateValidPMBusData(GlobalVariables.SelectedDeviceIndex, _
                                                                                  loops, _
                                                                                  PMBusCommandList.AcadiaPMBusCommandSwitcher(command), _
