@@ -326,7 +326,13 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub trvDeviceMgr_DrawNode(ByVal sender As Object, ByVal e As DrawTreeNodeEventArgs) Handles trvDeviceMgr.DrawNode
-        e.DrawDefault = True
+        ' The node text in its own colour (a gray loop node is not usable), highlighted when selected.
+        Dim selected As Boolean = (e.State And TreeNodeStates.Selected) <> 0
+        Dim fore As Color = If(selected, SystemColors.HighlightText, If(e.Node.ForeColor.IsEmpty, trvDeviceMgr.ForeColor, e.Node.ForeColor))
+        Using back As New SolidBrush(If(selected, SystemColors.Highlight, trvDeviceMgr.BackColor))
+            e.Graphics.FillRectangle(back, e.Bounds)
+        End Using
+        TextRenderer.DrawText(e.Graphics, e.Node.Text, If(e.Node.NodeFont, trvDeviceMgr.Font), e.Bounds, fore, TextFormatFlags.Left Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPrefix)
     End Sub
 
     Private Sub trvDeviceMgr_ItemDrag(ByVal sender As Object, ByVal e As ItemDragEventArgs) Handles trvDeviceMgr.ItemDrag
