@@ -112,10 +112,10 @@ Module AcadiaR1RegisterList
         Public VR125_MODE_NVM As New stRegisterList("vr125_mode_nvm", &H2E, &HF, 1)
         Public SVID_PIN_ALERT_THRESH As New stRegisterList("svid_pin_alert_thresh", &H30, &H0, 8)
         Public PS4_ALLOW_SLEEP_MODE As New stRegisterList("ps4_allow_sleep_mode", &H30, &H9, 1) 'assumed: free bit of &H30 (bit &HF holds ps4_enable here)
-        Public PS4_DVID_OR_DECAY As New stRegisterList("ps4_dvid_or_decay", &H30, &HA, 1) 'assumed: free bit of &H30 (bit &HD holds ps3_isense_shutdown_disable here)
+        Public PS4_DVID_OR_DECAY As New stRegisterList("ps4_dvid_or_decay", &H30, &HD, 1) 'as AcadiaRegisterList
         Public PS4_ACK_RESPONSE As New stRegisterList("ps4_ack_response", &H30, &HB, 1) 'as AcadiaRegisterList
         Public PS3_SLOW_CLK_DISABLE As New stRegisterList("ps3_slow_clk_disable", &H30, &HC, 1) 'as EvsanorRegisterList
-        Public PS3_ISENSE_SHUTDOWN_DISABLE As New stRegisterList("ps3_isense_shutdown_disable", &H30, &HD, 1) 'as EvsanorRegisterList
+        Public PS3_ISENSE_SHUTDOWN_DISABLE As New stRegisterList("ps3_isense_shutdown_disable", &H30, &HA, 1) 'bit 5 of 0x0030, as AcadiaR1Checker names it
         Public PS4_ALLOW_LSADC_SHUTDOWN As New stRegisterList("ps4_allow_lsadc_shutdown", &H30, &HE, 1) 'as EvsanorRegisterList
         Public PS4_ENABLE As New stRegisterList("ps4_enable", &H30, &HF, 1) 'as EvsanorRegisterList
         Public PMB_MFR_ID As New stRegisterList("pmb_mfr_id", &H32, &H0, 16) 'as EvsanorRegisterList

@@ -237,7 +237,7 @@ Public Class ConfigFileConverter
                 .FilterIndex = 1
                 .OverwritePrompt = True
                 .Title = "Save File"
-                .InitialDirectory = openFileDialog1.FileName.Substring(0, openFileDialog1.FileName.LastIndexOf("\"))
+                .InitialDirectory = System.IO.Path.GetDirectoryName(openFileDialog1.FileName)
                 .FileName = ""
             End With
             If openFileDialog2.ShowDialog() = DialogResult.OK Then

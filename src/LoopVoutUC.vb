@@ -36,7 +36,7 @@ Public Class LoopVoutUC
             If .PMBusAddress = 0 Then Exit Sub
             SelectedDeviceIndex = deviceNo
             Try
-                Dim word() As Byte = pmbReadWord(.PMBusAddress, loopNo, VOUT_COMMAND)
+                Dim word() As Byte = pmbReadWord(CByte(.PMBusAddress * 2), loopNo, VOUT_COMMAND)
                 Dim value As Decimal = CDec((word(1) * 256 + word(0)) * 2 ^ VoutExponent())
                 nudVout.Value = Math.Min(nudVout.Maximum, value)
             Catch ex As Exception
@@ -54,14 +54,14 @@ Public Class LoopVoutUC
         If Device(deviceNo).LoopNumber(loopNo).PMBusAddress = 0 Then Return 0
         SelectedDeviceIndex = deviceNo
         Dim mantissa As Integer = CInt(Math.Round(nudVout.Value / CDec(2 ^ VoutExponent())))
-        result = pmbWriteBlock2(Device(deviceNo).LoopNumber(loopNo).PMBusAddress, loopNo, VOUT_COMMAND, CByte(mantissa And &HFF), CByte((mantissa >> 8) And &HFF))
+        result = pmbWriteWord(CByte(Device(deviceNo).LoopNumber(loopNo).PMBusAddress * 2), loopNo, VOUT_COMMAND, CByte(mantissa And &HFF), CByte((mantissa >> 8) And &HFF))
         SelectedDeviceIndex = savedIndex
         Return result
     End Function
 
     ' The low five bits of VOUT_MODE are the signed exponent, e.g. &H17 gives -9.
     Private Function VoutExponent() As Integer
-        Dim exponent As Integer = pmbReadByte(Device(deviceNo).LoopNumber(loopNo).PMBusAddress, loopNo, VOUT_MODE) And &H1F
+        Dim exponent As Integer = pmbReadByte(CByte(Device(deviceNo).LoopNumber(loopNo).PMBusAddress * 2), loopNo, VOUT_MODE) And &H1F
         If exponent > 15 Then exponent -= 32
         Return exponent
     End Function
@@ -134,7 +134,7 @@ Public Class LoopVoutUC
         'LoopVoutUC
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None ' kept at the 604 pixels DeviceVoutUC gives each row
         Me.BackColor = System.Drawing.Color.Transparent
         Me.Controls.Add(Me.nudVout)
         Me.Controls.Add(Me.lblReadVout)

@@ -107,6 +107,8 @@ Partial Public Class MainForm
             tssUSB.Text = "USB"
             tssHardware.Text = "HW: " & DonglePN & DongleRev
             tssFirmware.Text = "FW : ver " & CurrentMajorVersion & "." & CurrentMinorVersion
+            ' Sized to their text, so a wider font does not wrap the part or the version away.
+            tssHardware.AutoSize = True : tssFirmware.AutoSize = True
             tssBusVoltage.Text = BusVoltage
             tssEnable.Text = EnableLevel
         Else
@@ -725,7 +727,7 @@ Partial Public Class MainForm
         For index = 0 To TotalDevice - 1
             SelectedDeviceIndex = index
             For loopIndex = 0 To Device(index).NumberOfLoops - 1
-                If Device(index).LoopNumber(loopIndex).PMBusAddress <> 0 Then pmbWriteCommand(Device(index).LoopNumber(loopIndex).PMBusAddress, loopIndex, &H3)
+                If Device(index).LoopNumber(loopIndex).PMBusAddress <> 0 Then pmbWriteCommand(CByte(Device(index).LoopNumber(loopIndex).PMBusAddress * 2), loopIndex, &H3)
             Next
         Next
         SelectedDeviceIndex = savedIndex

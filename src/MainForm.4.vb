@@ -495,7 +495,7 @@ Partial Public Class MainForm
                         Dim cultInfo As New CultureInfo(currentCulture.Name)
                         Dim numInfo As NumberFormatInfo = cultInfo.NumberFormat
                         currentCultureUse = Line.Substring(Line.IndexOf("Culture ") + 8).TrimEnd(StrReverse(Line).Chars(0))
-                        Dim enUS As CultureInfo = CultureInfo.CreateSpecificCulture(currentCultureUse)
+                        Dim enUS As CultureInfo = CType(CultureInfo.CreateSpecificCulture(currentCultureUse).Clone(), CultureInfo) ' a copy: the invariant culture ("// Culture .") is read-only
                         enUS.NumberFormat.NumberDecimalSeparator = StrReverse(Line).Substring(0, 1)
                         ' Restored after the last device when foreignCultureFlag is set.
                         Thread.CurrentThread.CurrentCulture = enUS

@@ -167,8 +167,8 @@ Public Class MeldaraRegMapDecoder
 
             ' The path must contain a backslash, or Substring receives a negative length and
             ' throws.
-            If recentlyLoadedRegMap <> "" Then .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
-            If recentlyLoadedRegMap <> "" Then .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
+            If recentlyLoadedRegMap <> "" Then .InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedRegMap)
+            If recentlyLoadedRegMap <> "" Then .FileName = IO.Path.GetFileName(recentlyLoadedRegMap)
         End With
 
         If fsaveDialog.ShowDialog = Windows.Forms.DialogResult.OK Then

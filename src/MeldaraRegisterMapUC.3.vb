@@ -17,11 +17,11 @@ Partial Public Class MeldaraRegisterMapUC
         ' The dialog accepts names that do not exist; File.Exists below then skips loading without
         ' a message.
         dlgOpenFile.CheckFileExists = False
-        ' The last path is split at its final backslash so the dialog reopens in that folder with
+        ' The last path is split into folder and name so the dialog reopens in that folder with
         ' that name selected.
         If Not recentlyLoadedRegMap = "" Then
-            dlgOpenFile.InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
-            dlgOpenFile.FileName = recentlyLoadedRegMap.Substring((recentlyLoadedRegMap.LastIndexOf("\") + 1))
+            dlgOpenFile.InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedRegMap)
+            dlgOpenFile.FileName = IO.Path.GetFileName(recentlyLoadedRegMap)
         End If
         If dlgOpenFile.ShowDialog() = DialogResult.OK Then
             If File.Exists(dlgOpenFile.FileName) Then
@@ -292,8 +292,8 @@ Partial Public Class MeldaraRegisterMapUC
         dlgOpenFile.Title = "Open File"
         dlgOpenFile.CheckFileExists = False
         If Not recentlyLoadedRegMap = "" Then
-            dlgOpenFile.InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
-            dlgOpenFile.FileName = recentlyLoadedRegMap.Substring((recentlyLoadedRegMap.LastIndexOf("\") + 1))
+            dlgOpenFile.InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedRegMap)
+            dlgOpenFile.FileName = IO.Path.GetFileName(recentlyLoadedRegMap)
         End If
         If dlgOpenFile.ShowDialog() = DialogResult.OK Then
             If File.Exists(dlgOpenFile.FileName) Then

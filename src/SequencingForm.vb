@@ -77,7 +77,7 @@ Public Class SequencingForm
             For Each row In deviceRows.LoopSeq
                 Dim deviceIndex As Integer = CInt(CStr(row.chkShow.Tag).Substring(0, 2))
                 Dim loopIndex As Integer = CInt(CStr(row.chkShow.Tag).Substring(2))
-                Dim address As Byte = Device(deviceIndex).LoopNumber(loopIndex).PMBusAddress
+                Dim address As Byte = CByte(Device(deviceIndex).LoopNumber(loopIndex).PMBusAddress * 2) ' the 8-bit write address the pmb calls take
                 SelectedDeviceIndex = deviceIndex
                 Try
                     SetMs(row.nudTonDelay, LinearDataFormat2Value(pmbReadWord(address, loopIndex, TON_DELAY)))
@@ -100,7 +100,7 @@ Public Class SequencingForm
     ''' </summary>
     Private Function WriteMs(ByVal address As Byte, ByVal loopIndex As Integer, ByVal command As Byte, ByVal value As Decimal) As Integer
         Dim mantissa As Integer = CInt(value)
-        Return pmbWriteBlock2(address, loopIndex, command, CByte(mantissa And &HFF), CByte((mantissa >> 8) And &H7))
+        Return pmbWriteWord(address, loopIndex, command, CByte(mantissa And &HFF), CByte((mantissa >> 8) And &H7))
     End Function
 
     Private Sub btnRead_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRead.Click
@@ -114,7 +114,7 @@ Public Class SequencingForm
             For Each row In deviceRows.LoopSeq
                 Dim deviceIndex As Integer = CInt(CStr(row.chkShow.Tag).Substring(0, 2))
                 Dim loopIndex As Integer = CInt(CStr(row.chkShow.Tag).Substring(2))
-                Dim address As Byte = Device(deviceIndex).LoopNumber(loopIndex).PMBusAddress
+                Dim address As Byte = CByte(Device(deviceIndex).LoopNumber(loopIndex).PMBusAddress * 2) ' the 8-bit write address the pmb calls take
                 SelectedDeviceIndex = deviceIndex
                 If WriteMs(address, loopIndex, TON_DELAY, row.nudTonDelay.Value) <> 0 Then failed += 1
                 If row.nudTonRise.Enabled AndAlso WriteMs(address, loopIndex, TON_RISE, row.nudTonRise.Value) <> 0 Then failed += 1

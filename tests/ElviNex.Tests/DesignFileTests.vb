@@ -1,0 +1,48 @@
+Imports System.Globalization
+Imports System.IO
+Imports System.Reflection
+
+' Board design files: a design that Save Board Design writes opens again with Open Board Design
+' (MainForm's SaveDesign and LoadDesignFile). The file names the culture its numbers are written
+' in; here one with a decimal comma.
+Public Class DesignFileTests
+
+    <Fact>
+    Public Sub ASavedDesignOpensAgainWithTheSameDevices()
+        Dim designFile As String = Path.GetTempFileName()
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim culture As CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
+        Try
+            Using f As New MainForm
+                f.Show()
+                f.AddDevice("IR38060", True)
+                f.AddDevice("IR35212R1", True)
+                Device(0).DeviceText = "IBC"
+                Device(0).i2cAddress = &H12
+                Device(1).Buffer(&H21) = "5A"
+                Device(1).TOBnudOCP = 12.5F
+                GetType(MainForm).GetMethod("SaveDesign", flags).Invoke(f, {designFile})
+                f.AddDevice("IRPS5401R2", True)
+                Device(1).Buffer(&H21) = "00"
+                Device(1).TOBnudOCP = 0
+
+                GetType(MainForm).GetMethod("LoadDesignFile", flags).Invoke(f, {designFile})
+                Assert.Equal(2, TotalDevice)
+                Assert.Equal("Manhattan", Device(0).Family)
+                Assert.Equal("IBC", Device(0).DeviceText)
+                Assert.Equal(CByte(&H12), Device(0).i2cAddress)
+                Assert.Equal("AcadiaR1", Device(1).Family)
+                Assert.Equal("5A", Device(1).Buffer(&H21))
+                Assert.Equal(12.5F, Device(1).TOBnudOCP)
+                Dim board As TreeNode = f.trvDeviceMgr.Nodes("Board")
+                Assert.Equal(2, board.Nodes.Count)
+                Assert.Equal("IBC::i2c x12", board.Nodes(0).Text)
+                f.Text = f.Text.Replace("*", "")
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        File.Delete(designFile)
+    End Sub
+End Class

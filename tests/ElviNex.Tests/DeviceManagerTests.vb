@@ -1,0 +1,82 @@
+' The device manager of the main window: the Add Device items, AddDevice and Move Device keep the
+' device list and the tree of the board in step, and selecting a node shows its panel.
+Public Class DeviceManagerTests
+
+    <Fact>
+    Public Sub AddDeviceAppendsTheDeviceWithItsLoopNodes()
+        Using f As New MainForm
+            f.Show()
+            f.AddDevice("IR38060", True)
+            f.AddDevice("IR35212R1", True)
+            Dim board As TreeNode = f.trvDeviceMgr.Nodes("Board")
+            Assert.Equal(2, TotalDevice)
+            Assert.Equal("Manhattan", Device(0).Family)
+            Assert.Equal("AcadiaR1", Device(1).Family)
+            Assert.Equal(2, board.Nodes.Count)
+            Assert.Equal("IR38060::i2c x10", board.Nodes(0).Text)
+            Assert.Equal("Loop 1::pmb x40", board.Nodes(0).Nodes(0).Text)
+            Assert.Equal(2, board.Nodes(1).Nodes.Count)
+            Assert.EndsWith("*", f.Text)
+            f.Text = f.Text.Replace("*", "") ' so that closing does not ask to save
+        End Using
+    End Sub
+
+    ' Items of revisions that DeviceClass has no case for add the part the code supports.
+    <Fact>
+    Public Sub PartItemsWithoutACaseOfTheirOwnAddTheSupportedPart()
+        Using f As New MainForm
+            f.Show()
+            f.tsmIRPS5401.PerformClick()
+            f.tsmIR38163R0.PerformClick()
+            f.tsmIR38263R3.PerformClick()
+            Assert.Equal(3, TotalDevice)
+            Assert.Equal("IRPS5401R2", Device(0).PartNumber)
+            Assert.Equal("IR38163", Device(1).PartNumber)
+            Assert.Equal("IR38263R1", Device(2).PartNumber)
+            f.Text = f.Text.Replace("*", "")
+        End Using
+    End Sub
+
+    ' The board shows a status card per device, a device its register map (without a licence the
+    ' restricted one for Manhattan) and a loop the PMBus loop panel.
+    <Fact>
+    Public Sub SelectingANodeShowsItsPanel()
+        Using f As New MainForm
+            f.Show()
+            f.AddDevice("IR38060", True)
+            Dim board As TreeNode = f.trvDeviceMgr.Nodes("Board")
+            f.trvDeviceMgr.SelectedNode = board.Nodes(0)
+            Assert.IsType(Of ManhattanRegisterMapPolUC)(ShownPanel(f).Controls(0))
+            f.trvDeviceMgr.SelectedNode = board.Nodes(0).Nodes(0)
+            Assert.Same(f.PMBusLoop, ShownPanel(f).Controls(0))
+            f.trvDeviceMgr.SelectedNode = board
+            Assert.IsType(Of DeviceStatusUC)(ShownPanel(f).Controls(0))
+            f.Text = f.Text.Replace("*", "")
+        End Using
+    End Sub
+
+    Private Shared Function ShownPanel(f As MainForm) As Panel
+        Return f.SplitContainer1.Panel2.Controls.OfType(Of Panel)().Single(Function(p) p.Visible)
+    End Function
+
+    ' Moving a device moves its node with it; the first device cannot move up.
+    <Fact>
+    Public Sub MoveDeviceUpKeepsTheListAndTheTreeInStep()
+        Using f As New MainForm
+            f.Show()
+            f.AddDevice("IR38060", True)
+            f.AddDevice("IR35212R1", True)
+            Dim board As TreeNode = f.trvDeviceMgr.Nodes("Board")
+            f.trvDeviceMgr.SelectedNode = board.Nodes(1)
+            f.tsmMoveDeviceUp.PerformClick()
+            Assert.Equal("AcadiaR1", Device(0).Family)
+            Assert.StartsWith("IR35212::", board.Nodes(0).Text)
+            f.trvDeviceMgr.SelectedNode = board.Nodes(0)
+            f.tsmMoveDeviceUp.PerformClick()
+            Assert.Equal("AcadiaR1", Device(0).Family)
+            Assert.Equal("Manhattan", Device(1).Family)
+            Assert.StartsWith("IR38060::", board.Nodes(1).Text)
+            f.Text = f.Text.Replace("*", "")
+        End Using
+    End Sub
+End Class
