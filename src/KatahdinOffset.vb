@@ -26,6 +26,9 @@ Public Class KatahdinOffset
         'The Iin sensing per phase signal offset resolution is 0.03125 A.
         SetValue(nudIinPerPhaseOffset, RegisterValueToActualValue(Katahdin.LOOP_1_IIN_PER_PHASE_OFFSET, 0.03125F, False))
 
+        'The temperature offset resolution is 1 C; OK writes it back, so it is read here too.
+        SetValue(nudTemperatureOffset, RegisterValueToActualValue(Katahdin.LOOP_1_TEMP_OFFSET, 1, True))
+
         'Set up Vout offset resolution.
         If Device(SelectedDeviceIndex).VRMode = "VR12.0" Then
             resolution = 5

@@ -102,13 +102,13 @@ Partial Public Class MainForm
         trvDeviceMgr.SelectedNode = trvDeviceMgr.Nodes("Board")
 
         ' The dongle: without it the program runs on added devices and files only.
+        ' Sized to their text, so a wider font does not wrap the part, version or levels away.
+        tssHardware.AutoSize = True : tssFirmware.AutoSize = True : tssBusVoltage.AutoSize = True : tssEnable.AutoSize = True
         If OpenUsbDevice() Then
             tssUSB.DisplayStyle = ToolStripItemDisplayStyle.Text
             tssUSB.Text = "USB"
             tssHardware.Text = "HW: " & DonglePN & DongleRev
             tssFirmware.Text = "FW : ver " & CurrentMajorVersion & "." & CurrentMinorVersion
-            ' Sized to their text, so a wider font does not wrap the part or the version away.
-            tssHardware.AutoSize = True : tssFirmware.AutoSize = True
             tssBusVoltage.Text = BusVoltage
             tssEnable.Text = EnableLevel
         Else
@@ -396,6 +396,7 @@ Partial Public Class MainForm
         Else
             InitializeDevMgr()
             CurrentPanel.Hide()
+            PMBusLoop.DisableTimer()
             pnlBoardStatus.Controls.Clear()
             For Each scanned In found
                 AddDevice(scanned.PartNumber, False)
@@ -672,6 +673,7 @@ Partial Public Class MainForm
             CurrentPanel = pnlBoardStatus
             ActivePanel = "Board Status"
             FloatingStatus.Hide()
+            PMBusLoop.DisableTimer() ' AfterSelect touches no timer when no device is left
         End If
         If trvDeviceMgr.SelectedNode Is trvDeviceMgr.Nodes("Board") Then
             trvDeviceMgr_AfterSelect(trvDeviceMgr, New TreeViewEventArgs(trvDeviceMgr.SelectedNode))

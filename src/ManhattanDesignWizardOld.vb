@@ -90,7 +90,7 @@ Public Class ManhattanDesignWizardOld
                     ' written.
                     scaleLoopDenominator = 2 ^ newUserInputs.cboVoutScaleLoop.SelectedIndex
 
-                    newUserInputs.Hide()
+                    newUserInputs.Hide() : tlpDesignWizardLayout.Controls.Remove(newUserInputs)
                     tlpDesignWizardLayout.Controls.Add(newUserSetup, CONST_START_COLUMN, CONST_START_ROW)
                     tlpDesignWizardLayout.SetColumnSpan(newUserSetup, CONST_COLUMN_SPAN)
                     tlpDesignWizardLayout.SetRowSpan(newUserSetup, CONST_ROW_SPAN)
@@ -116,7 +116,7 @@ Public Class ManhattanDesignWizardOld
                     ' Fixed at 0, so polarity is always shown as "High".
                     enablePolarity = 0
 
-                    newUserSetup.Hide()
+                    newUserSetup.Hide() : tlpDesignWizardLayout.Controls.Remove(newUserSetup)
                     tlpDesignWizardLayout.Controls.Add(newUserValidation, CONST_START_COLUMN, CONST_START_ROW)
                     tlpDesignWizardLayout.SetColumnSpan(newUserValidation, CONST_COLUMN_SPAN)
                     tlpDesignWizardLayout.SetRowSpan(newUserValidation, CONST_ROW_SPAN)
@@ -489,7 +489,7 @@ Public Class ManhattanDesignWizardOld
                 ' Disabled button
 
             Case CONST_PAGE_USER_SETUP
-                newUserSetup.Hide()
+                newUserSetup.Hide() : tlpDesignWizardLayout.Controls.Remove(newUserSetup)
                 newUserInputs.Show()
                 tlpDesignWizardLayout.Controls.Add(newUserInputs, CONST_START_COLUMN, CONST_START_ROW)
                 tlpDesignWizardLayout.SetColumnSpan(newUserInputs, CONST_COLUMN_SPAN)
@@ -498,7 +498,7 @@ Public Class ManhattanDesignWizardOld
                 btnPrevious.Enabled = False
 
             Case CONST_PAGE_USER_VALIDATION
-                newUserValidation.Hide()
+                newUserValidation.Hide() : tlpDesignWizardLayout.Controls.Remove(newUserValidation)
                 newUserSetup.Show()
                 tlpDesignWizardLayout.Controls.Add(newUserSetup, CONST_START_COLUMN, CONST_START_ROW)
                 tlpDesignWizardLayout.SetColumnSpan(newUserSetup, CONST_COLUMN_SPAN)

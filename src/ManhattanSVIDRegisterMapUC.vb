@@ -292,8 +292,9 @@ Public Class ManhattanSVIDRegisterMapUC
     Private Sub btnReadRegister_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnReadRegister.Click
         Dim address As Integer = CInt("&H" & txtRegisterAddress.Text) And &HFF
         ShowStatus(I2cReadRegister(address), "Read")
-        txtRegisterData.Text = Device(SelectedDeviceIndex).Buffer(address)
         SyncingRegisterValues()
+        txtRegisterAddress.Text = Hex(address).PadLeft(2, "0"c)
+        txtRegisterData.Text = Device(SelectedDeviceIndex).Buffer(address)
     End Sub
 
     Private Sub btnWriteRegister_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnWriteRegister.Click
@@ -301,6 +302,8 @@ Public Class ManhattanSVIDRegisterMapUC
         Device(SelectedDeviceIndex).Buffer(address) = Hex(CInt("&H" & txtRegisterData.Text) And &HFF).PadLeft(2, "0"c)
         ShowStatus(i2cWriteRegister(address), "Write")
         SyncingRegisterValues()
+        txtRegisterAddress.Text = Hex(address).PadLeft(2, "0"c)
+        txtRegisterData.Text = Device(SelectedDeviceIndex).Buffer(address)
     End Sub
 
     ''' <summary>

@@ -196,8 +196,8 @@ Public Class MeldaraSecurity
                 'Do nothing
             ElseIf radWriteConfiguration.Checked Then
                 RegisterValue += &H4
-            ElseIf radWriteLockForever.Checked Then
-                RegisterValue += &H8
+            ElseIf radWriteAllRegisters.Checked Then
+                RegisterValue += &HC
             Else
                 RegisterValue += &HC
             End If

@@ -1707,6 +1707,8 @@ Friend Module PMBusCommandList
           New GlobalVariables.stPMBusCommand(&H8D, "READ_TEMPERATURE_1", "R", 2), _
           New GlobalVariables.stPMBusCommand(&H88, "READ_VIN", "R", 2), _
           New GlobalVariables.stPMBusCommand(&H8B, "READ_VOUT", "R", 2), _
+          New GlobalVariables.stPMBusCommand(&H12, "RESTORE_DEFAULT_ALL", "W"), _
+          New GlobalVariables.stPMBusCommand(&H16, "RESTORE_USER_ALL", "W"), _
           New GlobalVariables.stPMBusCommand(&H1B, "SMBALERT_MASK", "P", 2), _
           New GlobalVariables.stPMBusCommand(&H78, "STATUS_BYTE", "RW", 1), _
           New GlobalVariables.stPMBusCommand(&H7E, "STATUS_CML", "RW", 1), _
@@ -1715,6 +1717,7 @@ Friend Module PMBusCommandList
           New GlobalVariables.stPMBusCommand(&H7D, "STATUS_TEMPERATURE", "RW", 1), _
           New GlobalVariables.stPMBusCommand(&H7A, "STATUS_VOUT", "RW", 1), _
           New GlobalVariables.stPMBusCommand(&H79, "STATUS_WORD", "RW", 2), _
+          New GlobalVariables.stPMBusCommand(&H15, "STORE_USER_ALL", "W"), _
           New GlobalVariables.stPMBusCommand(&H60, "TON_DELAY", "RW", 2), _
           New GlobalVariables.stPMBusCommand(&H62, "TON_MAX_FAULT_LIMIT", "RW", 2), _
           New GlobalVariables.stPMBusCommand(&H63, "TON_MAX_FAULT_RESPONSE", "RW", 1), _

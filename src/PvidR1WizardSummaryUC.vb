@@ -226,6 +226,8 @@ Public Class PvidR1WizardSummaryUC
         Dim c() As Color = {Color.White, Color.LightGray}
         Dim itm As ListViewItem
 
+        ' Mono lays the lists out only after the update; adding sub-items before that throws.
+        lvwSummary1.BeginUpdate() : lvwSummary2.BeginUpdate()
         lvwSummary1.Items.Clear()
         ' Rows 0-25 go on the left, and the right list starts at row 26, the "Temperature Limits"
         ' heading. Both bounds must move if rows are added to SummaryItem.
@@ -259,6 +261,7 @@ Public Class PvidR1WizardSummaryUC
                 itm.SubItems(1).BackColor = c(i Mod 2)
             End If
         Next
+        lvwSummary1.EndUpdate() : lvwSummary2.EndUpdate()
 
     End Sub
 

@@ -207,6 +207,8 @@ Public Class PvidWizardSummaryUC
         End Try
 
         Dim alternatingColorPattern() As Color = {Color.White, Color.LightGray}
+        ' Mono lays the lists out only after the update; adding sub-items before that throws.
+        lvwSummary1.BeginUpdate() : lvwSummary2.BeginUpdate()
         lvwSummary1.Items.Clear()
         For arrayindex = 0 To 25
             Dim lvItm = lvwSummary1.Items.Add(lvwDecodeItem(arrayindex, 0))
@@ -237,6 +239,7 @@ Public Class PvidWizardSummaryUC
                 lvItm.SubItems(1).BackColor = alternatingColorPattern(arrayindex Mod 2)
             End If
         Next
+        lvwSummary1.EndUpdate() : lvwSummary2.EndUpdate()
 
     End Sub
     ''' <summary>

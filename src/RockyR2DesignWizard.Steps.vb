@@ -174,7 +174,8 @@ Partial Public Class RockyR2DesignWizard
             Case TABINDEX_LOOPCOMPENSATION
                 UpdatePIValues(Nothing, EventArgs.Empty)
             Case TABINDEX_LOOPCOMPENSATION + 1
-                CheckExponent()
+                ' The design can be saved once every Linear11 exponent of the image is right.
+                btnSaveToFile.Visible = CheckExponent()
         End Select
         UpdateSettingLists()
         tabDesignWizard.SelectedIndex = index

@@ -169,7 +169,7 @@ Public Class RockyR2MultipleConfigFileGenerator
             spaceSign += 1
             line(spaceSign) = "//Created by : " & SystemInformation.UserName
             spaceSign += 1
-            line(spaceSign) = "//Company : " & reg.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion").GetValue("RegisteredOrganization").ToString
+            line(spaceSign) = "//Company : " & GetRegisteredOrganization()
             spaceSign += 1
             line(spaceSign) = "//Image Count : " & NoImages.ToString
             spaceSign += 1

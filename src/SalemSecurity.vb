@@ -136,8 +136,8 @@ Partial Public Class SalemSecurity
                 yVal = yVal + &H0
             ElseIf radWriteConfiguration.Checked Then
                 yVal = yVal + &H4
-            ElseIf radWriteLockForever.Checked Then
-                yVal = yVal + &H8
+            ElseIf radWriteAllRegisters.Checked Then
+                yVal = yVal + &HC
             Else
                 yVal = yVal + &HC
             End If

@@ -238,6 +238,8 @@ Public Class SvidR1WizardSummaryUC
         Catch ex As Exception
         End Try
         Dim rowColor As Color() = New Color() {Color.White, Color.LightGray}
+        ' Mono lays the lists out only after the update; adding sub-items before that throws.
+        lvwSummary1.BeginUpdate() : lvwSummary2.BeginUpdate()
         lvwSummary1.Items.Clear()
         ' Rows 0 to 24 fill the left list and 25 to 50 the right one, so row 25 must be a header.
         ' These bounds must change whenever SummaryItem rows are added or removed.
@@ -268,6 +270,7 @@ Public Class SvidR1WizardSummaryUC
                 it.SubItems(1).BackColor = rowColor(count Mod 2)
             End If
         Next
+        lvwSummary1.EndUpdate() : lvwSummary2.EndUpdate()
 
     End Sub
 

@@ -283,6 +283,8 @@ Public Class SvidWizardSummaryUC
 
         Dim colors() As Color = {Color.White, Color.LightGray}
 
+        ' Mono lays the lists out only after the update; adding sub-items before that throws.
+        lvwSummary1.BeginUpdate() : lvwSummary2.BeginUpdate()
         lvwSummary1.Items.Clear()
         rowNumber = 0
         ' The first list shows rows 0–24 and the second rows 25–50, so each list opens with a
@@ -318,6 +320,7 @@ Public Class SvidWizardSummaryUC
             End If
             rowNumber = rowNumber + 1
         Loop Until rowNumber = 51
+        lvwSummary1.EndUpdate() : lvwSummary2.EndUpdate()
     End Sub
 
     Private Function GetBufferValue(ByVal register As stRegisterList) As Integer

@@ -185,9 +185,9 @@ Public Class SvpPMBus
                 '
                 Dim arrValue As Byte = &HFF
                 For Each data_Array_byte As Byte() In lstArrayByte
-                    ' The first byte of each entry is both the page value written and the loop
-                    ' argument, so the write goes to the page under test rather than to loopindex.
-                    returnValue = pmbWriteFast(GlobalVariables.SelectedDeviceIndex, data_Array_byte(0), command.Code, data_Array_byte)
+                    ' The first byte of each entry is the page value written, &HFF (all pages)
+                    ' included; the write goes to the PMBus address of the loop under test.
+                    returnValue = pmbWriteFast(GlobalVariables.SelectedDeviceIndex, loopindex, command.Code, data_Array_byte)
                     If returnValue <> 0 Then
                         Log("write failed : write data " & BitConverter.ToString(data_Array_byte) & " status = " & returnValue.ToString)
                     Else
@@ -386,7 +386,7 @@ Public Class SvpPMBus
         Select Case command.Code
             Case &H0
                 For Each data_Array_byte As Byte() In lstArrayByte
-                    returnValue = pmbWriteFast(GlobalVariables.SelectedDeviceIndex, data_Array_byte(0), command.Code, data_Array_byte)
+                    returnValue = pmbWriteFast(GlobalVariables.SelectedDeviceIndex, loopIndex, command.Code, data_Array_byte)
 
                     If returnValue <> 0 Then
                         Log("write failed : write data " & BitConverter.ToString(data_Array_byte) & " status = " & returnValue.ToString)
