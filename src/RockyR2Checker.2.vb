@@ -33,13 +33,13 @@ Partial Public Class RockyR2Checker
         End If
         ' The word is read in 1/256 V counts. Example: 0x0133 (307) gives 1.19921875 V.
         Me.L0_voutCommand = GetWordRegisterValue(SelectedDeviceIndex, RockyR2RegisterList.RockyR2.L0_CMD_VOUT_COMMAND) * 0.00390625
-        Me.L0_voutCommand = ((Me.L0_voutCommand * 1000) \ 5 * 0.005)
+        Me.L0_voutCommand = (((Me.L0_voutCommand * 1000) \ 5) * 0.005)
         Me.L1_voutCommand = GetWordRegisterValue(SelectedDeviceIndex, RockyR2RegisterList.RockyR2.L1_CMD_VOUT_COMMAND) * 0.00390625
-        Me.L1_voutCommand = ((Me.L1_voutCommand * 1000) \ 5 * 0.005)
+        Me.L1_voutCommand = (((Me.L1_voutCommand * 1000) \ 5) * 0.005)
         Me.L2_voutCommand = GetWordRegisterValue(SelectedDeviceIndex, RockyR2RegisterList.RockyR2.L2_CMD_VOUT_COMMAND) * 0.00390625
-        Me.L2_voutCommand = ((Me.L2_voutCommand * 1000) \ 5 * 0.005)
+        Me.L2_voutCommand = (((Me.L2_voutCommand * 1000) \ 5) * 0.005)
         Me.L3_voutCommand = GetWordRegisterValue(SelectedDeviceIndex, RockyR2RegisterList.RockyR2.L3_CMD_VOUT_COMMAND) * 0.00390625
-        Me.L3_voutCommand = ((Me.L3_voutCommand * 1000) \ 5 * 0.005)
+        Me.L3_voutCommand = (((Me.L3_voutCommand * 1000) \ 5) * 0.005)
         ' Config 0 reads the target in 1/64 V counts. Config 1 tracks half of the loop-4 value.
         ' Any other value leaves LDO_voutCommand unchanged.
         Select Case GetWordRegisterValue(SelectedDeviceIndex, RockyR2RegisterList.RockyR2.LDO_TRACK_CONFIG)

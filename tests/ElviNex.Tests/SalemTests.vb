@@ -1,0 +1,145 @@
+Imports ElviNex.SalemRegisterList
+
+' Salem family (IR35201/03/04/17, ASP1405I): its register map with the standard presets and the
+' tools of its tiles, on an added device.
+Public Class SalemTests
+
+    ' The tree writes a field into the image; a 13-bit Iscale goes 5 bits to its MSB register and
+    ' 8 bits to its LSB register (1000 = x3 and xE8).
+    <Fact>
+    Public Sub RegisterMapWritesFieldsAndSplitsIscale()
+        UseDevice("IR35201")
+        Using host = Hosted(New SalemRegisterMapUC)
+            Dim map = DirectCast(host.Controls(0), SalemRegisterMapUC)
+            map.trvRegister.SelectedNode = FindNode(map.trvRegister.Nodes, Function(n) n.Text = "Loop 1 Kp")
+            map.nudTreeValue.Value = 41
+            map.btnTreeWrite.PerformClick()
+            Assert.Equal(41, GetRegisterValue(0, Salem.LOOP_1_KP))
+            map.trvRegister.SelectedNode = FindNode(map.trvRegister.Nodes, Function(n) n.Text = "Loop 1 Iscale")
+            map.nudTreeValue.Value = 1000
+            map.btnTreeWrite.PerformClick()
+            Assert.Equal(3, GetRegisterValue(0, Salem.LOOP_1_ISCALE_MSB))
+            Assert.Equal(&HE8, GetRegisterValue(0, Salem.LOOP_1_ISCALE_LSB))
+            map.txtRegisterAddress.Text = Hex(Salem.LOOP_1_ISCALE_LSB.Address)
+            map.btnReadRegister.PerformClick()
+            Assert.Equal("E8", map.txtRegisterData.Text)
+        End Using
+    End Sub
+
+    ' Device Mode tile: AMD offers SVI2 only and keeps the first VID step, whatever step loop 1 had;
+    ' the mode read back from the registers is AMD.
+    <Fact>
+    Public Sub DeviceModeAmdWritesSvi2WithTheFirstVidStep()
+        UseDevice("IR35201")
+        UpdateRegisterValue(Salem.LOOP_1_VID_STEP, 1)
+        Using tiles As New SalemDesignToolsUC, f = DirectCast(tiles.ToolForm(0), SalemDeviceMode)
+            f.Show()
+            f.radIntel.Checked = True
+            f.radLoop1VIDStep2.Checked = True
+            f.radAMD.Checked = True
+            f.btnApply.PerformClick()
+        End Using
+        Assert.Equal(1, GetRegisterValue(0, Salem.DEVICE_PERSONALITIES))
+        Assert.Equal(1, GetRegisterValue(0, Salem.SVI2_MODE))
+        Assert.Equal(0, GetRegisterValue(0, Salem.LOOP_1_VID_STEP))
+        Assert.Equal("AMD", Device(0).DeviceMode)
+    End Sub
+
+    ' PID tile: Apply writes the loop codes into the Salem registers.
+    <Fact>
+    Public Sub PidToolAppliesTheSalemLoopRegisters()
+        UseDevice("IR35201")
+        Using tiles As New SalemDesignToolsUC, f = DirectCast(tiles.ToolForm(2), SalemPID)
+            f.Show()
+            Dim loop1 = f.Controls.OfType(Of SalemPIDUC).First()
+            loop1.nudKp.Value = 19
+            loop1.nudKpole1.Value = 5
+            f.btnApply.PerformClick()
+        End Using
+        Assert.Equal(19, GetRegisterValue(0, Salem.LOOP_1_KP))
+        Assert.Equal(5, GetRegisterValue(0, Salem.LOOP_1_KPOLE1))
+    End Sub
+
+    ' With Tuning On, a PID code changed on the panel goes into the device image at once.
+    <Fact>
+    Public Sub PidTuningOnWritesTheSalemRegisterAtOnce()
+        UseDevice("IR35201")
+        Using tiles As New SalemDesignToolsUC, f = DirectCast(tiles.ToolForm(2), SalemPID)
+            f.Show()
+            Dim loop1 = f.Controls.OfType(Of SalemPIDUC).First()
+            loop1.chkTuningOn.Checked = True
+            loop1.nudKp.Value = 23
+            Assert.Equal(23, GetRegisterValue(0, Salem.LOOP_1_KP))
+        End Using
+    End Sub
+
+    ' Loadline & NTC tile: each loop's page shows its Salem loadline registers, and Apply writes them.
+    <Fact>
+    Public Sub LoadlineNtcShowsAndWritesTheSalemLoadlines()
+        UseDevice("IR35201")
+        UpdateRegisterValue(Salem.LOOP_2_LL_REG, 33)
+        Using tiles As New SalemDesignToolsUC, f = DirectCast(tiles.ToolForm(1), SalemLoadlineNTC)
+            f.Show()
+            Dim pages = f.Controls.OfType(Of SalemLoadlineNTCUC)().ToList()
+            Assert.Equal(33D, pages(1).nudLoadline.Value)
+            pages(0).chkDisableLoadline.Checked = False
+            pages(0).nudLoadline.Value = 18
+            pages(1).chkDisableLoadline.Checked = True
+            f.btnApply.PerformClick()
+        End Using
+        Assert.Equal(18, GetRegisterValue(0, Salem.LOOP_1_LL_REG))
+        Assert.Equal(1, GetRegisterValue(0, Salem.LOOP_1_LL_EN))
+        Assert.Equal(0, GetRegisterValue(0, Salem.LOOP_2_LL_EN))
+    End Sub
+
+    ' Checker tile: phase 7's gm trim must be 1 when loop 1 has 7 or 8 phases and 0 when phase 7
+    ' belongs to loop 2.
+    <Fact>
+    Public Sub CheckerWantsPhase7TrimByTheLoopsConfiguration()
+        UseDevice("IR35201")
+        Using tiles As New SalemUtilitiesUC, f = DirectCast(tiles.ToolForm(0), SalemChecker)
+            f.Show()
+            UpdateRegisterValue(Salem.LOOPS_CONFIGURATION, 0)
+            UpdateRegisterValue(Salem.PHASE_7_GM_TRIM, 0)
+            f.btnCheck.PerformClick()
+            Assert.Equal("1", RowOf(f.lvwChecker, "phase_7_gm_trim").SubItems(4).Text)
+            UpdateRegisterValue(Salem.LOOPS_CONFIGURATION, 8)
+            f.btnCheck.PerformClick()
+            Assert.Null(RowOf(f.lvwChecker, "phase_7_gm_trim"))
+            UpdateRegisterValue(Salem.PHASE_7_GM_TRIM, 1)
+            f.btnCheck.PerformClick()
+            Assert.Equal("0", RowOf(f.lvwChecker, "phase_7_gm_trim").SubItems(4).Text)
+        End Using
+    End Sub
+
+    ' Security tile: write protection of all registers with the lock-forever mode is stored as
+    ' section 3 and mode 3, and the reopened tool shows it so.
+    <Fact>
+    Public Sub SecurityStoresAllRegistersLockedForever()
+        UseDevice("IR35201")
+        Using tiles As New SalemUtilitiesUC
+            Using f = DirectCast(tiles.ToolForm(4), SalemSecurity)
+                f.Show()
+                f.radWriteAllRegisters.Checked = True
+                f.radWriteLockForever.Checked = True
+                f.btnApply.PerformClick()
+            End Using
+            Assert.Equal(3, GetRegisterValue(0, Salem.WRITE_PROTECT_SECTION))
+            Assert.Equal(3, GetRegisterValue(0, Salem.WRITE_PROTECT_MODE))
+            Using f = DirectCast(tiles.ToolForm(4), SalemSecurity)
+                f.Show()
+                Assert.True(f.radWriteAllRegisters.Checked)
+            End Using
+        End Using
+    End Sub
+
+    ' Ripple tile (rules in RippleRulesHold).
+    <Fact>
+    Public Sub RippleGivesTheVosSpecAndThePeakInductorCurrent()
+        UseDevice("IR35201")
+        Using tiles As New SalemDesignToolsUC, f = tiles.ToolForm(3)
+            RippleRulesHold(f)
+        End Using
+    End Sub
+
+End Class
