@@ -33,8 +33,9 @@
  * The status polls (0x07, 0x0E) report 2 (present) for configured chips, 0 otherwise, the
  * telemetry bytes are 0; the bus scan (0x0B) reports the chips as laid out in
  * src/UsbCommandModule.Worker.vb.  With no chip configured SI_GetNumDevices reports no dongle, so
- * the program runs offline.  Captures of the SVID/AVS emulator hardware and the PMBus
- * read-all (0x08) come back as zeros of the length asked for.
+ * the program runs offline.  Captures of the SVID/AVS emulator hardware come back as zeros of
+ * the length asked for.  The PMBus read-all (0x08) packs the loop's commands from the same
+ * store, in the order and sizes the program's command table for the family gives.
  */
 #include <ctype.h>
 #include <pthread.h>
@@ -313,6 +314,114 @@ static void scan(int all)
     }
 }
 
+/* ---- PMBus read-all (0x08) ---- */
+
+/* The command tables the program walks for the reply (src/PMBusCommandList.vb), in its order:
+ * hex code, then w = write-only, m = SMBALERT_MASK, a digit = a read of that many bytes,
+ * b and a digit = a block read of that many bytes. */
+static const char *const readall_tables[] = {
+    /* ManhattanPMBusCommand */
+    "011 021 03w 101 15w 16w 191 1bm 212 222 242 252 262 272 292 332 352 362 392 402 411 422 432 "
+    "442 451 462 471 4a2 4f2 501 512 552 561 582 5e2 5f2 602 612 622 631 642 781 792 7a1 7b1 7c1 "
+    "7d1 7e1 882 8b2 8c2 8d2 962 981 99b2 9ab1 9bb1 adb1 aeb1 d61 d82 db2 dc2 dd2",
+    /* ManhattanSVIDR1PMBusCommand */
+    "011 021 03w 101 15w 16w 191 1bm 212 222 242 252 262 272 292 332 352 362 392 402 411 422 432 "
+    "442 451 462 471 4a2 4f2 501 512 552 561 582 5e2 5f2 602 612 622 631 642 652 781 792 7a1 7b1 "
+    "7c1 7d1 7e1 882 8b2 8c2 8d2 962 981 99b2 9ab3 9bb3 adb1 aeb1 d61 d82 db2 dc2 dd2",
+    /* ComanchePMBusCommand */
+    "011 03w 191 201 252 262 781 792 7d1 7e1 801 882 892 8b2 8c2 8d2 8e2 962 972 981 9ab1 9bb1 "
+    "d2w d61 d72 d82 d91 da1 db1",
+    /* BaxterPMBusCommand */
+    "011 021 03w 101 12w 191 1bm 201 212 222 242 252 262 272 282 292 332 352 362 372 392 402 411 "
+    "422 432 442 451 462 471 4a2 4f2 501 512 552 561 582 5d2 5e2 5f2 602 612 622 631 642 652 781 "
+    "792 7a1 7b1 7c1 7d1 7e1 801 882 892 8b2 8c2 8d2 8e2 942 962 972 981 99b2 9ab1 9bb1 9db2 adb1 "
+    "aeb1 d61",
+    /* M2PMBusCommand */
+    "011 03w 191 201 252 262 781 792 7d1 7e1 801 882 892 8b2 8c2 8d2 8e2 962 972 981 9a2 9b2 d61 "
+    "d72 d82 d91 da1 db1",
+    /* SalemPMBusCommand */
+    "011 021 03w 101 12w 191 1bm 201 212 222 242 252 262 272 282 292 332 352 362 392 402 411 422 "
+    "432 442 451 462 471 4a2 4f2 501 512 552 561 582 5d2 5e2 5f2 602 612 622 631 642 652 781 792 "
+    "7a1 7b1 7c1 7d1 7e1 801 882 892 8b2 8c2 8d2 8e2 942 962 972 981 99b2 9ab1 9bb1 9db2 adb1 "
+    "aeb1 d61",
+    /* RockyPMBusCommandSwitcher */
+    "001 011 021 03w 101 191 1bm 201 212 222 242 252 262 272 292 332 352 362 392 402 411 422 432 "
+    "442 451 462 471 4a2 4f2 501 512 552 561 582 5e2 5f2 602 612 622 631 642 652 781 792 7a1 7b1 "
+    "7c1 7d1 7e1 882 892 8b2 8c2 8d2 962 972 981 99b2 9ab1 9bb1 adb1 aeb1 d61 d82 d91 db2 dc2 dd2",
+    /* RockyPMBusCommandLDO */
+    "001 011 021 03w 101 191 1bm 201 352 362 392 402 411 422 432 442 462 471 4a2 4f2 501 512 552 "
+    "561 582 5e2 5f2 602 622 631 781 792 7a1 7b1 7c1 7d1 7e1 882 8b2 8c2 8d2 962 972 981 99b2 "
+    "9ab1 9bb1 adb1 aeb1 d61 d82 db2 dc2 dd2",
+    /* RockyR2PMBusCommandSwitcher */
+    "001 011 021 03w 101 12w 15w 16w 191 1bm 201 212 222 242 252 262 272 292 332 352 362 392 402 "
+    "411 422 432 442 451 462 471 4a2 4f2 501 512 552 561 582 5e2 5f2 602 612 622 631 642 652 781 "
+    "792 7a1 7b1 7c1 7d1 7e1 882 892 8b2 8c2 8d2 962 972 981 99b3 9ab4 9bb4 adb1 aeb1 d61 d82 d91 "
+    "db2 dc2 dd2",
+    /* RockyR2PMBusCommandLDO */
+    "001 011 021 03w 101 12w 15w 16w 191 1bm 201 352 362 392 402 411 422 432 442 462 471 4a2 4f2 "
+    "501 512 552 561 582 5e2 5f2 602 622 631 781 792 7a1 7b1 7c1 7d1 7e1 882 8b2 8c2 8d2 962 972 "
+    "981 99b3 9ab4 9bb4 adb1 aeb1 d61 d82 db2 dc2 dd2 de1",
+    /* AcadiaPMBusCommandSwitcher */
+    "001 011 021 03w 101 12w 15w 16w 191 1bm 201 212 222 242 252 262 272 282 332 352 362 382 392 "
+    "402 411 422 432 442 451 462 471 4a2 4f2 501 512 552 561 582 5d2 5e2 5f2 602 612 622 631 642 "
+    "652 781 792 7a1 7b1 7c1 7d1 7e1 801 882 892 8b2 8c2 8d2 942 962 972 981 99b2 9ab2 9bb2 9db2 "
+    "adb1 aeb1 b0b2 b1b2 d61",
+    /* AcadieR0PMBusCommandSwitcher */
+    "001 011 021 03w 101 12w 15w 16w 191 1bm 201 212 222 242 252 262 272 282 292 332 352 362 382 "
+    "392 402 411 422 432 442 451 462 471 4a2 4f2 501 512 552 561 582 5d2 5e2 5f2 602 612 622 631 "
+    "642 652 781 792 7a1 7b1 7c1 7d1 7e1 801 882 892 8b2 8c2 8d2 942 962 972 981 99b2 9ab2 9bb2 "
+    "9db2 adb1 aeb1 b0b2 b1b2 d61",
+};
+/* Table per family code (-1: none), and the status registers a SMBALERT_MASK entry covers. */
+static const signed char readall_table[15] = {0, 2, 3, 6, -1, 10, 5, -1, 0, -1, 4, -1, -1, -1, 11};
+static const unsigned char readall_masks[] = {5, 5, 0, 6, 0, 6, 5, 5, 5, 5, 6, 6};
+
+/* The mask a SMBALERT_MASK write [0x1B, reg, mask] left for status register reg; for the paged
+ * families else the byte after that register's word, where the program keeps it. */
+static int readall_mask(chip_t *c, int pidx, int reg)
+{
+    int a = pmb_backing(c, pidx, 0x1B);
+    const unsigned char *m = a >= 0 ? c->regs + a : c->store[pidx][c->pmbpage[pidx] % PMBPAGES][0x1B].data;
+    if (m[0] == reg) return m[1];
+    a = pmb_backing(c, pidx, reg);
+    return a >= 0 ? c->regs[a + 1] : 0;
+}
+
+/* fam, pmb8, loop, variant: per command of the family's table its code, then (unless write-only)
+ * status 0 and the bytes a read of it returns (a block read: count and data), or for
+ * SMBALERT_MASK per status register status 0, count 1 and the mask.  The paged families read at
+ * PAGE = loop; on the others each loop has its own address, read at the PAGE it holds. */
+static void read_all(const unsigned char *a, int n)
+{
+    int pidx, t, page, last;
+    chip_t *c;
+    if (n < 4 || a[0] > 14 || (t = readall_table[a[0]]) < 0) return;
+    if (!(c = find_chip(a[1] >> 1, &pidx)) || pidx < 0) return;
+    if (a[0] == 8 && a[3] == 1) t = 1;
+    if (a[0] == 3) t = (a[3] == 2 ? 8 : 6) + (a[2] >= 4);
+    page = c->pmbpage[pidx];
+    last = c->pmblast[pidx];
+    if (c->pages > 1) c->pmbpage[pidx] = a[2];
+    for (const char *p = readall_tables[t]; *p; p += strcspn(p, " "), p += strspn(p, " ")) {
+        char hex[3] = {p[0], p[1], 0};
+        unsigned char cmd = (unsigned char)strtol(hex, NULL, 16);
+        put(cmd);
+        if (p[2] == 'w') continue;
+        if (p[2] == 'm') {
+            for (int s = 0; s < readall_masks[t]; s++) {
+                put(0);
+                put(1);
+                put(readall_mask(c, pidx, s < 5 ? 0x7A + s : 0x80));
+            }
+            continue;
+        }
+        put(0);
+        pmb_read(c, pidx, &cmd, 1, p[2] == 'b' ? p[3] - '0' + 1 : p[2] - '0');
+    }
+    c->pmbpage[pidx] = page;
+    c->pmblast[pidx] = last;
+}
+
 /* ---- one request frame ---- */
 
 static void request(int cmd, const unsigned char *a, int n)
@@ -409,7 +518,10 @@ static void request(int cmd, const unsigned char *a, int n)
     case 0x12:  /* FPGA register read: f8, reg */
         if (n >= 2) put(fpga[a[0] >> 1][a[1]]);
         break;
-    default:    /* 0x00, 0x08, 0x0F, 0x10, 0x13-0x1D: nothing to report beyond zeros */
+    case 0x08:  /* read all PMBus commands of one loop: fam, pmb8, loop, variant */
+        read_all(a, n);
+        break;
+    default:    /* 0x00, 0x0F, 0x10, 0x13-0x1D: nothing to report beyond zeros */
         break;
     }
 }
