@@ -818,7 +818,7 @@ Module PMBusStatusModule
             ' Family names must match these strings exactly. Several device revisions share one
             ' table set, so adding a new revision that reuses an existing family's tables only
             ' needs its name added to that Case.
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor"
                 CALLED_STATUS_LABEL = DetermineStatusLabelAcadia(statusName)
 
             Case "Baxter"
