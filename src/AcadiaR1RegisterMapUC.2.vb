@@ -376,6 +376,8 @@ Partial Public Class AcadiaR1RegisterMapUC
     Public Shared Function LoadAcadiaMicFile(ByVal fileName As String, ByVal selector As Object) As String()
         Dim lines() As String = File.ReadAllLines(fileName)
         Dim images As New List(Of String())
+        ' the selectors' combo box is Friend, which late binding does not reach
+        Dim configSelector As ComboBox = CType(CType(selector, Form).Controls.Find("cboConfigSelector", True)(0), ComboBox)
         Try
             Dim n As Integer = 0
             While Not lines(n).Contains("//CRC32 :")
@@ -390,7 +392,7 @@ Partial Public Class AcadiaR1RegisterMapUC
             While lines(n) <> "[End]"
                 If lines(n).StartsWith("[Image") Then
                     Dim image(3071) As String
-                    selector.cboConfigSelector.Items.Add(lines(n).Substring(7, 2) + " " + lines(n + 1).Substring(14))
+                    configSelector.Items.Add(lines(n).Substring(7, 2) + " " + lines(n + 1).Substring(14))
                     For i As Integer = 0 To &HBF
                         For j As Integer = 0 To 15
                             image(i * 16 + j) = lines(n + 2 + i).Substring(j * 3, 2)

@@ -68,21 +68,21 @@ Partial Public Class AcadiaR2PIDUC
     Private L As Single
     Private DCR As Single
     ''' <summary>
-    ''' This list stays Nothing until created; adding to it first throws NullReferenceException.
+    ''' Holds the AutoTune page while it is off the tab control.
     ''' </summary>
-    Private hideTabs As List(Of TabPage)
-    Private ZoutPhase As Single()
-    Private ZoutGain As Single()
+    Private hideTabs As New List(Of TabPage)
+    Private ZoutPhase(270) As Single
+    Private ZoutGain(270) As Single
     Private ZoutOLMax As Single
     Private ZoutMax As Single
-    Private ZoutOL As Single()
+    Private ZoutOL(270) As Single
     ''' <summary>
     ''' The AT-suffixed fields share names with the current-tuning fields above but are separate
     ''' storage. Writing one set never changes the other, so moving values between them takes
     ''' explicit assignments.
     ''' </summary>
-    Private ATbodePhase As Single()
-    Private ATbodeGain As Single()
+    Private ATbodePhase(270) As Single
+    Private ATbodeGain(270) As Single
     Private ATCrossoverFreq As Single
     Private ATPhaseMargin As Single
     Private ATGainMargin As Single
@@ -91,12 +91,9 @@ Partial Public Class AcadiaR2PIDUC
     Private KdAT As Single
     Private LPF1AT As Single
     Private LPF2AT As Single
-    ''' <summary>
-    ''' Like the other arrays, these stay Nothing until assigned.
-    ''' </summary>
-    Private ZoutOLAT As Single()
-    Private ZoutPhaseAT As Single()
-    Private ZoutGainAT As Single()
+    Private ZoutOLAT(270) As Single
+    Private ZoutPhaseAT(270) As Single
+    Private ZoutGainAT(270) As Single
     Private ZoutMaxAT As Single
     Private ZoutOLMaxAT As Single
 

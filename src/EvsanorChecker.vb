@@ -983,10 +983,10 @@ Public Class EvsanorChecker
     Private Sub CheckRegisterValue(ByVal register As stRegisterList, ByVal correctValue As Integer, ByVal reason As String)
         Dim regValue As Integer = 0
 
-        ' The family "Acadia" reads through GetWordRegisterValue; any other family reads through
-        ' GetRegisterValue.
+        ' The word families "Acadia" and "Evsanor" read through GetWordRegisterValue; any other
+        ' family reads through GetRegisterValue.
         Select Case Device(SelectedDeviceIndex).Family
-            Case "Acadia"
+            Case "Acadia", "Evsanor"
                 regValue = GetWordRegisterValue(SelectedDeviceIndex, register)
             Case Else
                 regValue = GetRegisterValue(SelectedDeviceIndex, register)
@@ -1009,7 +1009,7 @@ Public Class EvsanorChecker
         Dim regValue As Integer = 0
 
         Select Case Device(SelectedDeviceIndex).Family
-            Case "Acadia"
+            Case "Acadia", "Evsanor"
                 regValue = GetWordRegisterValue(SelectedDeviceIndex, register)
             Case Else
                 regValue = GetRegisterValue(SelectedDeviceIndex, register)

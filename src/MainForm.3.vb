@@ -146,6 +146,14 @@ Partial Public Class MainForm
         If Not ValidLicense Then AsdfToolStripMenuItem_Click(sender, e)
     End Sub
 
+    Private Sub MainForm_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        ' The floating window and the timers go with the main window.
+        Timer1.Stop()
+        tmrLicenseWarning.Stop()
+        StopUsbTimer()
+        If FloatingStatus IsNot Nothing Then FloatingStatus.Dispose()
+    End Sub
+
     Private Sub MainForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         If Me.Text.Contains("*") Then
             Dim reply As DialogResult = MessageBox.Show("Do you want to save the current board design first?", "", MessageBoxButtons.YesNoCancel)

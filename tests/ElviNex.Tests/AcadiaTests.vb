@@ -1,0 +1,192 @@
+Imports System.IO
+Imports ElviNex.AcadiaRegisterList
+
+' Acadia R0 family (IR35207/09/10/12/15): its register map page (the AcadiaR1 page over the Acadia
+' designer table), its config files and the tools of its Design Tools and Utilities tiles, on an
+' added device (offline: the register image).
+Public Class AcadiaTests
+
+    ' A field written from the Common tree lands in the Acadia image; a word written from the word
+    ' box reads back in the register list's byte order.
+    <Fact>
+    Public Sub RegisterMapWritesAFieldAndAWord()
+        UseDevice("IR35212")
+        Using host = Hosted(New AcadiaRegisterMapUC)
+            Dim map = DirectCast(host.Controls(0), AcadiaRegisterMapUC)
+            map.trvRegisterCommon.SelectedNode = FindNode(map.trvRegisterCommon.Nodes, Function(n) n.Text = "Disable Loop Output")
+            map.nudTreeValue.Value = 5
+            map.btnTreeWrite.PerformClick()
+            Assert.Equal(5, GetWordRegisterValue(0, Acadia.DISABLE_OUTPUT))
+            Assert.False(Device(0).InSync)
+            map.txtWordAddress.Text = "20"
+            map.txtWordData.Text = "4A21"
+            map.btnWordWrite.PerformClick()
+            Assert.Equal(&H21, GetWordRegisterValue(0, Acadia.PMB_DEVICE_ADDR))
+            map.txtWordData.Text = ""
+            map.btnWordRead.PerformClick()
+            Assert.Equal("4A21", map.txtWordData.Text)
+        End Using
+    End Sub
+
+    ' Save Config File writes the image as address/byte lines; Load Config File of that file gives
+    ' the image back after it was changed.
+    <Fact>
+    Public Sub ConfigFileSavedFromTheMapLoadsBack()
+        UseDevice("IR35212")
+        UpdateWordRegisterValue(0, Acadia.PMB_DEVICE_ADDR, &H33)
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "acadia_" & Guid.NewGuid().ToString("N") & ".txt")
+        Try
+            Using host = Hosted(New AcadiaRegisterMapUC)
+                Dim map = DirectCast(host.Controls(0), AcadiaRegisterMapUC)
+                ChooseFile(Sub() map.btnSaveRegisters.PerformClick(), path)
+                Assert.Equal(3074, File.ReadAllLines(path).Length)
+                UpdateWordRegisterValue(0, Acadia.PMB_DEVICE_ADDR, 0)
+                ChooseFile(Sub() map.btnLoadConfigFile.PerformClick(), path)
+            End Using
+            Assert.Equal(&H33, GetWordRegisterValue(0, Acadia.PMB_DEVICE_ADDR))
+            Assert.Equal(path, Device(0).ConfigFile)
+        Finally
+            File.Delete(path)
+        End Try
+    End Sub
+
+    ' Device Mode tile: MPOL with VR13 and a 5 mV loop 2 VID step are stored in their registers and
+    ' shown so when the dialog reopens.
+    <Fact>
+    Public Sub DeviceModeStoresMpolVr13AndTheVidStep()
+        UseDevice("IR35212")
+        Using host = Hosted(New AcadiaDesignToolsUC)
+            Dim tiles = DirectCast(host.Controls(0), AcadiaDesignToolsUC)
+            OnDialog(Of AcadiaDeviceMode)(Sub() Click(tiles.PicBox(0)),
+                Sub(f)
+                    f.radMPOL.Checked = True
+                    f.radVR13.Checked = True
+                    f.radLoop2VID5.Checked = True
+                    f.btnApply.PerformClick()
+                End Sub)
+            Assert.Equal(1, GetWordRegisterValue(0, Acadia.INTEL_MPOL_MODE))
+            Assert.Equal(1, GetWordRegisterValue(0, Acadia.VR13_MODE))
+            Assert.Equal(0, GetWordRegisterValue(0, Acadia.IMVP8_MODE))
+            Assert.Equal(0, GetWordRegisterValue(0, Acadia.L1_SVID_VID_STEP_SEL))
+            OnDialog(Of AcadiaDeviceMode)(Sub() Click(tiles.PicBox(0)),
+                Sub(f)
+                    Assert.True(f.radMPOL.Checked)
+                    Assert.True(f.radVR13.Checked)
+                    Assert.True(f.radLoop2VID5.Checked)
+                    ' VR12.0 clears every mode bit the previous mode left
+                    f.radVR12.Checked = True
+                    f.btnApply.PerformClick()
+                End Sub)
+            Assert.Equal(0, GetWordRegisterValue(0, Acadia.VR13_MODE))
+            Assert.Equal(0, GetWordRegisterValue(0, Acadia.VR125_MODE_NVM))
+            Assert.Equal(0, GetWordRegisterValue(0, Acadia.IMVP8_MODE))
+            Assert.Equal("VR12.0", Device(0).VRMode)
+        End Using
+    End Sub
+
+    ' PID tile: the host form holds one AcadiaPIDUC per loop; a Kp changed on loop 2 goes into
+    ' loop 2's register only.
+    <Fact>
+    Public Sub PidHostGivesEachLoopItsPanel()
+        UseDevice("IR35212")
+        Dim kp0 = GetWordRegisterValue(0, Acadia.L0_KP)
+        Using host = Hosted(New AcadiaDesignToolsUC)
+            Dim tiles = DirectCast(host.Controls(0), AcadiaDesignToolsUC)
+            OnDialog(Of AcadiaPID)(Sub() Click(tiles.PicBox(1)),
+                Sub(f)
+                    Assert.Equal(2, f.cboLoop.Items.Count)
+                    f.cboLoop.SelectedIndex = 1
+                    Application.DoEvents()
+                    Dim loop2 = f.Controls.OfType(Of AcadiaPIDUC)().ElementAt(1)
+                    Assert.True(loop2.Visible)
+                    loop2.nudKp.Value = If(loop2.nudKp.Value = 30, 31, 30)
+                    Assert.Equal(CInt(loop2.nudKp.Value), GetWordRegisterValue(0, Acadia.L1_KP))
+                End Sub)
+        End Using
+        Assert.Equal(kp0, GetWordRegisterValue(0, Acadia.L0_KP))
+    End Sub
+
+    ' Power Saving tile: the dialog shows the image's phase threshold and Apply writes the changed
+    ' settings of both loops.
+    <Fact>
+    Public Sub PowerSavingShowsAndAppliesThePhaseSettings()
+        UseDevice("IR35212")
+        UpdateWordRegisterValue(0, Acadia.LOOP_1_PHASE1_THRESH, 5)
+        Using host = Hosted(New AcadiaDesignToolsUC)
+            Dim tiles = DirectCast(host.Controls(0), AcadiaDesignToolsUC)
+            OnDialog(Of AcadiaPowerSaving)(Sub() Click(tiles.PicBox(2)),
+                Sub(f)
+                    Assert.Equal(5, f.tkbLoop1Phase1Thresh.Value)
+                    f.tkbLoop1Phase1Thresh.Value = 7
+                    f.nudLoop2DePw.Value = 3
+                    f.chkLoop2AutoPsMode.Checked = True
+                    f.btnApply.PerformClick()
+                End Sub)
+        End Using
+        Assert.Equal(7, GetWordRegisterValue(0, Acadia.LOOP_1_PHASE1_THRESH))
+        Assert.Equal(3, GetWordRegisterValue(0, Acadia.L1_DIODE_EMU_PW))
+        Assert.Equal(1, GetWordRegisterValue(0, Acadia.L1_AUTO_PS_MODE))
+    End Sub
+
+    ' Checker tile (Utilities): a PMBus address of 0 is listed with 0x40, and Fix All writes it.
+    <Fact>
+    Public Sub CheckerReplacesAZeroPmbusAddress()
+        UseDevice("IR35212")
+        UpdateWordRegisterValue(0, Acadia.PMB_DEVICE_ADDR, 0)
+        Using host = Hosted(New AcadiaUtilitiesUC)
+            Dim tiles = DirectCast(host.Controls(0), AcadiaUtilitiesUC)
+            OnDialog(Of AcadiaChecker)(Sub() Click(tiles.PicBox(0)),
+                Sub(f)
+                    f.btnCheck.PerformClick()
+                    Assert.Equal("64", RowOf(f.lvwChecker, "pmb_device_addr").SubItems(4).Text)
+                    f.btnFixAll.PerformClick()
+                End Sub)
+        End Using
+        Assert.Equal(64, GetWordRegisterValue(0, Acadia.PMB_DEVICE_ADDR))
+    End Sub
+
+    ' Checker rules: IMON_MAX_CODE follows the loop 1 ICC max band (32 to 63 A wants 2), and an ICC
+    ' max of 128 A or more is past every band, so IMON_MAX_CODE is not listed.
+    <Fact>
+    Public Sub CheckerTakesTheImonCodeFromTheIccMaxBand()
+        UseDevice("IR35212")
+        UpdateWordRegisterValue(0, Acadia.IMON_MAX_CODE, 0)
+        Using host = Hosted(New AcadiaUtilitiesUC)
+            Dim tiles = DirectCast(host.Controls(0), AcadiaUtilitiesUC)
+            UpdateWordRegisterValue(0, Acadia.L0_ICC_MAX, 40)
+            OnDialog(Of AcadiaChecker)(Sub() Click(tiles.PicBox(0)),
+                Sub(f)
+                    f.btnCheck.PerformClick()
+                    Assert.Equal("2", RowOf(f.lvwChecker, "imon_max_code").SubItems(4).Text)
+                End Sub)
+            UpdateWordRegisterValue(0, Acadia.L0_ICC_MAX, 200)
+            OnDialog(Of AcadiaChecker)(Sub() Click(tiles.PicBox(0)),
+                Sub(f)
+                    f.btnCheck.PerformClick()
+                    Assert.Null(RowOf(f.lvwChecker, "imon_max_code"))
+                End Sub)
+        End Using
+    End Sub
+
+    ' PID panel: the gain, zero and poles shown for a Kp are the ones Pole/Zero to PID turns back
+    ' into the same Kp, and a changed Kp changes the gain shown.
+    <Fact>
+    Public Sub PidAndPoleZeroGiveEachOtherBack()
+        UseDevice("IR35212")
+        Using host = Hosted(New AcadiaDesignToolsUC)
+            Dim tiles = DirectCast(host.Controls(0), AcadiaDesignToolsUC)
+            OnDialog(Of AcadiaPID)(Sub() Click(tiles.PicBox(1)),
+                Sub(f)
+                    Dim loop1 = f.Controls.OfType(Of AcadiaPIDUC)().First()
+                    loop1.nudKp.Value = 30
+                    Dim gain = loop1.nudPoleZeroGain.Value
+                    loop1.nudKp.Value = 38
+                    Assert.NotEqual(gain, loop1.nudPoleZeroGain.Value)
+                    loop1.btnPoleZero2Pid.PerformClick()
+                    Assert.Equal(38, loop1.nudKp.Value)
+                    Assert.Equal(38, GetWordRegisterValue(0, Acadia.L0_KP))
+                End Sub)
+        End Using
+    End Sub
+
+End Class

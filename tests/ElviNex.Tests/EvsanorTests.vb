@@ -1,0 +1,136 @@
+Imports ElviNex.AcadiaR1RegisterList
+
+' Evsanor family (IR35221): no Add Device menu item, so it is added by its part number as a design
+' file or the bus scan adds it; its register map is the AcadiaR1 page over the Evsanor designer
+' table, and its tools open from the Evsanor tiles.
+Public Class EvsanorTests
+
+    ' The map shows the Evsanor designer table and writes a Common field into the image.
+    <Fact>
+    Public Sub RegisterMapWritesAnEvsanorField()
+        UseDevice("IR35221")
+        Assert.Equal("Evsanor", Device(0).Family)
+        Using host = Hosted(New AcadiaR1RegisterMapUC)
+            Dim map = DirectCast(host.Controls(0), AcadiaR1RegisterMapUC)
+            map.trvRegisterCommon.SelectedNode = FindNode(map.trvRegisterCommon.Nodes, Function(n) n.Text = "AVS Idle Enter Delay")
+            map.nudTreeValue.Value = 77
+            map.btnTreeWrite.PerformClick()
+            Assert.Equal(77, GetWordRegisterValue(0, New stRegisterList("avs_idle_enter_delay", 36, 1, 7)))
+        End Using
+    End Sub
+
+    ' Offset tile: a negative Iout offset is stored in quarter amps as 11-bit two's complement
+    ' (PMBus IOUT_CAL_OFFSET) and read back; the Iin offset goes into its register.
+    <Fact>
+    Public Sub OffsetStoresANegativeIoutOffset()
+        UseDevice("IR35221")
+        Using host = Hosted(New EvsanorDesignToolsUC)
+            Dim tiles = DirectCast(host.Controls(0), EvsanorDesignToolsUC)
+            OnDialog(Of EvsanorOffset)(Sub() Click(tiles.PicBox(4)),
+                Sub(f)
+                    f.nudLoop1IoutOffset.Value = -1.5D
+                    f.nudLoop1IinOffset.Value = 3
+                    f.btnApply.PerformClick()
+                End Sub)
+            Assert.Equal(3, GetWordRegisterValue(0, AcadiaR1.L0_IIN_FIXED_OFFSET))
+            OnDialog(Of EvsanorOffset)(Sub() Click(tiles.PicBox(4)), Sub(f) Assert.Equal(-1.5D, f.nudLoop1IoutOffset.Value))
+        End Using
+    End Sub
+
+    ' ATA tile: the host form holds one EvsanorATAUC per loop; with real-time tuning on, loop 2's
+    ' overshoot threshold (4 mV steps) goes into loop 2's register only.
+    <Fact>
+    Public Sub AtaLoop2PanelWritesItsOvershootThreshold()
+        UseDevice("IR35221")
+        UpdateWordRegisterValue(0, AcadiaR1.L0_ERR_LTH, 2)
+        Using host = Hosted(New EvsanorDesignToolsUC)
+            Dim tiles = DirectCast(host.Controls(0), EvsanorDesignToolsUC)
+            OnDialog(Of EvsanorATA)(Sub() Click(tiles.PicBox(2)),
+                Sub(f)
+                    f.cboLoop.SelectedIndex = 1
+                    Dim loop2 = f.Controls.OfType(Of EvsanorATAUC)().ElementAt(1)
+                    loop2.chkTuningOn.Checked = True
+                    loop2.nudErrLth.Value = 15
+                    Assert.Equal("60 mV", loop2.lblErrLth.Text)
+                End Sub)
+        End Using
+        Assert.Equal(15, GetWordRegisterValue(0, AcadiaR1.L1_ERR_LTH))
+        Assert.Equal(2, GetWordRegisterValue(0, AcadiaR1.L0_ERR_LTH))
+    End Sub
+
+    ' Loadline & NTC tile: a 1.25 mOhm loadline is stored as droop code 1.25 / 5 x 256 = 64 and
+    ' kept on the loop as 1250.
+    <Fact>
+    Public Sub LoadlineIsStoredAsDroopCode()
+        UseDevice("IR35221")
+        Using host = Hosted(New EvsanorDesignToolsUC)
+            Dim tiles = DirectCast(host.Controls(0), EvsanorDesignToolsUC)
+            OnDialog(Of EvsanorLoadlineNTC)(Sub() Click(tiles.PicBox(3)),
+                Sub(f)
+                    f.Controls.OfType(Of EvsanorLoadlineNtcUC)().First().nudLoadline.Value = 1.25D
+                    f.btnApply.PerformClick()
+                End Sub)
+        End Using
+        Assert.Equal(64, GetWordRegisterValue(0, AcadiaR1.L0_CMD_VOUT_DROOP))
+        Assert.Equal(1250.0!, Device(0).LoopNumber(0).VoutDroop)
+    End Sub
+
+    ' System Settings tile: the two loops share one PMBus address box value; Fsw and the
+    ' temperature sensing mode (Traveler internal = 1) are stored on Apply.
+    <Fact>
+    Public Sub SystemSettingsStoreFswAndTemperatureSensing()
+        UseDevice("IR35221")
+        Dim fsw As Integer
+        Using host = Hosted(New EvsanorDesignToolsUC)
+            Dim tiles = DirectCast(host.Controls(0), EvsanorDesignToolsUC)
+            OnDialog(Of EvsanorSystemSettings)(Sub() Click(tiles.PicBox(5)),
+                Sub(f)
+                    f.nudLoop1PMBus.Value = &H41
+                    Assert.Equal(&H41, f.nudLoop2PMBus.Value)
+                    fsw = CInt((f.nudLoop1Fsw.Minimum + f.nudLoop1Fsw.Maximum) / 2)
+                    f.nudLoop1Fsw.Value = fsw
+                    f.radLoop1TravelerInternal.Checked = True
+                    f.btnApply.PerformClick()
+                End Sub)
+        End Using
+        Assert.Equal(fsw, GetWordRegisterValue(0, AcadiaRegisterList.Acadia.L0_CMD_FREQUENCY_SWITCH))
+        Assert.Equal(1, GetWordRegisterValue(0, AcadiaRegisterList.Acadia.L0_D2A_TSEN_SEL_MODE_TSEN))
+    End Sub
+
+    ' Device Mode tile: VR12.5 sets the VR12.5 mode bit (and clears VR13/IMVP8), and is shown so
+    ' when the dialog reopens.
+    <Fact>
+    Public Sub DeviceModeStoresVr125()
+        UseDevice("IR35221")
+        UpdateWordRegisterValue(0, AcadiaR1.VR13_MODE, 1)
+        Using host = Hosted(New EvsanorDesignToolsUC)
+            Dim tiles = DirectCast(host.Controls(0), EvsanorDesignToolsUC)
+            OnDialog(Of EvsanorDeviceMode)(Sub() Click(tiles.PicBox(0)),
+                Sub(f)
+                    f.radIntel.Checked = True
+                    f.radVR125.Checked = True
+                    f.btnApply.PerformClick()
+                End Sub)
+            Assert.Equal(1, GetWordRegisterValue(0, AcadiaR1.VR125_MODE_NVM))
+            Assert.Equal(0, GetWordRegisterValue(0, AcadiaR1.VR13_MODE))
+            Assert.Equal(1, GetWordRegisterValue(0, AcadiaR1.SVID_CLK_DATA_PULLUP_EN))
+            OnDialog(Of EvsanorDeviceMode)(Sub() Click(tiles.PicBox(0)), Sub(f) Assert.True(f.radVR125.Checked))
+        End Using
+    End Sub
+
+    ' PID tile: the host form holds EvsanorPIDUC panels; loop 1's Kp goes into L0_kp.
+    <Fact>
+    Public Sub PidLoop1PanelWritesItsKp()
+        UseDevice("IR35221")
+        Using host = Hosted(New EvsanorDesignToolsUC)
+            Dim tiles = DirectCast(host.Controls(0), EvsanorDesignToolsUC)
+            OnDialog(Of AcadiaPID)(Sub() Click(tiles.PicBox(1)),
+                Sub(f)
+                    Dim loop1 = f.Controls.OfType(Of EvsanorPIDUC)().First()
+                    loop1.nudKp.Value = If(loop1.nudKp.Value = 30, 31, 30)
+                    Assert.Equal(CInt(loop1.nudKp.Value), GetWordRegisterValue(0, AcadiaR1.L0_KP))
+                End Sub)
+        End Using
+    End Sub
+
+End Class
