@@ -63,7 +63,7 @@ Public Class AcadiaConfigFileListUC
         End Try
 
         lblConfigFile.ForeColor = Color.Black
-        ofd.InitialDirectory = ofd.FileName.Substring(0, ofd.FileName.LastIndexOf("\"))
+        ofd.InitialDirectory = IO.Path.GetDirectoryName(ofd.FileName)
         ofd.Dispose()
         ofd = Nothing
     End Sub

@@ -238,7 +238,7 @@ Public Class AcadiaR2ComparatorUC
 
             ' Reopens the dialog at the last loaded file's folder and name.
             If RecentlyLoadedRegMap <> "" Then
-                oFile.InitialDirectory = RecentlyLoadedRegMap.Substring(0, RecentlyLoadedRegMap.LastIndexOf("\"))
+                oFile.InitialDirectory = IO.Path.GetDirectoryName(RecentlyLoadedRegMap)
                 oFile.FileName = RecentlyLoadedRegMap.Substring(RecentlyLoadedRegMap.LastIndexOf("\") + 1)
             End If
 

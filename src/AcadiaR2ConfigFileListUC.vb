@@ -72,7 +72,7 @@ Public Class AcadiaR2ConfigFileListUC
                 End If
             End Try
             lblConfigFile.ForeColor = System.Drawing.Color.Black
-            ofd.InitialDirectory = ofd.FileName.Substring(0, ofd.FileName.LastIndexOf("\"))
+            ofd.InitialDirectory = IO.Path.GetDirectoryName(ofd.FileName)
             ofd.Dispose()
             ofd = Nothing
 

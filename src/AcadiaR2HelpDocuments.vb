@@ -13,7 +13,7 @@ Module AcadiaR2HelpDocumentsModule
         ''' Keeps everything before the last backslash, e.g. C:\Tool\App.exe gives
         ''' C:\Tool\Help\AcadiaR2\; a location without a backslash makes Substring throw.
         ''' </summary>
-        Private Shared AcadiaR2RootAddress As String = (assemblyLocation).Substring(0, assemblyLocation.LastIndexOf("\")) + "\Help\AcadiaR2\"
+        Private Shared AcadiaR2RootAddress As String = IO.Path.GetDirectoryName(assemblyLocation) + "\Help\AcadiaR2\"
         '=================================================================================================
         'Pi sense network 
         Public Shared PiSenseNetwork As String = AcadiaR2RootAddress + "PiSenseNetwork.pdf"

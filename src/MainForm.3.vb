@@ -55,7 +55,7 @@ Partial Public Class MainForm
             ' Nothing also equals "" here, so the first open skips the preset.
             If Me.recentlyLoadedRegMap <> "" Then
                 ' Split the stored full path at the last backslash into folder and file name.
-                .InitialDirectory = Me.recentlyLoadedRegMap.Substring(0, Me.recentlyLoadedRegMap.LastIndexOf("\"))
+                .InitialDirectory = IO.Path.GetDirectoryName(Me.recentlyLoadedRegMap)
                 .FileName = Me.recentlyLoadedRegMap.Substring(Me.recentlyLoadedRegMap.LastIndexOf("\") + 1)
             End If
         End With

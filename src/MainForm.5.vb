@@ -29,7 +29,7 @@ Partial Public Class MainForm
             If Not recentlyLoadedRegMap = "" Then
                 ' The stored path must contain a backslash. Text before the last backslash becomes
                 ' the folder and the rest the file name, so C:\a\b.pcd gives C:\a and b.pcd.
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
+                .InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedRegMap)
                 .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
             End If
         End With
@@ -287,7 +287,7 @@ Partial Public Class MainForm
             .Title = "Open File"
             .CheckFileExists = False
             If Not recentlyLoadedHexFile = "" Then
-                .InitialDirectory = recentlyLoadedHexFile.Substring(0, recentlyLoadedHexFile.LastIndexOf("\"))
+                .InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedHexFile)
                 .FileName = recentlyLoadedHexFile.Substring(recentlyLoadedHexFile.LastIndexOf("\") + 1)
             End If
         End With

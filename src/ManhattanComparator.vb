@@ -616,7 +616,7 @@ Public Class ManhattanComparator
             ' recentlyLoadedRegMap is shared by both CRC32 buttons, so either dialog opens on the
             ' file last loaded on either side.
             If recentlyLoadedRegMap <> "" Then
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
+                .InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedRegMap)
                 .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
             End If
         End With
@@ -716,7 +716,7 @@ Public Class ManhattanComparator
             .Title = "Open File"
             .CheckFileExists = False
             If recentlyLoadedRegMap <> "" Then
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
+                .InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedRegMap)
                 .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
             End If
         End With

@@ -646,7 +646,7 @@ Public Class ManhattanMapViewComparator
             .CheckFileExists = False
             ' Reopens the dialog on the last CRC32 file chosen for either map.
             If recentlyLoadedRegMap <> "" Then
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
+                .InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedRegMap)
                 .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
             End If
         End With
@@ -736,7 +736,7 @@ Public Class ManhattanMapViewComparator
             ' Shares recentlyLoadedRegMap with the left loader, so both dialogs open at the last
             ' CRC32 file used by either map.
             If recentlyLoadedRegMap <> "" Then
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
+                .InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedRegMap)
                 .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
             End If
         End With

@@ -182,7 +182,7 @@ Public Class ManhattanRegMapDecoder
             .Title = "Save File"
             If recentlySavedDecode <> "" Then
                 ' The saved path is split at its last backslash into a folder and a file name.
-                .InitialDirectory = recentlySavedDecode.Substring(0, recentlySavedDecode.LastIndexOf("\"))
+                .InitialDirectory = IO.Path.GetDirectoryName(recentlySavedDecode)
                 .FileName = recentlySavedDecode.Substring(recentlySavedDecode.LastIndexOf("\") + 1)
             End If
         End With

@@ -491,7 +491,7 @@ Public Class ManhattanSVIDComparator
             .Title = "Open File"
             .CheckFileExists = False
             If recentlyLoadedRegMap <> "" Then
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
+                .InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedRegMap)
                 .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
             End If
         End With
@@ -593,7 +593,7 @@ Public Class ManhattanSVIDComparator
             .Title = "Open File"
             .CheckFileExists = False
             If recentlyLoadedRegMap <> "" Then
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
+                .InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedRegMap)
                 .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
             End If
         End With

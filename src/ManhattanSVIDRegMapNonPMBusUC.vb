@@ -77,7 +77,7 @@ Public Class ManhattanSVIDRegMapNonPMBusUC
             If recentlyLoadedRegMap <> "" Then
                 ' recentlyLoadedRegMap is set only from an open dialog's FileName, a full path, so
                 ' it holds a backslash to split on.
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
+                .InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedRegMap)
                 .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
             End If
         End With
@@ -257,7 +257,7 @@ Public Class ManhattanSVIDRegMapNonPMBusUC
 
             'Try to register map that has already been loaded from previously
             If recentlyLoadedRegMap <> "" Then
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
+                .InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedRegMap)
                 .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
             End If
         End With
@@ -515,7 +515,7 @@ Public Class ManhattanSVIDRegMapNonPMBusUC
             .CheckFileExists = False
             'Try to register map that has already been loaded from previously
             If recentlyLoadedRegMap <> "" Then
-                .InitialDirectory = recentlyLoadedRegMap.Substring(0, recentlyLoadedRegMap.LastIndexOf("\"))
+                .InitialDirectory = IO.Path.GetDirectoryName(recentlyLoadedRegMap)
                 .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
             End If
         End With
