@@ -36,6 +36,11 @@
  * the program runs offline.  Captures of the SVID/AVS emulator hardware come back as zeros of
  * the length asked for.  The PMBus read-all (0x08) packs the loop's commands from the same
  * store, in the order and sizes the program's command table for the family gives.
+ * A write that covers a family's OTP/NVM command register completes the command at once, as the
+ * family's programmer reads it back: the OTP families clear the busy bits 7:5 of OTP_COMMAND and
+ * set the section's pointer to the image index the command carries; RockyR2 sets done (bit 15,
+ * bit 14 = 0, no failure) in NVM_COMMAND and marks the image written (CNFG 12, trim 22, user 42,
+ * index in the high byte) in its NVM_PTR bits.  Nothing is stored beyond the registers.
  */
 #include <ctype.h>
 #include <pthread.h>
@@ -55,7 +60,7 @@ typedef struct {
 } pmbcmd_t;
 
 typedef struct {
-    int addr, code, pid, sv, pages, page, ptr;
+    int addr, code, pid, sv, pages, page, ptr, fam;
     int idreg, svreg;
     int npmb, pmb[MAXPMB], pmbpage[MAXPMB], pmblast[MAXPMB];
     unsigned char *regs;
@@ -95,6 +100,7 @@ static void add_chip(char *entry)
     c = &chips[nchips++];
     memset(c, 0, sizeof *c);
     c->addr = (int)strtol(field[0], NULL, 0) & 0x7F;
+    c->fam = f;
     c->code = families[f].code;
     c->pages = families[f].pages;
     c->idreg = families[f].idreg;
@@ -175,11 +181,60 @@ static void reg_set(chip_t *c, int reg, int value)
     else c->regs[c->page * 256 + reg] = (unsigned char)value;
 }
 
+/* ---- OTP/NVM programming ---- */
+
+/* Per family the command word at cmd (low byte first): a command is running when it has a busy
+ * bit; completing it keeps the keep bits and sets the set bits. */
+static const struct { const char *fam; int cmd, busy, keep, set; } nvm_done[] = {
+    {"Baxter", 0xD0, 0xE0, 0xFF1F, 0}, {"Comanche", 0xD0, 0xE0, 0xFF1F, 0},
+    {"Katahdin", 0xD0, 0xE0, 0xFF1F, 0}, {"Salem", 0xCE, 0xE0, 0xFF1F, 0},
+    {"Meldara", 0xD0, 0xE0, 0xFF1F, 0}, {"MeldaraB", 0xD0, 0xE0, 0xFF1F, 0},
+    {"ManhattanSVID", 0xB0, 0xE0, 0xFF1F, 0}, {"ManhattanSVIDR1", 0xB0, 0xE0, 0xFF1F, 0},
+    {"RockyR2", 140, 0xFF, 0x3FFF, 0x8000},
+};
+/* The pointer a programming command moves: when (command & mask) == val, the field of width bits
+ * at shift in the word at ptr takes the command's low bits (base < 0), or the image's bit is set
+ * (image = high byte & 0x3F, less base, below width). */
+#define OTP(f, cmd, a, b) {f, cmd, 0xF8, 0x50, a, 3, 3, -1}, {f, cmd, 0xF8, 0x58, a, 0, 3, -1}, \
+    {f, cmd, 0xF0, 0x40, b, 0, 4, -1}
+static const struct { const char *fam; int cmd, mask, val, ptr, shift, width, base; } nvm_ptr[] = {
+    OTP("Baxter", 0xD0, 0xB6, 0xB8), OTP("Comanche", 0xD0, 0xA6, 0xA7), OTP("Katahdin", 0xD0, 0x9D, 0x9E),
+    OTP("Salem", 0xCE, 0xB6, 0xB8), OTP("Meldara", 0xD0, 0xA5, 0xA6), OTP("MeldaraB", 0xD0, 0xA5, 0xA6),
+    OTP("ManhattanSVID", 0xB0, 0x98, 0x99), OTP("ManhattanSVIDR1", 0xB0, 0x98, 0x99),
+    {"RockyR2", 140, 0xFF, 0x12, 84, 0, 5, 0}, {"RockyR2", 140, 0xFF, 0x22, 84, 5, 3, 0},
+    {"RockyR2", 140, 0xFF, 0x42, 88, 0, 16, 0}, {"RockyR2", 140, 0xFF, 0x42, 86, 0, 10, 16},
+};
+
+/* After a write of the register-file bytes lo..hi. */
+static void nvm_command(chip_t *c, int lo, int hi)
+{
+    for (int i = 0; i < (int)(sizeof nvm_done / sizeof nvm_done[0]); i++) {
+        int a = nvm_done[i].cmd, w;
+        if (strcmp(nvm_done[i].fam, families[c->fam].name) || a < lo || a > hi) continue;
+        w = c->regs[a] | c->regs[a + 1] << 8;
+        if (!(w & nvm_done[i].busy)) continue;
+        for (int j = 0; j < (int)(sizeof nvm_ptr / sizeof nvm_ptr[0]); j++) {
+            int p = nvm_ptr[j].ptr, v = c->regs[p] | c->regs[p + 1] << 8, m = (1 << nvm_ptr[j].width) - 1;
+            int img = (w >> 8 & 0x3F) - nvm_ptr[j].base;
+            if (strcmp(nvm_ptr[j].fam, nvm_done[i].fam) || nvm_ptr[j].cmd != a || (w & nvm_ptr[j].mask) != nvm_ptr[j].val) continue;
+            if (nvm_ptr[j].base < 0) v = (v & ~(m << nvm_ptr[j].shift)) | (w & m) << nvm_ptr[j].shift;
+            else if (img >= 0 && img < nvm_ptr[j].width) v |= 1 << (nvm_ptr[j].shift + img);
+            c->regs[p] = (unsigned char)v;
+            c->regs[p + 1] = (unsigned char)(v >> 8);
+        }
+        w = (w & nvm_done[i].keep) | nvm_done[i].set;
+        c->regs[a] = (unsigned char)w;
+        c->regs[a + 1] = (unsigned char)(w >> 8);
+    }
+}
+
 static void i2c_write(chip_t *c, const unsigned char *d, int n)
 {
+    int base = c->page * 256;
     if (n < 1) return;
     c->ptr = d[0];
     for (int i = 1; i < n; i++) reg_set(c, d[0] + i - 1, d[i]);
+    nvm_command(c, base + d[0], base + d[0] + n - 2);
 }
 
 static void i2c_read(chip_t *c, int n)
@@ -204,10 +259,10 @@ static void pmb_write(chip_t *c, int pidx, const unsigned char *d, int n)
     if (cmd == 0x00 && n >= 2) { c->pmbpage[pidx] = d[1]; return; }
     if ((cmd == 0xD0 || cmd == 0xD1) && n == 6 && d[1] == 4) {
         a = d[2] | d[3] << 8;
-        if (a + 1 < c->pages * 256) { c->regs[a] = d[4]; c->regs[a + 1] = d[5]; }
+        if (a + 1 < c->pages * 256) { c->regs[a] = d[4]; c->regs[a + 1] = d[5]; nvm_command(c, a, a + 1); }
         return;
     }
-    if (cmd == 0xD1 && n == 3) { c->regs[d[1]] = d[2]; return; }
+    if (cmd == 0xD1 && n == 3) { c->regs[d[1]] = d[2]; nvm_command(c, d[1], d[1]); return; }
     if (n == 1) return;
     a = pmb_backing(c, pidx, cmd);
     if (a >= 0 && n <= 3) {
