@@ -16,24 +16,7 @@ Partial Public Class AcadiaPIDUC
     ''' </summary>
     Private Function CurrentPoints() As Single
         Dim values() As Single = {If(ATCrossoverFreq = -1, -1, ATCrossoverFreq / 1000), ATPhaseMargin, ATGainMargin}
-        Dim mins() As TextBox = {txtFcoReqMin, txtPMReqMin, txtGMReqMin}
-        Dim maxs() As TextBox = {txtFcoReqMax, txtPMReqMax, txtGMReqMax}
-        Dim points As Single = 0
-        For i As Integer = 0 To 2
-            Dim lo As Single = CSng(mins(i).Text)
-            Dim hi As Single = CSng(maxs(i).Text)
-            Dim span As Single = Math.Max(hi - lo, 1)
-            If values(i) = -1 Then
-                points -= 1
-            ElseIf values(i) < lo Then
-                points -= (lo - values(i)) / span
-            ElseIf values(i) > hi Then
-                points -= (values(i) - hi) / span
-            Else
-                points += 1
-            End If
-        Next
-        Return points
+        Return PIDAutoTune.Points(values, New TextBox() {txtFcoReqMin, txtPMReqMin, txtGMReqMin}, New TextBox() {txtFcoReqMax, txtPMReqMax, txtGMReqMax})
     End Function
 
     ''' <summary>
@@ -82,36 +65,7 @@ Partial Public Class AcadiaPIDUC
         ContinueAutoTune = True
         btnAutoTuneAT.Enabled = False
         Try
-            For iterator As Integer = 0 To 4
-                Dim best(4) As Integer
-                For i As Integer = 0 To 4
-                    best(i) = Math.Min(Math.Max(starts(iterator, i), 0), maxima(i))
-                Next
-                Dim bestPoints As Single = SetGainsAT(best)
-                Dim improved As Boolean = True
-                While improved And ContinueAutoTune
-                    improved = False
-                    For i As Integer = 0 To 4
-                        For Each stepValue As Integer In New Integer() {1, -1}
-                            Dim trial() As Integer = CType(best.Clone, Integer())
-                            trial(i) += stepValue
-                            If trial(i) < 0 Or trial(i) > maxima(i) Then Continue For
-                            Dim trialPoints As Single = SetGainsAT(trial)
-                            If trialPoints > bestPoints Then
-                                best = trial
-                                bestPoints = trialPoints
-                                improved = True
-                            End If
-                        Next
-                    Next
-                    Application.DoEvents()
-                End While
-                For i As Integer = 0 To 4
-                    ATResults(iterator, i) = best(i)
-                Next
-                ATPoints(iterator) = bestPoints
-                If Not ContinueAutoTune Then Exit For
-            Next
+            PIDAutoTune.ClimbFromStarts(starts, maxima, AddressOf SetGainsAT, Function() ContinueAutoTune, ATResults, ATPoints)
         Catch ex As Exception
             MsgBox("Enter the auto tune parameters first.")
         End Try
@@ -123,22 +77,13 @@ Partial Public Class AcadiaPIDUC
     ''' Loads the gains of the start with the most points into the auto-tune tab.
     ''' </summary>
     Private Sub btnLoadFromResultsAT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadFromResultsAT.Click
-        Dim bestIterator As Integer = -1
-        For iterator As Integer = 0 To 4
-            If ATPoints(iterator) <> -1 AndAlso (bestIterator = -1 OrElse ATPoints(iterator) > ATPoints(bestIterator)) Then bestIterator = iterator
-        Next
-        If bestIterator = -1 Then
+        Dim gains() As Integer = PIDAutoTune.BestGains(ATResults, ATPoints)
+        If gains Is Nothing Then
             MsgBox("No auto tune results yet.")
             Exit Sub
         End If
-        Dim gains(4) As Integer
-        For i As Integer = 0 To 4
-            gains(i) = ATResults(bestIterator, i)
-        Next
         SetGainsAT(gains)
-        txtFcoAT.Text = If(ATCrossoverFreq = -1, "---", Format(ATCrossoverFreq / 1000.0F, "##0.0"))
-        txtPMAT.Text = If(ATPhaseMargin = -1, "N/A", Format(ATPhaseMargin, "##0.0"))
-        txtGMAT.Text = If(ATGainMargin = -1, "N/A", Format(ATGainMargin, "##0.0"))
+        PIDAutoTune.ShowResult(txtFcoAT, txtPMAT, txtGMAT, ATCrossoverFreq, ATPhaseMargin, ATGainMargin)
         Pid2ZeroAT()
     End Sub
 

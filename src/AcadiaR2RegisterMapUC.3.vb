@@ -34,107 +34,20 @@ Partial Public Class AcadiaR2RegisterMapUC
     End Sub
 
     Private Sub ShowSync()
-        If Device(SelectedDeviceIndex).InSync Then
-            tssSync.BackColor = Color.YellowGreen
-            tssSync.Text = "In Sync"
-        Else
-            tssSync.BackColor = Color.Yellow
-            tssSync.Text = "Off Sync"
-        End If
+        AcadiaR1RegisterMapUC.ShowSyncState(tssSync)
     End Sub
 
     Private Sub ShowResult(ByVal result As Integer)
-        If result = 0 Then
-            tssMessage.Text = "Ready"
-            tssMessage.ForeColor = Color.Black
-        ElseIf result = -1 Then
-            tssMessage.Text = "Check USB cable connections"
-            tssMessage.ForeColor = Color.Red
-        Else
-            tssMessage.Text = "Check device 3.3V and i2c connection/address"
-            tssMessage.ForeColor = Color.Red
-        End If
+        AcadiaR1RegisterMapUC.ShowResultState(tssMessage, result)
     End Sub
 
 #Region "Grid"
     Private Sub AddRegisterMap()
-        Dim Column As DataGridViewTextBoxColumn
-        dgvRegisterMap.Columns.Clear()
-        Column = New DataGridViewTextBoxColumn()
-        Column.Width = 43 * Xscale
-        Column.SortMode = DataGridViewColumnSortMode.NotSortable
-        Column.Name = "Base16"
-        Column.HeaderText = ""
-        dgvRegisterMap.Columns.Add(Column)
-        For i As Integer = 0 To &HE Step 2
-            Column = New DataGridViewTextBoxColumn()
-            Column.SortMode = DataGridViewColumnSortMode.NotSortable
-            Column.Width = 46 * Xscale
-            Column.Name = "A" + i.ToString
-            Column.HeaderText = Hex(i + 1) & ":" & Hex(i)
-            dgvRegisterMap.Columns.Add(Column)
-        Next
-        For i As Integer = 0 To &HBF
-            dgvRegisterMap.Rows.Add(Hex(i * 16).PadLeft(4, "0"c))
-            dgvRegisterMap.Rows(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        Next
-        dgvRegisterMap.Columns(0).DefaultCellStyle.Font = New Font("Arial", 9, FontStyle.Bold)
+        AcadiaR1RegisterMapUC.AddWordGrid(dgvRegisterMap)
     End Sub
 
-    ''' <summary>
-    ''' Shows the image as words (high byte first) and colours each word by its region; a word that
-    ''' differs from what the grid showed before is marked YellowGreen.
-    ''' </summary>
     Public Sub RefreshRegMap()
-        Dim rl As Object = RegionList()
-        Dim comCnfgEnd As Integer = rl.ComCnfgEnd, comTrimStart As Integer = rl.ComTrimStart, comTrimEnd As Integer = rl.ComTrimEnd
-        Dim comUserStart As Integer = rl.ComUserStart, comUserEnd As Integer = rl.ComUserEnd
-        Dim comROStart As Integer = rl.ComROStart, comROEnd As Integer = rl.ComROEnd
-        Dim comRWStart As Integer = rl.ComRWStart, comRWEnd As Integer = rl.ComRWEnd
-        Dim comUserROStart As Integer = rl.ComUserROStart, comUserROEnd As Integer = rl.ComUserROEnd
-        Dim loopTrimEnd As Integer = rl.LoopTrimEnd, loopUserStart As Integer = rl.LoopUserStart, loopUserEnd As Integer = rl.LoopUserEnd
-        Dim loopROStart As Integer = rl.LoopROStart, loopROEnd As Integer = rl.LoopROEnd
-        Dim loopRWStart As Integer = rl.LoopRWStart, loopRWEnd As Integer = rl.LoopRWEnd
-        Dim value As String
-        For i As Integer = 0 To &HBF
-            For j As Integer = 0 To 7
-                Dim addr As Integer = i * 16 + j * 2
-                value = Device(SelectedDeviceIndex).Buffer(addr + 1) & Device(SelectedDeviceIndex).Buffer(addr)
-                Dim cell As DataGridViewCell = dgvRegisterMap.Item(j + 1, i)
-                Dim offset As Integer = addr Mod 1024
-                Dim back As Color = Color.WhiteSmoke
-                If addr < 1024 Then
-                    If offset <= comCnfgEnd Then
-                        back = Color.Aquamarine
-                    ElseIf offset >= comTrimStart And offset <= comTrimEnd Then
-                        back = Color.Khaki
-                    ElseIf offset >= comUserStart And offset <= comUserEnd Then
-                        back = Color.PeachPuff
-                    ElseIf offset >= comROStart And offset <= comROEnd Then
-                        back = Color.BurlyWood
-                    ElseIf offset >= comRWStart And offset <= comRWEnd Then
-                        back = Color.LightSteelBlue
-                    ElseIf offset >= comUserROStart And offset <= comUserROEnd Then
-                        back = Color.BurlyWood
-                    End If
-                Else
-                    If offset <= loopTrimEnd Then
-                        back = Color.Khaki
-                    ElseIf offset >= loopUserStart And offset <= loopUserEnd Then
-                        back = Color.PeachPuff
-                    ElseIf offset >= loopROStart And offset <= loopROEnd Then
-                        back = Color.BurlyWood
-                    ElseIf offset >= loopRWStart And offset <= loopRWEnd Then
-                        back = Color.LightSteelBlue
-                    ElseIf offset >= &H200 Then
-                        back = Color.LightSteelBlue
-                    End If
-                End If
-                If registerMapLoaded And cell.Value IsNot Nothing AndAlso CStr(cell.Value) <> value Then back = Color.YellowGreen
-                cell.Style.BackColor = back
-                cell.Value = value
-            Next
-        Next
+        AcadiaR1RegisterMapUC.RefreshWordGrid(dgvRegisterMap, RegionList(), registerMapLoaded)
         registerMapLoaded = True
     End Sub
 
@@ -146,30 +59,11 @@ Partial Public Class AcadiaR2RegisterMapUC
 #End Region
 
 #Region "Register tree"
-    ''' <summary>
-    ''' Fills the three trees from the designer table: one group node per change of column 1 and one
-    ''' leaf per field, keyed in the tree's hashtable by its display name.
-    ''' </summary>
     Public Sub AddRegTreeNode()
         HashTableCommon = New Hashtable
         HashTableLoop0 = New Hashtable
         HashTableLoop1 = New Hashtable
-        Dim trees() As TreeView = {trvRegisterCommon, trvRegisterLoop0, trvRegisterLoop1}
-        Dim tables() As Hashtable = {HashTableCommon, HashTableLoop0, HashTableLoop1}
-        Dim scopes() As String = {"Common", "Loop0", "Loop1"}
-        For t As Integer = 0 To 2
-            trees(t).BeginUpdate()
-            trees(t).Nodes.Clear()
-            Dim group As TreeNode = Nothing
-            For i As Integer = 0 To reg.GetUpperBound(0)
-                If reg(i, 0) = scopes(t) Then
-                    If group Is Nothing OrElse group.Text <> reg(i, 1) Then group = trees(t).Nodes.Add(reg(i, 1))
-                    group.Nodes.Add(reg(i, 2))
-                    tables(t)(reg(i, 2)) = i
-                End If
-            Next
-            trees(t).EndUpdate()
-        Next
+        AcadiaR1RegisterMapUC.FillRegisterTrees(reg, New TreeView() {trvRegisterCommon, trvRegisterLoop0, trvRegisterLoop1}, New Hashtable() {HashTableCommon, HashTableLoop0, HashTableLoop1})
         tabLoop1.Enabled = Device(SelectedDeviceIndex).NumberOfLoops > 1
     End Sub
 
@@ -185,7 +79,7 @@ Partial Public Class AcadiaR2RegisterMapUC
     End Sub
 
     Private Function SelectedField() As stRegisterList
-        Return New stRegisterList(reg(trvIndex, 3), CInt(reg(trvIndex, 4)), CInt(reg(trvIndex, 5)), CInt(reg(trvIndex, 6)))
+        Return AcadiaR1RegisterMapUC.RegisterField(reg, trvIndex)
     End Function
 
     Private Sub trvRegister_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs) Handles trvRegisterCommon.AfterSelect, trvRegisterLoop0.AfterSelect, trvRegisterLoop1.AfterSelect
@@ -195,11 +89,7 @@ Partial Public Class AcadiaR2RegisterMapUC
         If sender Is trvRegisterLoop1 Then table = HashTableLoop1
         trvIndex = CInt(table(e.Node.Text))
         Dim field As stRegisterList = SelectedField()
-        lblRegName.Text = field.Name
-        Dim a As Integer = field.Address - field.Address Mod 2
-        lblTreeAddress.Text = "0x" & Hex(a) & "-" & Hex(a + 1) & "[" & (15 - field.Offset).ToString & ":" & (16 - field.Offset - field.Length).ToString & "]"
-        nudTreeValue.Minimum = 0
-        nudTreeValue.Maximum = CDec(Math.Pow(2, field.Length) - 1)
+        AcadiaR1RegisterMapUC.ShowFieldHeader(field, lblRegName, lblTreeAddress, nudTreeValue)
         txtTreeDescription.Text = reg(trvIndex, 7)
         btnTreeRead.Enabled = True
         btnTreeWrite.Enabled = True
@@ -210,11 +100,7 @@ Partial Public Class AcadiaR2RegisterMapUC
     End Sub
 
     Private Sub ShowTreeValue()
-        Dim field As stRegisterList = SelectedField()
-        Dim value As Integer = GetWordRegisterValue(SelectedDeviceIndex, field)
-        nudTreeValue.Value = Math.Min(value, nudTreeValue.Maximum)
-        lblValueHex.Text = "x" & Hex(value).PadLeft(4, "0"c)
-        txtRegisterDecoder.Text = Int2Bin(value, field.Length)
+        AcadiaR1RegisterMapUC.ShowFieldValue(SelectedField(), nudTreeValue, lblValueHex, txtRegisterDecoder)
     End Sub
 
     Private Sub btnTreeRead_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTreeRead.Click
@@ -243,35 +129,14 @@ Partial Public Class AcadiaR2RegisterMapUC
 
 #Region "Word read/write"
     Private Sub btnWordRead_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnWordRead.Click
-        Dim addr As Integer
-        Try
-            addr = CInt("&H" & txtWordAddress.Text) And &HFFE
-        Catch ex As Exception
-            MsgBox("Invalid address")
-            Exit Sub
-        End Try
-        If IsOnline() Then i2cReadWord(SelectedDeviceIndex, addr)
-        txtWordData.Text = Device(SelectedDeviceIndex).Buffer(addr + 1) & Device(SelectedDeviceIndex).Buffer(addr)
+        Dim data As String = Nothing
+        If Not AcadiaR1RegisterMapUC.ReadWordText(txtWordAddress.Text, IsOnline(), &HFFE, data) Then Exit Sub
+        txtWordData.Text = data
         RefreshRegMap()
     End Sub
 
     Private Sub btnWordWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnWordWrite.Click
-        Dim addr As Integer
-        Dim data As String
-        Try
-            addr = CInt("&H" & txtWordAddress.Text) And &HFFE
-            data = Hex(CInt("&H" & txtWordData.Text) And &HFFFF).PadLeft(4, "0"c)
-        Catch ex As Exception
-            MsgBox("Invalid address or data")
-            Exit Sub
-        End Try
-        Device(SelectedDeviceIndex).Buffer(addr + 1) = data.Substring(0, 2)
-        Device(SelectedDeviceIndex).Buffer(addr) = data.Substring(2, 2)
-        If IsOnline() Then
-            i2cWriteWord(addr)
-        Else
-            Device(SelectedDeviceIndex).InSync = False
-        End If
+        If Not AcadiaR1RegisterMapUC.WriteWordText(txtWordAddress.Text, txtWordData.Text, IsOnline(), &HFFE) Then Exit Sub
         ShowSync()
         RefreshRegMap()
     End Sub
@@ -279,32 +144,11 @@ Partial Public Class AcadiaR2RegisterMapUC
 
 #Region "Whole image"
     Private Sub btnReadAllRegister_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReadAllRegister.Click
-        If tssMessage.BackColor = Color.Orange Then Exit Sub
-        tssMessage.BackColor = Color.Orange
-        tssMessage.Text = "Reading..."
-        Dim result As Integer = 0
-        If IsOnline() Then
-            result = ReadDevice()
-            Device(SelectedDeviceIndex).InSync = (result = 0)
-        End If
-        ShowResult(result)
-        ShowSync()
-        RefreshRegMap()
-        tssMessage.BackColor = Color.White
+        AcadiaR1RegisterMapUC.TransferImage(tssMessage, tssSync, "Reading...", IsOnline(), AddressOf ReadDevice, AddressOf RefreshRegMap)
     End Sub
 
     Private Sub btnWriteAllRegister_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnWriteAllRegister.Click
-        If tssMessage.BackColor = Color.Orange Then Exit Sub
-        tssMessage.BackColor = Color.Orange
-        tssMessage.Text = "Writing..."
-        Dim result As Integer = 0
-        If IsOnline() Then
-            result = i2cWriteAcadiaDevice()
-            Device(SelectedDeviceIndex).InSync = (result = 0)
-        End If
-        ShowResult(result)
-        ShowSync()
-        tssMessage.BackColor = Color.White
+        AcadiaR1RegisterMapUC.TransferImage(tssMessage, tssSync, "Writing...", IsOnline(), AddressOf i2cWriteAcadiaDevice, Nothing)
     End Sub
 
     ''' <summary>
@@ -336,24 +180,13 @@ Partial Public Class AcadiaR2RegisterMapUC
     End Sub
 
     Private Sub btnLoadConfigFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLoadConfigFile.Click
-        Dim ofd As New OpenFileDialog
-        ofd.Filter = "Config File (*.txt)|*.txt|Multi-Image Config files (*.mic)|*.mic|All files (*.*)|*.*"
-        ofd.Title = "Open File"
-        If recentlyLoadedRegMap <> "" Then ofd.FileName = recentlyLoadedRegMap
-        If ofd.ShowDialog = DialogResult.OK Then
-            Dim image() As String
-            If ofd.FileName.ToLower.EndsWith(".mic") Then
-                image = AcadiaR1RegisterMapUC.LoadAcadiaMicFile(ofd.FileName, New AcadiaR2MicFileSelector)
-            Else
-                image = AcadiaR1RegisterMapUC.LoadAcadiaR1BRegisterMap(SelectedDeviceIndex, ofd)
-            End If
-            If image.Length > 0 Then
-                recentlyLoadedRegMap = ofd.FileName
-                Device(SelectedDeviceIndex).ConfigFile = ofd.FileName
-                ApplyImage(image)
-            End If
+        Dim fileName As String = Nothing
+        Dim image() As String = AcadiaR1RegisterMapUC.AskConfigImage(recentlyLoadedRegMap, Function() New AcadiaR2MicFileSelector, fileName)
+        If image.Length > 0 Then
+            recentlyLoadedRegMap = fileName
+            Device(SelectedDeviceIndex).ConfigFile = fileName
+            ApplyImage(image)
         End If
-        ofd.Dispose()
     End Sub
 
     ''' <summary>
@@ -376,44 +209,16 @@ Partial Public Class AcadiaR2RegisterMapUC
     End Sub
 
     Private Sub btnSaveRegisters_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSaveRegisters.Click
-        Dim sfd As New SaveFileDialog
-        sfd.Filter = "Config File (*.txt)|*.txt|All files (*.*)|*.*"
-        sfd.Title = "Save File"
-        sfd.OverwritePrompt = True
-        If recentlyLoadedRegMap <> "" Then sfd.FileName = recentlyLoadedRegMap
-        If sfd.ShowDialog = DialogResult.OK Then
-            Using writer As New StreamWriter(sfd.FileName)
-                writer.WriteLine("//Part Number : " & Device(SelectedDeviceIndex).PartNumber)
-                writer.WriteLine("//Date : " & Now.ToString)
-                For i As Integer = 0 To 3071
-                    writer.WriteLine(Hex(i).PadLeft(4, "0"c) & " " & Device(SelectedDeviceIndex).Buffer(i))
-                Next
-            End Using
-            recentlyLoadedRegMap = sfd.FileName
-            Device(SelectedDeviceIndex).ConfigFile = sfd.FileName
+        Dim fileName As String = AcadiaR1RegisterMapUC.AskConfigFileName(recentlyLoadedRegMap)
+        If fileName IsNot Nothing Then
+            AcadiaR1RegisterMapUC.WriteConfigFile(fileName, Device(SelectedDeviceIndex).PartNumber, Device(SelectedDeviceIndex).Buffer)
+            recentlyLoadedRegMap = fileName
+            Device(SelectedDeviceIndex).ConfigFile = fileName
         End If
-        sfd.Dispose()
     End Sub
 
     Private Sub btnSaveHexFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSaveHexFile.Click
-        Dim sfd As New SaveFileDialog
-        sfd.Filter = "Intel Hex Format (*.hex)|*.hex"
-        sfd.Title = "Save File"
-        If sfd.ShowDialog = DialogResult.OK Then
-            Using writer As New StreamWriter(sfd.FileName)
-                For offset As Integer = 0 To 3071 Step 16
-                    Dim line As String = ":10" & Hex(offset).PadLeft(4, "0"c) & "00"
-                    Dim checksum As Integer = 16 + (offset \ 256) + (offset Mod 256)
-                    For m As Integer = 0 To 15
-                        line &= Device(SelectedDeviceIndex).Buffer(offset + m)
-                        checksum += CInt("&H" & Device(SelectedDeviceIndex).Buffer(offset + m))
-                    Next
-                    writer.WriteLine(line & Hex((256 - checksum Mod 256) Mod 256).PadLeft(2, "0"c))
-                Next
-                writer.WriteLine(":00000001FF")
-            End Using
-        End If
-        sfd.Dispose()
+        AcadiaR1RegisterMapUC.SaveHexFile()
     End Sub
 #End Region
 
@@ -437,17 +242,8 @@ Partial Public Class AcadiaR2RegisterMapUC
         LoadStandardConfigFile()
     End Sub
 
-    ''' <summary>
-    ''' standardFile rows are address (four hex digits), value, mask; each row's value goes into
-    ''' the image at its address.
-    ''' </summary>
     Private Sub LoadStandardConfigFile()
-        Dim image(3071) As String
-        For i As Integer = 0 To standardFile.GetUpperBound(0)
-            Dim addr As Integer = CInt("&H" & standardFile(i, 0))
-            If addr < 3072 Then image(addr) = standardFile(i, 1)
-        Next
-        ApplyImage(image)
+        ApplyImage(AcadiaR1RegisterMapUC.StandardImage(standardFile))
     End Sub
 
     Private Sub HelpToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HelpToolStripMenuItem.Click

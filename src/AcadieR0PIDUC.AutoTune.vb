@@ -63,60 +63,13 @@ Partial Public Class AcadieR0PIDUC
     End Sub
 
     ''' <summary>
-    ''' Five starting rows (one per start) of Kp, Ki, Kd, Kpole1 and Kpole2 codes from the load
-    ''' line in txtLoadlineAT (mOhm), with the same fits as the other auto-tune pages.
-    ''' </summary>
-    Private Function KStartingGenerator() As Integer(,)
-        Dim Lload As Single = CSng(txtLoadlineAT.Text)
-        Dim starts(4, 4) As Integer
-        Dim kpMax As Integer = Math.Max(0, CInt(-6.5938 * Lload + 53.865))
-        Dim kdMin As Integer = Math.Max(0, CInt(-7.5 * Lload + 49.5))
-        Dim kiMin As Integer = (kpMax + kdMin) \ 2
-        Dim kp() As Integer = {28, 30, 32, 34, 36}
-        Dim kiStart() As Integer = {27, 24, 30, 33, 36}
-        Dim kd() As Integer = {kdMin, (kdMin + kiMin) \ 2, kiMin, (kiMin + kpMax) \ 2, kpMax}
-        For iterator As Integer = 0 To 4
-            starts(iterator, 0) = kp(iterator)
-            starts(iterator, 1) = kiStart(iterator)
-            starts(iterator, 2) = kd(iterator)
-            starts(iterator, 3) = CInt(3.71 * Lload + 5.46)
-            starts(iterator, 4) = CInt(2.85 * Lload + 2.16)
-        Next
-        Return starts
-    End Function
-
-    ''' <summary>
     ''' Points of the present AT result against the limits of the tab: 1 for each of crossover,
     ''' phase margin and gain margin inside its limits, less the distance outside them relative to
     ''' the limit span. A value that was not found counts -1.
     ''' </summary>
     Private Function CurrentPoints() As Single
         Dim values() As Single = {If(ATCrossoverFreq = -1, -1, ATCrossoverFreq / 1000), ATPhaseMargin, ATGainMargin}
-        Dim mins() As TextBox = {txtFcoReqMin, txtPMReqMin, txtGMReqMin}
-        Dim maxs() As TextBox = {txtFcoReqMax, txtPMReqMax, txtGMReqMax}
-        Dim points As Single = 0
-        For i As Integer = 0 To 2
-            Dim lo As Single = CSng(mins(i).Text)
-            Dim hi As Single = CSng(maxs(i).Text)
-            Dim span As Single = Math.Max(hi - lo, 1)
-            If values(i) = -1 Then
-                points -= 1
-            ElseIf values(i) < lo Then
-                points -= (lo - values(i)) / span
-            ElseIf values(i) > hi Then
-                points -= (values(i) - hi) / span
-            Else
-                points += 1
-            End If
-        Next
-        Return points
-    End Function
-
-    ''' <summary>
-    ''' Points of the best result of start iterator (0 to 4), -1 before it has run.
-    ''' </summary>
-    Private Function PointsCalculator(ByVal iterator As Integer) As Single
-        Return ATPoints(iterator)
+        Return PIDAutoTune.Points(values, New TextBox() {txtFcoReqMin, txtPMReqMin, txtGMReqMin}, New TextBox() {txtFcoReqMax, txtPMReqMax, txtGMReqMax})
     End Function
 
     Private Function SetGainsAT(ByVal gains() As Integer) As Single
@@ -143,7 +96,7 @@ Partial Public Class AcadieR0PIDUC
         Dim starts As Integer(,)
         Try
             RecalculateRequirements()
-            starts = KStartingGenerator()
+            starts = PIDAutoTune.StartingGains(CSng(txtLoadlineAT.Text))
         Catch ex As Exception
             MsgBox("Enter the auto tune parameters first.")
             Exit Sub
@@ -151,36 +104,7 @@ Partial Public Class AcadieR0PIDUC
         ContinueAutoTune = True
         btnAutoTuneAT.Enabled = False
         Try
-            For iterator As Integer = 0 To 4
-                Dim best(4) As Integer
-                For i As Integer = 0 To 4
-                    best(i) = Math.Min(Math.Max(starts(iterator, i), 0), maxima(i))
-                Next
-                Dim bestPoints As Single = SetGainsAT(best)
-                Dim improved As Boolean = True
-                While improved And ContinueAutoTune
-                    improved = False
-                    For i As Integer = 0 To 4
-                        For Each stepValue As Integer In New Integer() {1, -1}
-                            Dim trial() As Integer = CType(best.Clone, Integer())
-                            trial(i) += stepValue
-                            If trial(i) < 0 Or trial(i) > maxima(i) Then Continue For
-                            Dim trialPoints As Single = SetGainsAT(trial)
-                            If trialPoints > bestPoints Then
-                                best = trial
-                                bestPoints = trialPoints
-                                improved = True
-                            End If
-                        Next
-                    Next
-                    Application.DoEvents()
-                End While
-                For i As Integer = 0 To 4
-                    ATResults(iterator, i) = best(i)
-                Next
-                ATPoints(iterator) = bestPoints
-                If Not ContinueAutoTune Then Exit For
-            Next
+            PIDAutoTune.ClimbFromStarts(starts, maxima, AddressOf SetGainsAT, Function() ContinueAutoTune, ATResults, ATPoints)
         Catch ex As Exception
             MsgBox("Enter the auto tune parameters first.")
         End Try
@@ -192,22 +116,13 @@ Partial Public Class AcadieR0PIDUC
     ''' Loads the gains of the start with the most points into the auto-tune tab.
     ''' </summary>
     Private Sub btnLoadFromResultsAT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadFromResultsAT.Click
-        Dim bestIterator As Integer = -1
-        For iterator As Integer = 0 To 4
-            If ATPoints(iterator) <> -1 AndAlso (bestIterator = -1 OrElse ATPoints(iterator) > ATPoints(bestIterator)) Then bestIterator = iterator
-        Next
-        If bestIterator = -1 Then
+        Dim gains() As Integer = PIDAutoTune.BestGains(ATResults, ATPoints)
+        If gains Is Nothing Then
             MsgBox("No auto tune results yet.")
             Exit Sub
         End If
-        Dim gains(4) As Integer
-        For i As Integer = 0 To 4
-            gains(i) = ATResults(bestIterator, i)
-        Next
         SetGainsAT(gains)
-        txtFcoAT.Text = If(ATCrossoverFreq = -1, "---", Format(ATCrossoverFreq / 1000.0F, "##0.0"))
-        txtPMAT.Text = If(ATPhaseMargin = -1, "N/A", Format(ATPhaseMargin, "##0.0"))
-        txtGMAT.Text = If(ATGainMargin = -1, "N/A", Format(ATGainMargin, "##0.0"))
+        PIDAutoTune.ShowResult(txtFcoAT, txtPMAT, txtGMAT, ATCrossoverFreq, ATPhaseMargin, ATGainMargin)
         Pid2ZeroAT()
     End Sub
 
@@ -227,11 +142,7 @@ Partial Public Class AcadieR0PIDUC
     End Sub
 
     Private Sub btnShowCurrentPoints_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowCurrentPoints.Click
-        MsgBox("Iterator: 0, Points = " & PointsCalculator(0) & Environment.NewLine & _
-               "Iterator: 1, Points = " & PointsCalculator(1) & Environment.NewLine & _
-               "Iterator: 2, Points = " & PointsCalculator(2) & Environment.NewLine & _
-               "Iterator: 3, Points = " & PointsCalculator(3) & Environment.NewLine & _
-               "Iterator: 4, Points = " & PointsCalculator(4) & Environment.NewLine)
+        MsgBox(PIDAutoTune.PointsMessage(ATPoints))
     End Sub
 
 #End Region

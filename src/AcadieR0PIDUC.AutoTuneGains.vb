@@ -9,71 +9,44 @@ Partial Public Class AcadieR0PIDUC
 
     Private Sub CalculateKpAT()
         Dim Value As Integer
-        Dim Binary As String
-        Dim ValueExp, ValueMantissa As Single
 
         Value = System.Convert.ToInt32(nudKpAT.Value)
         Value = ModifyKp(Value, CInt(txtNumOfPhasesAT.Text))
-        Binary = UtilityModule.Int2Bin(Value, 6)
-        ValueMantissa = UtilityModule.Bin2Int(Binary.Substring(0, 4), False)
-        ValueExp = UtilityModule.Bin2Int(Binary.Substring(4, 2), False)
-        KpAT = (4 + ValueExp) * (2 ^ (ValueMantissa - 13))
+        KpAT = PIDAutoTune.GainCode(Value, 13)
         lblKpAT.Text = Format(KpAT, "##0.0000")
     End Sub
 
     Private Sub CalculateKiAT()
         Dim Value As Integer
-        Dim Binary As String
-        Dim ValueExp, ValueMantissa As Single
 
         Value = System.Convert.ToInt32(nudKiAT.Value)
-        Binary = UtilityModule.Int2Bin(Value, 6)
-        ValueMantissa = UtilityModule.Bin2Int(Binary.Substring(0, 4), False)
-        ValueExp = UtilityModule.Bin2Int(Binary.Substring(4, 2), False)
-        KiAT = (4 + ValueExp) * (2 ^ (ValueMantissa - 23))
+        KiAT = PIDAutoTune.GainCode(Value, 23)
         lblKiAT.Text = Format(KiAT, "##0.0000")
     End Sub
 
     Private Sub CalculateKdAT()
         Dim Value As Integer
-        Dim Binary As String
-        Dim ValueExp, ValueMantissa As Single
 
         Value = System.Convert.ToInt32(nudKdAT.Value)
         Value = ModifyKd(Value, CInt(txtNumOfPhasesAT.Text))
-        Binary = UtilityModule.Int2Bin(Value, 6)
-        ValueMantissa = UtilityModule.Bin2Int(Binary.Substring(0, 4), False)
-        ValueExp = UtilityModule.Bin2Int(Binary.Substring(4, 2), False)
-        KdAT = (4 + ValueExp) * (2 ^ (ValueMantissa - 10))
+        KdAT = PIDAutoTune.GainCode(Value, 10)
         lblKdAT.Text = Format(KdAT, "##0.0000")
     End Sub
 
     Private Sub CalculateKpole1AT()
-        Dim Value As Integer
-        Dim Mant As Single
-        Dim Exp As Single
         Dim alpha As Single
 
-        Value = ModifyKpoles(System.Convert.ToInt32(nudKpole1AT.Value), CInt(txtNumOfPhasesAT.Text))
-        Exp = Math.Floor(Value / 4)
-        Mant = Value Mod 4
-        alpha = (4 + Mant) * (2 ^ (Exp - 9))
-        LPF1AT = (alpha * CSng(4.8 * (10 ^ 7))) / (Math.PI * ((4 - (4 * alpha) - (alpha ^ 2)) ^ 0.5))
+        alpha = PIDAutoTune.PoleAlpha(ModifyKpoles(System.Convert.ToInt32(nudKpole1AT.Value), CInt(txtNumOfPhasesAT.Text)), 9)
+        LPF1AT = PIDAutoTune.PoleFrequency(alpha, CSng(4.8 * (10 ^ 7)))
         lblLPF1AT.Text = Format(alpha, "##0.0000")
         txtKpole1AT.Text = Format(LPF1AT / 1000, "###0.0")
     End Sub
 
     Private Sub CalculateKpole2AT()
-        Dim Value As Integer
-        Dim Mant As Single
-        Dim Exp As Single
         Dim alpha As Single
 
-        Value = ModifyKpoles(System.Convert.ToInt32(nudKpole2AT.Value), CInt(txtNumOfPhasesAT.Text))
-        Exp = Math.Floor(Value / 4)
-        Mant = Value Mod 4
-        alpha = (4 + Mant) * (2 ^ (Exp - 8))
-        LPF2AT = (alpha * CSng(2.4 * (10 ^ 7))) / (Math.PI * ((4 - (4 * alpha) - (alpha ^ 2)) ^ 0.5))
+        alpha = PIDAutoTune.PoleAlpha(ModifyKpoles(System.Convert.ToInt32(nudKpole2AT.Value), CInt(txtNumOfPhasesAT.Text)), 8)
+        LPF2AT = PIDAutoTune.PoleFrequency(alpha, CSng(2.4 * (10 ^ 7)))
         lblLPF2AT.Text = Format(alpha, "##0.0000")
         txtKpole2AT.Text = Format(LPF2AT / 1000, "###0.0")
     End Sub
@@ -83,25 +56,7 @@ Partial Public Class AcadieR0PIDUC
     ''' txtLoadlineAT (mOhm) with the same quadratic fits as the other auto-tune pages.
     ''' </summary>
     Private Sub RecalculateRequirements()
-        Dim LoadLine As Single
-        Dim MinSingle, MaxSingle As Single
-
-        LoadLine = CSng(txtLoadlineAT.Text)
-
-        MinSingle = 17.28 * (LoadLine ^ 2) - (65.28 * LoadLine) + 84.48
-        txtFcoReqMin.Text = Math.Round(MinSingle)
-        MaxSingle = 20.28 * (LoadLine ^ 2) - (86.84 * LoadLine) + 117.52
-        txtFcoReqMax.Text = Math.Round(MaxSingle)
-
-        MinSingle = -13.92 * (LoadLine ^ 2) + (59.04 * LoadLine) + 25.92
-        txtPMReqMin.Text = Math.Round(MinSingle)
-        MaxSingle = -15.08 * (LoadLine ^ 2) + (56.68 * LoadLine) + 48.88
-        txtPMReqMax.Text = Math.Round(MaxSingle)
-
-        MinSingle = -2.02 * (LoadLine ^ 2) + (11.81 * LoadLine) + 6.53
-        txtGMReqMin.Text = Math.Round(MinSingle)
-        MaxSingle = -6.81 * (LoadLine ^ 2) + (20.75 * LoadLine) + 10.712
-        txtGMReqMax.Text = Math.Round(MaxSingle)
+        PIDAutoTune.SetRequirements(CSng(txtLoadlineAT.Text), txtFcoReqMin, txtFcoReqMax, txtPMReqMin, txtPMReqMax, txtGMReqMin, txtGMReqMax)
     End Sub
 
 #End Region

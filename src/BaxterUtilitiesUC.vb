@@ -1,127 +1,25 @@
 ''' <summary>
 ''' Utilities tab of the Baxter device panel: one tile (icon, header and subheader) per Baxter
-''' utility form, laid out in two columns on the pattern of the register-map tiles. A click on any
+''' utility form, on the tiles of ManhattanUtilitiesUC. A click on any
 ''' part of a tile opens that tool's form as a dialog for the selected device.
 ''' </summary>
 Public Class BaxterUtilitiesUC
-    Inherits System.Windows.Forms.UserControl
+    Inherits ManhattanUtilitiesUC
 
-    ''' <summary>
-    ''' Room for ten tiles; the handlers index these arrays by the sender's Tag. Subheaders without a
-    ''' tile are blank text boxes, so the device panel may clear any of them.
-    ''' </summary>
-    Friend PicBox(9) As PictureBox
-    Friend IconHeader(9) As Label
-    Friend IconSubheader(9) As TextBox
-    Private ReadOnly HeaderString() As String = {"Config Checker", "Programmer", "Security", "Spread Spectrum"}
-    Private ReadOnly SubHeaderString() As String = {"Check the configuration against a VR standard", "Program the MTP configuration", "Lock and protect the configuration", "Switching frequency spread spectrum on or off"}
-    Private ReadOnly IconColor As Color = Color.FromArgb(0, 114, 198)
     ''' <summary>
     ''' The spread-spectrum tile opens no form; BaxterDeviceUC handles its click.
     ''' </summary>
     Friend Const SpreadSpectrumTile As Integer = 3
 
     Public Sub New()
-        Me.Dock = DockStyle.Fill
-        Me.AutoScroll = True
-        Me.BackColor = Color.White
-        AddControls()
-    End Sub
-
-    Private Sub AddControls()
-        Dim Icon() As Image = {My.Resources.CheckI2C, My.Resources.ProgramDevice, My.Resources.BaxterWriteProtectAll, My.Resources.Mode}
-        For k = 0 To HeaderString.Length - 1 'runs for each picture Box
-            Dim Link As New PictureBox
-            Link.BorderStyle = BorderStyle.None
-            Link.Location = New Point((37 + 330 * (k Mod 2)) * GlobalVariables.Xscale, (20 + 80 * (k \ 2)) * GlobalVariables.Yscale)
-            Link.Size = New Size(300 * GlobalVariables.Xscale, 60 * GlobalVariables.Yscale)
-            Link.Tag = k
-            Link.Image = Icon(k)
-            Link.Name = "picBox" & k.ToString
-            AddHandler Link.Click, AddressOf GUIpicBox_Click
-            AddHandler Link.MouseEnter, AddressOf GUIpicBox_MouseEnter
-            AddHandler Link.MouseLeave, AddressOf GUIpicBox_MouseLeave
-            PicBox(k) = Link
-            Me.Controls.Add(Link)
-
-            Dim Header As New Label
-            Header.AutoSize = False
-            Header.Size = New Size(240 * GlobalVariables.Xscale, 24 * GlobalVariables.Yscale)
-            Header.BackColor = IconColor
-            Header.Anchor = AnchorStyles.None
-            Header.Font = New Font("Arial Narrow", 14 * GlobalVariables.Xscale, FontStyle.Bold, GraphicsUnit.Point, 0)
-            Header.ForeColor = Color.White
-            Header.Location = New Point(60 * GlobalVariables.Xscale, 0)
-            Header.Text = HeaderString(k)
-            AddHandler Header.MouseEnter, AddressOf GUIpicBox_MouseEnter
-            AddHandler Header.MouseLeave, AddressOf GUIpicBox_MouseLeave
-            AddHandler Header.Click, AddressOf GUIpicBox_Click
-            Header.Tag = k
-            IconHeader(k) = Header
-            PicBox(k).Controls.Add(Header)
-
-            Dim SubHeader As New TextBox
-            SubHeader.ReadOnly = True
-            SubHeader.BorderStyle = BorderStyle.None
-            SubHeader.BackColor = Color.White
-            SubHeader.AutoSize = False
-            SubHeader.Size = New Size(240 * GlobalVariables.Xscale, 38 * GlobalVariables.Yscale)
-            SubHeader.WordWrap = True
-            SubHeader.Multiline = True
-            SubHeader.Anchor = AnchorStyles.None
-            SubHeader.Font = New Font("Arial", 11 * GlobalVariables.Xscale, FontStyle.Regular, GraphicsUnit.Point, 0)
-            SubHeader.ForeColor = Color.Black
-            SubHeader.Location = New Point(60 * GlobalVariables.Xscale, 24 * GlobalVariables.Yscale)
-            SubHeader.Text = SubHeaderString(k)
-            AddHandler SubHeader.MouseEnter, AddressOf GUIpicBox_MouseEnter
-            AddHandler SubHeader.MouseLeave, AddressOf GUIpicBox_MouseLeave
-            AddHandler SubHeader.Click, AddressOf GUIpicBox_Click
-            SubHeader.Tag = k
-            IconSubheader(k) = SubHeader
-            PicBox(k).Controls.Add(SubHeader)
-        Next
+        MyBase.New({"Config Checker", "Programmer", "Security", "Spread Spectrum"},
+                   {"Check the configuration against a VR standard", "Program the MTP configuration", "Lock and protect the configuration", "Switching frequency spread spectrum on or off"},
+                   {My.Resources.CheckI2C, My.Resources.ProgramDevice, My.Resources.BaxterWriteProtectAll, My.Resources.Mode},
+                   New Func(Of Form)() {Function() New BaxterChecker, Function() New BaxterProgrammer, Function() New BaxterSecurity, Function() Nothing})
+        ' Subheaders without a tile are blank text boxes, so the device panel may clear any of them.
         For k = HeaderString.Length To IconSubheader.Length - 1
             IconSubheader(k) = New TextBox
         Next
-    End Sub
-
-    Private Sub GUIpicBox_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim index As Integer = sender.tag
-        PicBox(index).BackColor = Color.LightGray
-        IconHeader(index).BackColor = Color.LightGray
-        IconHeader(index).ForeColor = Color.Blue
-        IconSubheader(index).BackColor = Color.LightGray
-    End Sub
-
-    Private Sub GUIpicBox_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim index As Integer = sender.tag
-        PicBox(index).BackColor = Color.White
-        IconHeader(index).BackColor = IconColor
-        IconHeader(index).ForeColor = Color.White
-        IconSubheader(index).BackColor = Color.White
-    End Sub
-
-    ''' <summary>
-    ''' The form behind tile index, in the order of HeaderString.
-    ''' </summary>
-    Friend Function ToolForm(ByVal index As Integer) As System.Windows.Forms.Form
-        Select Case index
-            Case 0
-                Return New BaxterChecker
-            Case 1
-                Return New BaxterProgrammer
-            Case 2
-                Return New BaxterSecurity
-        End Select
-        Return Nothing
-    End Function
-
-    Private Sub GUIpicBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim Showform As System.Windows.Forms.Form = ToolForm(sender.tag)
-        If Showform Is Nothing Then Exit Sub
-        Showform.ShowDialog()
-        ' ShowDialog does not dispose the form when it closes, so it is disposed here.
-        Showform.Dispose()
     End Sub
 
 End Class

@@ -1033,7 +1033,8 @@ Public Class EvsanorChecker
     Private Sub CheckValueOrRange(ByVal register As stRegisterList, ByVal value As Integer, _
                             ByVal min As Integer, ByVal max As Integer, ByVal reason As String)
 
-        Dim regValue As Integer = GetRegisterValue(SelectedDeviceIndex, register)
+        ' Read as CheckRegisterValue and CheckRegisterRange read: the word families by word.
+        Dim regValue As Integer = If(Device(SelectedDeviceIndex).Family = "Acadia" OrElse Device(SelectedDeviceIndex).Family = "Evsanor", GetWordRegisterValue(SelectedDeviceIndex, register), GetRegisterValue(SelectedDeviceIndex, register))
 
         ' Passes when the value equals the single allowed value or lies inside min..max inclusive.
         ' Example with 0, 6, 10: the values 0, 6 and 10 pass, while 3 and 11 are flagged with 8

@@ -7,9 +7,7 @@ Public Class ManhattanDesignToolsUC
 
     Public Sub New()
         MyBase.New({"Design Wizard"}, {"Step-by-step guide to designing a complete VR"}, {My.Resources.Mode},
-                   New Func(Of Form)() {Function() ManhattanSVIDDesignToolsUC.DesignWizardForm()})
-        IconColor = Color.FromArgb(251, 176, 65)
-        IconHeader(0).BackColor = IconColor
+                   New Func(Of Form)() {Function() ManhattanSVIDDesignToolsUC.DesignWizardForm()}, Color.FromArgb(251, 176, 65))
     End Sub
 
 End Class

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Utilities tab of the Manhattan device panel, and the tile host the other Manhattan and
-''' ManhattanSVID tool tabs are built on: one tile (icon, header and subheader) per tool form, laid
+''' ManhattanSVID tool tabs (and those of Baxter, Comanche, Katahdin, M2, Meldara and Salem) are
+''' built on: one tile (icon, header and subheader) per tool form, laid
 ''' out in two columns on the pattern of ManhattanSVIDRegMapNonPMBusUC.AddControls. A click on any
 ''' part of a tile opens that tool's form as a dialog for the selected device.
 ''' </summary>
@@ -28,7 +29,8 @@ Public Class ManhattanUtilitiesUC
                New Func(Of Form)() {Function() New ManhattanComparator, Function() New ManhattanMapViewComparator, Function() New ManhattanRegMapDecoder})
     End Sub
 
-    Protected Sub New(ByVal headers() As String, ByVal subHeaders() As String, ByVal icons() As Image, ByVal forms() As Func(Of Form))
+    Protected Sub New(ByVal headers() As String, ByVal subHeaders() As String, ByVal icons() As Image, ByVal forms() As Func(Of Form), Optional ByVal tileColor As Color = Nothing)
+        If Not tileColor.IsEmpty Then IconColor = tileColor
         HeaderString = headers
         SubHeaderString = subHeaders
         ToolForms = forms
@@ -108,9 +110,10 @@ Public Class ManhattanUtilitiesUC
     End Sub
 
     ''' <summary>
-    ''' The form behind tile index, in the order of HeaderString.
+    ''' The form behind tile index, in the order of HeaderString; Nothing for an index without a tile.
     ''' </summary>
     Friend Function ToolForm(ByVal index As Integer) As System.Windows.Forms.Form
+        If index < 0 OrElse index >= ToolForms.Length Then Return Nothing
         Return ToolForms(index)()
     End Function
 

@@ -6,26 +6,10 @@
 ''' registers.
 ''' </summary>
 Public Class MeldaraLoadlineNTCUC
-    Inherits System.Windows.Forms.UserControl
+    Inherits LoadlineNtcPageUC
 
     Friend WithEvents chkDisableLoadline As New CheckBox
-    Friend WithEvents nudLoadline As New NumericUpDown
-    Friend WithEvents nudAvpBW As New NumericUpDown
-    Friend WithEvents nudBetaConst As New NumericUpDown
-    Friend WithEvents nudRth As New NumericUpDown
-    Friend WithEvents nudRseries As New NumericUpDown
-    Friend WithEvents radDcr As New RadioButton
-    Friend WithEvents nudInductor As New NumericUpDown
-    Friend WithEvents nudDCR As New NumericUpDown
-    Friend WithEvents nudRcs As New NumericUpDown
-    Friend WithEvents cboCcs As New ComboBox
-    Friend WithEvents cboCsen As New ComboBox
-    Friend WithEvents radRdsOn As New RadioButton
-    Friend WithEvents chkEnableR2 As New CheckBox
-    Friend WithEvents nudRdsOnR1 As New NumericUpDown
-    Friend WithEvents nudRdsOnR2 As New NumericUpDown
     Private ReadOnly _loopNumber As Integer
-    Private ReadOnly CapacitorValues() As String = {"1 nF", "1.5 nF", "2.2 nF", "3.3 nF", "4.7 nF", "6.8 nF", "10 nF", "15 nF", "22 nF", "33 nF", "47 nF", "68 nF", "100 nF", "150 nF", "220 nF"}
 
     ''' <summary>
     ''' AVP bandwidth in kHz, stored by the form as the loop's AVPBW.
@@ -46,62 +30,8 @@ Public Class MeldaraLoadlineNTCUC
         loadline.Controls.Add(chkDisableLoadline)
         AddField(loadline, "Loadline (register code)", nudLoadline, 1, 0, 255, 0)
         AddField(loadline, "AVP Bandwidth (kHz)", nudAvpBW, 2, 0, 2000, 0)
-        Dim ntc As GroupBox = AddGroup("NTC", 10, 140, 320, 120)
-        AddField(ntc, "Beta Constant", nudBetaConst, 0, 0, 10000, 0)
-        AddField(ntc, "Rth (kOhm)", nudRth, 1, 0, 1000, 0)
-        AddField(ntc, "Rseries (kOhm)", nudRseries, 2, 0, 1000, 0)
-        Dim sense As GroupBox = AddGroup("Current Sense", 340, 10, 320, 310)
-        radDcr.Text = "Inductor DCR"
-        radDcr.Location = New Point(10, 20)
-        radDcr.AutoSize = True
-        sense.Controls.Add(radDcr)
-        AddField(sense, "Inductor (nH)", nudInductor, 1, 0, 10000, 1)
-        AddField(sense, "DCR (mOhm)", nudDCR, 2, 0, 100, 2)
-        AddField(sense, "Rcs", nudRcs, 3, 0, 100000, 0)
-        AddField(sense, "Ccs", cboCcs, 4)
-        AddField(sense, "Csen", cboCsen, 5)
-        radRdsOn.Text = "RdsOn"
-        radRdsOn.Location = New Point(10, 200)
-        radRdsOn.AutoSize = True
-        sense.Controls.Add(radRdsOn)
-        chkEnableR2.Text = "Enable R2"
-        chkEnableR2.Location = New Point(160, 200)
-        chkEnableR2.AutoSize = True
-        sense.Controls.Add(chkEnableR2)
-        AddField(sense, "RdsOn R1", nudRdsOnR1, 7, 0, 100000, 0)
-        AddField(sense, "RdsOn R2", nudRdsOnR2, 8, 0, 100000, 0)
-        cboCcs.Items.AddRange(CapacitorValues)
-        cboCsen.Items.AddRange(CapacitorValues)
+        AddNtcAndSense(140)
         RestoreSettings()
-    End Sub
-
-    Private Function AddGroup(ByVal text As String, ByVal x As Integer, ByVal y As Integer, ByVal w As Integer, ByVal h As Integer) As GroupBox
-        Dim grp As New GroupBox
-        grp.Text = text
-        grp.Location = New Point(x, y)
-        grp.Size = New Size(w, h)
-        Me.Controls.Add(grp)
-        Return grp
-    End Function
-
-    Private Sub AddField(ByVal grp As GroupBox, ByVal caption As String, ByVal field As Control, ByVal row As Integer, Optional ByVal min As Decimal = 0, Optional ByVal max As Decimal = 0, Optional ByVal decimals As Integer = 0)
-        Dim lbl As New Label
-        lbl.Text = caption
-        lbl.Location = New Point(10, 22 + 30 * row)
-        lbl.Size = New Size(140, 20)
-        grp.Controls.Add(lbl)
-        field.Location = New Point(160, 20 + 30 * row)
-        field.Size = New Size(100, 20)
-        If TypeOf field Is NumericUpDown Then
-            Dim nud As NumericUpDown = CType(field, NumericUpDown)
-            nud.Minimum = min
-            nud.Maximum = max
-            nud.DecimalPlaces = decimals
-            If decimals > 0 Then nud.Increment = CDec(10 ^ -decimals)
-        Else
-            CType(field, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList
-        End If
-        grp.Controls.Add(field)
     End Sub
 
     ''' <summary>
@@ -123,41 +53,16 @@ Public Class MeldaraLoadlineNTCUC
 
     Private Sub RestoreSettings()
         ' The form builds a page for loop 2 even on a one-loop device, which has no settings for it.
-        If _loopNumber <= UBound(Device(SelectedDeviceIndex).LoopNumber) Then RestoreLoopSettings()
+        If _loopNumber <= UBound(Device(SelectedDeviceIndex).LoopNumber) Then RestoreLoopSettings(_loopNumber)
         Dim registers() As stRegisterList = LoadlineRegisters()
         SetValue(nudLoadline, GetRegisterValue(SelectedDeviceIndex, registers(0)))
         chkDisableLoadline.Checked = GetRegisterValue(SelectedDeviceIndex, registers(1)) = 0
         SenseMode_CheckedChanged(Nothing, Nothing)
     End Sub
 
-    Private Sub RestoreLoopSettings()
-        With Device(SelectedDeviceIndex).LoopNumber(_loopNumber)
-            SetValue(nudBetaConst, .nudBetaConst)
-            SetValue(nudRth, .nudRth)
-            SetValue(nudRseries, .nudRseries)
-            SetValue(nudRcs, .nudRcs)
-            If .cboCcs < cboCcs.Items.Count Then cboCcs.SelectedIndex = .cboCcs
-            If .cboCsen < cboCsen.Items.Count Then cboCsen.SelectedIndex = .cboCsen
-            chkEnableR2.Checked = .chkEnableR2
-            SetValue(nudRdsOnR1, .nudRdsOnR1)
-            SetValue(nudRdsOnR2, .nudRdsOnR2)
-            SetValue(nudInductor, .nudInductor)
-            SetValue(nudDCR, .nudDCR)
-            SetValue(nudAvpBW, .AVPBW)
-            radRdsOn.Checked = .radRdsOn
-            radDcr.Checked = Not radRdsOn.Checked
-        End With
-    End Sub
-
-    Private Sub SenseMode_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles radDcr.CheckedChanged, radRdsOn.CheckedChanged, chkEnableR2.CheckedChanged, chkDisableLoadline.CheckedChanged
+    Protected Overrides Sub SenseMode_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkDisableLoadline.CheckedChanged
         nudLoadline.Enabled = Not chkDisableLoadline.Checked
-        nudInductor.Enabled = radDcr.Checked
-        nudDCR.Enabled = radDcr.Checked
-        nudRcs.Enabled = radDcr.Checked
-        cboCcs.Enabled = radDcr.Checked
-        nudRdsOnR1.Enabled = radRdsOn.Checked
-        chkEnableR2.Enabled = radRdsOn.Checked
-        nudRdsOnR2.Enabled = radRdsOn.Checked And chkEnableR2.Checked
+        MyBase.SenseMode_CheckedChanged(sender, e)
     End Sub
 
 End Class

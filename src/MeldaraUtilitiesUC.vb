@@ -1,124 +1,16 @@
 ''' <summary>
 ''' Utilities tab of the Meldara device panel: one tile (icon, header and subheader) per Meldara
-''' utility form, laid out in two columns on the pattern of the register-map tiles. A click on any
+''' utility form, on the tiles of ManhattanUtilitiesUC. A click on any
 ''' part of a tile opens that tool's form as a dialog for the selected device.
 ''' </summary>
 Public Class MeldaraUtilitiesUC
-    Inherits System.Windows.Forms.UserControl
-
-    ''' <summary>
-    ''' Room for ten tiles; the handlers index these arrays by the sender's Tag.
-    ''' </summary>
-    Friend PicBox(9) As PictureBox
-    Friend IconHeader(9) As Label
-    Friend IconSubheader(9) As TextBox
-    Private ReadOnly HeaderString() As String = {"Config Checker", "Data Logger", "IBM PVID Command", "Programmer", "Register Map Decoder", "Security"}
-    Private ReadOnly SubHeaderString() As String = {"Check the configuration against a PVID mode", "Log telemetry to a .csv file", "Send PVID low and high", "Program the OTP configuration", "Decoded register list, export to Excel or .csv", "Lock and protect the configuration"}
-    Private ReadOnly IconColor As Color = Color.FromArgb(0, 114, 198)
+    Inherits ManhattanUtilitiesUC
 
     Public Sub New()
-        Me.Dock = DockStyle.Fill
-        Me.AutoScroll = True
-        Me.BackColor = Color.White
-        AddControls()
-    End Sub
-
-    Private Sub AddControls()
-        Dim Icon() As Image = {My.Resources.CheckI2C, My.Resources.SaveAs, My.Resources.Vout, My.Resources.ProgramDevice, My.Resources.ReadRegister, My.Resources.MeldaraProtectAll}
-        For k = 0 To HeaderString.Length - 1 'runs for each picture Box
-            Dim Link As New PictureBox
-            Link.BorderStyle = BorderStyle.None
-            Link.Location = New Point((37 + 330 * (k Mod 2)) * GlobalVariables.Xscale, (20 + 80 * (k \ 2)) * GlobalVariables.Yscale)
-            Link.Size = New Size(300 * GlobalVariables.Xscale, 60 * GlobalVariables.Yscale)
-            Link.Tag = k
-            Link.Image = Icon(k)
-            Link.Name = "picBox" & k.ToString
-            AddHandler Link.Click, AddressOf GUIpicBox_Click
-            AddHandler Link.MouseEnter, AddressOf GUIpicBox_MouseEnter
-            AddHandler Link.MouseLeave, AddressOf GUIpicBox_MouseLeave
-            PicBox(k) = Link
-            Me.Controls.Add(Link)
-
-            Dim Header As New Label
-            Header.AutoSize = False
-            Header.Size = New Size(240 * GlobalVariables.Xscale, 24 * GlobalVariables.Yscale)
-            Header.BackColor = IconColor
-            Header.Anchor = AnchorStyles.None
-            Header.Font = New Font("Arial Narrow", 14 * GlobalVariables.Xscale, FontStyle.Bold, GraphicsUnit.Point, 0)
-            Header.ForeColor = Color.White
-            Header.Location = New Point(60 * GlobalVariables.Xscale, 0)
-            Header.Text = HeaderString(k)
-            AddHandler Header.MouseEnter, AddressOf GUIpicBox_MouseEnter
-            AddHandler Header.MouseLeave, AddressOf GUIpicBox_MouseLeave
-            AddHandler Header.Click, AddressOf GUIpicBox_Click
-            Header.Tag = k
-            IconHeader(k) = Header
-            PicBox(k).Controls.Add(Header)
-
-            Dim SubHeader As New TextBox
-            SubHeader.ReadOnly = True
-            SubHeader.BorderStyle = BorderStyle.None
-            SubHeader.BackColor = Color.White
-            SubHeader.AutoSize = False
-            SubHeader.Size = New Size(240 * GlobalVariables.Xscale, 38 * GlobalVariables.Yscale)
-            SubHeader.WordWrap = True
-            SubHeader.Multiline = True
-            SubHeader.Anchor = AnchorStyles.None
-            SubHeader.Font = New Font("Arial", 11 * GlobalVariables.Xscale, FontStyle.Regular, GraphicsUnit.Point, 0)
-            SubHeader.ForeColor = Color.Black
-            SubHeader.Location = New Point(60 * GlobalVariables.Xscale, 24 * GlobalVariables.Yscale)
-            SubHeader.Text = SubHeaderString(k)
-            AddHandler SubHeader.MouseEnter, AddressOf GUIpicBox_MouseEnter
-            AddHandler SubHeader.MouseLeave, AddressOf GUIpicBox_MouseLeave
-            AddHandler SubHeader.Click, AddressOf GUIpicBox_Click
-            SubHeader.Tag = k
-            IconSubheader(k) = SubHeader
-            PicBox(k).Controls.Add(SubHeader)
-        Next
-    End Sub
-
-    Private Sub GUIpicBox_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim index As Integer = sender.tag
-        PicBox(index).BackColor = Color.LightGray
-        IconHeader(index).BackColor = Color.LightGray
-        IconHeader(index).ForeColor = Color.Blue
-        IconSubheader(index).BackColor = Color.LightGray
-    End Sub
-
-    Private Sub GUIpicBox_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim index As Integer = sender.tag
-        PicBox(index).BackColor = Color.White
-        IconHeader(index).BackColor = IconColor
-        IconHeader(index).ForeColor = Color.White
-        IconSubheader(index).BackColor = Color.White
-    End Sub
-
-    ''' <summary>
-    ''' The form behind tile index, in the order of HeaderString.
-    ''' </summary>
-    Friend Function ToolForm(ByVal index As Integer) As System.Windows.Forms.Form
-        Select Case index
-            Case 0
-                Return New MeldaraChecker
-            Case 1
-                Return New MeldaraDataLogger
-            Case 2
-                Return New MeldaraIBMPVID
-            Case 3
-                Return New MeldaraProgrammer
-            Case 4
-                Return New MeldaraRegMapDecoder
-            Case 5
-                Return New MeldaraSecurity
-        End Select
-        Return Nothing
-    End Function
-
-    Private Sub GUIpicBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim Showform As System.Windows.Forms.Form = ToolForm(sender.tag)
-        Showform.ShowDialog()
-        ' ShowDialog does not dispose the form when it closes, so it is disposed here.
-        Showform.Dispose()
+        MyBase.New({"Config Checker", "Data Logger", "IBM PVID Command", "Programmer", "Register Map Decoder", "Security"},
+                   {"Check the configuration against a PVID mode", "Log telemetry to a .csv file", "Send PVID low and high", "Program the OTP configuration", "Decoded register list, export to Excel or .csv", "Lock and protect the configuration"},
+                   {My.Resources.CheckI2C, My.Resources.SaveAs, My.Resources.Vout, My.Resources.ProgramDevice, My.Resources.ReadRegister, My.Resources.MeldaraProtectAll},
+                   New Func(Of Form)() {Function() New MeldaraChecker, Function() New MeldaraDataLogger, Function() New MeldaraIBMPVID, Function() New MeldaraProgrammer, Function() New MeldaraRegMapDecoder, Function() New MeldaraSecurity})
     End Sub
 
 End Class

@@ -38,7 +38,7 @@ Partial Module UsbCommandModule
 
             Case Else
 
-                Dim strRegisterValue As String = Hex2Bin(Device(SelectedDeviceIndex).Buffer(register.Address))
+                Dim strRegisterValue As String = Hex2Bin(Device(deviceIndex).Buffer(register.Address))
                 strRegisterValue = strRegisterValue.Substring(register.Offset, register.Length)
 
                 Return Bin2Int(strRegisterValue)
