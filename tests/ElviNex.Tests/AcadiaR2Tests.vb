@@ -58,9 +58,6 @@ Public Class AcadiaR2Tests
     <Fact>
     Public Sub CurrentSynthesisStoresTheInductorReciprocal()
         AddPart("IR35215R2", 0)
-        ' the default image holds 0 here, which the dialog divides by
-        UpdateWordRegisterValue(0, AcadiaR2.L0_INDUCTANCE_RECIPROCAL, 100)
-        UpdateWordRegisterValue(0, AcadiaR2.L1_INDUCTANCE_RECIPROCAL, 100)
         Using host = Hosted(New AcadiaR2DesignToolsUC)
             Dim tiles = DirectCast(host.Controls(0), AcadiaR2DesignToolsUC)
             OnDialog(Of AcadiaR2CurrentSynthesis)(Sub() Click(tiles.PicBox(0)),
@@ -120,9 +117,6 @@ Public Class AcadiaR2Tests
     <Fact>
     Public Sub ProtectionStoresVinOnAndTheTemperatureWarning()
         AddPart("IR35215R2", 0)
-        ' OC responses the OCP mode lists show (the default image holds none of them)
-        UpdateWordRegisterValue(0, AcadiaR2.L0_CMD_IOUT_OC_FAULT_RESPONSE, &HC0)
-        UpdateWordRegisterValue(0, AcadiaR2.L1_CMD_IOUT_OC_FAULT_RESPONSE, &HC0)
         Using host = Hosted(New AcadiaR2DesignToolsUC)
             Dim tiles = DirectCast(host.Controls(0), AcadiaR2DesignToolsUC)
             OnDialog(Of AcadiaR2Protection)(Sub() Click(tiles.PicBox(4)),

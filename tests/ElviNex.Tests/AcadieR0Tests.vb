@@ -183,8 +183,6 @@ Public Class AcadieR0Tests
     <Fact>
     Public Sub ProtectionStoresPhaseCurrentLimitsInHalfAmps()
         UseDevice("XDPE11280AR0")
-        UpdateWordRegisterValue(0, AcadieR0.L0_CMD_IOUT_OC_FAULT_RESPONSE, &HC0)
-        UpdateWordRegisterValue(0, AcadieR0.L1_CMD_IOUT_OC_FAULT_RESPONSE, &HF8)
         Using host = Hosted(New AcadieR0DesignToolsUC)
             Dim tiles = DirectCast(host.Controls(0), AcadieR0DesignToolsUC)
             OnDialog(Of AcadieR0Protection)(Sub() Click(tiles.PicBox(4)),
@@ -235,6 +233,40 @@ Public Class AcadieR0Tests
                 End Sub)
         End Using
         Assert.Equal(64, GetWordRegisterValue(0, AcadieR0.PMB_DEVICE_ADDR))
+    End Sub
+
+    ' Phase Current Calibration tile, online on the dongle stand-in's chip at 0x10 with the load
+    ' tool's stand-in: confirmed with Yes, the run sets 30 A and turns the load on; the chip's
+    ' READ_IOUT stays 0 A, so the gain steps up to its limit and the run ends in CleanupVRTT, whose
+    ' message is logged only once the load was switched off.
+    <Fact>
+    Public Sub PhaseCurrentCalibrationRunsToItsEnd()
+        UseDevice("XDPE11280AR0")
+        Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", "0x10:AcadieR0:0x77:0x40,0x41")
+        Try
+            Assert.True(OpenUsbDevice())
+            OnlineMode = True : ForceI2cPMBusOk = True
+            Dim asked As String = Nothing
+            Using f As New AcadieR0PhaseCurrentCalibration, poll As New Timer With {.Interval = 50}
+                AddHandler poll.Tick, Sub(s, e)
+                                          For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.GetType().Name.Contains("MessageBox")).ToList()
+                                              asked = box.Text
+                                              AllControls(box).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
+                                          Next
+                                      End Sub
+                f.Show()
+                poll.Start()
+                f.btnCalibratePhaseCurrent.PerformClick()
+                Dim log = f.txtCalibratePhaseCurrentsOutput.Lines.Where(Function(l) l <> "").ToList()
+                Assert.Equal("Validate Parameter", asked)
+                Assert.Equal({"Set Current to 30 A", "Turn on load"}, log.SkipWhile(Function(l) Not l.StartsWith("Set Current")).Take(2))
+                Assert.Equal("New Slope Value (32) is greater than Maximum Gain Value (31)", log.Last())
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", Nothing)
+            OpenUsbDevice()
+            OnlineMode = False : ForceI2cPMBusOk = False : CheckBoardStatus = True
+        End Try
     End Sub
 
 End Class

@@ -67,4 +67,37 @@ Public Class ExcelExportTests
         End Try
     End Sub
 
+    ' A decoder's export (Manhattan IR38064, one loop) loads in Compare Config: the exported rows
+    ' read back in order (register as code, value as name, "0x" & decoded meaning as data) up to
+    ' the first row with no value, SMBALERT_MASK's heading row, where Compare Config stops.
+    <Fact>
+    Public Sub CompareConfigReadsADecoderExportBack()
+        Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", Nothing)
+        OpenUsbDevice() ' as the program does at its start; fills the Manhattan address map
+        UseDevice("IR38064")
+        Dim temp = IO.Path.GetTempFileName()
+        Dim path = temp & ".xlsx"
+        Try
+            Using decoder = New ManhattanUtilitiesUC().ToolForm(2), compare As New PMBusConfigComparison
+                decoder.Show()
+                ChooseFile(Sub() Button(decoder, "btnExportToXLS").PerformClick(), path)
+                compare.Show()
+                ChooseFile(Sub() compare.btnLoadConfig1.PerformClick(), path)
+                Dim rows = DirectCast(Find(decoder, "lvwRegDecode"), ListView).Items
+                Dim list = AllControls(compare).OfType(Of ListView)().First()
+                Dim read = rows.Cast(Of ListViewItem)().TakeWhile(Function(row) row.SubItems(1).Text <> "").Count()
+                Assert.Equal("SMBALERT_MASK", rows(read).Text)
+                Assert.Equal(read, list.Items.Count)
+                For r = 0 To read - 1
+                    Assert.Equal(rows(r).SubItems(0).Text, list.Items(r).SubItems(0).Text)
+                    Assert.Equal(rows(r).SubItems(1).Text, list.Items(r).SubItems(1).Text)
+                    Assert.Equal("0x" & rows(r).SubItems(2).Text, list.Items(r).SubItems(2).Text)
+                Next
+            End Using
+        Finally
+            File.Delete(path)
+            File.Delete(temp)
+        End Try
+    End Sub
+
 End Class

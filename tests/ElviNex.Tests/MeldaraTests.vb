@@ -20,6 +20,18 @@ Public Class MeldaraTests
         End Using
     End Sub
 
+    ' Iscale & Igain on a new device (loadline 1.0, OCP 0): gain code 2, so KiGain 8, and Iscale
+    ' 1.25 / (1023 x 1.0 x 0.001 x 8) x 2048 = 313, split 5 bits / 8 bits over its two registers.
+    <Fact>
+    Public Sub IscaleFollowsTheLoadline()
+        UseDevice("IR3595")
+        Using host = Hosted(New MeldaraRegisterMapUC)
+            DirectCast(host.Controls(0), MeldaraRegisterMapUC).btnIscale.PerformClick()
+        End Using
+        Assert.Equal(2, GetRegisterValue(0, Meldara.LOOP_1_I_GAIN))
+        Assert.Equal(313, GetRegisterValue(0, Meldara.LOOP_1_ISCALE_MSB) * 256 + GetRegisterValue(0, Meldara.LOOP_1_ISCALE_LSB))
+    End Sub
+
     ' Save Config File then Load Config File (3-column file): a user-level load brings back the user
     ' and manufacturer MTP registers and leaves the trim registers as they are.
     <Fact>
@@ -111,8 +123,6 @@ Public Class MeldaraTests
         UseDevice("IR3595")
         UpdateRegisterValue(Meldara.CURRENT_LIMITING_EN, 1)
         UpdateRegisterValue(Meldara.OC_EN, 1)
-        UpdateRegisterValue(Meldara.LOOP_1_LL_REG, 10)
-        UpdateRegisterValue(Meldara.LOOP_2_LL_REG, 10)
         Using tiles As New MeldaraUtilitiesUC, f = DirectCast(tiles.ToolForm(0), MeldaraChecker)
             f.Show()
             f.btnCheck.PerformClick()
@@ -121,8 +131,6 @@ Public Class MeldaraTests
         UseDevice("IR3595B")
         UpdateRegisterValue(MeldaraB.CURRENT_LIMITING_EN, 0)
         UpdateRegisterValue(MeldaraB.OC_EN, 0)
-        UpdateRegisterValue(MeldaraB.LOOP_1_LL_REG, 10)
-        UpdateRegisterValue(MeldaraB.LOOP_2_LL_REG, 10)
         Using tiles As New MeldaraUtilitiesUC, f = DirectCast(tiles.ToolForm(0), MeldaraChecker)
             f.Show()
             f.btnCheck.PerformClick()
