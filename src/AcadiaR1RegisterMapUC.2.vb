@@ -153,13 +153,13 @@ Partial Public Class AcadiaR1RegisterMapUC
 #Region "Word read/write"
     Private Sub btnWordRead_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnWordRead.Click
         Dim data As String = Nothing
-        If Not ReadWordText(txtWordAddress.Text, IsOnline(), &HFFE, data) Then Exit Sub
+        If Not ReadWordText(txtWordAddress.Text, IsOnline(), 3070, data) Then Exit Sub
         txtWordData.Text = data
         RefreshRegMap()
     End Sub
 
     Private Sub btnWordWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnWordWrite.Click
-        If Not WriteWordText(txtWordAddress.Text, txtWordData.Text, IsOnline(), &HFFE) Then Exit Sub
+        If Not WriteWordText(txtWordAddress.Text, txtWordData.Text, IsOnline(), 3070) Then Exit Sub
         ShowSync()
         RefreshRegMap()
     End Sub

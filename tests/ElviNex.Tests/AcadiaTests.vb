@@ -7,7 +7,8 @@ Imports ElviNex.AcadiaRegisterList
 Public Class AcadiaTests
 
     ' A field written from the Common tree lands in the Acadia image; a word written from the word
-    ' box reads back in the register list's byte order.
+    ' box reads back in the register list's byte order; an address past the 3072-byte image is
+    ' not taken.
     <Fact>
     Public Sub RegisterMapWritesAFieldAndAWord()
         UseDevice("IR35212")
@@ -23,6 +24,10 @@ Public Class AcadiaTests
             map.btnWordWrite.PerformClick()
             Assert.Equal(&H21, GetWordRegisterValue(0, Acadia.PMB_DEVICE_ADDR))
             map.txtWordData.Text = ""
+            map.btnWordRead.PerformClick()
+            Assert.Equal("4A21", map.txtWordData.Text)
+            map.txtWordAddress.Text = "C00"
+            map.btnWordWrite.PerformClick()
             map.btnWordRead.PerformClick()
             Assert.Equal("4A21", map.txtWordData.Text)
         End Using
