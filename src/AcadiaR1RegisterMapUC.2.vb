@@ -153,13 +153,13 @@ Partial Public Class AcadiaR1RegisterMapUC
 #Region "Word read/write"
     Private Sub btnWordRead_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnWordRead.Click
         Dim data As String = Nothing
-        If Not ReadWordText(txtWordAddress.Text, IsOnline(), 3070, data) Then Exit Sub
+        If Not ReadWordText(txtWordAddress.Text, IsOnline(), data) Then Exit Sub
         txtWordData.Text = data
         RefreshRegMap()
     End Sub
 
     Private Sub btnWordWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnWordWrite.Click
-        If Not WriteWordText(txtWordAddress.Text, txtWordData.Text, IsOnline(), 3070) Then Exit Sub
+        If Not WriteWordText(txtWordAddress.Text, txtWordData.Text, IsOnline()) Then Exit Sub
         ShowSync()
         RefreshRegMap()
     End Sub
@@ -582,10 +582,10 @@ Partial Public Class AcadiaR1RegisterMapUC
     End Sub
 
     ''' <summary>
-    ''' Reads the word at the hex address (made even, up to maxAddress) from the chip when online and
-    ''' returns it from the image in data; False when the address is invalid or too high.
+    ''' Reads the word at the hex address (made even, inside the device image) from the chip when
+    ''' online and returns it from the image in data; False when the address is invalid or too high.
     ''' </summary>
-    Friend Shared Function ReadWordText(ByVal addressText As String, ByVal online As Boolean, ByVal maxAddress As Integer, ByRef data As String) As Boolean
+    Friend Shared Function ReadWordText(ByVal addressText As String, ByVal online As Boolean, ByRef data As String) As Boolean
         Dim addr As Integer
         Try
             addr = CInt("&H" & addressText) And &HFFE
@@ -593,17 +593,17 @@ Partial Public Class AcadiaR1RegisterMapUC
             MsgBox("Invalid address")
             Return False
         End Try
-        If addr > maxAddress Then Return False
+        If addr + 1 >= Device(SelectedDeviceIndex).Buffer.Length Then Return False
         If online Then i2cReadWord(SelectedDeviceIndex, addr)
         data = Device(SelectedDeviceIndex).Buffer(addr + 1) & Device(SelectedDeviceIndex).Buffer(addr)
         Return True
     End Function
 
     ''' <summary>
-    ''' Puts the hex word into the image at the hex address (made even, up to maxAddress) and writes it
-    ''' to the chip when online, else marks the device off sync; False when either is invalid.
+    ''' Puts the hex word into the image at the hex address (made even, inside the device image) and
+    ''' writes it to the chip when online, else marks the device off sync; False when either is invalid.
     ''' </summary>
-    Friend Shared Function WriteWordText(ByVal addressText As String, ByVal dataText As String, ByVal online As Boolean, ByVal maxAddress As Integer) As Boolean
+    Friend Shared Function WriteWordText(ByVal addressText As String, ByVal dataText As String, ByVal online As Boolean) As Boolean
         Dim addr As Integer
         Dim data As String
         Try
@@ -613,7 +613,7 @@ Partial Public Class AcadiaR1RegisterMapUC
             MsgBox("Invalid address or data")
             Return False
         End Try
-        If addr > maxAddress Then Return False
+        If addr + 1 >= Device(SelectedDeviceIndex).Buffer.Length Then Return False
         Device(SelectedDeviceIndex).Buffer(addr + 1) = data.Substring(0, 2)
         Device(SelectedDeviceIndex).Buffer(addr) = data.Substring(2, 2)
         If online Then

@@ -130,13 +130,13 @@ Partial Public Class AcadiaR2RegisterMapUC
 #Region "Word read/write"
     Private Sub btnWordRead_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnWordRead.Click
         Dim data As String = Nothing
-        If Not AcadiaR1RegisterMapUC.ReadWordText(txtWordAddress.Text, IsOnline(), 3070, data) Then Exit Sub
+        If Not AcadiaR1RegisterMapUC.ReadWordText(txtWordAddress.Text, IsOnline(), data) Then Exit Sub
         txtWordData.Text = data
         RefreshRegMap()
     End Sub
 
     Private Sub btnWordWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnWordWrite.Click
-        If Not AcadiaR1RegisterMapUC.WriteWordText(txtWordAddress.Text, txtWordData.Text, IsOnline(), 3070) Then Exit Sub
+        If Not AcadiaR1RegisterMapUC.WriteWordText(txtWordAddress.Text, txtWordData.Text, IsOnline()) Then Exit Sub
         ShowSync()
         RefreshRegMap()
     End Sub
