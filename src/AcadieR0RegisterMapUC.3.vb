@@ -1,8 +1,8 @@
 Imports System.IO
 
 ''' <summary>
-''' Register map page of the AcadieR0 (XDPE11280A): the grid shows the device image
-''' (Device.Buffer, 3072 byte entries) as 16-bit words, 0xC0 rows of eight words; the three trees
+''' Register map page of the AcadieR0 (XDPE11280A): the grid shows the first 3072 bytes of the
+''' device image (Device.Buffer) as 16-bit words, 0xC0 rows of eight words; the three trees
 ''' list the fields of AcadieR0RegisterDesigner by scope (Common, Loop0, Loop1) and group.
 ''' </summary>
 Partial Public Class AcadieR0RegisterMapUC

@@ -419,14 +419,15 @@ Public Class DeviceClass
                 For i = 0 To _numberOfLoops - 1
                     LoopNumber(i) = New LoopClass(i + 1, _family, _maxPhaseConfig(i), "")
                 Next
-                ReDim _buffer(3071)
-                ReDim _localBuffer(3071)
+                ' Pages 0 to &HD (WriteTahoeDevice reaches &HD4C); config files hold 0 to 3071.
+                ReDim _buffer(&HDFF)
+                ReDim _localBuffer(&HDFF)
                 If UsbOk Then
-                    For i = 0 To 3071
+                    For i = 0 To &HDFF
                         _buffer(i) = "00"
                     Next
                 Else
-                    For i = 0 To 3071
+                    For i = 0 To &HDFF
                         _buffer(i) = DeviceClassConstants.AcadieR0Defaults(i)
                     Next
                 End If
@@ -1251,10 +1252,12 @@ Public Class DeviceClass
 
     ''' <summary>
     ''' Replaces the array as a whole. The new length becomes the valid range for Buffer(address),
-    ''' while _localBuffer keeps its old size.
+    ''' while _localBuffer keeps its old size. An AcadieR0 design holds 3072 entries; the image keeps
+    ''' its own past them (page &amp;HD).
     ''' </summary>
     Public WriteOnly Property BufferLoadDesign() As String()
         Set(value As String())
+            If _family = "AcadieR0" Then value = value.Concat(_buffer.Skip(value.Length)).ToArray()
             Me._buffer = value
         End Set
     End Property

@@ -16,7 +16,7 @@ Partial Public Module DeviceClassConstants
     Public AcadiaDefaults As String() = BlankImage(3072)
     Public AcadiaR1Defaults As String() = BlankImage(3072)
     Public AcadiaR2Defaults As String() = TableColumn(IR35215_VCOREVSA_6PLUS1.ConfigurationFile, 1, 3072)
-    Public AcadieR0Defaults As String() = TableColumn(IR35215_VCOREVSA_6PLUS1.ConfigurationFile, 1, 3072)
+    Public AcadieR0Defaults As String() = TableColumn(IR35215_VCOREVSA_6PLUS1.ConfigurationFile, 1, &HE00)
     Public EvsanorDefaults As String() = BlankImage(3072)
     Public BaxterDefaults As String() = BlankImage(256)
     Public ComancheDefaults As String() = BlankImage(256)

@@ -21,8 +21,8 @@
  * Salem Meldara MeldaraB Katahdin Manhattan ManhattanSVID ManhattanSVIDR1 Comanche M2; numbers
  * are C literals (0x.. or decimal), addresses 7-bit.
  *
- * Each chip has a register file: 256 bytes, or 12 pages of 256 (Acadia*, AcadieR0, TerminatorR0,
- * Evsanor) or 24 pages (Rocky*) selected by writing the page to register 0xFF.  At power-on it
+ * Each chip has a register file: 256 bytes, or 12 pages of 256 (Acadia*, TerminatorR0, Evsanor),
+ * 14 (AcadieR0) or 24 pages (Rocky*) selected by writing the page to register 0xFF.  At power-on it
  * holds zeros, with the product ID and silicon version at the family's identity registers.
  * I2C writes store bytes from the register given first (auto-increment), reads return them.
  * On each PMBus address the chip keeps the bytes last written per (PAGE, command); for the
@@ -69,7 +69,7 @@ typedef struct {
 
 static const struct { const char *name; int code, pages, idreg, svreg; } families[] = {
     {"Acadia", 5, 12, 0xFC, 0xFD}, {"AcadiaR1", 5, 12, 0xFC, 0xFD}, {"AcadiaR2", 5, 12, 0xFC, 0xFD},
-    {"TerminatorR0", 5, 12, 0xFC, 0xFD}, {"AcadieR0", 14, 12, 0xFC, 0xFD}, {"Evsanor", 9, 12, 0xFC, 0xFD},
+    {"TerminatorR0", 5, 12, 0xFC, 0xFD}, {"AcadieR0", 14, 14, 0xFC, 0xFD}, {"Evsanor", 9, 12, 0xFC, 0xFD},
     {"Rocky", 3, 24, 0xFC, 0xFD}, {"RockyR2", 3, 24, 0xFC, 0xFD},
     {"Baxter", 2, 1, 0xFB, 0xFA}, {"Salem", 6, 1, 0xFB, 0xFA}, {"Meldara", 7, 1, 0xFB, 0xFA},
     {"MeldaraB", 7, 1, 0xFB, 0xFA}, {"Katahdin", 4, 1, 0xFB, 0xFA}, {"Manhattan", 0, 1, 0xFB, 0xFA},

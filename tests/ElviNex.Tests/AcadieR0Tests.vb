@@ -214,6 +214,33 @@ Public Class AcadieR0Tests
         End Using
     End Sub
 
+    ' Write FT2 (register map, designer users), online on the dongle stand-in's chip at 0x10: the
+    ' FT2 set reaches page 0xD, whose last byte (0xD4C) the word box reads back from the chip.
+    <Fact>
+    Public Sub WriteFT2ReachesPageD()
+        UseDevice("XDPE11280AR0")
+        Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", "0x10:AcadieR0:0x77:0x40,0x41")
+        Board.UserLevel = "FAE"
+        Try
+            Assert.True(OpenUsbDevice())
+            OnlineMode = True : ForceI2cPMBusOk = True
+            Using host = Hosted(New AcadieR0RegisterMapUC)
+                Dim map = DirectCast(host.Controls(0), AcadieR0RegisterMapUC)
+                Device(0).Buffer(&HD4C) = "5A"
+                map.btnWriteFT2.PerformClick()
+                Device(0).Buffer(&HD4C) = "00"
+                map.txtWordAddress.Text = "D4C"
+                map.btnWordRead.PerformClick()
+                Assert.Equal("5A", Device(0).Buffer(&HD4C))
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", Nothing)
+            OpenUsbDevice()
+            OnlineMode = False : ForceI2cPMBusOk = False : CheckBoardStatus = True
+            Board.UserLevel = ""
+        End Try
+    End Sub
+
     ' Checker tile (Utilities): a PMBus address of 0 is listed with 0x40, and Fix All writes it.
     <Fact>
     Public Sub CheckerReplacesAZeroPmbusAddress()

@@ -197,7 +197,7 @@ Public Class ProtocolTests
     <InlineData("IR35215", "Acadia", 5, 2, &H10, &H40, 3072)>
     <InlineData("IR35212R1", "AcadiaR1", 5, 2, &H10, &H40, 3072)>
     <InlineData("IR35209R2", "AcadiaR2", 5, 2, &H10, &H40, 3072)>
-    <InlineData("XDPE11280AR0", "AcadieR0", 14, 2, &H10, &H40, 3072)>
+    <InlineData("XDPE11280AR0", "AcadieR0", 14, 2, &H10, &H40, 3584)>
     <InlineData("TERMINATORFPGA", "TerminatorR0", 5, 1, &H10, &H40, 3072)>
     <InlineData("IR35221", "Evsanor", 9, 2, &H10, &H40, 3072)>
     <InlineData("IRPS5401", "Rocky", 3, 5, &H30, &H70, 6144)>
