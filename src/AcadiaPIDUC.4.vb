@@ -50,7 +50,7 @@ Partial Public Class AcadiaPIDUC
             lblKi.Text = Format(20 * Math.Log10(ki), "##0.0") & " dB"
 
             'Registers update
-            If _loopNumber = 1 Then
+            If _loopNumber = 0 Then
                 ' The register cache gets the raw control code, not the phase-adjusted value used
                 ' for the dB label.
                 UpdateWordRegisterValue(SelectedDeviceIndex, Acadia.L0_KI, nudKi.Value)
@@ -67,7 +67,7 @@ Partial Public Class AcadiaPIDUC
                 ' The device is written only when i2cOK is 2. Otherwise only the cached register
                 ' above has changed.
                 If Device(SelectedDeviceIndex).i2cOK = 2 Then
-                    If _loopNumber = 1 Then
+                    If _loopNumber = 0 Then
                         Call i2cWriteRegister(Acadia.L0_KI.Address)
                     Else
                         Call i2cWriteRegister(Acadia.L1_KI.Address)
@@ -147,7 +147,7 @@ Partial Public Class AcadiaPIDUC
             lblKd.Text = Format(20 * Math.Log10(Kd), "##0.0") & " dB"
 
             'Registers update
-            If _loopNumber = 1 Then
+            If _loopNumber = 0 Then
                 UpdateWordRegisterValue(SelectedDeviceIndex, Acadia.L0_KD, nudKd.Value)
             Else
                 UpdateWordRegisterValue(SelectedDeviceIndex, Acadia.L1_KD, nudKd.Value)
@@ -158,7 +158,7 @@ Partial Public Class AcadiaPIDUC
             'Writes regUpdateword if tuning is on
             If chkTuningOn.Checked Then
                 If Device(SelectedDeviceIndex).i2cOK = 2 Then
-                    If _loopNumber = 1 Then
+                    If _loopNumber = 0 Then
                         Call i2cWriteRegister(Acadia.L0_KD.Address)
                     Else
                         Call i2cWriteRegister(Acadia.L1_KD.Address)
@@ -234,7 +234,7 @@ Partial Public Class AcadiaPIDUC
             lblKpole1.Text = Format(lpf1 / 1000, "###0.0") & " KHz"
 
             'Registers update
-            If _loopNumber = 1 Then
+            If _loopNumber = 0 Then
                 UpdateWordRegisterValue(SelectedDeviceIndex, Acadia.L0_KPOLE1, nudKpole1.Value)
             Else
                 UpdateWordRegisterValue(SelectedDeviceIndex, Acadia.L1_KPOLE1, nudKpole1.Value)
@@ -245,7 +245,7 @@ Partial Public Class AcadiaPIDUC
             'Writes regUpdateword if tuning is on
             If chkTuningOn.Checked Then
                 If Device(SelectedDeviceIndex).i2cOK = 2 Then
-                    If _loopNumber = 1 Then
+                    If _loopNumber = 0 Then
                         Call i2cWriteRegister(Acadia.L0_KPOLE1.Address)
                     Else
                         Call i2cWriteRegister(Acadia.L1_KPOLE1.Address)
@@ -326,7 +326,7 @@ Partial Public Class AcadiaPIDUC
             lblKpole2.Text = Format(lpf2 / 1000, "###0.0") & " KHz"
 
             'Registers update
-            If _loopNumber = 1 Then
+            If _loopNumber = 0 Then
                 UpdateWordRegisterValue(SelectedDeviceIndex, Acadia.L0_KPOLE2, nudKpole2.Value)
             Else
                 UpdateWordRegisterValue(SelectedDeviceIndex, Acadia.L1_KPOLE2, nudKpole2.Value)
@@ -338,7 +338,7 @@ Partial Public Class AcadiaPIDUC
             If chkTuningOn.Checked Then
                 If Device(SelectedDeviceIndex).i2cOK = 2 Then
                     chkTuningOn.ForeColor = Color.Orange
-                    If _loopNumber = 1 Then
+                    If _loopNumber = 0 Then
                         Call i2cWriteRegister(Acadia.L0_KPOLE2.Address)
                     Else
                         Call i2cWriteRegister(Acadia.L1_KPOLE2.Address)

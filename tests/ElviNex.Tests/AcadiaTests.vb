@@ -89,12 +89,13 @@ Public Class AcadiaTests
         End Using
     End Sub
 
-    ' PID tile: the host form holds one AcadiaPIDUC per loop; a Kp changed on loop 2 goes into
-    ' loop 2's register only.
+    ' PID tile: the host form holds one AcadiaPIDUC per loop; Kp, Ki, Kd, Kpole1 and Kpole2 changed
+    ' on loop 2 go into loop 2's registers only.
     <Fact>
     Public Sub PidHostGivesEachLoopItsPanel()
         UseDevice("IR35212")
-        Dim kp0 = GetWordRegisterValue(0, Acadia.L0_KP)
+        Dim loop1Registers = {Acadia.L0_KP, Acadia.L0_KI, Acadia.L0_KD, Acadia.L0_KPOLE1, Acadia.L0_KPOLE2}
+        Dim loop1Values = loop1Registers.Select(Function(r) GetWordRegisterValue(0, r)).ToList()
         Using host = Hosted(New AcadiaDesignToolsUC)
             Dim tiles = DirectCast(host.Controls(0), AcadiaDesignToolsUC)
             OnDialog(Of AcadiaPID)(Sub() Click(tiles.PicBox(1)),
@@ -104,11 +105,14 @@ Public Class AcadiaTests
                     Application.DoEvents()
                     Dim loop2 = f.Controls.OfType(Of AcadiaPIDUC)().ElementAt(1)
                     Assert.True(loop2.Visible)
-                    loop2.nudKp.Value = If(loop2.nudKp.Value = 30, 31, 30)
-                    Assert.Equal(CInt(loop2.nudKp.Value), GetWordRegisterValue(0, Acadia.L1_KP))
+                    For Each gain In {Tuple.Create(loop2.nudKp, Acadia.L1_KP), Tuple.Create(loop2.nudKi, Acadia.L1_KI), Tuple.Create(loop2.nudKd, Acadia.L1_KD),
+                                      Tuple.Create(loop2.nudKpole1, Acadia.L1_KPOLE1), Tuple.Create(loop2.nudKpole2, Acadia.L1_KPOLE2)}
+                        gain.Item1.Value = If(gain.Item1.Value = 7, 8, 7)
+                        Assert.Equal(CInt(gain.Item1.Value), GetWordRegisterValue(0, gain.Item2))
+                    Next
                 End Sub)
         End Using
-        Assert.Equal(kp0, GetWordRegisterValue(0, Acadia.L0_KP))
+        Assert.Equal(loop1Values, loop1Registers.Select(Function(r) GetWordRegisterValue(0, r)))
     End Sub
 
     ' Power Saving tile: the dialog shows the image's phase threshold and Apply writes the changed
