@@ -588,12 +588,12 @@ Partial Public Class AcadiaR1RegisterMapUC
     Friend Shared Function ReadWordText(ByVal addressText As String, ByVal online As Boolean, ByRef data As String) As Boolean
         Dim addr As Integer
         Try
-            addr = CInt("&H" & addressText) And &HFFE
+            addr = CInt("&H" & addressText) And Not 1
         Catch ex As Exception
             MsgBox("Invalid address")
             Return False
         End Try
-        If addr + 1 >= Device(SelectedDeviceIndex).Buffer.Length Then Return False
+        If addr < 0 Or addr + 1 >= Device(SelectedDeviceIndex).Buffer.Length Then Return False
         If online Then i2cReadWord(SelectedDeviceIndex, addr)
         data = Device(SelectedDeviceIndex).Buffer(addr + 1) & Device(SelectedDeviceIndex).Buffer(addr)
         Return True
@@ -607,13 +607,13 @@ Partial Public Class AcadiaR1RegisterMapUC
         Dim addr As Integer
         Dim data As String
         Try
-            addr = CInt("&H" & addressText) And &HFFE
+            addr = CInt("&H" & addressText) And Not 1
             data = Hex(CInt("&H" & dataText) And &HFFFF).PadLeft(4, "0"c)
         Catch ex As Exception
             MsgBox("Invalid address or data")
             Return False
         End Try
-        If addr + 1 >= Device(SelectedDeviceIndex).Buffer.Length Then Return False
+        If addr < 0 Or addr + 1 >= Device(SelectedDeviceIndex).Buffer.Length Then Return False
         Device(SelectedDeviceIndex).Buffer(addr + 1) = data.Substring(0, 2)
         Device(SelectedDeviceIndex).Buffer(addr) = data.Substring(2, 2)
         If online Then

@@ -7,8 +7,8 @@ Imports ElviNex.AcadiaRegisterList
 Public Class AcadiaTests
 
     ' A field written from the Common tree lands in the Acadia image; a word written from the word
-    ' box reads back in the register list's byte order; an address past the 3072-byte image is
-    ' not taken.
+    ' box reads back in the register list's byte order; an address past the 3072-byte image (as
+    ' typed: 0xC00, 0x2000) is not taken.
     <Fact>
     Public Sub RegisterMapWritesAFieldAndAWord()
         UseDevice("IR35212")
@@ -30,6 +30,10 @@ Public Class AcadiaTests
             map.btnWordWrite.PerformClick()
             map.btnWordRead.PerformClick()
             Assert.Equal("4A21", map.txtWordData.Text)
+            Dim image = CType(Device(0).Buffer.Clone, String())
+            map.txtWordAddress.Text = "2000"
+            map.btnWordWrite.PerformClick()
+            Assert.Equal(image, Device(0).Buffer)
         End Using
     End Sub
 
