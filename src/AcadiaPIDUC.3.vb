@@ -41,10 +41,11 @@ Partial Public Class AcadiaPIDUC
         Else txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
         If bodeGainMargin = -1 Then txtGainMargin.Text = "N/A" _
         Else txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
-        ' The auto-tune tab is kept in hideTabs after removal, so the same TabPage instance can be
-        ' added back later.
+        ' The auto-tune tab is kept in hideTabs after removal, so the same TabPage instance is
+        ' added back for the designer user levels.
         hideTabs.Add(tabPIDAutoTune)
         tbcPID.TabPages.Remove(tabPIDAutoTune)
+        If Board.UserLevel = "FAE" Or Board.UserLevel = "MOUNTAIN" Or Board.UserLevel = "POWERUSER" Then tbcPID.TabPages.AddRange(hideTabs.ToArray())
 
     End Sub
 

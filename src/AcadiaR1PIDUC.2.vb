@@ -46,6 +46,7 @@ Partial Public Class AcadiaR1PIDUC
         ' The page object is kept in hideTabs. Removing it from TabPages takes it off the control
         ' without disposing it.
         tbcPID.TabPages.Remove(tabPIDAutoTune)
+        If Board.UserLevel = "FAE" Or Board.UserLevel = "MOUNTAIN" Or Board.UserLevel = "POWERUSER" Then tbcPID.TabPages.AddRange(hideTabs.ToArray())
 
     End Sub
 

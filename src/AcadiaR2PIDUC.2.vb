@@ -69,6 +69,7 @@ Partial Public Class AcadiaR2PIDUC
         hideTabs.Add(tabPIDAutoTune)
 
         tbcPID.TabPages.Remove(tabPIDAutoTune)
+        If Board.UserLevel = "FAE" Or Board.UserLevel = "MOUNTAIN" Or Board.UserLevel = "POWERUSER" Then tbcPID.TabPages.AddRange(hideTabs.ToArray())
 
         '3. Check Soft warning
         CheckWarnings()

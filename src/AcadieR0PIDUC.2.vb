@@ -43,10 +43,11 @@ Partial Public Class AcadieR0PIDUC
         Else
             txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
         End If
-        ' The auto-tune tab is kept in hideTabs, so it can be added back after it is removed from
-        ' the control.
+        ' The auto-tune tab is kept in hideTabs, so it is added back for the designer user levels
+        ' after it is removed from the control.
         hideTabs.Add(tabPIDAutoTune)
         tbcPID.TabPages.Remove(tabPIDAutoTune)
+        If Board.UserLevel = "FAE" Or Board.UserLevel = "MOUNTAIN" Or Board.UserLevel = "POWERUSER" Then tbcPID.TabPages.AddRange(hideTabs.ToArray())
     End Sub
 
     Private Sub PIDForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load

@@ -96,11 +96,12 @@ Partial Public Class EvsanorPIDUC
         Else
             txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
         End If
-        ' The auto-tune tab is hidden from the start but kept in hideTabs so it can be shown
-        ' again.
+        ' The auto-tune tab is hidden from the start but kept in hideTabs, and shown again for the
+        ' designer user levels.
         hideTabs.Add(tabPIDAutoTune)
 
         tbcPID.TabPages.Remove(tabPIDAutoTune)
+        If Board.UserLevel = "FAE" Or Board.UserLevel = "MOUNTAIN" Or Board.UserLevel = "POWERUSER" Then tbcPID.TabPages.AddRange(hideTabs.ToArray())
 
     End Sub
 

@@ -99,6 +99,30 @@ Public Class AcadiaR1Tests
         End Using
     End Sub
 
+    ' PID tile of the Acadia, R1, R2, AcadieR0 and Evsanor families: the auto-tune tab is shown to
+    ' a designer user level (FAE) and to no other user.
+    <Fact>
+    Public Sub PidAutoTuneTabIsShownToDesignerUsers()
+        Dim tools As New Dictionary(Of String, Func(Of AcadiaDesignToolsUC)) From {
+            {"IR35212", Function() New AcadiaDesignToolsUC}, {"IR35212R1", Function() New AcadiaR1DesignToolsUC},
+            {"IR35212R2", Function() New AcadiaR2DesignToolsUC}, {"XDPE11280AR0", Function() New AcadieR0DesignToolsUC},
+            {"IR35221", Function() New EvsanorDesignToolsUC}}
+        Try
+            For Each part In tools.Keys
+                If part.EndsWith("R2") Then OnDialog(Of StandardConfigFileSelect)(Sub() UseDevice(part), Sub(f) f.btnOK.PerformClick()) Else UseDevice(part)
+                For Each level In {"", "FAE"}
+                    Board.UserLevel = level
+                    Using host = Hosted(tools(part)())
+                        OnDialog(Of AcadiaPID)(Sub() Click(DirectCast(host.Controls(0), AcadiaDesignToolsUC).PicBox(1)),
+                            Sub(f) Assert.Equal(level = "FAE", DirectCast(Find(f, "tbcPID"), TabControl).TabPages.ContainsKey("tabPIDAutoTune")))
+                    End Using
+                Next
+            Next
+        Finally
+            Board.UserLevel = ""
+        End Try
+    End Sub
+
     ' PI Sense Network tile: an Iin config of 6 is shown as the PI-network entry and stored as 5;
     ' a 2 mOhm shunt gives scale 1 at amplifier gain 20 (code 0).
     <Fact>
