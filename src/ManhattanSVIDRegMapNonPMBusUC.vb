@@ -845,6 +845,11 @@ Public Class ManhattanSVIDRegMapNonPMBusUC
             ' Unlike Read All, writing also needs online mode.
             If ((GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).i2cOK = 2) Or ForceI2cPMBusOk) And GlobalVariables.OnlineMode Then
                 'If i2c is checked and device is online, perform a write all register
+                ' The Manhattan register list has no address fields: the image alone, as its full map.
+                If GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family = "Manhattan" Then
+                    Status = i2cWriteBlockRegister(0, 256)
+                    Exit Sub
+                End If
                 If GetRegisterValue(GlobalVariables.SelectedDeviceIndex, ManhattanSVIDRegisterList.ManhattanSVID.I2C_DISABLE_ADDR_OFFSET) = 0 Then
                     ' The offset register is read from the device first and its register value
                     ' taken on the next line; keep that order.

@@ -58,6 +58,25 @@ Public Class ManhattanTests
         End Using
     End Sub
 
+    ' The restricted page (no licence) on the dongle stand-in: after Read All, Write All puts the
+    ' image into the chip and the device keeps its I2C address.
+    <Fact>
+    Public Sub RestrictedPageWritesAllToTheChipAtItsAddress()
+        UseDevice("IR38064")
+        Board.UserLevel = ""
+        Assert.True(DongleTests.OpenDongleWithManhattan())
+        ForceI2cPMBusOk = True
+        Using host = Hosted(New ManhattanRegisterMapPolUC)
+            Dim page = DirectCast(host.Controls(0), ManhattanRegisterMapPolUC)
+            page.btnReadAllRegister.PerformClick()
+            Device(0).Buffer(&H40) = "5A"
+            page.btnWriteAllRegister.PerformClick()
+        End Using
+        ForceI2cPMBusOk = False
+        Assert.Equal(&H10, CInt(Device(0).i2cAddress))
+        Assert.Equal(CByte(&H5A), I2cReadReg(&H10, &H40))
+    End Sub
+
     ' Save Config File then Load Config File (3-column file, user level): the MTP user area comes
     ' back, an address outside it keeps the image's value.
     <Fact>
