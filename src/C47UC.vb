@@ -40,6 +40,13 @@ Public Class C47UC
                         Case 248
                             Me.radHCForever.Checked = True
                     End Select
+                Case "Manhattan", "ManhattanSVID", "ManhattanSVIDR1"
+                    Select Case value(0)
+                        Case &H80
+                            Me.radShutdown.Checked = True
+                        Case &HB8
+                            Me.radHCForever.Checked = True
+                    End Select
                 Case Else
 
             End Select
@@ -85,6 +92,13 @@ Public Class C47UC
                         Case 248
                             Me.radHCForever.Checked = True
                     End Select
+                Case "Manhattan", "ManhattanSVID", "ManhattanSVIDR1"
+                    Select Case CodeRead
+                        Case &H80
+                            Me.radShutdown.Checked = True
+                        Case &HB8
+                            Me.radHCForever.Checked = True
+                    End Select
                 Case Else
             End Select
         Else
@@ -117,6 +131,12 @@ Public Class C47UC
                     DataByte = &HF0
                 Else
                     DataByte = &HF8
+                End If
+            Case "Manhattan", "ManhattanSVID", "ManhattanSVIDR1"
+                If Me.radShutdown.Checked = True Then
+                    DataByte = &H80
+                Else
+                    DataByte = &HB8
                 End If
             Case Else
         End Select

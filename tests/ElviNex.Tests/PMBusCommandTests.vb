@@ -80,6 +80,21 @@ Public Class PMBusCommandTests
         End Using
     End Sub
 
+    ' Both Manhattan responses: the Manhattan editor offers them, writes them and reads them back
+    ' as the panel's decoder names them.
+    <Fact>
+    Public Sub ManhattanOcFaultResponseWritesAResponseThatReadsBack()
+        Using host As New Form
+            Dim c As C47MUC = ShowCommand(Of C47MUC)(host, "IOUT_OC_FAULT_RESPONSE")
+            c.radHCForever.Checked = True
+            c.btnWrite.PerformClick()
+            c.radShutdown.Checked = True
+            c.btnRead.PerformClick()
+            Assert.True(c.radHCForever.Checked)
+            Assert.Equal(c.radHCForever.Text, PMBusDecode(&H47, {pmbReadByte(&H80, &H47)}))
+        End Using
+    End Sub
+
     ' A Manhattan device on the dongle, its loop selected, and the command panel with the full
     ' command list, as the loop panel sets it up; then the command is chosen.
     Private Shared Function ShowCommand(Of T As Control)(host As Form, command As String) As T
