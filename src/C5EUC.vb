@@ -68,7 +68,7 @@ Public Class C5EUC
         End Set
     End Property
 
-    Private Sub btnRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRead.Click
+    Protected Overridable Sub btnRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRead.Click
         Dim vout_sf_buffer(1) As Byte
         Dim vout_big_endian_buff As String
         Dim vout As Single
@@ -101,7 +101,7 @@ Public Class C5EUC
         End If
     End Sub
 
-    Private Sub btnWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWrite.Click
+    Protected Overridable Sub btnWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWrite.Click
         Dim result As Integer
         Dim vout As Single
         Dim PMBusMasterAddress As Byte = GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(GlobalVariables.SelectedLoopIndex).PMBusAddress * 2

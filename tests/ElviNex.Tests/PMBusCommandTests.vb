@@ -1,6 +1,6 @@
 ' The PMBus command controls: choosing a command in PMBusCommandUC shows its control, and a value
 ' written through the control reads back from the chip, here the dongle stand-in's Manhattan chip
-' whose loop answers at PMBus address 0x40. One test per kind of control.
+' (or another family's) whose loop answers at PMBus address 0x40. One test per kind of control.
 Public Class PMBusCommandTests
     Implements IDisposable
 
@@ -95,12 +95,33 @@ Public Class PMBusCommandTests
         End Using
     End Sub
 
-    ' A Manhattan device on the dongle, its loop selected, and the command panel with the full
-    ' command list, as the loop panel sets it up; then the command is chosen.
-    Private Shared Function ShowCommand(Of T As Control)(host As Form, command As String) As T
-        Assert.True(DongleTests.OpenDongleWithManhattan())
+    ' Salem (as Baxter) shows VOUT_OV_FAULT_LIMIT from its 3-bit OVP_THRESH field, (n + 1) x 50 mV:
+    ' the editor sets that field on the chip and reads it back.
+    <Fact>
+    Public Sub SalemOvFaultLimitSetsTheThresholdThePanelShows()
+        Using host As New Form
+            Dim c As C40UC = ShowCommand(Of C40UC)(host, "VOUT_OV_FAULT_LIMIT", "IR35201", "Salem:0x4D")
+            c.nudVout.Value = 0.2D
+            c.btnWrite.PerformClick()
+            Device(0).Buffer(SalemRegisterList.Salem.OVP_THRESH.Address) = "00"
+            c.nudVout.Value = 0
+            c.btnRead.PerformClick()
+            Assert.Equal(0.2D, c.nudVout.Value)
+            Assert.Equal("0.200 V", PMBusDecode(&H40, {0, 0}))
+        End Using
+    End Sub
+
+    ' A device on the dongle (by default a Manhattan) at I2C address 0x10, its first loop at PMBus
+    ' address 0x40 and selected, and the command panel with the full command list, as the loop
+    ' panel sets it up; then the command is chosen.
+    Private Shared Function ShowCommand(Of T As Control)(host As Form, command As String, Optional part As String = "IR38060", Optional chip As String = "Manhattan:0x34") As T
+        Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", "0x10:" & chip & ":0x40")
+        OnlineMode = True
+        Assert.True(OpenUsbDevice())
         Device.Clear()
-        Device.Add(New DeviceClass("IR38060", False))
+        Device.Add(New DeviceClass(part, False))
+        Device(0).i2cAddress = &H10
+        Device(0).LoopNumber(0).PMBusAddress = &H40
         TotalDevice = 1
         SelectedDeviceIndex = 0
         SelectedLoopIndex = 0
@@ -108,7 +129,7 @@ Public Class PMBusCommandTests
         Dim uc As New PMBusCommandUC
         host.Controls.Add(uc)
         host.Show()
-        uc.LoadPMBusCommand("Manhattan")
+        uc.LoadPMBusCommand(Device(0).Family)
         uc.AdjustCommand()
         uc.SetPMBusCommand(command)
         Return uc.Controls.OfType(Of T)().Single(Function(c) c.Visible)
