@@ -244,8 +244,10 @@ Partial Public Class PMBusLoopUC
                         MrwBufferIndex += 1
                         MrwCmdBuffer(MrwBufferIndex) = tempPMBusCommand.Code
                         MrwBufferIndex += 1
+                        ' PAGE is the loop's own page, as Save Config writes it, whatever the
+                        ' loop's read buffer holds (a loop not read since Load Config holds 0).
                         For j As Integer = 0 To tempPMBusCommand.NumberOfBytes - 1
-                            MrwCmdBuffer(MrwBufferIndex) = Device(SelectedDeviceIndex).LoopNumber(loopNumber).PMBusReadBuffer(i, 1 + j)
+                            MrwCmdBuffer(MrwBufferIndex) = If(tempPMBusCommand.Code = cmdPAGE, loopNumber, Device(SelectedDeviceIndex).LoopNumber(loopNumber).PMBusReadBuffer(i, 1 + j))
                             MrwBufferIndex += 1
                         Next
                         noGroupCommand += 1

@@ -4,6 +4,14 @@ Imports System.Reflection
 ' The PMBus loop panel: Save Config writes the loop's PMBus settings to a file and Load Config
 ' brings them back into the device (PMBusLoopUC's SavePMBusConfigPMBS and LoadPMBusConfigPMBS).
 Public Class PMBusLoopTests
+    Implements IDisposable
+
+    ' Leaves the bus without chips, and the program offline, for the tests that follow.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", Nothing)
+        OpenUsbDevice()
+        OnlineMode = False
+    End Sub
 
     <Fact>
     Public Sub ASavedConfigLoadsBackTheSameSettings()
@@ -40,5 +48,32 @@ Public Class PMBusLoopTests
         End Using
         File.Delete(saved)
         File.Delete(again)
+    End Sub
+
+    ' AcadiaR1 has both loops at one PMBus address, told apart by PAGE: after Load Config, Write All
+    ' puts each loop's settings on its own page, also for a loop that was never read.
+    <Fact>
+    Public Sub WriteAllAfterLoadConfigWritesEachLoopToItsPage()
+        Dim config As String = Path.GetTempFileName()
+        File.WriteAllLines(config, {"00 PAGE 00", "21 VOUT_COMMAND 0000", "00 PAGE 01", "21 VOUT_COMMAND 3412"})
+        Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", "0x10:AcadiaR1:0x5A:0x40")
+        OnlineMode = True
+        Assert.True(OpenUsbDevice())
+        Device.Clear()
+        Device.Add(New DeviceClass("IR35212R1", False))
+        TotalDevice = 1
+        SelectedDeviceIndex = 0
+        SelectedLoopIndex = 0
+        Using host As New Form
+            Dim panel As New PMBusLoopUC
+            host.Controls.Add(panel)
+            host.Show()
+            panel.AdjustButtonAndSummary()
+            GetType(PMBusLoopUC).GetMethod("LoadPMBusConfigPMBS", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(panel, {New OpenFileDialog With {.FileName = config}})
+            panel.btnWirteAllPMBus.PerformClick()
+        End Using
+        Assert.Equal(New Byte() {&H34, &H12}, pmbPageReadWord(&H80, 1, &H21))
+        Assert.Equal(New Byte() {0, 0}, pmbPageReadWord(&H80, 0, &H21))
+        File.Delete(config)
     End Sub
 End Class
