@@ -26,9 +26,9 @@ Public Class C02MUC
     End Sub
 
     Private Sub comboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboOnOffConfigSetting.SelectedIndexChanged
-        ' Only the two Enable pin settings enable the stop mode box. The box has one item, so
-        ' index 0 is hard stop.
-        If cboOnOffConfigSetting.SelectedIndex = 2 Or cboOnOffConfigSetting.SelectedIndex = 3 Then
+        ' Every setting but start when power present enables the stop mode box, as setBitString
+        ' needs it for them. The box has one item, so index 0 is hard stop.
+        If cboOnOffConfigSetting.SelectedIndex = 1 Or cboOnOffConfigSetting.SelectedIndex = 2 Or cboOnOffConfigSetting.SelectedIndex = 3 Then
             cboStopMode.Enabled = True
 
             If cboStopMode.SelectedIndex = -1 Then

@@ -45,9 +45,10 @@ Public Class C02UC
 
     Private Sub comboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboOnOffConfigSetting.SelectedIndexChanged
 
-        ' Stop mode is only selectable for the EN pin modes. When it has no selection yet it
-        ' defaults to Hard Stop, so a later Write can pick a pattern.
-        If ((cboOnOffConfigSetting.SelectedIndex = enOnly) Or (cboOnOffConfigSetting.SelectedIndex = enOp)) Then
+        ' Stop mode is selectable for every mode but start when power present, as setBitString
+        ' needs it for them. When it has no selection yet it defaults to Hard Stop, so a later
+        ' Write can pick a pattern.
+        If ((cboOnOffConfigSetting.SelectedIndex = opOnly) Or (cboOnOffConfigSetting.SelectedIndex = enOnly) Or (cboOnOffConfigSetting.SelectedIndex = enOp)) Then
             cboStopMode.Enabled = True
             If (cboStopMode.SelectedIndex = -1) Then
                 cboStopMode.SelectedIndex = hardStop
@@ -133,8 +134,6 @@ Public Class C02UC
         End If
     End Sub
     Private Sub setBitString()
-        ' In opOnly mode the stop mode index is still used, even though the handler above disables
-        ' that combo.
         Select Case cboOnOffConfigSetting.SelectedIndex
             Case startPowerOn
                 bitString = powerStart

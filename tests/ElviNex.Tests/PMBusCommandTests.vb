@@ -111,6 +111,26 @@ Public Class PMBusCommandTests
         End Using
     End Sub
 
+    ' Option 2, respond to OPERATION only, in the Manhattan editor and in the other families' one.
+    <Fact>
+    Public Sub OnOffConfigOperationOnlyWritesAByteThatReadsBack()
+        Dim option2ReadsBack = Sub(setting As ComboBox, write As Button, read As Button)
+                                   setting.SelectedIndex = 1
+                                   write.PerformClick()
+                                   setting.SelectedIndex = 0
+                                   read.PerformClick()
+                                   Assert.Equal(1, setting.SelectedIndex)
+                               End Sub
+        Using host As New Form
+            Dim m As C02MUC = ShowCommand(Of C02MUC)(host, "ON_OFF_CONFIG")
+            option2ReadsBack(m.cboOnOffConfigSetting, m.btnWrite, m.btnRead)
+        End Using
+        Using host As New Form
+            Dim c As C02UC = ShowCommand(Of C02UC)(host, "ON_OFF_CONFIG", "IR35201", "Salem:0x4D")
+            option2ReadsBack(c.cboOnOffConfigSetting, c.btnWrite, c.btnRead)
+        End Using
+    End Sub
+
     ' A device on the dongle (by default a Manhattan) at I2C address 0x10, its first loop at PMBus
     ' address 0x40 and selected, and the command panel with the full command list, as the loop
     ' panel sets it up; then the command is chosen.
