@@ -1,6 +1,6 @@
 ' The PMBus command controls: choosing a command in PMBusCommandUC shows its control, and a value
 ' written through the control reads back from the chip, here the dongle stand-in's Manhattan chip
-' whose loop answers at PMBus address 0x40. One test per kind of control.
+' (or another family's) whose loop answers at PMBus address 0x40. One test per kind of control.
 Public Class PMBusCommandTests
     Implements IDisposable
 
@@ -80,12 +80,68 @@ Public Class PMBusCommandTests
         End Using
     End Sub
 
-    ' A Manhattan device on the dongle, its loop selected, and the command panel with the full
-    ' command list, as the loop panel sets it up; then the command is chosen.
-    Private Shared Function ShowCommand(Of T As Control)(host As Form, command As String) As T
-        Assert.True(DongleTests.OpenDongleWithManhattan())
+    ' Both Manhattan responses: the Manhattan editor offers them, writes them and reads them back
+    ' as the panel's decoder names them.
+    <Fact>
+    Public Sub ManhattanOcFaultResponseWritesAResponseThatReadsBack()
+        Using host As New Form
+            Dim c As C47MUC = ShowCommand(Of C47MUC)(host, "IOUT_OC_FAULT_RESPONSE")
+            c.radHCForever.Checked = True
+            c.btnWrite.PerformClick()
+            c.radShutdown.Checked = True
+            c.btnRead.PerformClick()
+            Assert.True(c.radHCForever.Checked)
+            Assert.Equal(c.radHCForever.Text, PMBusDecode(&H47, {pmbReadByte(&H80, &H47)}))
+        End Using
+    End Sub
+
+    ' Salem (as Baxter) shows VOUT_OV_FAULT_LIMIT from its 3-bit OVP_THRESH field, (n + 1) x 50 mV:
+    ' the editor sets that field on the chip and reads it back.
+    <Fact>
+    Public Sub SalemOvFaultLimitSetsTheThresholdThePanelShows()
+        Using host As New Form
+            Dim c As C40UC = ShowCommand(Of C40UC)(host, "VOUT_OV_FAULT_LIMIT", "IR35201", "Salem:0x4D")
+            c.nudVout.Value = 0.2D
+            c.btnWrite.PerformClick()
+            Device(0).Buffer(SalemRegisterList.Salem.OVP_THRESH.Address) = "00"
+            c.nudVout.Value = 0
+            c.btnRead.PerformClick()
+            Assert.Equal(0.2D, c.nudVout.Value)
+            Assert.Equal("0.200 V", PMBusDecode(&H40, {0, 0}))
+        End Using
+    End Sub
+
+    ' Option 2, respond to OPERATION only, in the Manhattan editor and in the other families' one.
+    <Fact>
+    Public Sub OnOffConfigOperationOnlyWritesAByteThatReadsBack()
+        Dim option2ReadsBack = Sub(setting As ComboBox, write As Button, read As Button)
+                                   setting.SelectedIndex = 1
+                                   write.PerformClick()
+                                   setting.SelectedIndex = 0
+                                   read.PerformClick()
+                                   Assert.Equal(1, setting.SelectedIndex)
+                               End Sub
+        Using host As New Form
+            Dim m As C02MUC = ShowCommand(Of C02MUC)(host, "ON_OFF_CONFIG")
+            option2ReadsBack(m.cboOnOffConfigSetting, m.btnWrite, m.btnRead)
+        End Using
+        Using host As New Form
+            Dim c As C02UC = ShowCommand(Of C02UC)(host, "ON_OFF_CONFIG", "IR35201", "Salem:0x4D")
+            option2ReadsBack(c.cboOnOffConfigSetting, c.btnWrite, c.btnRead)
+        End Using
+    End Sub
+
+    ' A device on the dongle (by default a Manhattan) at I2C address 0x10, its first loop at PMBus
+    ' address 0x40 and selected, and the command panel with the full command list, as the loop
+    ' panel sets it up; then the command is chosen.
+    Private Shared Function ShowCommand(Of T As Control)(host As Form, command As String, Optional part As String = "IR38060", Optional chip As String = "Manhattan:0x34") As T
+        Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", "0x10:" & chip & ":0x40")
+        OnlineMode = True
+        Assert.True(OpenUsbDevice())
         Device.Clear()
-        Device.Add(New DeviceClass("IR38060", False))
+        Device.Add(New DeviceClass(part, False))
+        Device(0).i2cAddress = &H10
+        Device(0).LoopNumber(0).PMBusAddress = &H40
         TotalDevice = 1
         SelectedDeviceIndex = 0
         SelectedLoopIndex = 0
@@ -93,7 +149,7 @@ Public Class PMBusCommandTests
         Dim uc As New PMBusCommandUC
         host.Controls.Add(uc)
         host.Show()
-        uc.LoadPMBusCommand("Manhattan")
+        uc.LoadPMBusCommand(Device(0).Family)
         uc.AdjustCommand()
         uc.SetPMBusCommand(command)
         Return uc.Controls.OfType(Of T)().Single(Function(c) c.Visible)
