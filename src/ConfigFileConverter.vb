@@ -413,7 +413,7 @@ Public Class ConfigFileConverter
                 For Each reg In chosenRegisterList.ConversionRegisterList
                     If dictPreviousRegisters.ContainsKey(reg.Name) Then
                         dictPreviousRegistersStdFormat.Add(reg, dictPreviousRegisters(reg.Name))
-                    Else
+                    ElseIf Not listNewRegisters.Contains(reg) Then
                         listNewRegisters.Add(reg)
                     End If
                 Next
@@ -537,7 +537,7 @@ Public Class ConfigFileConverter
             Dim register As stRegisterList = reg.Key
             Dim value As Integer = reg.Value
             Dim assignedConfigFileLocation As String
-            If value > Math.Pow(2, register.Length) Then value = Math.Pow(2, register.Length)
+            If value > Math.Pow(2, register.Length) - 1 Then value = Math.Pow(2, register.Length) - 1
             Select Case targetDeviceFamily
                 Case "Acadia", "AcadiaR1", "AcadiaR2", "Rocky", "RockyR2"
                     assignedConfigFileLocation = Hex2Bin(configFile(register.Address + 1), -1) & Hex2Bin(configFile(register.Address), -1)

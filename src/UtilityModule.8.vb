@@ -2,7 +2,7 @@ Partial Module UtilityModule
 
     ''' <summary>
     ''' Turns one named register field's raw code into display text. It branches only on command,
-    ''' and family reaches only FastSlewRate. If command matches no Case, or the code matches no
+    ''' and family reaches only FastSlewRate and iout_oc_fault_limit_low. If command matches no Case, or the code matches no
     ''' inner Case, strValue is never assigned and the function returns Nothing. Callers must accept
     ''' Nothing as well as text.
     ''' </summary>
@@ -238,7 +238,7 @@ Partial Module UtilityModule
                 strValue = ((value + 1) * 1.33).ToString & " us"
 
             Case "loop_1_sr_fast", "loop_2_sr_fast"
-                ' This is the only use of family; it is passed through to FastSlewRate.
+                ' family is passed through to FastSlewRate.
                 strValue = (FastSlewRate(family, value)).ToString & " mV/us"
 
             Case "reduce_dvid_speed"
@@ -273,10 +273,9 @@ Partial Module UtilityModule
                 strValue = If(value = 0, "Disable", "Enable")
 
             Case "iout_oc_fault_limit_low"
-                ' This tests the family of the device selected in GlobalVariables, not the family
-                ' parameter. For any other family this branch assigns nothing and the function
-                ' returns Nothing.
-                If GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family = "ManhattanSVIDR1" Then
+                ' For any family other than ManhattanSVIDR1 this branch assigns nothing and the
+                ' function returns Nothing.
+                If family = "ManhattanSVIDR1" Then
                     'Enable if (0<hex<15) then iout_lo_ocp = hex
                     'Set, it set.
                     'If (hex>15) then iout_lo_ocp = "set hex. "

@@ -150,6 +150,8 @@ Public Class BoardToolTests
     ' Config file converter (toolbar): an Acadia config file converted to AcadiaR2 carries each
     ' register both families share (here the first one) into the AcadiaR2 word and bits of that
     ' register, in a CRC32-headed AcadiaR2 file; the registers new to AcadiaR2 are left as they are.
+    ' A value too wide for its AcadiaR2 field (L0_diode_emu_pw 15, 4 bits on Acadia, 3 on
+    ' AcadiaR2) becomes the largest that fits, 7.
     <Fact>
     Public Sub ConfigFileConverterCarriesSharedRegistersFromAcadiaToAcadiaR2()
         Dim targetList = AcadiaR2RegisterList.AcadiaR2.ConversionRegisterList
@@ -157,31 +159,48 @@ Public Class BoardToolTests
         Dim target = targetList.First(Function(t) t.Name = common.Name)
         Dim image = Enumerable.Repeat("00", 3072).ToArray()
         UpdateWordRegisterValue(image, common, 2)
+        UpdateWordRegisterValue(image, AcadiaRegisterList.Acadia.L0_DIODE_EMU_PW, 15)
+        Dim lines = ConvertAcadia(image, "AcadiaR2")
+        Assert.Contains(lines, Function(l) l.StartsWith("//CRC32 : 0x"))
+        Assert.Contains(lines, Function(l) l = "//Device Family : AcadiaR2")
+        Dim result = Enumerable.Repeat("00", 3072).ToArray()
+        For Each line In lines.Where(Function(l) Not l.StartsWith("//") And l.Length >= 7)
+            result(CInt("&H" & line.Substring(0, 4))) = line.Substring(5, 2)
+        Next
+        Assert.Equal(2, GetWordRegisterValue(result, target))
+        Assert.Equal(7, GetWordRegisterValue(result, AcadiaR2RegisterList.AcadiaR2.L0_DIODE_EMU_PW))
+    End Sub
+
+    ' The converter to ManhattanSVID with no device added: the user skips through every register
+    ' new to ManhattanSVID (each shown once, its decoder text read for the target family) and gets
+    ' the 256-row ManhattanSVID file.
+    <Fact>
+    Public Sub ConfigFileConverterToManhattanSvidSkipsThroughItsNewRegistersWithNoDevice()
+        Device.Clear() : TotalDevice = 0 : SelectedDeviceIndex = 0
+        Assert.Equal(256, ConvertAcadia(Enumerable.Repeat("00", 3072).ToArray(), "ManhattanSVID").Length)
+    End Sub
+
+    ' Converts an Acadia image to targetFamily with the toolbar's converter, the files chosen in its
+    ' dialogs, and returns the lines of the converted file.
+    Private Shared Function ConvertAcadia(image As String(), targetFamily As String) As String()
         Dim temp = IO.Path.GetTempFileName()
-        Dim source = temp & ".txt", converted = temp & "-AcadiaR2.txt" ' the converter reads .txt and .mic; saving over a file asks first
+        Dim source = temp & ".txt", converted = temp & "-" & targetFamily & ".txt" ' the converter reads .txt and .mic; saving over a file asks first
         Try
             IO.File.WriteAllLines(source, Enumerable.Range(0, 3072).Select(Function(a) Hex(a).PadLeft(4, "0"c) & " " & image(a) & " FF"))
             Using f As New ConfigFileConverter
                 f.Show()
                 f.cboSourceFamily.SelectedItem = "Acadia"
-                f.cboTargetFamily.SelectedItem = "AcadiaR2"
+                f.cboTargetFamily.SelectedItem = targetFamily
                 ChooseFiles(Sub() f.btnConvert.PerformClick(), source, converted)
             End Using
-            Dim lines = IO.File.ReadAllLines(converted)
-            Assert.Contains(lines, Function(l) l.StartsWith("//CRC32 : 0x"))
-            Assert.Contains(lines, Function(l) l = "//Device Family : AcadiaR2")
-            Dim result = Enumerable.Repeat("00", 3072).ToArray()
-            For Each line In lines.Where(Function(l) Not l.StartsWith("//") And l.Length >= 7)
-                result(CInt("&H" & line.Substring(0, 4))) = line.Substring(5, 2)
-            Next
-            Assert.Equal(2, GetWordRegisterValue(result, target))
+            Return IO.File.ReadAllLines(converted)
         Finally
             IO.File.Delete(source) : IO.File.Delete(converted) : IO.File.Delete(temp)
         End Try
-    End Sub
+    End Function
 
-    ' Answers the file dialogs open shows, one name each in turn, and closes the converter's
-    ' new-register dialog unanswered; a message box fails the test.
+    ' Answers the file dialogs open shows, one name each in turn, and skips through the
+    ' converter's new-register dialog; a message box fails the test.
     Private Shared Sub ChooseFiles(open As Action, ParamArray names As String())
         Dim answered As Integer = 0
         Dim message As String = Nothing
@@ -193,7 +212,12 @@ Public Class BoardToolTests
                                               dialog.Close()
                                               Exit For
                                           End If
-                                          If TypeOf dialog Is ConfigFileConverterNewRegisters Then dialog.Close() : Exit For
+                                          If TypeOf dialog Is ConfigFileConverterNewRegisters Then
+                                              While dialog.Visible
+                                                  Button(dialog, "btnSkipRegister").PerformClick()
+                                              End While
+                                              Exit For
+                                          End If
                                           Dim name = AllControls(dialog).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
                                           Dim ok = AllControls(dialog).OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save" Or b.Text.Replace("&", "") = "Open")
                                           If name Is Nothing Or ok Is Nothing Then Continue For
