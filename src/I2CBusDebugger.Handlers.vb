@@ -455,7 +455,8 @@ Partial Public Class I2CBusDebugger
                 Label51.Text = "No OTP CRC"
                 Exit Sub
         End Select
-        Label51.Text = "0x" & Hex(ReadRegister(SelectedDeviceIndex, register)).PadLeft(2, "0")
+        ReadRegister(SelectedDeviceIndex, register)
+        Label51.Text = "0x" & Hex(GetRegisterValue(SelectedDeviceIndex, register)).PadLeft(2, "0")
     End Sub
 
     ''' <summary>

@@ -199,6 +199,30 @@ Public Class BoardToolTests
         End Try
     End Function
 
+    ' I2C debugger, Read OTP CRC8: shows the CRC byte the chip holds (here 3C in register B1 of a
+    ' ManhattanSVID chip), read into the device image.
+    <Fact>
+    Public Sub I2cDebuggerShowsTheOtpCrcByteOfTheChip()
+        UseChip("0x10:ManhattanSVID:0x63:0x40", "IR38163")
+        Assert.Equal(0, i2cWriteReg(&H10, ManhattanSVID.OTP_CRC_BYTE.Address, &H3C))
+        Using f As New I2CBusDebugger
+            f.Show()
+            ShowTabOf(Button(f, "btnReadOTPCRC8"))
+            Button(f, "btnReadOTPCRC8").PerformClick()
+            Assert.Equal("0x3C", f.Label51.Text)
+        End Using
+    End Sub
+
+    ' Opens the dongle with chips on its bus and makes partNumber the one device, selected.
+    Private Shared Sub UseChip(chips As String, partNumber As String)
+        Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", chips)
+        OnlineMode = True
+        Assert.True(OpenUsbDevice())
+        Device.Clear()
+        Device.Add(New DeviceClass(partNumber, False))
+        TotalDevice = 1 : SelectedDeviceIndex = 0 : SelectedLoopIndex = 0
+    End Sub
+
     ' Answers the file dialogs open shows, one name each in turn, and skips through the
     ' converter's new-register dialog; a message box fails the test.
     Private Shared Sub ChooseFiles(open As Action, ParamArray names As String())
