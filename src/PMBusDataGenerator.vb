@@ -69,8 +69,12 @@ Module PMBusDataGenerator
 
     End Function
 
+    ''' <summary>
+    ''' Acadia shares the AcadiaR1 command list and test routine, so it takes the AcadiaR1
+    ''' candidates.
+    ''' </summary>
     Private Function GenerateValidPMBusDataAcadia(ByVal deviceIndex As Integer, ByVal loopIndex As Integer, ByVal command As stPMBusCommand)
-
+        Return GenerateValidPMBusDataAcadiaR1(deviceIndex, loopIndex, command)
     End Function
 
     ''' <summary>

@@ -252,7 +252,7 @@ Public Class SvpPMBus
                         ' ''                                        ____________________________
                         '
                         ' Read values
-                        readValueArray = pmbReadFast(GlobalVariables.SelectedDeviceIndex, loopindex, command.Code, 1)
+                        readValueArray = pmbReadFast(GlobalVariables.SelectedDeviceIndex, loopindex, command.Code, command.NumberOfBytes)
 
                         If GetWordRegisterValue(GlobalVariables.SelectedDeviceIndex, AcadiaR1RegisterList.AcadiaR1.RO_SALERT) = 1 Then
                             Log("Alert state incorrect : Alert asserted for Loop 1.")
@@ -316,7 +316,7 @@ Public Class SvpPMBus
                             End If
 
                             ' SequenceEqual compares the length as well as each byte.
-                            readValueArray = pmbReadFast(GlobalVariables.SelectedDeviceIndex, loopindex, command.Code, 1)
+                            readValueArray = pmbReadFast(GlobalVariables.SelectedDeviceIndex, loopindex, command.Code, command.NumberOfBytes)
                             If readValueArray.SequenceEqual(data_Array_byte) = False Then
                                 Log("read failed : read " & BitConverter.ToString(readValueArray) & " <> write " & BitConverter.ToString(data_Array_byte))
                             Else

@@ -213,6 +213,20 @@ Public Class BoardToolTests
         End Using
     End Sub
 
+    ' SVP - PMBus on an Acadia (R0) device: the valid-data run of the word command VOUT_COMMAND
+    ' writes each generated word to both loops and reads the whole word back.
+    <Fact>
+    Public Sub SvpPMBusWritesAndReadsBackAWordOnAnAcadia()
+        UseChip("0x10:Acadia:0x5A:0x40,0x41", "IR35212")
+        Using f As New SvpPMBus
+            f.Show()
+            f.cboPMBusCommands.SelectedIndex = f.cboPMBusCommands.Items.IndexOf("21 - VOUT_COMMAND")
+            Button(f, "btnRunPMBusTest").PerformClick()
+            Assert.Equal(2, f.txtTestResults.Lines.Count(Function(l) l.StartsWith("read successful")))
+            Assert.DoesNotContain(f.txtTestResults.Lines, Function(l) l.StartsWith("read failed"))
+        End Using
+    End Sub
+
     ' Opens the dongle with chips on its bus and makes partNumber the one device, selected.
     Private Shared Sub UseChip(chips As String, partNumber As String)
         Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", chips)
