@@ -102,6 +102,11 @@ Module RegisterGroups
         AcadiaR1.WRITE_PROTECT_MODE, AcadiaR1.READ_PROTECT_SECTION, AcadiaR1.WRITE_PROTECT_SECTION, AcadiaR1.USER_PASSWORD, AcadiaR1.TRIM_PASSWORD, AcadiaR1.CNFG_PASSWORD,
         AcadiaR1.USER_TRY_PASSWORD, AcadiaR1.TRIM_TRY_PASSWORD, AcadiaR1.CNFG_TRY_PASSWORD, AcadiaR1.IR_TRIM_LOCK, AcadiaR1.IR_DEBUG_LOCK, AcadiaR1.I2C_PMB_ADDR_LOCK,
         AcadiaR1.NVM_COMMAND)
+    ''' <summary>
+    ''' The populated registers of the read-write test area less those the test relies on, made as
+    ''' the Comanche and Baxter sets are.
+    ''' </summary>
+    Public lstAcadiaR1ReadWriteTrimPwProtectedRegisters As List(Of Integer) = WithoutAddresses(PopulatedAddresses(AcadiaR1, True, 0, AcadiaR1EndRegister, lstAcadiaR1ProtectionRegistersDebug), lstAcadiaR1DoNotWriteRegisters)
     Public lstAcadiaR1WriteProtectTestRegisters As List(Of Integer) = WithoutAddresses(JoinAddresses(PopulatedAddresses(AcadiaR1, True, 0, AcadiaR1.ComCnfgEnd),
         PopulatedAddresses(AcadiaR1, True, 0, AcadiaR1EndRegister, lstAcadiaR1ReadProtectionRegistersTrimPw), PopulatedAddresses(AcadiaR1, True, 0, AcadiaR1EndRegister, lstAcadiaR1ProtectionRegistersConfiguration)),
         lstAcadiaR1DoNotWriteRegisters)

@@ -172,6 +172,23 @@ Partial Public Class SvidRegMapControls
     End Sub
 
     Private Sub btnWriteAllRegister_Click(sender As System.Object, e As System.EventArgs) Handles btnWriteAllRegister.Click
+        Dim rtncode As Integer = 0
+
+        If MainForm.tssMessage.BackColor <> Color.Orange Then
+            MainForm.tssMessage.BackColor = Color.Orange
+            If UsbOk = True Then
+                ' Every byte of the device image goes out through the 16-bit write, as Read All
+                ' reads them through the 16-bit read.
+                For i = 0 To Device(SelectedDeviceIndex).Buffer.Length - 1
+                    rtncode = rtncode + SvidWriteReg16(Hex(i).PadLeft(4, "0"), Device(SelectedDeviceIndex).Buffer(i).PadLeft(2, "0"))
+                Next
+                MainForm.tssMessage.Text = If(rtncode = 0, "Ready", "Check USB")
+                MainForm.tssMessage.ForeColor = If(rtncode = 0, Color.Black, Color.Red)
+            Else
+                MsgBox("SVID GardeTo board is required", MsgBoxStyle.OkOnly)
+            End If
+            MainForm.tssMessage.BackColor = Color.White
+        End If
     End Sub
 
     Private Sub SVIDReadAllReg8()

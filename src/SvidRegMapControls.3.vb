@@ -368,6 +368,7 @@ Partial Public Class SvidRegMapControls
                 AlwaysProtectedRegisters = lstAcadiaR1AlwaysProtectedRegisters
                 unpopulatedRegisters = lstAcadiaR1UnpopulatedRegisters
                 doNotTestRegisters = lstAcadiaR1DoNotWriteRegisters
+                readWriteTrimPwProtectedRegisters = lstAcadiaR1ReadWriteTrimPwProtectedRegisters
                 EndRegister = AcadiaR1EndRegister
                 deviceAddressRegister = AcadiaR1RegisterList.AcadiaR1.I2C_DEVICE_ADDR.Address
                 userPwLSBRegister = AcadiaR1RegisterList.AcadiaR1.USER_TRY_PASSWORD.Address

@@ -227,6 +227,53 @@ Public Class BoardToolTests
         End Using
     End Sub
 
+    ' SVID register map (Power User > Baxter Debug), Run Test of the write protection on an
+    ' Acadia device, in the program's offline mode: the run writes its report to its end, the
+    ' registers it left untested included.
+    <Fact>
+    Public Sub SvidRegisterMapRunTestReportsOnAcadia()
+        Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", Nothing)
+        OpenUsbDevice() ' as the program starts: no dongle
+        UseDevice("IR35212")
+        Dim desktop = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        IO.Directory.CreateDirectory(desktop)
+        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", desktop) ' where Mono puts the desktop
+        Try
+            Using f As New SvidRegMapControls
+                f.Show()
+                f.cboDeviceFamily.SelectedItem = "Acadia"
+                f.txtDeviceAddress.Text = "10"
+                f.cboProtectionType.SelectedItem = "Write Protection"
+                f.cboWriteProtectionMode.SelectedItem = "Password"
+                f.cboWriteProtectionSection.SelectedItem = "Configuration"
+                Button(f, "btnRunTest").PerformClick()
+            End Using
+            Dim report = IO.File.ReadAllLines(IO.Path.Combine(desktop, "Protection_Test.txt"))
+            Assert.Contains("Device: Acadia", report)
+            Assert.Contains(report, Function(l) l.StartsWith("Registers not tested by the write protection test:"))
+        Finally
+            Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Nothing)
+            IO.Directory.Delete(desktop, True)
+        End Try
+    End Sub
+
+    ' SVID register map, Write All: writes each byte of the device image over SVID with the 16-bit
+    ' register write (FPGA register 14 = 5); the last frames carry the last address and its byte.
+    ' (A three-byte image keeps the run short: each byte takes six SVID frames.)
+    <Fact>
+    Public Sub SvidRegisterMapWriteAllWritesTheImageOverSvid()
+        UseChip("0x10:Manhattan:0x34:0x40", "IR38064")
+        Device(0).BufferLoadDesign = {"00", "5A", "A5"}
+        Using f As New SvidRegMapControls
+            f.Show()
+            Button(f, "btnWriteAllRegister").PerformClick()
+        End Using
+        Assert.Equal(0, ReadFpgaReg(14))
+        Assert.Equal(CByte(5), FpgaRxData(0))
+        Assert.Equal(2, (FpgaTxFrame(3, 1) And &HF) << 4 Or FpgaTxFrame(3, 0) >> 4)
+        Assert.Equal(&HA5, (FpgaTxFrame(5, 1) And &HF) << 4 Or FpgaTxFrame(5, 0) >> 4)
+    End Sub
+
     ' Opens the dongle with chips on its bus and makes partNumber the one device, selected.
     Private Shared Sub UseChip(chips As String, partNumber As String)
         Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", chips)
