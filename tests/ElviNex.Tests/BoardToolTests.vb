@@ -150,6 +150,8 @@ Public Class BoardToolTests
     ' Config file converter (toolbar): an Acadia config file converted to AcadiaR2 carries each
     ' register both families share (here the first one) into the AcadiaR2 word and bits of that
     ' register, in a CRC32-headed AcadiaR2 file; the registers new to AcadiaR2 are left as they are.
+    ' A value too wide for its AcadiaR2 field (L0_diode_emu_pw 15, 4 bits on Acadia, 3 on
+    ' AcadiaR2) becomes the largest that fits, 7.
     <Fact>
     Public Sub ConfigFileConverterCarriesSharedRegistersFromAcadiaToAcadiaR2()
         Dim targetList = AcadiaR2RegisterList.AcadiaR2.ConversionRegisterList
@@ -157,31 +159,133 @@ Public Class BoardToolTests
         Dim target = targetList.First(Function(t) t.Name = common.Name)
         Dim image = Enumerable.Repeat("00", 3072).ToArray()
         UpdateWordRegisterValue(image, common, 2)
+        UpdateWordRegisterValue(image, AcadiaRegisterList.Acadia.L0_DIODE_EMU_PW, 15)
+        Dim lines = ConvertAcadia(image, "AcadiaR2")
+        Assert.Contains(lines, Function(l) l.StartsWith("//CRC32 : 0x"))
+        Assert.Contains(lines, Function(l) l = "//Device Family : AcadiaR2")
+        Dim result = Enumerable.Repeat("00", 3072).ToArray()
+        For Each line In lines.Where(Function(l) Not l.StartsWith("//") And l.Length >= 7)
+            result(CInt("&H" & line.Substring(0, 4))) = line.Substring(5, 2)
+        Next
+        Assert.Equal(2, GetWordRegisterValue(result, target))
+        Assert.Equal(7, GetWordRegisterValue(result, AcadiaR2RegisterList.AcadiaR2.L0_DIODE_EMU_PW))
+    End Sub
+
+    ' The converter to ManhattanSVID with no device added: the user skips through every register
+    ' new to ManhattanSVID (each shown once, its decoder text read for the target family) and gets
+    ' the 256-row ManhattanSVID file.
+    <Fact>
+    Public Sub ConfigFileConverterToManhattanSvidSkipsThroughItsNewRegistersWithNoDevice()
+        Device.Clear() : TotalDevice = 0 : SelectedDeviceIndex = 0
+        Assert.Equal(256, ConvertAcadia(Enumerable.Repeat("00", 3072).ToArray(), "ManhattanSVID").Length)
+    End Sub
+
+    ' Converts an Acadia image to targetFamily with the toolbar's converter, the files chosen in its
+    ' dialogs, and returns the lines of the converted file.
+    Private Shared Function ConvertAcadia(image As String(), targetFamily As String) As String()
         Dim temp = IO.Path.GetTempFileName()
-        Dim source = temp & ".txt", converted = temp & "-AcadiaR2.txt" ' the converter reads .txt and .mic; saving over a file asks first
+        Dim source = temp & ".txt", converted = temp & "-" & targetFamily & ".txt" ' the converter reads .txt and .mic; saving over a file asks first
         Try
             IO.File.WriteAllLines(source, Enumerable.Range(0, 3072).Select(Function(a) Hex(a).PadLeft(4, "0"c) & " " & image(a) & " FF"))
             Using f As New ConfigFileConverter
                 f.Show()
                 f.cboSourceFamily.SelectedItem = "Acadia"
-                f.cboTargetFamily.SelectedItem = "AcadiaR2"
+                f.cboTargetFamily.SelectedItem = targetFamily
                 ChooseFiles(Sub() f.btnConvert.PerformClick(), source, converted)
             End Using
-            Dim lines = IO.File.ReadAllLines(converted)
-            Assert.Contains(lines, Function(l) l.StartsWith("//CRC32 : 0x"))
-            Assert.Contains(lines, Function(l) l = "//Device Family : AcadiaR2")
-            Dim result = Enumerable.Repeat("00", 3072).ToArray()
-            For Each line In lines.Where(Function(l) Not l.StartsWith("//") And l.Length >= 7)
-                result(CInt("&H" & line.Substring(0, 4))) = line.Substring(5, 2)
-            Next
-            Assert.Equal(2, GetWordRegisterValue(result, target))
+            Return IO.File.ReadAllLines(converted)
         Finally
             IO.File.Delete(source) : IO.File.Delete(converted) : IO.File.Delete(temp)
         End Try
+    End Function
+
+    ' I2C debugger, Read OTP CRC8: shows the CRC byte the chip holds (here 3C in register B1 of a
+    ' ManhattanSVID chip), read into the device image.
+    <Fact>
+    Public Sub I2cDebuggerShowsTheOtpCrcByteOfTheChip()
+        UseChip("0x10:ManhattanSVID:0x63:0x40", "IR38163")
+        Assert.Equal(0, i2cWriteReg(&H10, ManhattanSVID.OTP_CRC_BYTE.Address, &H3C))
+        Using f As New I2CBusDebugger
+            f.Show()
+            ShowTabOf(Button(f, "btnReadOTPCRC8"))
+            Button(f, "btnReadOTPCRC8").PerformClick()
+            Assert.Equal("0x3C", f.Label51.Text)
+        End Using
     End Sub
 
-    ' Answers the file dialogs open shows, one name each in turn, and closes the converter's
-    ' new-register dialog unanswered; a message box fails the test.
+    ' SVP - PMBus on an Acadia (R0) device: the valid-data run of the word command VOUT_COMMAND
+    ' writes each generated word to both loops and reads the whole word back.
+    <Fact>
+    Public Sub SvpPMBusWritesAndReadsBackAWordOnAnAcadia()
+        UseChip("0x10:Acadia:0x5A:0x40,0x41", "IR35212")
+        Using f As New SvpPMBus
+            f.Show()
+            f.cboPMBusCommands.SelectedIndex = f.cboPMBusCommands.Items.IndexOf("21 - VOUT_COMMAND")
+            Button(f, "btnRunPMBusTest").PerformClick()
+            Assert.Equal(2, f.txtTestResults.Lines.Count(Function(l) l.StartsWith("read successful")))
+            Assert.DoesNotContain(f.txtTestResults.Lines, Function(l) l.StartsWith("read failed"))
+        End Using
+    End Sub
+
+    ' SVID register map (Power User > Baxter Debug), Run Test of the write protection on an
+    ' Acadia device, in the program's offline mode: the run writes its report to its end, the
+    ' registers it left untested included.
+    <Fact>
+    Public Sub SvidRegisterMapRunTestReportsOnAcadia()
+        Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", Nothing)
+        OpenUsbDevice() ' as the program starts: no dongle
+        UseDevice("IR35212")
+        Dim desktop = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        IO.Directory.CreateDirectory(desktop)
+        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", desktop) ' where Mono puts the desktop
+        Try
+            Using f As New SvidRegMapControls
+                f.Show()
+                f.cboDeviceFamily.SelectedItem = "Acadia"
+                f.txtDeviceAddress.Text = "10"
+                f.cboProtectionType.SelectedItem = "Write Protection"
+                f.cboWriteProtectionMode.SelectedItem = "Password"
+                f.cboWriteProtectionSection.SelectedItem = "Configuration"
+                Button(f, "btnRunTest").PerformClick()
+            End Using
+            Dim report = IO.File.ReadAllLines(IO.Path.Combine(desktop, "Protection_Test.txt"))
+            Assert.Contains("Device: Acadia", report)
+            Assert.Contains(report, Function(l) l.StartsWith("Registers not tested by the write protection test:"))
+        Finally
+            Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Nothing)
+            IO.Directory.Delete(desktop, True)
+        End Try
+    End Sub
+
+    ' SVID register map, Write All: writes each byte of the device image over SVID with the 16-bit
+    ' register write (FPGA register 14 = 5); the last frames carry the last address and its byte.
+    ' (A three-byte image keeps the run short: each byte takes six SVID frames.)
+    <Fact>
+    Public Sub SvidRegisterMapWriteAllWritesTheImageOverSvid()
+        UseChip("0x10:Manhattan:0x34:0x40", "IR38064")
+        Device(0).BufferLoadDesign = {"00", "5A", "A5"}
+        Using f As New SvidRegMapControls
+            f.Show()
+            Button(f, "btnWriteAllRegister").PerformClick()
+        End Using
+        Assert.Equal(0, ReadFpgaReg(14))
+        Assert.Equal(CByte(5), FpgaRxData(0))
+        Assert.Equal(2, (FpgaTxFrame(3, 1) And &HF) << 4 Or FpgaTxFrame(3, 0) >> 4)
+        Assert.Equal(&HA5, (FpgaTxFrame(5, 1) And &HF) << 4 Or FpgaTxFrame(5, 0) >> 4)
+    End Sub
+
+    ' Opens the dongle with chips on its bus and makes partNumber the one device, selected.
+    Private Shared Sub UseChip(chips As String, partNumber As String)
+        Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", chips)
+        OnlineMode = True
+        Assert.True(OpenUsbDevice())
+        Device.Clear()
+        Device.Add(New DeviceClass(partNumber, False))
+        TotalDevice = 1 : SelectedDeviceIndex = 0 : SelectedLoopIndex = 0
+    End Sub
+
+    ' Answers the file dialogs open shows, one name each in turn, and skips through the
+    ' converter's new-register dialog; a message box fails the test.
     Private Shared Sub ChooseFiles(open As Action, ParamArray names As String())
         Dim answered As Integer = 0
         Dim message As String = Nothing
@@ -193,7 +297,12 @@ Public Class BoardToolTests
                                               dialog.Close()
                                               Exit For
                                           End If
-                                          If TypeOf dialog Is ConfigFileConverterNewRegisters Then dialog.Close() : Exit For
+                                          If TypeOf dialog Is ConfigFileConverterNewRegisters Then
+                                              While dialog.Visible
+                                                  Button(dialog, "btnSkipRegister").PerformClick()
+                                              End While
+                                              Exit For
+                                          End If
                                           Dim name = AllControls(dialog).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
                                           Dim ok = AllControls(dialog).OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save" Or b.Text.Replace("&", "") = "Open")
                                           If name Is Nothing Or ok Is Nothing Then Continue For
