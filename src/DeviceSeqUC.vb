@@ -23,6 +23,9 @@ Public Class DeviceSeqUC
             Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
                 ReDim LoopSeq(1)
                 Call AddAcadiaSeq(index)
+            Case "Comanche"
+                ReDim LoopSeq(1)
+                Call AddComancheSeq(index)
             Case "Baxter"
                 ReDim LoopSeq(1)
                 Call AddBaxterSeq(index)

@@ -115,6 +115,9 @@ Partial Public Class MainForm
             tssUSB.ToolTipText = "USB dongle not connected"
             tssHardware.Text = "HW: none"
             tssFirmware.Text = "FW : none"
+            OnlineMode = False
+            tssMode.Text = "Offline Mode"
+            tssMode.BackColor = Color.Yellow
         End If
 
         ' Licence: ValidLicense keeps the value the code gives it; no key is made or checked here.
@@ -618,6 +621,8 @@ Partial Public Class MainForm
             MsgBox("Part number " & partNumber & " is not supported.", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
+        ' Nor is one left without loops and image because its start configuration was not loaded.
+        If newDevice.Buffer Is Nothing Then Exit Sub
         Device.Add(newDevice)
         TotalDevice += 1
         DeviceStatus.Add(New DeviceStatusUC(TotalDevice - 1))

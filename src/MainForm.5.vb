@@ -37,11 +37,11 @@ Partial Public Class MainForm
 
             SaveDesign(saveFileDialog1.FileName)
 
-        End If
-        If BetaVersion = True Then
-            Me.Text = "#### Beta Still in Development #### IXLAVO PowIRCenter Build " & My.Application.Info.Version.Build & " - " & saveFileDialog1.FileName
-        Else
-            Me.Text = "IXLAVO PowIRCenter Build " & My.Application.Info.Version.Build & " - " & saveFileDialog1.FileName
+            If BetaVersion = True Then
+                Me.Text = "#### Beta Still in Development #### IXLAVO PowIRCenter Build " & My.Application.Info.Version.Build & " - " & saveFileDialog1.FileName
+            Else
+                Me.Text = "IXLAVO PowIRCenter Build " & My.Application.Info.Version.Build & " - " & saveFileDialog1.FileName
+            End If
         End If
         saveFileDialog1.Dispose()
         saveFileDialog1 = Nothing

@@ -79,4 +79,71 @@ Public Class DeviceManagerTests
             f.Text = f.Text.Replace("*", "")
         End Using
     End Sub
+
+    ' Cancelling Save Board Design leaves the title with its "*", so New still asks to save.
+    <Fact>
+    Public Sub CancellingSaveKeepsTheUnsavedMark()
+        Using f As New MainForm
+            f.Show()
+            f.AddDevice("IR38060", True)
+            CloseDialogsDuring(f, Sub() f.tsmSaveDesign.PerformClick())
+            Assert.EndsWith("*", f.Text)
+            f.Text = f.Text.Replace("*", "")
+        End Using
+    End Sub
+
+    ' An AcadiaR2 part whose custom start file is not loaded (the file dialog cancelled) is not
+    ' added: the device would have no loops and no image.
+    <Fact>
+    Public Sub AnAcadiaR2PartWithoutItsStartFileIsNotAdded()
+        Using f As New MainForm
+            f.Show()
+            CloseDialogsDuring(f, Sub() f.AddDevice("IR35212R2", True))
+            Assert.Equal(0, TotalDevice)
+            Assert.Equal(0, f.trvDeviceMgr.Nodes("Board").Nodes.Count)
+        End Using
+    End Sub
+
+    ' Started without a dongle the program is offline, and the mode label says so.
+    <Fact>
+    Public Sub WithoutADongleTheWindowStartsOffline()
+        OnlineMode = True
+        Using f As New MainForm
+            f.Show()
+            Assert.False(OnlineMode)
+            Assert.Equal("Offline Mode", f.tssMode.Text)
+        End Using
+    End Sub
+
+    ' Group Sequencing has a row for each of a Comanche device's two loops.
+    <Fact>
+    Public Sub GroupSequencingListsTheLoopsOfAComancheDevice()
+        Using f As New MainForm
+            f.Show()
+            f.AddDevice("IR36021", True)
+            f.tsbSequencing.PerformClick()
+            Using sequencing = Application.OpenForms.OfType(Of SequencingForm)().Single()
+                Assert.Equal({"Loop 1", "Loop 2"}, AllControls(sequencing).OfType(Of LoopSeqUC)().Select(Function(row) row.lblLoop.Text))
+            End Using
+            f.Text = f.Text.Replace("*", "")
+        End Using
+    End Sub
+
+    ' Runs job and closes each window it opens besides the main window (a file dialog is so
+    ' cancelled, a message box answered); the start-configuration chooser is answered with "load
+    ' custom file" instead.
+    Private Shared Sub CloseDialogsDuring(f As MainForm, job As Action)
+        Using poll As New Timer With {.Interval = 50}
+            AddHandler poll.Tick, Sub(s, e)
+                                      For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x IsNot f).ToList()
+                                          Dim chooser = TryCast(dialog, StandardConfigFileSelect)
+                                          If chooser Is Nothing Then dialog.Close() : Continue For
+                                          chooser.cboConfigFileSelector.SelectedIndex = 1
+                                          chooser.btnOK.PerformClick()
+                                      Next
+                                  End Sub
+            poll.Start()
+            job()
+        End Using
+    End Sub
 End Class
