@@ -212,7 +212,7 @@ Partial Public Class MainForm
                                                 Next
                                             Next
                                             designBuffer = tmpDesignBuffer
-                                        Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                                        Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                                             Dim tmpDesignBuffer(192 * 16 - 1) As String
                                             Dim k As Integer = 0
                                             For i As Integer = 0 To 16 * 2 * 8 - 1
@@ -532,7 +532,7 @@ Partial Public Class MainForm
                                                 Next
                                             Next
                                             designBuffer = tmpDesignBuffer
-                                        Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                                        Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                                             Dim tmpDesignBuffer(192 * 16 - 1) As String
                                             Dim k As Integer = 0
                                             For i As Integer = 0 To 192 - 1

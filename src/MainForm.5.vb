@@ -93,7 +93,8 @@ Partial Public Class MainForm
                                 If Device(y).Family = "Acadia" _
                                     Or Device(y).Family = "AcadiaR1" _
                                     Or Device(y).Family = "AcadiaR2" _
-                                    Or Device(y).Family = "AcadieR0" Then
+                                    Or Device(y).Family = "AcadieR0" _
+                                    Or Device(y).Family = "Evsanor" Then
                                     ' bufferlength counts 16-entry rows. 192 rows give 3072
                                     ' entries, 384 rows give 6144, and the default 16 rows give
                                     ' 256.

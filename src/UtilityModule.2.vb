@@ -358,7 +358,7 @@ Partial Module UtilityModule
                                                            {&H33, "IR38063"}, {&H34, "IR38064"}, {&H3E, "IR3588"}, {&H3F, "IR3596"}, {&H40, "IR3563B"}, {&H41, "IR3564B"}, {&H42, "IR3565B"}, {&H43, "IR3566B"}, {&H44, "IR3567B"}, {&H45, "IR3570B"},
                                                            {&H46, "ASP1257"}, {&H47, "IR3580"}, {&H48, "IR3581"}, {&H4A, "IR3584"}, {&H4B, "IR3594"}, {&H4C, "IR3591"}, {&H4D, "IR35201"}, {&H4E, "ASP1405I"}, {&H4F, "IR35203"}, {&H50, "IR35204"},
                                                            {&H52, "IRPS5401"}, {&H53, "IRPS5402"}, {&H54, "IR35211"}, {&H56, "IR35207"}, {&H58, "IR35209"}, {&H59, "IR35210"}, {&H5A, "IR35212"}, {&H5D, "IR35215"}, {&H5F, "IR35217"}, {&H60, "IR35218"},
-                                                           {&H61, "IR3590B"}, {&H62, "IR3595B"}, {&H63, "IR38163"}, {&H64, "IR38165"}, {&H65, "IR38263"}, {&H66, "IR38265"}, {&H67, "IR38363"}, {&H68, "IR38365"}, {&H6D, "IR38164"}, {&H77, "XDPE11280AR0"}, {&HFF, ""}}
+                                                           {&H61, "IR3590B"}, {&H62, "IR3595B"}, {&H63, "IR38163"}, {&H64, "IR38165"}, {&H65, "IR38263"}, {&H66, "IR38265"}, {&H67, "IR38363"}, {&H68, "IR38365"}, {&H6C, "IR35221"}, {&H6D, "IR38164"}, {&H77, "XDPE11280AR0"}, {&HFF, ""}}
 
         If IDtoPNdict.ContainsKey(productID) Then
             Return IDtoPNdict(productID)
@@ -376,7 +376,7 @@ Partial Module UtilityModule
         Dim bufferPointer() As Byte = {&H1, &H2, &H3, &H4, &H5, &H6, &H7, &HD, &HE, &HF, &H27, &H2C, &H2D, &H2E, &H2F, &H30, &H32, &H33, &H34, &H3E, &H3F, &H40, &H41, &H42, &H43, &H44, &H45, &H54, &H46, &H47, &H48,
                                        &H4A, &H4B, &H4C, &H4D, &H4E, &H4F, &H50, &H52, &H54, &H55, &H56, &H57, &H58, &H59, &H5A, &H5C, &H5D, &H5F, &H60, &H61, &H62, &H63, &H64, &H65, &H66, &H67, &H68, &H77}
         Dim bufferPointer2() As Byte = {&H27, &H2C, &H2D, &H2E, &H2F, &H30, &H32, &H33, &H34, &H3E, &H3F, &H40, &H41, &H42, &H43, &H44, &H45, &H54, &H46, &H47, &H48,
-                                       &H4A, &H4B, &H4C, &H4D, &H4E, &H4F, &H50, &H52, &H54, &H55, &H56, &H57, &H58, &H59, &H5A, &H5C, &H5D, &H5F, &H60, &H61, &H62, &H63, &H64, &H65, &H66, &H67, &H68, &H6D, &H77}
+                                       &H4A, &H4B, &H4C, &H4D, &H4E, &H4F, &H50, &H52, &H54, &H55, &H56, &H57, &H58, &H59, &H5A, &H5C, &H5D, &H5F, &H60, &H61, &H62, &H63, &H64, &H65, &H66, &H67, &H68, &H6C, &H6D, &H77}
         Dim bufferPointer3() As Byte = {&H24, &H27, &H2C, &H2D, &H2E, &H2F, &H30, &H32, &H33, &H34, &H3E, &H3F, &H40, &H41, &H42, &H43, &H44, &H45, &H54, &H46, &H47, &H48,
                                        &H4A, &H4B, &H4C, &H4D, &H4E, &H4F, &H50, &H52, &H54, &H55, &H56, &H57, &H58, &H59, &H5A, &H5C, &H5D, &H5F, &H60, &H61, &H62, &H63, &H64, &H65, &H66, &H67, &H68, &H77}
 

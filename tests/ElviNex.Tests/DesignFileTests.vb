@@ -45,4 +45,24 @@ Public Class DesignFileTests
         End Try
         File.Delete(designFile)
     End Sub
+
+    ' An Evsanor image is 3072 bytes, as Acadia's: the design keeps it whole and the device
+    ' opened from it shows its panel.
+    <Fact>
+    Public Sub AnEvsanorDesignKeepsItsWholeImage()
+        Dim designFile As String = Path.GetTempFileName()
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Using f As New MainForm
+            f.Show()
+            f.AddDevice("IR35221", True)
+            Device(0).Buffer(&HBFF) = "5A"
+            GetType(MainForm).GetMethod("SaveDesign", flags).Invoke(f, {designFile})
+            GetType(MainForm).GetMethod("LoadDesignFile", flags).Invoke(f, {designFile})
+            Assert.Equal("5A", Device(0).Buffer(&HBFF))
+            f.trvDeviceMgr.SelectedNode = f.trvDeviceMgr.Nodes("Board").Nodes(0)
+            Assert.Single(AllControls(f).OfType(Of EvsanorDeviceUC)())
+            f.Text = f.Text.Replace("*", "")
+        End Using
+        File.Delete(designFile)
+    End Sub
 End Class

@@ -129,6 +129,30 @@ Public Class DeviceManagerTests
         End Using
     End Sub
 
+    ' Auto Populate adds the Evsanor (IR35221) chip the scan finds, with the PMBus addresses of its
+    ' two loops, and the device shows its panel.
+    <Fact>
+    Public Sub TheScanAddsAnEvsanorChip()
+        Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", "0x10:Evsanor:0x6C:0x40,0x41")
+        Try
+            Using f As New MainForm
+                f.Show()
+                ' selecting it before the board poll has seen the chip warns that i2c is not ready
+                CloseDialogsDuring(f, Sub()
+                                          f.tsbPopulateDevice.PerformClick()
+                                          f.trvDeviceMgr.SelectedNode = f.trvDeviceMgr.Nodes("Board").Nodes(0)
+                                      End Sub)
+                Assert.Equal("Evsanor", Device(0).Family)
+                Assert.Equal("Loop 2::pmb x41", f.trvDeviceMgr.Nodes("Board").Nodes(0).Nodes(1).Text)
+                Assert.IsType(Of EvsanorDeviceUC)(ShownPanel(f).Controls(0))
+                f.Text = f.Text.Replace("*", "")
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", Nothing)
+            OpenUsbDevice()
+        End Try
+    End Sub
+
     ' Runs job and closes each window it opens besides the main window (a file dialog is so
     ' cancelled, a message box answered); the start-configuration chooser is answered with "load
     ' custom file" instead.
