@@ -37,11 +37,11 @@ Partial Public Class MainForm
 
             SaveDesign(saveFileDialog1.FileName)
 
-        End If
-        If BetaVersion = True Then
-            Me.Text = "#### Beta Still in Development #### IXLAVO PowIRCenter Build " & My.Application.Info.Version.Build & " - " & saveFileDialog1.FileName
-        Else
-            Me.Text = "IXLAVO PowIRCenter Build " & My.Application.Info.Version.Build & " - " & saveFileDialog1.FileName
+            If BetaVersion = True Then
+                Me.Text = "#### Beta Still in Development #### IXLAVO PowIRCenter Build " & My.Application.Info.Version.Build & " - " & saveFileDialog1.FileName
+            Else
+                Me.Text = "IXLAVO PowIRCenter Build " & My.Application.Info.Version.Build & " - " & saveFileDialog1.FileName
+            End If
         End If
         saveFileDialog1.Dispose()
         saveFileDialog1 = Nothing
@@ -93,7 +93,8 @@ Partial Public Class MainForm
                                 If Device(y).Family = "Acadia" _
                                     Or Device(y).Family = "AcadiaR1" _
                                     Or Device(y).Family = "AcadiaR2" _
-                                    Or Device(y).Family = "AcadieR0" Then
+                                    Or Device(y).Family = "AcadieR0" _
+                                    Or Device(y).Family = "Evsanor" Then
                                     ' bufferlength counts 16-entry rows. 192 rows give 3072
                                     ' entries, 384 rows give 6144, and the default 16 rows give
                                     ' 256.
