@@ -717,7 +717,7 @@ Partial Public Class MainForm
                 result = i2cReadRockyR2Device()
             Case "Acadia"
                 result = i2cReadAcadiaDevice()
-            Case "AcadiaR1"
+            Case "AcadiaR1", "Evsanor"
                 result = i2cReadAcadiaR1Device()
             Case "AcadiaR2"
                 result = i2cReadAcadiaR2Device()

@@ -4,6 +4,13 @@ Imports ElviNex.AcadiaR1RegisterList
 ' file or the bus scan adds it; its register map is the AcadiaR1 page over the Evsanor designer
 ' table, and its tools open from the Evsanor tiles.
 Public Class EvsanorTests
+    Implements IDisposable
+
+    ' Leaves the bus without chips, and the program offline, for the tests that follow.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", Nothing)
+        OpenUsbDevice()
+    End Sub
 
     ' The map shows the Evsanor designer table and writes a Common field into the image.
     <Fact>
@@ -130,6 +137,30 @@ Public Class EvsanorTests
                     loop1.nudKp.Value = If(loop1.nudKp.Value = 30, 31, 30)
                     Assert.Equal(CInt(loop1.nudKp.Value), GetWordRegisterValue(0, AcadiaR1.L0_KP))
                 End Sub)
+        End Using
+    End Sub
+
+    ' Online, an Evsanor chip at I2C 0x10 (PMBus 0x40, 0x41) and an Acadia at 0x20 on the dongle.
+    Private Shared Sub EvsanorOnTheBus()
+        Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", "0x10:Evsanor:0x6C:0x40,0x41;0x20:Acadia:0x5D:0x42,0x43")
+        OnlineMode = True : ForceI2cPMBusOk = False
+        Assert.True(OpenUsbDevice())
+    End Sub
+
+    ' Auto Populate reads the chip into the Evsanor image (product ID 6C at FC), and Read Board
+    ' brings back what the chip holds over an offline edit.
+    <Fact>
+    Public Sub AutoPopulateAndReadBoardReadTheEvsanorImage()
+        EvsanorOnTheBus()
+        Using f As New MainForm
+            f.Show()
+            f.tsbPopulateDevice.PerformClick()
+            Assert.Equal("Evsanor", Device(0).Family)
+            Assert.Equal("6C", Device(0).Buffer(&HFC))
+            Device(0).Buffer(&HFC) = "00"
+            f.tsbReadBoard.PerformClick()
+            Assert.Equal("6C", Device(0).Buffer(&HFC))
+            f.Text = f.Text.Replace("*", "")
         End Using
     End Sub
 
