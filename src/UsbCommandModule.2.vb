@@ -32,7 +32,7 @@ Partial Module UsbCommandModule
             Select Case GlobalVariables.Device(m).Family
                 ' AcadieR0 is sized here with the Acadia group (4 request bytes, 36 reply bytes),
                 ' but it gets its own case below because it is sent with a different code byte.
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     countfactor = countfactor + 36
                     TotalBytes = TotalBytes + 4
                 Case "Baxter"
@@ -103,9 +103,9 @@ Partial Module UsbCommandModule
         '   Do all devices in GlobalVariables.Device() list
         For k = 0 To GlobalVariables.TotalDevice - 1
             Select Case GlobalVariables.Device(k).Family
-                Case "Acadia", "AcadiaR1", "AcadiaR2"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "Evsanor"
                     ' The first byte of each device record is a family code. Acadia, AcadiaR1,
-                    ' AcadiaR2 and TerminatorR0 all send 5, and AcadieR0 sends &HE.
+                    ' AcadiaR2, Evsanor and TerminatorR0 all send 5, and AcadieR0 sends &HE.
                     InBuf(inptr) = 5
                     inptr = inptr + 1
                     ' ProductID is stored into a Byte, so it must be 0–255.
@@ -315,7 +315,7 @@ Partial Module UsbCommandModule
                         ' Reply layout is 36 bytes: i2c status, one PMBus byte shared by both
                         ' loops, vref, the chip-enable byte, then 16 bytes for each of the two
                         ' loops.
-                        Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                        Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                             '   These parts all have identical status definitions
 
                             '   Read device i2c status (avail)
@@ -353,7 +353,7 @@ Partial Module UsbCommandModule
                                         ' Loop p2 reads the character at Offset + (1 − p2), so
                                         ' loop 0 uses Offset + 1 and loop 1 uses Offset itself.
                                         GlobalVariables.Device(k).LoopNumber(p2).ChipEnable = CBool(Byte2Bin(OutBuf(inptr)).Substring(AcadiaRegisterList.Acadia.CHIP_ENABLES_EFF.Offset + (1 - p2), 1))
-                                    Case "AcadiaR1"
+                                    Case "AcadiaR1", "Evsanor"
                                         GlobalVariables.Device(k).LoopNumber(p2).ChipEnable = CBool(Byte2Bin(OutBuf(inptr)).Substring(AcadiaR1RegisterList.AcadiaR1.CHIP_ENABLES_EFF.Offset + (1 - p2), 1))
                                     Case "AcadiaR2"
                                         GlobalVariables.Device(k).LoopNumber(p2).ChipEnable = CBool(Byte2Bin(OutBuf(inptr)).Substring(AcadiaR2RegisterList.AcadiaR2.CHIP_ENABLES_EFF.Offset + (1 - p2), 1))

@@ -164,4 +164,29 @@ Public Class EvsanorTests
         End Using
     End Sub
 
+    ' The board status poll finds the Evsanor chip and its loops, and the Acadia listed after it
+    ' still decodes from its own bytes; a word written through the register map then reaches the
+    ' chip.
+    <Fact>
+    Public Sub TheBoardPollMarksTheEvsanorReady()
+        EvsanorOnTheBus()
+        UseDevice("IR35221")
+        OnlineMode = True : UsbOk = True
+        Device.Add(New DeviceClass("IR35215", False))
+        Device(1).i2cAddress = &H20
+        TotalDevice = 2
+        GetType(UsbCommandModule).GetMethod("GetBoardStatus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, Nothing)
+        For Each d In Device
+            Assert.Equal(d.Family & " 2 2", d.Family & " " & d.i2cOK & " " & d.LoopNumber(1).PMBusOK)
+        Next
+        Using host = Hosted(New AcadiaR1RegisterMapUC)
+            Dim map = DirectCast(host.Controls(0), AcadiaR1RegisterMapUC)
+            map.txtWordAddress.Text = "0054"
+            map.txtWordData.Text = "1234"
+            map.btnWordWrite.PerformClick()
+        End Using
+        Assert.Equal(0, i2cWriteReg(&H10, &HFF, 0))
+        Assert.Equal(CByte(&H34), I2cReadReg(&H10, &H54))
+    End Sub
+
 End Class
