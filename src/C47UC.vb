@@ -29,7 +29,7 @@ Public Class C47UC
                     End Select
                 ' For these families the limited-hiccup option is 240 (&HF0) rather than 216
                 ' (&HD8), and its label reads "6 times".
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Rocky", "RockyR2"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Rocky", "RockyR2"
                     Select Case value(0)
                         Case 0
                             Me.radIgnore.Checked = True
@@ -81,7 +81,7 @@ Public Class C47UC
                         Case 248
                             Me.radHCForever.Checked = True
                     End Select
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Rocky", "RockyR2"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Rocky", "RockyR2"
                     Select Case CodeRead
                         Case 0
                             Me.radIgnore.Checked = True
@@ -122,7 +122,7 @@ Public Class C47UC
                 Else
                     DataByte = &HF8
                 End If
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Rocky", "RockyR2"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Rocky", "RockyR2"
                 If Me.radIgnore.Checked = True Then
                     DataByte = &H0
                 ElseIf Me.radShutdown.Checked = True Then
@@ -170,7 +170,7 @@ Public Class C47UC
                     Me.radHCForever.Visible = True
                     Me.radIgnore.Visible = False
                 End If
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor"
                 Me.radHC3Times.Text = "Hiccup 6 times, then shutdown"
                 AppendRegularText(Me.txtHelp, "The IOUT_OC_FAULT_RESPONSE command determines the action taken in response to an output overcurrent fault. ")
                 ' On loop index 2 only Ignore and Shutdown are offered.

@@ -189,4 +189,28 @@ Public Class EvsanorTests
         Assert.Equal(CByte(&H34), I2cReadReg(&H10, &H54))
     End Sub
 
+    ' IOUT_OC_FAULT_RESPONSE on an Evsanor loop takes the Acadia group's codes: Hiccup Forever
+    ' reaches the chip as F8 and the editor's Read shows it again.
+    <Fact>
+    Public Sub OcFaultResponseOnAnEvsanorLoopReadsBack()
+        EvsanorOnTheBus()
+        UseDevice("IR35221")
+        OnlineMode = True : UsbOk = True
+        Using host As New Form
+            Dim uc As New PMBusCommandUC
+            host.Controls.Add(uc)
+            host.Show()
+            uc.LoadPMBusCommand("Evsanor Switcher")
+            uc.AdjustCommand()
+            uc.SetPMBusCommand("IOUT_OC_FAULT_RESPONSE")
+            Dim c As C47UC = uc.Controls.OfType(Of C47UC)().Single(Function(x) x.Visible)
+            c.radHCForever.Checked = True
+            c.btnWrite.PerformClick()
+            c.radShutdown.Checked = True
+            c.btnRead.PerformClick()
+            Assert.True(c.radHCForever.Checked)
+            Assert.Equal(CByte(&HF8), pmbReadByte(&H80, &H47))
+        End Using
+    End Sub
+
 End Class
