@@ -31,7 +31,7 @@ Public Class C5EUC
 
             'Get the VOUT_MODE part
             Select Case GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Baxter", "Rocky", "RockyR2", "Salem"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Baxter", "Rocky", "RockyR2", "Salem"
                     index = CommandName2Index(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, "VOUT_MODE")
                     binstr = Byte2Bin(GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(GlobalVariables.SelectedLoopIndex).PMBusReadBuffer(index, 1))
                     binstr = binstr.Substring(3)
@@ -128,7 +128,7 @@ Public Class C5EUC
         txtHelp.Clear()
 
         Select Case GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Baxter", "Rocky", "RockyR2", "Salem"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Baxter", "Rocky", "RockyR2", "Salem"
                 AppendRegularText(txtHelp, "The POWER_GOOD_ON command sets the output voltage at which the POWER_GOOD signal is asserted. The data bytes are two bytes formatted according the setting of VOUT_MODE.")
                 AppendRegularText(txtHelp, "The difference between the POWER_GOOD_ON and POWER_GOOD_OFF setting is the hysteresis.")
             Case "Manhattan", "ManhattanSVID", "ManhattanSVIDR1"

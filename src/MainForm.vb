@@ -896,7 +896,7 @@ Partial Public Class MainForm
 
                     ' In the Acadia family only loops 0 and 1 have an input-current reading. Loops
                     ' 2 and up show "-.- A" even with PMBus data.
-                    Case "Acadia", "AcadiaR1", "AcadiaR2"
+                    Case "Acadia", "AcadiaR1", "AcadiaR2", "Evsanor"
                         For Loop_Renamed = 0 To Device(Card).NumberOfLoops - 1
                             If (Device(Card).LoopNumber(Loop_Renamed).PMBusOK = 2) Then
                                 DeviceStatus(Card).LoopStatus(Loop_Renamed).Vin = Format(Device(Card).LoopNumber(Loop_Renamed)(0), "#0.0") + "V"

@@ -13,6 +13,9 @@ Partial Public Class PMBusLoopUC
             Case "AcadieR0"
                 NoPMBusCommand = NoAcadieR0PMBusCommandSwitcher
                 pmbusCommandSet = AcadieR0PMBusCommandSwitcher
+            Case "Evsanor"
+                NoPMBusCommand = NoEvsanorPMBusCommandSwitcher
+                pmbusCommandSet = EvsanorPMBusCommandSwitcher
             Case "Baxter"
                 NoPMBusCommand = NoBaxterPMBusCommand
                 pmbusCommandSet = BaxterPMBusCommand

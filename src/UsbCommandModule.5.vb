@@ -38,6 +38,9 @@ Partial Module UsbCommandModule
                 ' RXBuffLen must stay within its 301 bytes.
                 RXBuffLen = 280
                 WaitTime = 44
+            Case "Evsanor"
+                RXBuffLen = 288
+                WaitTime = 44
             Case "AcadieR0"
                 RXBuffLen = 284
                 WaitTime = 44
@@ -413,24 +416,25 @@ Partial Module UsbCommandModule
                                 index = index + i + 1
                             Next
                         End If
-                    Case "Acadia", "AcadiaR1", "AcadiaR2"
-                        For PMBusCommandIndex = 0 To NoAcadiaPMBusCommandSwitcher - 1
-                            If AcadiaPMBusCommandSwitcher(PMBusCommandIndex).Type = "W" Then
+                    Case "Acadia", "AcadiaR1", "AcadiaR2", "Evsanor"
+                        Dim commands As GlobalVariables.stPMBusCommand() = If(Device(deviceNo).Family = "Evsanor", EvsanorPMBusCommandSwitcher, AcadiaPMBusCommandSwitcher)
+                        For PMBusCommandIndex = 0 To commands.Length - 1
+                            If commands(PMBusCommandIndex).Type = "W" Then
                                 i = 0
                                 Device(deviceNo).LoopNumber(0).PMBusReadBuffer(PMBusCommandIndex, 0) = 0
 
-                            ElseIf AcadiaPMBusCommandSwitcher(PMBusCommandIndex).Command = "SMBALERT_MASK" Then
+                            ElseIf commands(PMBusCommandIndex).Command = "SMBALERT_MASK" Then
                                 i = 0
                                 Do While i <= 17
                                     Device(deviceNo).LoopNumber(loopNo).PMBusReadBuffer(PMBusCommandIndex, i) = WriteCmd(index + i + 1)
                                     i = i + 1
                                 Loop
-                            ElseIf AcadiaPMBusCommandSwitcher(PMBusCommandIndex).Type = "B" Then
-                                For i = 0 To AcadiaPMBusCommandSwitcher(PMBusCommandIndex).NumberOfBytes + 1
+                            ElseIf commands(PMBusCommandIndex).Type = "B" Then
+                                For i = 0 To commands(PMBusCommandIndex).NumberOfBytes + 1
                                     Device(deviceNo).LoopNumber(loopNo).PMBusReadBuffer(PMBusCommandIndex, i) = WriteCmd(index + i + 1)
                                 Next
                             Else
-                                For i = 0 To AcadiaPMBusCommandSwitcher(PMBusCommandIndex).NumberOfBytes
+                                For i = 0 To commands(PMBusCommandIndex).NumberOfBytes
                                     Device(deviceNo).LoopNumber(loopNo).PMBusReadBuffer(PMBusCommandIndex, i) = WriteCmd(index + i + 1)
                                 Next
                             End If

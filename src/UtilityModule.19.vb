@@ -323,7 +323,7 @@ Partial Module UtilityModule
                 BinOutput = Byte2Bin(data(1)) & Byte2Bin(data(0))
                 TempValue = CSng(Bin2Int(BinOutput, False) * 2 ^ GlobalExponent)
                 Select Case Device(SelectedDeviceIndex).Family
-                    Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0"
+                    Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0", "Evsanor"
                         Message = Format(TempValue, "0.000") & " V"
                     Case "Manhattan", "ManhattanSVID", "ManhattanSVIDR1"
                         Message = Format(TempValue, "0.000") & " V"
@@ -409,7 +409,7 @@ Partial Module UtilityModule
                 BinOutput = Byte2Bin(data(1)) & Byte2Bin(data(0))
                 TempValue = CSng(Bin2Int(BinOutput, False) * 2 ^ GlobalExponent)
                 Select Case Device(SelectedDeviceIndex).Family
-                    Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0"
+                    Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0", "Evsanor"
                         Message = Format(TempValue, "0.000") & " V"
                     Case "Manhattan", "ManhattanSVID", "ManhattanSVIDR1"
                         Message = Format(TempValue, "0.000") & " V"
@@ -517,7 +517,7 @@ Partial Module UtilityModule
                             Case Else
                                 Message = "Invalid setting"
                         End Select
-                    Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0"
+                    Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0", "Evsanor"
                         Select Case data(0)
                             Case &H0
                                 Message = "Ignore"

@@ -426,10 +426,15 @@ static const char *const readall_tables[] = {
     "392 402 411 422 432 442 451 462 471 4a2 4f2 501 512 552 561 582 5d2 5e2 5f2 602 612 622 631 "
     "642 652 781 792 7a1 7b1 7c1 7d1 7e1 801 882 892 8b2 8c2 8d2 942 962 972 981 99b2 9ab2 9bb2 "
     "9db2 adb1 aeb1 b0b2 b1b2 d61",
+    /* EvsanorPMBusCommandSwitcher */
+    "001 011 021 03w 101 12w 15w 16w 191 1bm 201 212 222 242 252 262 272 282 332 352 362 382 392 "
+    "402 411 422 432 442 451 462 471 4a2 4f2 501 512 552 561 582 5d2 5e2 5f2 602 612 622 631 642 "
+    "652 781 792 7a1 7b1 7c1 7d1 7e1 801 882 892 8b2 8c2 8d2 942 962 972 981 99b3 9ab3 9bb3 9db3 "
+    "adb2 aeb2 b0b3 b1b3 d61",
 };
 /* Table per family code (-1: none), and the status registers a SMBALERT_MASK entry covers. */
-static const signed char readall_table[15] = {0, 2, 3, 6, -1, 10, 5, -1, 0, -1, 4, -1, -1, -1, 11};
-static const unsigned char readall_masks[] = {5, 5, 0, 6, 0, 6, 5, 5, 5, 5, 6, 6};
+static const signed char readall_table[15] = {0, 2, 3, 6, -1, 10, 5, -1, 0, 12, 4, -1, -1, -1, 11};
+static const unsigned char readall_masks[] = {5, 5, 0, 6, 0, 6, 5, 5, 5, 5, 6, 6, 6};
 
 /* The mask a SMBALERT_MASK write [0x1B, reg, mask] left for status register reg; for the paged
  * families else the byte after that register's word, where the program keeps it. */

@@ -190,7 +190,7 @@ Public Class EvsanorTests
     End Sub
 
     ' IOUT_OC_FAULT_RESPONSE on an Evsanor loop takes the Acadia group's codes: Hiccup Forever
-    ' reaches the chip as F8 and the editor's Read shows it again.
+    ' reaches the chip as F8, the editor's Read shows it again, and Read Once reads it back.
     <Fact>
     Public Sub OcFaultResponseOnAnEvsanorLoopReadsBack()
         EvsanorOnTheBus()
@@ -210,6 +210,9 @@ Public Class EvsanorTests
             c.btnRead.PerformClick()
             Assert.True(c.radHCForever.Checked)
             Assert.Equal(CByte(&HF8), pmbReadByte(&H80, &H47))
+            Device(0).LoopNumber(0).PMBusOK = 2
+            ReadPMBusCommand(0, 0)
+            Assert.Equal(CByte(&HF8), Device(0).LoopNumber(0).PMBusReadBuffer(CommandName2Index(0, 0, "IOUT_OC_FAULT_RESPONSE"), 1))
         End Using
     End Sub
 
