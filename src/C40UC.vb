@@ -1,7 +1,7 @@
 ''' <summary>
 ''' VOUT_OV_FAULT_LIMIT: the layout, data format and reads/writes of C5EUC (POWER_GOOD_ON) with its own command code.
 ''' Baxter and Salem keep the limit in their 3-bit OVP_THRESH register field, (n + 1) × 50 mV, which
-''' the loop panel shows, so for them Read and Write go to that field.
+''' the loop panel shows, so for them opening, Read and Write go to that field.
 ''' </summary>
 Public Class C40UC
     Inherits C5EUC
@@ -52,4 +52,14 @@ Public Class C40UC
                 MyBase.btnWrite_Click(sender, e)
         End Select
     End Sub
+
+    Public Overrides WriteOnly Property UpdateUC() As Byte()
+        Set(ByVal value As Byte())
+            MyBase.UpdateUC = value
+            Select Case Device(SelectedDeviceIndex).Family
+                Case "Baxter", "Salem"
+                    SetValue(nudVout, (GetRegisterValue(SelectedDeviceIndex, OvpThresh()) + 1) * 0.05)
+            End Select
+        End Set
+    End Property
 End Class

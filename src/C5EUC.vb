@@ -15,7 +15,7 @@ Public Class C5EUC
 
     End Sub
 
-    Public WriteOnly Property UpdateUC() As Byte()
+    Public Overridable WriteOnly Property UpdateUC() As Byte()
         Set(ByVal value As Byte())
             Dim index As Integer
             Dim binstr As String

@@ -131,6 +131,21 @@ Public Class PMBusCommandTests
         End Using
     End Sub
 
+    ' Opened again, the Baxter editor shows the OVP_THRESH field the chip holds, as its Read does.
+    <Fact>
+    Public Sub BaxterOvFaultLimitOpensShowingTheThreshold()
+        Using host As New Form
+            Dim c As C40UC = ShowCommand(Of C40UC)(host, "VOUT_OV_FAULT_LIMIT", "IR3580", "Baxter:0x47")
+            c.nudVout.Value = 0.25D
+            c.btnWrite.PerformClick()
+            c.btnRead.PerformClick()
+            Dim uc As PMBusCommandUC = DirectCast(c.Parent, PMBusCommandUC)
+            uc.SetPMBusCommand("VOUT_COMMAND")
+            uc.SetPMBusCommand("VOUT_OV_FAULT_LIMIT")
+            Assert.Equal(0.25D, c.nudVout.Value)
+        End Using
+    End Sub
+
     ' A device on the dongle (by default a Manhattan) at I2C address 0x10, its first loop at PMBus
     ' address 0x40 and selected, and the command panel with the full command list, as the loop
     ' panel sets it up; then the command is chosen.
