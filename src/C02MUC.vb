@@ -151,10 +151,11 @@ Public Class C02MUC
         If Me.bitString.Substring(3, 1) = "0" Then
             cboOnOffConfigSetting.SelectedIndex = startPowerOn
         End If
-        ' This ignores the last character, so both 0x1A ("00011010") and 0x1B ("00011011") map to
-        ' operation only. A string that matches nothing here leaves the boxes as they were.
+        ' Both 0x1A ("00011010") and 0x1B ("00011011") map to operation only; a soft stop is
+        ' warned of as above. A string that matches nothing here leaves the boxes as they were.
         If Me.bitString.Substring(0, 7) = "0001101" Then
             cboOnOffConfigSetting.SelectedIndex = opOnly
+            If Me.bitString = Me.operationOnlySoft Then MsgBox("The setting Soft Stop is not supported in Manhattan. Please write a valid setting to the device.")
         End If
     End Sub
 

@@ -185,10 +185,11 @@ Public Class C02UC
         End If
 
         ' This matches both operationOnly patterns, which differ only in the last character, so
-        ' the stop mode is not updated here. A value that matches none of the checks leaves both
-        ' combos as they were.
+        ' the stop mode is taken from that character. A value that matches none of the checks
+        ' leaves both combos as they were.
         If bitString.Substring(0, 7) = "0001101" Then
             cboOnOffConfigSetting.SelectedIndex = opOnly
+            cboStopMode.SelectedIndex = If(bitString.Substring(7) = "1", hardStop, softStop)
         End If
     End Sub
     ''' <summary>

@@ -146,6 +146,43 @@ Public Class PMBusCommandTests
         End Using
     End Sub
 
+    ' Option 2 read from the chip shows its stop mode from the last bit; the Manhattan editor, which
+    ' offers Hard Stop only, warns of a soft stop as for options 3 and 4.
+    <Fact>
+    Public Sub OnOffConfigOperationOnlyReadShowsTheStopMode()
+        Using host As New Form
+            Dim c As C02UC = ShowCommand(Of C02UC)(host, "ON_OFF_CONFIG", "IR35201", "Salem:0x4D")
+            pmbWriteByte(&H80, 2, &H1A)
+            c.btnRead.PerformClick()
+            Assert.Equal("Soft Stop", c.cboStopMode.Text)
+            pmbWriteByte(&H80, 2, &H1B)
+            c.btnRead.PerformClick()
+            Assert.Equal("Hard Stop", c.cboStopMode.Text)
+        End Using
+        Using host As New Form
+            Dim m As C02MUC = ShowCommand(Of C02MUC)(host, "ON_OFF_CONFIG")
+            pmbWriteByte(&H80, 2, &H1A)
+            Assert.Contains("Soft Stop is not supported", MessagesDuring(Sub() m.btnRead.PerformClick()).Single())
+        End Using
+    End Sub
+
+    ' Runs job and returns the message of each message box it showed (Mono's form keeps it in
+    ' msgbox_text), closing them.
+    Friend Shared Function MessagesDuring(job As Action) As List(Of String)
+        Dim found As New List(Of String)
+        Using poll As New Timer With {.Interval = 50}
+            AddHandler poll.Tick, Sub(sender, e)
+                                      For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.GetType().Name.Contains("MessageBox")).ToList()
+                                          found.Add(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
+                                          box.Close()
+                                      Next
+                                  End Sub
+            poll.Start()
+            job()
+        End Using
+        Return found
+    End Function
+
     ' A device on the dongle (by default a Manhattan) at I2C address 0x10, its first loop at PMBus
     ' address 0x40 and selected, and the command panel with the full command list, as the loop
     ' panel sets it up; then the command is chosen.
