@@ -46,7 +46,7 @@ Partial Public Class PMBusLoopUC
                                                             "Value = " & tempLineB)
                         End If
                         Dim pageNumber As Integer = Convert.ToInt32(tempLineB, 16)
-                        If pageNumber > Device(SelectedDeviceIndex).NumberOfLoops Then
+                        If pageNumber >= Device(SelectedDeviceIndex).NumberOfLoops Then
                             Throw New InvalidDataException("PAGE setting is set higher than available loops for this device." & vbCrLf & _
                                                            "Value = " & tempLineB)
                         Else

@@ -76,4 +76,25 @@ Public Class PMBusLoopTests
         Assert.Equal(New Byte() {0, 0}, pmbPageReadWord(&H80, 0, &H21))
         File.Delete(config)
     End Sub
+
+    ' PAGE runs from 0 to the loop count - 1: PAGE 02 on a two-loop part is refused as too high.
+    <Fact>
+    Public Sub LoadConfigRefusesAPagePastTheLastLoop()
+        Dim config As String = Path.GetTempFileName()
+        File.WriteAllLines(config, {"00 PAGE 02", "21 VOUT_COMMAND 3412"})
+        OpenUsbDevice()
+        Device.Clear()
+        Device.Add(New DeviceClass("IR35212R1", False))
+        TotalDevice = 1
+        SelectedDeviceIndex = 0
+        SelectedLoopIndex = 0
+        Using host As New Form
+            Dim panel As New PMBusLoopUC
+            host.Controls.Add(panel)
+            host.Show()
+            Dim load As Action = Sub() GetType(PMBusLoopUC).GetMethod("LoadPMBusConfigPMBS", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(panel, {New OpenFileDialog With {.FileName = config}})
+            Assert.Contains("PAGE setting is set higher than available loops", PMBusCommandTests.MessagesDuring(load).Single())
+        End Using
+        File.Delete(config)
+    End Sub
 End Class
