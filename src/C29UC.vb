@@ -192,9 +192,8 @@ Public Class C29UC
                 rad0p5.Enabled = True
                 rad0p25.Enabled = True
                 rad0p125.Enabled = True
-            ' This branch does not set btnWrite.Enabled. It keeps whatever the previously
-            ' customized family left, for example disabled after Baxter or Salem.
             Case "Rocky", "RockyR2"
+                btnWrite.Enabled = True
                 rad1.Enabled = True
                 rad0p5.Enabled = True
                 rad0p25.Enabled = False

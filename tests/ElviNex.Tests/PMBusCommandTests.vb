@@ -166,6 +166,27 @@ Public Class PMBusCommandTests
         End Using
     End Sub
 
+    ' VOUT_SCALE_LOOP, read only on Salem, is written on a RockyR2 shown after it.
+    <Fact>
+    Public Sub RockyScaleLoopWritesAfterASalemLoop()
+        Using host As New Form
+            Dim c As C29UC = ShowCommand(Of C29UC)(host, "VOUT_SCALE_LOOP", "IR35201", "Salem:0x4D")
+            Dim uc As PMBusCommandUC = DirectCast(c.Parent, PMBusCommandUC)
+            Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", "0x10:RockyR2:0x52:0x40:2")
+            Assert.True(OpenUsbDevice())
+            Device(0) = New DeviceClass("IRPS5401R2", False)
+            Device(0).LoopNumber(0).PMBusAddress = &H40
+            uc.LoadPMBusCommand("RockyR2 Switcher")
+            uc.AdjustCommand()
+            uc.SetPMBusCommand("VOUT_SCALE_LOOP")
+            c.rad0p5.Checked = True
+            c.btnWrite.PerformClick()
+            c.rad1.Checked = True
+            c.btnRead.PerformClick()
+            Assert.True(c.rad0p5.Checked)
+        End Using
+    End Sub
+
     ' Runs job and returns the message of each message box it showed (Mono's form keeps it in
     ' msgbox_text), closing them.
     Friend Shared Function MessagesDuring(job As Action) As List(Of String)
