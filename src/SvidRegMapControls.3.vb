@@ -343,7 +343,7 @@ Partial Public Class SvidRegMapControls
                 writeProtMode = Baxter.WRITE_PROTECT_MODE
                 readProtMode = Baxter.READ_PROTECT_MODE
                 writeProtSection = Baxter.WRITE_PROTECT_SECTION
-                readProtSection = Baxter.READ_PROTECT_MODE
+                readProtSection = Baxter.READ_PROTECT_SECTION
             Case "Acadia"
                 ' Read-only (2) and both (0) start with the read list. runTest swaps in the write
                 ' list before the write half of a both-protections run.

@@ -13,17 +13,15 @@ Partial Public Class SvidRegMapControls
         ' Write Protection Mode bits
         Select Case deviceFamily
             Case "Comanche", "Baxter"
-                ' Each field is the combo index in binary, padded with leading zeros to the field
-                ' width. For example, index 2 with a width of 3 gives "010". PadLeft only adds
-                ' characters and never cuts, so an index needing more bits than the field width
-                ' makes a longer string and pushes every later bit past position 7.
-                writePMbits = Int2Bin(cboWriteProtectionMode.SelectedIndex).PadLeft(writeProtMode.Length, "0")
+                ' Each field is the combo index in binary, exactly the field width. For example,
+                ' index 2 with a width of 3 gives "010".
+                writePMbits = Int2Bin(cboWriteProtectionMode.SelectedIndex, writeProtMode.Length)
                 ' Read Protection Mode bits
-                readPMbits = Int2Bin(cboReadProtectionMode.SelectedIndex).PadLeft(readProtMode.Length, "0")
+                readPMbits = Int2Bin(cboReadProtectionMode.SelectedIndex, readProtMode.Length)
                 ' Write Protection Section bits
-                writePSbits = Int2Bin(cboWriteProtectionSection.SelectedIndex).PadLeft(writeProtSection.Length, "0")
+                writePSbits = Int2Bin(cboWriteProtectionSection.SelectedIndex, writeProtSection.Length)
                 ' Read Protection Section bits
-                readPSbits = Int2Bin(cboReadProtectionSection.SelectedIndex).PadLeft(readProtSection.Length, "0")
+                readPSbits = Int2Bin(cboReadProtectionSection.SelectedIndex, readProtSection.Length)
             Case "Acadia"
                 ' A two-character binary index keeps only its second character, so this field is
                 ' always one bit wide for Acadia. For example, "11" gives "1" and "10" gives "0",
@@ -32,22 +30,21 @@ Partial Public Class SvidRegMapControls
                     ' Write Protection Mode bits
                     writePMbits = Int2Bin(cboWriteProtectionMode.SelectedIndex).PadLeft(writeProtMode.Length, "0")(1)
                 Else
-                    ' A one-character index is padded to the field width, so this path yields a
-                    ' one-character field only when writeProtMode.Length is 1.
-                    writePMbits = Int2Bin(cboWriteProtectionMode.SelectedIndex).PadLeft(writeProtMode.Length, "0")
+                    ' Otherwise the index keeps its low bits, as many as the field width.
+                    writePMbits = Int2Bin(cboWriteProtectionMode.SelectedIndex, writeProtMode.Length)
                 End If
                 ' Same reduction as the write mode above: a two-character index keeps only its
                 ' second character.
                 If Int2Bin(cboReadProtectionMode.SelectedIndex).Length = 2 Then
                     readPMbits = Int2Bin(cboReadProtectionMode.SelectedIndex).PadLeft(readProtMode.Length, "0")(1)
                 Else
-                    readPMbits = Int2Bin(cboReadProtectionMode.SelectedIndex).PadLeft(readProtMode.Length, "0")
+                    readPMbits = Int2Bin(cboReadProtectionMode.SelectedIndex, readProtMode.Length)
                 End If
 
                 ' Acadia section fields are padded exactly as for the other families.
-                writePSbits = Int2Bin(cboWriteProtectionSection.SelectedIndex).PadLeft(writeProtSection.Length, "0")
+                writePSbits = Int2Bin(cboWriteProtectionSection.SelectedIndex, writeProtSection.Length)
                 ' Read Protection Section bits
-                readPSbits = Int2Bin(cboReadProtectionSection.SelectedIndex).PadLeft(readProtSection.Length, "0")
+                readPSbits = Int2Bin(cboReadProtectionSection.SelectedIndex, readProtSection.Length)
         End Select
 
         Dim bitVal As String = ""
@@ -105,7 +102,7 @@ Partial Public Class SvidRegMapControls
         ' The chip is written first, then the cached register map is set to the same value so the
         ' displayed map matches what was sent.
         performWrite(deviceAddress, ProtectionSettingReg, Bin2Int(newBitVal))
-        Device(SelectedDeviceIndex).Buffer(ProtectionSettingReg) = Bin2Int(newBitVal)
+        Device(SelectedDeviceIndex).Buffer(ProtectionSettingReg) = Hex(Bin2Int(newBitVal))
     End Sub
 
     ''' <summary>

@@ -257,6 +257,43 @@ Public Class BoardToolTests
         End Try
     End Sub
 
+    ' SVID register map, Run Test on the SVID002 dongle stand-in: the protection byte takes each
+    ' field at the offset and width its register list gives, and the device image holds it as hex
+    ' text. Acadia read-write Pin / Configuration: 0x35 at 0x2B; Baxter read Pin / No Protection:
+    ' 0x10 at 0x61 (its read mode; the read section is 0).
+    <Fact>
+    Public Sub SvidRegisterMapRunTestWritesTheProtectionByte()
+        Environment.SetEnvironmentVariable("SIUSBXP_PART", "2")
+        Dim runTest = Function(family As String, address As Integer, type As String, section As String, register As Integer) As String
+                          Using f As New SvidRegMapControls
+                              f.Show()
+                              f.cboDeviceFamily.SelectedItem = family
+                              f.txtDeviceAddress.Text = Hex(address)
+                              f.cboProtectionType.SelectedItem = type
+                              f.cboReadProtectionMode.SelectedItem = "Pin"
+                              f.cboWriteProtectionMode.SelectedItem = "Pin"
+                              f.cboReadProtectionSection.SelectedItem = section
+                              f.cboWriteProtectionSection.SelectedItem = section
+                              Button(f, "btnRunTest").PerformClick()
+                          End Using
+                          Return Device(0).Buffer(register)
+                      End Function
+        Dim desktop = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        IO.Directory.CreateDirectory(desktop)
+        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", desktop) ' for the run's report
+        Try
+            UseChip("0x10:Acadia:0x5A:0x40,0x41", "IR35212")
+            Assert.Equal("35", runTest("Acadia", &H10, "Read-Write Protection", "Configuration", &H2B))
+            Assert.Equal(CByte(&H35), I2cReadReg(&H10, &H2B))
+            UseChip("0x08:Baxter:0x47:0x70,0x71", "IR3580")
+            Assert.Equal("10", runTest("Baxter", &H8, "Read Protection", "No Protection", &H61))
+            Assert.Equal(CByte(&H10), I2cReadReg(&H8, &H61))
+        Finally
+            Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Nothing)
+            IO.Directory.Delete(desktop, True)
+        End Try
+    End Sub
+
     ' SVID register map, Write All: writes each byte of the device image over SVID with the 16-bit
     ' register write (FPGA register 14 = 5); the last frames carry the last address and its byte.
     ' (A three-byte image keeps the run short: each byte takes six SVID frames.)
