@@ -453,6 +453,11 @@ Public Class ManhattanSVIDRegMapNonPMBusUC
             Dim addressoffset As Integer = 0
             'check for disable sequence
             If (GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).i2cOK = 2) Then 'If PMBus is checked...
+                ' The Manhattan register list has no address fields: the image alone, as its full map.
+                If GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family = "Manhattan" Then
+                    status = i2cWriteBlockRegister(0, 256)
+                    Exit Sub
+                End If
                 'Write default address to device to disable sequence, only when address swap is activated
                 addressoffset = GetRegisterValue(GlobalVariables.SelectedDeviceIndex, ManhattanSVIDRegisterList.ManhattanSVID.SAMPLED_ADDR_OFFSET)
                 ' The address register goes out alone first. i2cAddress then becomes that register

@@ -77,6 +77,33 @@ Public Class ManhattanTests
         Assert.Equal(CByte(&H5A), I2cReadReg(&H10, &H40))
     End Sub
 
+    ' The restricted page online on the dongle stand-in, Load Config File with Options > Automatically
+    ' Write Config File After Loading: the file's bytes go into the chip and the device keeps its
+    ' I2C and PMBus addresses.
+    <Fact>
+    Public Sub RestrictedPageLoadConfigAutoWritesTheChipAtItsAddress()
+        UseDevice("IR38064")
+        Board.UserLevel = ""
+        Assert.True(DongleTests.OpenDongleWithManhattan())
+        AutoWrite = True
+        Device(0).i2cOK = 2 ' as the status poll reports the chip
+        Dim temp = IO.Path.GetTempFileName()
+        Dim path = temp & ".txt"
+        Try
+            IO.File.WriteAllLines(path, {"20 80 FF", "40 5A FF"}) ' 0x20 bit 7: FCCM, so no question after the load
+            Using host = Hosted(New ManhattanRegisterMapPolUC)
+                ChooseFile(Sub() DirectCast(host.Controls(0), ManhattanRegisterMapPolUC).btnLoadConfig.PerformClick(), path)
+            End Using
+        Finally
+            AutoWrite = False
+            IO.File.Delete(path)
+            IO.File.Delete(temp)
+        End Try
+        Assert.Equal(&H10, CInt(Device(0).i2cAddress))
+        Assert.Equal(&H40, CInt(Device(0).LoopNumber(0).PMBusAddress))
+        Assert.Equal(CByte(&H5A), I2cReadReg(&H10, &H40))
+    End Sub
+
     ' Save Config File then Load Config File (3-column file, user level): the MTP user area comes
     ' back, an address outside it keeps the image's value.
     <Fact>
