@@ -102,7 +102,7 @@ Partial Public Class SvidRegMapControls
         ' The chip is written first, then the cached register map is set to the same value so the
         ' displayed map matches what was sent.
         performWrite(deviceAddress, ProtectionSettingReg, Bin2Int(newBitVal))
-        Device(SelectedDeviceIndex).Buffer(ProtectionSettingReg) = Hex(Bin2Int(newBitVal))
+        Device(SelectedDeviceIndex).Buffer(ProtectionSettingReg) = Hex(Bin2Int(newBitVal)).PadLeft(2, "0")
     End Sub
 
     ''' <summary>
