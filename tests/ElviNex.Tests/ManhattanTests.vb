@@ -183,7 +183,7 @@ Public Class ManhattanTests
                 page.chkAddressOffset.Checked = False
                 AnswerYes(Function() PerformClick(f.btnNext))
                 Assert.False(f.btnNext.Enabled)
-                messages = MessagesDuring(Sub() f.btnFinish.PerformClick())
+                messages = PMBusCommandTests.MessagesDuring(Sub() f.btnFinish.PerformClick())
             End Using
         End Using
         Assert.Empty(messages)
@@ -480,22 +480,6 @@ Public Class ManhattanTests
     Private Shared Function PerformClick(b As Button) As Object
         b.PerformClick()
         Return Nothing
-    End Function
-
-    ' Runs job and returns the text of each message box it showed, closing them.
-    Private Shared Function MessagesDuring(job As Action) As List(Of String)
-        Dim found As New List(Of String)
-        Using poll As New Timer With {.Interval = 50}
-            AddHandler poll.Tick, Sub(sender, e)
-                                      For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.GetType().Name.Contains("MessageBox")).ToList()
-                                          found.Add(String.Join(" ", AllControls(box).Select(Function(c) c.Text)))
-                                          box.Close()
-                                      Next
-                                  End Sub
-            poll.Start()
-            job()
-        End Using
-        Return found
     End Function
 
     ' Runs make, answering Yes to each message box shown meanwhile (the wizard's warnings).
