@@ -235,26 +235,9 @@ Public Class BoardToolTests
         Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", Nothing)
         OpenUsbDevice() ' as the program starts: no dongle
         UseDevice("IR35212")
-        Dim desktop = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
-        IO.Directory.CreateDirectory(desktop)
-        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", desktop) ' where Mono puts the desktop
-        Try
-            Using f As New SvidRegMapControls
-                f.Show()
-                f.cboDeviceFamily.SelectedItem = "Acadia"
-                f.txtDeviceAddress.Text = "10"
-                f.cboProtectionType.SelectedItem = "Write Protection"
-                f.cboWriteProtectionMode.SelectedItem = "Password"
-                f.cboWriteProtectionSection.SelectedItem = "Configuration"
-                Button(f, "btnRunTest").PerformClick()
-            End Using
-            Dim report = IO.File.ReadAllLines(IO.Path.Combine(desktop, "Protection_Test.txt"))
-            Assert.Contains("Device: Acadia", report)
-            Assert.Contains(report, Function(l) l.StartsWith("Registers not tested by the write protection test:"))
-        Finally
-            Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Nothing)
-            IO.Directory.Delete(desktop, True)
-        End Try
+        Dim report = RunProtectionTest("Acadia", &H10, "Write Protection", "Password", "Configuration")
+        Assert.Contains("Device: Acadia", report)
+        Assert.Contains(report, Function(l) l.StartsWith("Registers not tested by the write protection test:"))
     End Sub
 
     ' SVID register map, Run Test on the SVID002 dongle stand-in: the protection byte takes each
@@ -264,35 +247,40 @@ Public Class BoardToolTests
     <Fact>
     Public Sub SvidRegisterMapRunTestWritesTheProtectionByte()
         Environment.SetEnvironmentVariable("SIUSBXP_PART", "2")
-        Dim runTest = Function(family As String, address As Integer, type As String, section As String, register As Integer) As String
-                          Using f As New SvidRegMapControls
-                              f.Show()
-                              f.cboDeviceFamily.SelectedItem = family
-                              f.txtDeviceAddress.Text = Hex(address)
-                              f.cboProtectionType.SelectedItem = type
-                              f.cboReadProtectionMode.SelectedItem = "Pin"
-                              f.cboWriteProtectionMode.SelectedItem = "Pin"
-                              f.cboReadProtectionSection.SelectedItem = section
-                              f.cboWriteProtectionSection.SelectedItem = section
-                              Button(f, "btnRunTest").PerformClick()
-                          End Using
-                          Return Device(0).Buffer(register)
-                      End Function
+        UseChip("0x10:Acadia:0x5A:0x40,0x41", "IR35212")
+        RunProtectionTest("Acadia", &H10, "Read-Write Protection", "Pin", "Configuration")
+        Assert.Equal("35", Device(0).Buffer(&H2B))
+        Assert.Equal(CByte(&H35), I2cReadReg(&H10, &H2B))
+        UseChip("0x08:Baxter:0x47:0x70,0x71", "IR3580")
+        RunProtectionTest("Baxter", &H8, "Read Protection", "Pin", "No Protection")
+        Assert.Equal("10", Device(0).Buffer(&H61))
+        Assert.Equal(CByte(&H10), I2cReadReg(&H8, &H61))
+    End Sub
+
+    ' Run Test of the SVID register map on the device at address, with one mode and one section for
+    ' both writing and reading; returns the report the run leaves on the desktop.
+    Private Shared Function RunProtectionTest(family As String, address As Integer, type As String, mode As String, section As String) As String()
         Dim desktop = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
         IO.Directory.CreateDirectory(desktop)
-        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", desktop) ' for the run's report
+        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", desktop) ' where Mono puts the desktop
         Try
-            UseChip("0x10:Acadia:0x5A:0x40,0x41", "IR35212")
-            Assert.Equal("35", runTest("Acadia", &H10, "Read-Write Protection", "Configuration", &H2B))
-            Assert.Equal(CByte(&H35), I2cReadReg(&H10, &H2B))
-            UseChip("0x08:Baxter:0x47:0x70,0x71", "IR3580")
-            Assert.Equal("10", runTest("Baxter", &H8, "Read Protection", "No Protection", &H61))
-            Assert.Equal(CByte(&H10), I2cReadReg(&H8, &H61))
+            Using f As New SvidRegMapControls
+                f.Show()
+                f.cboDeviceFamily.SelectedItem = family
+                f.txtDeviceAddress.Text = Hex(address)
+                f.cboProtectionType.SelectedItem = type
+                f.cboReadProtectionMode.SelectedItem = mode
+                f.cboWriteProtectionMode.SelectedItem = mode
+                f.cboReadProtectionSection.SelectedItem = section
+                f.cboWriteProtectionSection.SelectedItem = section
+                Button(f, "btnRunTest").PerformClick()
+            End Using
+            Return IO.File.ReadAllLines(IO.Path.Combine(desktop, "Protection_Test.txt"))
         Finally
             Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Nothing)
             IO.Directory.Delete(desktop, True)
         End Try
-    End Sub
+    End Function
 
     ' SVID register map, Write All: writes each byte of the device image over SVID with the 16-bit
     ' register write (FPGA register 14 = 5); the last frames carry the last address and its byte.

@@ -17,15 +17,8 @@ Public Class PMBusLoopTests
     Public Sub ASavedConfigLoadsBackTheSameSettings()
         Dim saved As String = Path.GetTempFileName(), again As String = Path.GetTempFileName()
         OpenUsbDevice()
-        Device.Clear()
-        Device.Add(New DeviceClass("IR38060", False))
-        TotalDevice = 1
-        SelectedDeviceIndex = 0
-        SelectedLoopIndex = 0
         Using host As New Form
-            Dim panel As New PMBusLoopUC
-            host.Controls.Add(panel)
-            host.Show()
+            Dim panel = ShowLoopPanel(host, "IR38060")
             For i As Integer = 0 To 255
                 Device(0).Buffer(i) = Hex(i Mod 200).PadLeft(2, "0"c)
             Next
@@ -39,7 +32,7 @@ Public Class PMBusLoopTests
             panel.SavePMBusConfigPMBS(again)
             Assert.NotEqual(File.ReadAllText(saved), File.ReadAllText(again))
 
-            GetType(PMBusLoopUC).GetMethod("LoadPMBusConfigPMBS", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(panel, {New OpenFileDialog With {.FileName = saved}})
+            LoadConfig(panel, saved)
             panel.SavePMBusConfigPMBS(again)
             Assert.Equal(File.ReadAllText(saved), File.ReadAllText(again))
             panel.btnReadOnce.PerformClick()
@@ -59,17 +52,10 @@ Public Class PMBusLoopTests
         Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", "0x10:AcadiaR1:0x5A:0x40")
         OnlineMode = True
         Assert.True(OpenUsbDevice())
-        Device.Clear()
-        Device.Add(New DeviceClass("IR35212R1", False))
-        TotalDevice = 1
-        SelectedDeviceIndex = 0
-        SelectedLoopIndex = 0
         Using host As New Form
-            Dim panel As New PMBusLoopUC
-            host.Controls.Add(panel)
-            host.Show()
+            Dim panel = ShowLoopPanel(host, "IR35212R1")
             panel.AdjustButtonAndSummary()
-            GetType(PMBusLoopUC).GetMethod("LoadPMBusConfigPMBS", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(panel, {New OpenFileDialog With {.FileName = config}})
+            LoadConfig(panel, config)
             panel.btnWirteAllPMBus.PerformClick()
         End Using
         Assert.Equal(New Byte() {&H34, &H12}, pmbPageReadWord(&H80, 1, &H21))
@@ -83,18 +69,29 @@ Public Class PMBusLoopTests
         Dim config As String = Path.GetTempFileName()
         File.WriteAllLines(config, {"00 PAGE 02", "21 VOUT_COMMAND 3412"})
         OpenUsbDevice()
-        Device.Clear()
-        Device.Add(New DeviceClass("IR35212R1", False))
-        TotalDevice = 1
-        SelectedDeviceIndex = 0
-        SelectedLoopIndex = 0
         Using host As New Form
-            Dim panel As New PMBusLoopUC
-            host.Controls.Add(panel)
-            host.Show()
-            Dim load As Action = Sub() GetType(PMBusLoopUC).GetMethod("LoadPMBusConfigPMBS", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(panel, {New OpenFileDialog With {.FileName = config}})
+            Dim panel = ShowLoopPanel(host, "IR35212R1")
+            Dim load As Action = Sub() LoadConfig(panel, config)
             Assert.Contains("PAGE setting is set higher than available loops", PMBusCommandTests.MessagesDuring(load).Single())
         End Using
         File.Delete(config)
+    End Sub
+
+    ' The part alone on the board, its first loop selected, and the loop panel on the shown host.
+    Private Shared Function ShowLoopPanel(host As Form, part As String) As PMBusLoopUC
+        Device.Clear()
+        Device.Add(New DeviceClass(part, False))
+        TotalDevice = 1
+        SelectedDeviceIndex = 0
+        SelectedLoopIndex = 0
+        Dim panel As New PMBusLoopUC
+        host.Controls.Add(panel)
+        host.Show()
+        Return panel
+    End Function
+
+    ' Load Config of the panel on the file, as its open dialog hands it over.
+    Private Shared Sub LoadConfig(panel As PMBusLoopUC, file As String)
+        GetType(PMBusLoopUC).GetMethod("LoadPMBusConfigPMBS", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(panel, {New OpenFileDialog With {.FileName = file}})
     End Sub
 End Class
