@@ -200,7 +200,7 @@ Partial Module UsbCommandModule
 
         Select Case Device(SelectedDeviceIndex).Family
 
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
 
                 ' The cached value is read before the online check, so offline mode returns the
                 ' register map contents without touching the adapter.
@@ -229,7 +229,7 @@ Partial Module UsbCommandModule
 
             Select Case Device(SelectedDeviceIndex).Family
 
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
 
                     UsbIOBuffer(0) = 11
                     UsbIOBuffer(1) = 0
@@ -301,7 +301,7 @@ Partial Module UsbCommandModule
 
         Select Case Device(SelectedDeviceIndex).Family
 
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
 
                 addr = CInt((LoopIndex + 1) * 1024 + 512 + command * 2)
                 bytValue = "&H" & Device(SelectedDeviceIndex).Buffer(addr)
@@ -326,7 +326,7 @@ Partial Module UsbCommandModule
 
             Select Case Device(SelectedDeviceIndex).Family
 
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
 
                     UsbIOBuffer(0) = 11
                     UsbIOBuffer(1) = 0
@@ -389,7 +389,7 @@ Partial Module UsbCommandModule
 
         Select Case Device(SelectedDeviceIndex).Family
 
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
 
                 addr = (LoopIndex + 1) * 1024 + 512 + command * 2
 
@@ -421,7 +421,7 @@ Partial Module UsbCommandModule
 
             Select Case Device(SelectedDeviceIndex).Family
 
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
 
                     UsbIOBuffer(0) = 11
                     UsbIOBuffer(1) = 0

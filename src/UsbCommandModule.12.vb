@@ -27,7 +27,7 @@ Partial Module UsbCommandModule
         Dim control_request, startAddr As Integer
         'Rocky, RockyR2, Acadia, AcadiaR1, AcadiaR2
         Select Case Device(SelectedDeviceIndex).Family
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 ' Each loop's cached image is a 1024-entry block starting at block 1, with its
                 ' PMBus words at offset &H200 and two entries per command, low byte first. For
                 ' example, loop 0 and command &H8B give 1024 + 512 + 278 = 1814.
@@ -56,7 +56,7 @@ Partial Module UsbCommandModule
         ' that cached word, not zeros.
         If OnlineMode Then
             Select Case Device(SelectedDeviceIndex).Family
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     ' In every frame here, bytes 0 and 1 hold the count of frame bytes that follow
                     ' them, little-endian. This 13-byte frame gives 11.
                     UsbIOBuffer(0) = 11 'LSB
@@ -149,7 +149,7 @@ Partial Module UsbCommandModule
         Dim control_request, startAddr, i As Integer
         'Rocky, RockyR2, Acadia, AcadiaR1, AcadiaR2
         Select Case Device(deviceIndex).Family
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 startAddr = (loopIndex + 1) * 1024 + &H200 + command * 2
                 For i = 0 To numberOfReadBytes - 1
                     returnValue(i) = "&H" & Device(deviceIndex).Buffer(startAddr + i)
@@ -177,7 +177,7 @@ Partial Module UsbCommandModule
         End Select
         If OnlineMode Then
             Select Case Device(deviceIndex).Family
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     ' PAGE itself is read with a plain frame, without the page-selecting prefix
                     ' used for other commands.
                     If command = 0 Then
@@ -280,7 +280,7 @@ Partial Module UsbCommandModule
         Dim control_request, i, returnValue1, m As Integer
         If OnlineMode Then
             Select Case Device(SelectedDeviceIndex).Family
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     UsbIOBuffer(0) = 11 + dataToWrite.Count 'LSB MPY SPEED
                     UsbIOBuffer(1) = 0  'MSB SPEED
                     UsbIOBuffer(2) = 9  'Control Byte is always START + ADDRESS + W + COMMAND + START + ADDRESS + r + DATAFIELD 
@@ -333,7 +333,7 @@ Partial Module UsbCommandModule
             Dim minByte(2) As Byte
             UsbError = 0
             Select Case Device(SelectedDeviceIndex).Family
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "RockyR2", "AcadieR0"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "RockyR2", "AcadieR0", "Evsanor"
                     Select Case commandCode
                         Case 27
                             ' The status command code comes from dataToWrite(1), so dataToWrite

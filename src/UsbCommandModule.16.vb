@@ -12,7 +12,7 @@ Partial Module UsbCommandModule
         ' Families not listed leave the image unchanged; online they are sent with the generic
         ' frame.
         Select Case Device(SelectedDeviceIndex).Family
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 '-----Change file in buffer-----
                 i = (LoopIndex + 1) * &H400 + &H200 + command * 2
                 ' Each loop owns a &H400-entry block with its registers from &H200 on, two entries
@@ -45,7 +45,7 @@ Partial Module UsbCommandModule
 
         If OnlineMode Then
             Select Case Device(SelectedDeviceIndex).Family
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     ' Byte 0 counts the bytes after the first two, so this 15-byte frame carries
                     ' 13. Change it together with the length passed to UsbTxRequest.
                     UsbIOBuffer(0) = 13
@@ -105,7 +105,7 @@ Partial Module UsbCommandModule
         Dim i As Integer
 
         Select Case Device(SelectedDeviceIndex).Family
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 '-----Change file in buffer-----
                 i = (SelectedLoopIndex + 1) * &H400 + &H200 + command * 2
                 Device(SelectedDeviceIndex).Buffer(i) = Hex(byteLow).PadLeft(2, "0")
@@ -131,7 +131,7 @@ Partial Module UsbCommandModule
 
         If OnlineMode Then
             Select Case Device(SelectedDeviceIndex).Family
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     UsbIOBuffer(0) = 13
                     UsbIOBuffer(1) = 0
                     UsbIOBuffer(2) = &H9
@@ -179,7 +179,7 @@ Partial Module UsbCommandModule
 
         '-----Send to USB-----
         Select Case Device(SelectedDeviceIndex).Family
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 UsbIOBuffer(0) = &HA
                 UsbIOBuffer(1) = 0
                 UsbIOBuffer(2) = &H9
@@ -217,7 +217,7 @@ Partial Module UsbCommandModule
 
         '-----Send to USB-----
         Select Case Device(SelectedDeviceIndex).Family
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 UsbIOBuffer(0) = &HA
                 UsbIOBuffer(1) = 0
                 UsbIOBuffer(2) = &H9
@@ -258,7 +258,7 @@ Partial Module UsbCommandModule
         Dim i As Integer
 
         Select Case Device(SelectedDeviceIndex).Family
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 '-----Change file in buffer-----
                 i = (SelectedLoopIndex + 1) * &H400 + &H200 + command * 2
                 Device(SelectedDeviceIndex).Buffer(i) = Hex(byteLow).PadLeft(2, "0")
@@ -279,7 +279,7 @@ Partial Module UsbCommandModule
 
         If OnlineMode Then
             Select Case Device(SelectedDeviceIndex).Family
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     UsbIOBuffer(0) = &HB
                     UsbIOBuffer(1) = 0
                     UsbIOBuffer(2) = &H9
@@ -326,7 +326,7 @@ Partial Module UsbCommandModule
         Dim i As Integer
 
         Select Case Device(SelectedDeviceIndex).Family
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 '-----Change file in buffer-----
                 i = (LoopIndex + 1) * &H400 + &H200 + command * 2
                 Device(SelectedDeviceIndex).Buffer(i) = Hex(byteLow).PadLeft(2, "0")
@@ -347,7 +347,7 @@ Partial Module UsbCommandModule
 
         If OnlineMode Then
             Select Case Device(SelectedDeviceIndex).Family
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     UsbIOBuffer(0) = &HB
                     UsbIOBuffer(1) = 0
                     UsbIOBuffer(2) = &H9

@@ -13,7 +13,7 @@ Partial Module UsbCommandModule
         Dim txResult, bufferIndex As Integer
 
         Select Case GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 Select Case command
                     Case &H1B
                         ' Command &H1B carries a register number in byteLow and a value in
@@ -81,7 +81,7 @@ Partial Module UsbCommandModule
 
         If GlobalVariables.OnlineMode Then
             Select Case GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     ' Byte 0 is the frame length less two: 14 bytes are sent for 12 here, and 8
                     ' bytes for 6 in the short frame.
                     UsbIOBuffer(0) = 12
@@ -131,7 +131,7 @@ Partial Module UsbCommandModule
         Dim txResult, bufferIndex As Integer
 
         Select Case GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 Select Case command
                     Case &H1B
                         bufferIndex = (GlobalVariables.SelectedLoopIndex + 1) * 1024 + 512 + byteLow * 2 + 1
@@ -187,7 +187,7 @@ Partial Module UsbCommandModule
 
         If GlobalVariables.OnlineMode Then
             Select Case GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     UsbIOBuffer(0) = 12
                     UsbIOBuffer(1) = 0
                     UsbIOBuffer(2) = 9
@@ -230,7 +230,7 @@ Partial Module UsbCommandModule
         Dim txResult, bufferIndex As Integer
 
         Select Case GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 bufferIndex = (loopIndex + 1) * 1024 + 512 + command * 2
                 ' A block of n bytes fills n cells in a row from the command's slot. Blocks longer
                 ' than two reach into the slots of the following command codes. An empty block
@@ -291,7 +291,7 @@ Partial Module UsbCommandModule
 
         If GlobalVariables.OnlineMode Then
             Select Case GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     ' Command 0 is sent without the loop prefix used in the long frame.
                     If command = 0 Then
                         ' This is 4 + n for a frame of 6 + n bytes. CByte throws once n exceeds

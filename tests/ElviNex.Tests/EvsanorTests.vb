@@ -193,17 +193,8 @@ Public Class EvsanorTests
     ' reaches the chip as F8, the editor's Read shows it again, and Read Once reads it back.
     <Fact>
     Public Sub OcFaultResponseOnAnEvsanorLoopReadsBack()
-        EvsanorOnTheBus()
-        UseDevice("IR35221")
-        OnlineMode = True : UsbOk = True
         Using host As New Form
-            Dim uc As New PMBusCommandUC
-            host.Controls.Add(uc)
-            host.Show()
-            uc.LoadPMBusCommand("Evsanor Switcher")
-            uc.AdjustCommand()
-            uc.SetPMBusCommand("IOUT_OC_FAULT_RESPONSE")
-            Dim c As C47UC = uc.Controls.OfType(Of C47UC)().Single(Function(x) x.Visible)
+            Dim c = OcFaultResponseEditor(host)
             c.radHCForever.Checked = True
             c.btnWrite.PerformClick()
             c.radShutdown.Checked = True
@@ -215,5 +206,41 @@ Public Class EvsanorTests
             Assert.Equal(CByte(&HF8), Device(0).LoopNumber(0).PMBusReadBuffer(CommandName2Index(0, 0, "IOUT_OC_FAULT_RESPONSE"), 1))
         End Using
     End Sub
+
+    ' On Loop 2 the editor writes and reads at PAGE 1: its Shutdown comes back in Loop 2's Read
+    ' Once and lands in Loop 2's image word (0x0A8E), and Loop 1 keeps its Hiccup Forever.
+    <Fact>
+    Public Sub OcFaultResponseOnLoop2StaysOnLoop2()
+        Using host As New Form
+            Dim c = OcFaultResponseEditor(host)
+            c.radHCForever.Checked = True
+            c.btnWrite.PerformClick()
+            SelectedLoopIndex = 1
+            c.radShutdown.Checked = True
+            c.btnWrite.PerformClick()
+            Assert.Equal("C0", Device(0).Buffer(&HA8E))
+            Device(0).LoopNumber(1).PMBusOK = 2
+            ReadPMBusCommand(0, 1)
+            Assert.Equal(CByte(&HC0), Device(0).LoopNumber(1).PMBusReadBuffer(CommandName2Index(0, 1, "IOUT_OC_FAULT_RESPONSE"), 1))
+            SelectedLoopIndex = 0
+            c.btnRead.PerformClick()
+            Assert.True(c.radHCForever.Checked)
+        End Using
+    End Sub
+
+    ' The IOUT_OC_FAULT_RESPONSE editor of the command panel, on the Evsanor chip of the bus with
+    ' its first loop selected.
+    Private Shared Function OcFaultResponseEditor(host As Form) As C47UC
+        EvsanorOnTheBus()
+        UseDevice("IR35221")
+        OnlineMode = True : UsbOk = True
+        Dim uc As New PMBusCommandUC
+        host.Controls.Add(uc)
+        host.Show()
+        uc.LoadPMBusCommand("Evsanor Switcher")
+        uc.AdjustCommand()
+        uc.SetPMBusCommand("IOUT_OC_FAULT_RESPONSE")
+        Return uc.Controls.OfType(Of C47UC)().Single(Function(x) x.Visible)
+    End Function
 
 End Class
