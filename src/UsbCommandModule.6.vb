@@ -15,21 +15,22 @@ Partial Module UsbCommandModule
         Dim StatusMaskAddress() As Byte = {&H7A, &H7B, &H7C, &H7D, &H7E, &H80}
         ' Family names are matched exactly, including case.
         Select Case Device(deviceNo).Family
-            Case "Acadia", "AcadiaR1", "AcadiaR2"
-                For i = 0 To NoAcadiaPMBusCommandSwitcher - 1
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "Evsanor"
+                Dim commands As GlobalVariables.stPMBusCommand() = If(Device(deviceNo).Family = "Evsanor", EvsanorPMBusCommandSwitcher, AcadiaPMBusCommandSwitcher)
+                For i = 0 To commands.Length - 1
                     ' Each loop owns an &H400 block of the dump, starting at block 1, and its
                     ' PMBus image starts &H200 into that block with two text entries per command
                     ' code. For loop 0 and code &H8B, k = &H400 + &H200 + &H116 = &H716 (1814).
-                    Dim k As Integer = (loopNo + 1) * &H400 + &H200 + AcadiaPMBusCommandSwitcher(i).Code * 2
-                    If AcadiaPMBusCommandSwitcher(i).Type = "W" Then
+                    Dim k As Integer = (loopNo + 1) * &H400 + &H200 + commands(i).Code * 2
+                    If commands(i).Type = "W" Then
                         ' Write-only commands have nothing to read back, so only column 0 is
                         ' cleared and the rest of the row is left as is.
                         Device(deviceNo).LoopNumber(loopNo).PMBusReadBuffer(i, 0) = 0
-                    ElseIf AcadiaPMBusCommandSwitcher(i).Command = "PAGE" Then
+                    ElseIf commands(i).Command = "PAGE" Then
                         ' PAGE is not taken from the dump. It is set to the loop index, since the
                         ' page selects the loop whose registers fill this row.
                         Device(deviceNo).LoopNumber(loopNo).PMBusReadBuffer(i, 1) = loopNo
-                    ElseIf AcadiaPMBusCommandSwitcher(i).Command = "SMBALERT_MASK" Then
+                    ElseIf commands(i).Command = "SMBALERT_MASK" Then
                         For Dm0 = 0 To 5
                             ' This overwrites the k computed for the mask command itself. That is
                             ' harmless because k is declared again at the top of the next pass.
@@ -42,11 +43,11 @@ Partial Module UsbCommandModule
                             Device(deviceNo).LoopNumber(loopNo).PMBusReadBuffer(i, Dm0 * 3 + 2) = CByte("&H" & Device(deviceNo).Buffer(k + 1))
                         Next
                     Else
-                        Select Case AcadiaPMBusCommandSwitcher(i).Type
+                        Select Case commands(i).Type
                             Case "RW", "R"
                                 ' Word and byte reads put data from column 1 on, in dump order,
                                 ' without a count byte.
-                                For Dm0 = 0 To AcadiaPMBusCommandSwitcher(i).NumberOfBytes - 1
+                                For Dm0 = 0 To commands(i).NumberOfBytes - 1
                                     Device(deviceNo).LoopNumber(loopNo).PMBusReadBuffer(i, Dm0 + 1) = CByte("&H" & Device(deviceNo).Buffer(k + Dm0))
                                 Next
                             ' A block read keeps the byte count in column 1 and the data from
@@ -54,8 +55,8 @@ Partial Module UsbCommandModule
                             ' columns wide.
                             Case "B"
                                 Device(deviceNo).LoopNumber(loopNo).PMBusReadBuffer(i, 0) = 0
-                                Device(deviceNo).LoopNumber(loopNo).PMBusReadBuffer(i, 1) = AcadiaPMBusCommandSwitcher(i).NumberOfBytes
-                                For Dm0 = 0 To AcadiaPMBusCommandSwitcher(i).NumberOfBytes - 1
+                                Device(deviceNo).LoopNumber(loopNo).PMBusReadBuffer(i, 1) = commands(i).NumberOfBytes
+                                For Dm0 = 0 To commands(i).NumberOfBytes - 1
                                     Device(deviceNo).LoopNumber(loopNo).PMBusReadBuffer(i, Dm0 + 2) = CByte("&H" & Device(deviceNo).Buffer(k + Dm0))
                                 Next
                         End Select

@@ -243,4 +243,23 @@ Public Class EvsanorTests
         Return uc.Controls.OfType(Of C47UC)().Single(Function(x) x.Visible)
     End Function
 
+    ' Offline, Read Once fills the loop rows from the image: IOUT_OC_FAULT_RESPONSE C0 at Loop 1's
+    ' word 0x068E shows as Shutdown.
+    <Fact>
+    Public Sub ReadOnceOfflineShowsTheImage()
+        UseDevice("IR35221")
+        Device(0).Buffer(&H68E) = "C0"
+        Assert.Equal("Shutdown", LoopRowAfterReadOnce("IOUT_OC_FAULT_RESPONSE"))
+    End Sub
+
+    ' The Value column of the loop panel's row for command, as the loop is shown, after Read Once.
+    Private Shared Function LoopRowAfterReadOnce(command As String) As String
+        Using host = Hosted(New PMBusLoopUC)
+            Dim panel = DirectCast(host.Controls(0), PMBusLoopUC)
+            panel.PopulateCommand()
+            panel.btnReadOnce.PerformClick()
+            Return RowOf(DirectCast(Find(host, "lvwSummary"), ListView), command).SubItems(2).Text
+        End Using
+    End Function
+
 End Class
