@@ -221,7 +221,7 @@ Partial Module UtilityModule
                 BinOutput = Byte2Bin(data(1)).Substring(5, 3) & Byte2Bin(data(0))
                 TempExpo = Sbin2Sng(Byte2Bin(data(1)).Substring(0, 5))
                 Select Case Device(SelectedDeviceIndex).Family
-                    Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0"
+                    Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0", "Evsanor"
                         ' These families read the mantissa through Bin2Int and scale by an extra
                         ' 20/1024. For example, mantissa 512 with exponent 0 gives 10.000 mV/A.
                         TempValue = CSng(Bin2Int(BinOutput, False) * 2 ^ TempExpo * (20 / 1024))
@@ -262,7 +262,7 @@ Partial Module UtilityModule
                 TempExpo = Sbin2Sng(Byte2Bin(data(1)).Substring(0, 5))
                 TempValue = CSng(Sbin2Sng(BinOutput) * 2 ^ TempExpo)
                 Select Case Device(SelectedDeviceIndex).Family
-                    Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0"
+                    Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0", "Evsanor"
                         Message = Format(TempValue, "#0.00") & " V"
                     Case "Rocky", "RockyR2"
                         ' Rocky loops with index 4 and above print five decimals; lower loops
@@ -284,7 +284,7 @@ Partial Module UtilityModule
                 TempExpo = Sbin2Sng(Byte2Bin(data(1)).Substring(0, 5))
                 TempValue = CSng(Sbin2Sng(BinOutput) * 2 ^ TempExpo)
                 Select Case Device(SelectedDeviceIndex).Family
-                    Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0"
+                    Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0", "Evsanor"
                         Message = Format(TempValue, "#0.00") & " V"
                     Case "Rocky", "RockyR2"
                         If SelectedLoopIndex < 4 Then
@@ -471,7 +471,7 @@ Partial Module UtilityModule
                 TempExpo = Sbin2Sng(Byte2Bin(data(1)).Substring(0, 5))
                 TempValue = CSng(Bin2Int(BinOutput, False) * 2 ^ TempExpo)
                 Select Case Device(SelectedDeviceIndex).Family
-                    Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0"
+                    Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0", "Evsanor"
                         ' Rounds to whole amps.
                         Message = Format(TempValue, "##0.") & " A"
                     Case "Rocky", "RockyR2"
@@ -542,7 +542,7 @@ Partial Module UtilityModule
                 TempExpo = Sbin2Sng(Byte2Bin(data(1)).Substring(0, 5))
                 TempValue = CSng(Bin2Int(BinOutput, False) * 2 ^ TempExpo)
                 Select Case Device(SelectedDeviceIndex).Family
-                    Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0"
+                    Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0", "Evsanor"
                         Message = Format(TempValue, "##0.") & " A"
                     Case "Rocky", "RockyR2"
                         If SelectedLoopIndex < 4 Then
@@ -569,7 +569,7 @@ Partial Module UtilityModule
                 Select Case Device(SelectedDeviceIndex).Family
                     ' These families show the decoded temperature unchanged, including values
                     ' below 64.
-                    Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0", "ManhattanSVID", "ManhattanSVIDR1"
+                    Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0", "ManhattanSVID", "ManhattanSVIDR1", "Evsanor"
                         Message = Format(TempValue, "##0") & " °C"
                     Case Else
                         ' Only the displayed text is clamped: for the other families any decoded
@@ -607,7 +607,7 @@ Partial Module UtilityModule
                 TempExpo = Sbin2Sng(Byte2Bin(data(1)).Substring(0, 5))
                 TempValue = CSng(Sbin2Sng(BinOutput) * 2 ^ TempExpo)
                 Select Case Device(SelectedDeviceIndex).Family
-                    Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0", "ManhattanSVID", "ManhattanSVIDR1"
+                    Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0", "ManhattanSVID", "ManhattanSVIDR1", "Evsanor"
                         Message = Format(TempValue, "##0") & " °C"
                     Case Else
                         If TempValue < 64 Then

@@ -252,6 +252,15 @@ Public Class EvsanorTests
         Assert.Equal("Shutdown", LoopRowAfterReadOnce("IOUT_OC_FAULT_RESPONSE"))
     End Sub
 
+    ' OT_FAULT_LIMIT 40 degrees C (Linear11 0x0028) shows as such, not raised to 64 as for
+    ' families outside the Acadia group.
+    <Fact>
+    Public Sub OtFaultLimitShowsItsOwnTemperature()
+        UseDevice("IR35221")
+        Device(0).Buffer(&H69E) = "28"
+        Assert.Equal("40 °C", LoopRowAfterReadOnce("OT_FAULT_LIMIT"))
+    End Sub
+
     ' The Value column of the loop panel's row for command, as the loop is shown, after Read Once.
     Private Shared Function LoopRowAfterReadOnce(command As String) As String
         Using host = Hosted(New PMBusLoopUC)
