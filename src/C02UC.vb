@@ -72,8 +72,8 @@ Public Class C02UC
                 End If
             End If
 
-            ' This must run after the item list is adjusted, so that index 1 exists when the value
-            ' asks for Soft Stop.
+            ' This must run after the item list is adjusted, so that a value asking for Soft Stop
+            ' finds out whether the box offers it.
             setComboBox()
 
             ' The value did not come from a Read or Write here, so old status icons are cleared.
@@ -169,13 +169,17 @@ Public Class C02UC
                 cboStopMode.SelectedIndex = hardStop
             Case enOpSoft
                 cboOnOffConfigSetting.SelectedIndex = enOp
-                cboStopMode.SelectedIndex = softStop
+                ' Where the box offers Hard Stop only (the RockyR2 LDO), a soft stop shows as hard
+                ' stop with a warning, so the next write sends the hard stop code.
+                If Not cboStopMode.Items.Contains("Soft Stop") Then MsgBox("The setting Soft Stop is not supported in the LDO. Please write a valid setting to the device.")
+                cboStopMode.SelectedIndex = If(cboStopMode.Items.Contains("Soft Stop"), softStop, hardStop)
             Case enOnlyHard
                 cboOnOffConfigSetting.SelectedIndex = enOnly
                 cboStopMode.SelectedIndex = hardStop
             Case enOnlySoft
                 cboOnOffConfigSetting.SelectedIndex = enOnly
-                cboStopMode.SelectedIndex = softStop
+                If Not cboStopMode.Items.Contains("Soft Stop") Then MsgBox("The setting Soft Stop is not supported in the LDO. Please write a valid setting to the device.")
+                cboStopMode.SelectedIndex = If(cboStopMode.Items.Contains("Soft Stop"), softStop, hardStop)
         End Select
 
         ' This check runs after the Select and overrides it. Any value with '0' at index 3 shows
@@ -185,11 +189,12 @@ Public Class C02UC
         End If
 
         ' This matches both operationOnly patterns, which differ only in the last character, so
-        ' the stop mode is taken from that character. A value that matches none of the checks
-        ' leaves both combos as they were.
+        ' the stop mode is taken from that character; a soft stop the box does not offer is warned
+        ' of as above. A value that matches none of the checks leaves both combos as they were.
         If bitString.Substring(0, 7) = "0001101" Then
             cboOnOffConfigSetting.SelectedIndex = opOnly
-            cboStopMode.SelectedIndex = If(bitString.Substring(7) = "1", hardStop, softStop)
+            If bitString = operationOnlySoft And Not cboStopMode.Items.Contains("Soft Stop") Then MsgBox("The setting Soft Stop is not supported in the LDO. Please write a valid setting to the device.")
+            cboStopMode.SelectedIndex = If(bitString.Substring(7) = "1" Or Not cboStopMode.Items.Contains("Soft Stop"), hardStop, softStop)
         End If
     End Sub
     ''' <summary>

@@ -337,6 +337,25 @@ Public Class RockyTests
         End Using
     End Sub
 
+    ' ON_OFF_CONFIG on the LDO, whose stop mode box offers Hard Stop only: a soft-stop value (0x1A)
+    ' opens the editor with a warning, showing Hard Stop, and Write stores the hard-stop code 0x1B.
+    <Fact>
+    Public Sub OnOffConfigOnTheLdoShowsASoftStopAsHardStop()
+        UseDevice("IRPS5401R2")
+        SelectedLoopIndex = 4
+        Device(0).LoopNumber(4).PMBusReadBuffer(CommandName2Index(0, 4, "ON_OFF_CONFIG"), 1) = &H1A
+        Using host = Hosted(New PMBusCommandUC)
+            Dim uc = DirectCast(host.Controls(0), PMBusCommandUC)
+            uc.LoadPMBusCommand("RockyR2 LDO")
+            uc.AdjustCommand()
+            Assert.Contains("Soft Stop is not supported", PMBusCommandTests.MessagesDuring(Sub() uc.SetPMBusCommand("ON_OFF_CONFIG")).Single())
+            Dim c = uc.Controls.OfType(Of C02UC)().Single()
+            Assert.Equal("Hard Stop", c.cboStopMode.Text)
+            c.btnWrite.PerformClick()
+        End Using
+        Assert.Equal("1B", Device(0).Buffer(5 * 1024 + 512 + 2 * 2))
+    End Sub
+
     ' Opens the design wizard (answering Yes to its warning), runs job on it and closes it.
     Private Shared Sub OnWizard(open As Action, job As Action(Of RockyR2DesignWizard))
         Dim done As Boolean = False
