@@ -161,6 +161,12 @@ Public Class C02UC
         End Select
     End Sub
     Private Sub setComboBox()
+        ' Where the box offers Hard Stop only (the RockyR2 LDO), a soft stop value shows as hard stop
+        ' with a warning, as C02MUC does, so the next write sends the hard stop code.
+        If Not cboStopMode.Items.Contains("Soft Stop") And (bitString = enOpSoft Or bitString = enOnlySoft Or bitString = operationOnlySoft) Then
+            MsgBox("The setting Soft Stop is not supported in the LDO. Please write a valid setting to the device.")
+            bitString = bitString.Substring(0, 7) & "1"
+        End If
         ' Setting cboOnOffConfigSetting raises SelectedIndexChanged, which can default the stop
         ' mode to Hard Stop. The stop mode is therefore set after it in each case.
         Select Case bitString
@@ -169,17 +175,13 @@ Public Class C02UC
                 cboStopMode.SelectedIndex = hardStop
             Case enOpSoft
                 cboOnOffConfigSetting.SelectedIndex = enOp
-                ' Where the box offers Hard Stop only (the RockyR2 LDO), a soft stop shows as hard
-                ' stop with a warning, so the next write sends the hard stop code.
-                If Not cboStopMode.Items.Contains("Soft Stop") Then MsgBox("The setting Soft Stop is not supported in the LDO. Please write a valid setting to the device.")
-                cboStopMode.SelectedIndex = If(cboStopMode.Items.Contains("Soft Stop"), softStop, hardStop)
+                cboStopMode.SelectedIndex = softStop
             Case enOnlyHard
                 cboOnOffConfigSetting.SelectedIndex = enOnly
                 cboStopMode.SelectedIndex = hardStop
             Case enOnlySoft
                 cboOnOffConfigSetting.SelectedIndex = enOnly
-                If Not cboStopMode.Items.Contains("Soft Stop") Then MsgBox("The setting Soft Stop is not supported in the LDO. Please write a valid setting to the device.")
-                cboStopMode.SelectedIndex = If(cboStopMode.Items.Contains("Soft Stop"), softStop, hardStop)
+                cboStopMode.SelectedIndex = softStop
         End Select
 
         ' This check runs after the Select and overrides it. Any value with '0' at index 3 shows
@@ -189,12 +191,11 @@ Public Class C02UC
         End If
 
         ' This matches both operationOnly patterns, which differ only in the last character, so
-        ' the stop mode is taken from that character; a soft stop the box does not offer is warned
-        ' of as above. A value that matches none of the checks leaves both combos as they were.
+        ' the stop mode is taken from that character. A value that matches none of the checks
+        ' leaves both combos as they were.
         If bitString.Substring(0, 7) = "0001101" Then
             cboOnOffConfigSetting.SelectedIndex = opOnly
-            If bitString = operationOnlySoft And Not cboStopMode.Items.Contains("Soft Stop") Then MsgBox("The setting Soft Stop is not supported in the LDO. Please write a valid setting to the device.")
-            cboStopMode.SelectedIndex = If(bitString.Substring(7) = "1" Or Not cboStopMode.Items.Contains("Soft Stop"), hardStop, softStop)
+            cboStopMode.SelectedIndex = If(bitString.Substring(7) = "1", hardStop, softStop)
         End If
     End Sub
     ''' <summary>
