@@ -72,8 +72,8 @@ Public Class C02UC
                 End If
             End If
 
-            ' This must run after the item list is adjusted, so that index 1 exists when the value
-            ' asks for Soft Stop.
+            ' This must run after the item list is adjusted, so that a value asking for Soft Stop
+            ' finds out whether the box offers it.
             setComboBox()
 
             ' The value did not come from a Read or Write here, so old status icons are cleared.
@@ -161,6 +161,12 @@ Public Class C02UC
         End Select
     End Sub
     Private Sub setComboBox()
+        ' Where the box offers Hard Stop only (the RockyR2 LDO), a soft stop value shows as hard stop
+        ' with a warning, as C02MUC does, so the next write sends the hard stop code.
+        If Not cboStopMode.Items.Contains("Soft Stop") And (bitString = enOpSoft Or bitString = enOnlySoft Or bitString = operationOnlySoft) Then
+            MsgBox("The setting Soft Stop is not supported in the LDO. Please write a valid setting to the device.")
+            bitString = bitString.Substring(0, 7) & "1"
+        End If
         ' Setting cboOnOffConfigSetting raises SelectedIndexChanged, which can default the stop
         ' mode to Hard Stop. The stop mode is therefore set after it in each case.
         Select Case bitString
