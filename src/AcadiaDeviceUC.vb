@@ -50,7 +50,7 @@ Public Class AcadiaDeviceUC
                 ucRegisterMap.RefreshRegMap()
                 ucRegisterMap.AddRegTreeNode()
                 UpdateDeviceModel()
-                ucRegisterMap.chkExpandAll.Checked = False
+                CType(CType(ucRegisterMap, Control).Controls("chkExpandAll"), CheckBox).Checked = False
             Case "tabDesignTools", "tabUtilities"
                 UpdateDeviceModel()
         End Select

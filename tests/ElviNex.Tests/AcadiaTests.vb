@@ -37,6 +37,21 @@ Public Class AcadiaTests
         End Using
     End Sub
 
+    ' Device panel: a click on the Register Map tab header refreshes the map and clears its Expand
+    ' All box.
+    <Fact>
+    Public Sub RegisterMapTabClickClearsExpandAll()
+        UseDevice("IR35207")
+        Using host = Hosted(New AcadiaDeviceUC)
+            Dim panel = DirectCast(host.Controls(0), AcadiaDeviceUC)
+            Dim map = DirectCast(panel.tabRegisterMap.Controls(0), AcadiaRegisterMapUC)
+            map.chkExpandAll.Checked = True
+            panel.tbcDeviceUC.SelectedTab = panel.tabRegisterMap
+            Click(panel.tbcDeviceUC)
+            Assert.False(map.chkExpandAll.Checked)
+        End Using
+    End Sub
+
     ' Save Config File writes the image as address/byte lines; Load Config File of that file gives
     ' the image back after it was changed.
     <Fact>
