@@ -43,7 +43,7 @@ Partial Public Class SvidRegMapControls
     ''' </summary>
     Private Sub writeDataToInitial()
         For i As Integer = 0 To initialRegMap.Count - 1
-            Device(SelectedDeviceIndex).Buffer(i) = Hex(initialRegMap(i))
+            Device(SelectedDeviceIndex).Buffer(i) = Hex(initialRegMap(i)).PadLeft(2, "0")
         Next
         performWriteAll()
     End Sub
@@ -53,7 +53,7 @@ Partial Public Class SvidRegMapControls
     ''' </summary>
     Private Sub acadiaI2CWriteDataToInitial()
         For i As Integer = 0 To initialRegMap.Count - 1
-            Device(SelectedDeviceIndex).Buffer(i) = Hex(initialRegMap(i))
+            Device(SelectedDeviceIndex).Buffer(i) = Hex(initialRegMap(i)).PadLeft(2, "0")
         Next
         UsbCommandModule.i2cWriteAcadiaDevice()
     End Sub

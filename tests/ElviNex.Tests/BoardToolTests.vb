@@ -257,6 +257,20 @@ Public Class BoardToolTests
         Assert.Equal(CByte(&H10), I2cReadReg(&H8, &H61))
     End Sub
 
+    ' SVID register map, Run Test of the write protection, offline: each write check ends by
+    ' putting the initial image back, and the image keeps two hex digits per byte (Acadia,
+    ' Baxter), so the device opens after the run.
+    <Fact>
+    Public Sub SvidRegisterMapWriteRunKeepsTwoHexDigitsPerByte()
+        OpenUsbDevice() ' as the program starts: no dongle
+        UseDevice("IR35212")
+        RunProtectionTest("Acadia", &H10, "Write Protection", "Password", "Configuration")
+        Assert.All(Device(0).Buffer, Sub(b) Assert.Equal(2, b.Length))
+        UseDevice("IR3580")
+        RunProtectionTest("Baxter", &H8, "Write Protection", "Password", "No Protection")
+        Assert.All(Device(0).Buffer, Sub(b) Assert.Equal(2, b.Length))
+    End Sub
+
     ' Run Test of the SVID register map on the device at address, with one mode and one section for
     ' both writing and reading; returns the report the run leaves on the desktop.
     Private Shared Function RunProtectionTest(family As String, address As Integer, type As String, mode As String, section As String) As String()
