@@ -36,6 +36,8 @@ Public Class AcadiaDeviceUC
         tabRegisterMap.Controls.Add(registerMap)
         tabDesignTools.Controls.Add(designTools)
         tabUtilities.Controls.Add(utilities)
+        Me.AutoScaleDimensions = New SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = AutoScaleMode.Font
 
         If ShowRegisterMapFirst Then tbcDeviceUC.SelectTab("tabRegisterMap") Else tbcDeviceUC.SelectTab("tabDesignTools")
         UpdateDeviceModel()

@@ -38,7 +38,7 @@ Public Class AcadiaTests
     End Sub
 
     ' Device panel: a click on the Register Map tab header refreshes the map and clears its Expand
-    ' All box.
+    ' All box; the panel scales with the map, so its Read All Reg button lies inside the panel.
     <Fact>
     Public Sub RegisterMapTabClickClearsExpandAll()
         UseDevice("IR35207")
@@ -49,6 +49,8 @@ Public Class AcadiaTests
             panel.tbcDeviceUC.SelectedTab = panel.tabRegisterMap
             Click(panel.tbcDeviceUC)
             Assert.False(map.chkExpandAll.Checked)
+            Dim readAll = map.btnReadAllRegister
+            Assert.True(panel.ClientRectangle.Contains(panel.RectangleToClient(readAll.RectangleToScreen(readAll.ClientRectangle))))
         End Using
     End Sub
 
