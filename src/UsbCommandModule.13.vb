@@ -21,7 +21,7 @@ Partial Module UsbCommandModule
             ' The frame layout follows the selected device's family, while the bus address comes
             ' from deviceIndex.
             Select Case Device(SelectedDeviceIndex).Family
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     ' Byte 0 counts the frame after its first two bytes. 13 + Count bytes are
                     ' sent, so with 2 data bytes it holds 13 and 15 bytes go out.
                     UsbIOBuffer(0) = CByte(11 + dataToWrite.Count)
@@ -88,7 +88,7 @@ Partial Module UsbCommandModule
             Dim regAddrArray(2) As Byte
 
             Select Case Device(SelectedDeviceIndex).Family
-                Case "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     Select Case commandCode
                         Case &H1B
                             ' Each loop owns a 1024-entry block starting at 1024, with registers
@@ -188,7 +188,7 @@ Partial Module UsbCommandModule
         ' The shadow copy is read first in every mode. Online, a successful reply overwrites it;
         ' after a NACK or other error the shadow bytes are returned instead.
         Select Case Device(SelectedDeviceIndex).Family
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 address = (loopIndex + 1) * 1024 + (&H200) + (commandCode) * 2
                 For i As Integer = 0 To byteNumber - 1
                     ' Buffer holds hex text. The "&H" prefix lets the implicit conversion parse it
@@ -226,7 +226,7 @@ Partial Module UsbCommandModule
 
         If OnlineMode Then
             Select Case Device(SelectedDeviceIndex).Family
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     UsbIOBuffer(0) = &HB
                     UsbIOBuffer(1) = &H0
                     UsbIOBuffer(2) = &H9
@@ -281,7 +281,7 @@ Partial Module UsbCommandModule
         ' The shadow copy is read first in every mode. Online, a successful reply overwrites it;
         ' after a NACK or other error the shadow bytes are returned instead.
         Select Case Device(SelectedDeviceIndex).Family
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 address = (loopIndex + 1) * 1024 + (&H200) + (commandCode) * 2
                 For i As Integer = 0 To byteNumber - 1
                     regAddr(i) = "&H" & Device(SelectedDeviceIndex).Buffer(address + i)
@@ -313,7 +313,7 @@ Partial Module UsbCommandModule
 
         If OnlineMode Then
             Select Case Device(SelectedDeviceIndex).Family
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     UsbIOBuffer(0) = &HB
                     UsbIOBuffer(1) = &H0
                     UsbIOBuffer(2) = &H9

@@ -21,7 +21,7 @@ Partial Module UsbCommandModule
         ' The image is updated before the online check, so it already holds the new value even
         ' when the bus write then fails.
         Select Case (GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family)
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 ' Loop n's block starts at (n + 1) * 1024, with PMBus commands 512 into it and two
                 ' entries per command code, each a two-digit hex string. Loop 0 with command &H21
                 ' gives 1024 + 512 + 66 = 1602, and a two-byte write fills 1602 and 1603.
@@ -58,7 +58,7 @@ Partial Module UsbCommandModule
 
         If (GlobalVariables.OnlineMode = True) Then
             Select Case (GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family)
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     ' Bytes 0-1 are the little-endian count of the bytes that follow them: 11 +
                     ' data.Length here, 13 + data.Length sent in all. Two data bytes give 13 and
                     ' 15.
@@ -120,7 +120,7 @@ Partial Module UsbCommandModule
         Dim transactionLength As Int32
         Dim address As Int32
         Select Case (GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family)
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 address = (loopIndex + 1) * 1024 + 512 + commandCode * 2
                 For i As Int32 = 0 To data.Length - 1
                     GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Buffer(address + i) = Hex(data(i)).PadLeft(2, "0")
@@ -150,7 +150,7 @@ Partial Module UsbCommandModule
 
         If (GlobalVariables.OnlineMode = True) Then
             Select Case (GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family)
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     UsbIOBuffer(0) = (11 + data.Length) Mod 256
                     UsbIOBuffer(1) = (11 + data.Length) \ 256
                     UsbIOBuffer(2) = &H9   'Will be writting to the device
@@ -203,7 +203,7 @@ Partial Module UsbCommandModule
         ' on that path the image is not updated.
         If (GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(GlobalVariables.SelectedLoopIndex).PMBusOK = 2) Then
             Select Case (GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family)
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     UsbIOBuffer(0) = 12
                     UsbIOBuffer(1) = 0
                     UsbIOBuffer(2) = &H9   'Will be writting to the device
@@ -241,7 +241,7 @@ Partial Module UsbCommandModule
             ' Offline, only the Rocky and Acadia families keep the value. The Manhattan families
             ' store nothing and still return 0.
             Select Case (GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family)
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     ' In the image, byteLow is taken as the command slot and byteHigh is stored in
                     ' its second, odd entry, and the command argument is not used. Loop 0 with
                     ' byteLow &H10 gives 1024 + 512 + 32 + 1 = 1569.
@@ -267,7 +267,7 @@ Partial Module UsbCommandModule
         ' The image value is read even when online, but it is only returned offline. A command
         ' missing from the address table leaves the result at 0.
         Select Case (GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family)
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 bufferAddress = (GlobalVariables.SelectedLoopIndex + 1) * 1024 + 512 + command * 2
                 ' Only the first of the command's two entries is read.
                 returnValue = "&H" & GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Buffer(bufferAddress)
@@ -285,7 +285,7 @@ Partial Module UsbCommandModule
 
         If (GlobalVariables.OnlineMode = True) Then
             Select Case (GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family)
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     UsbIOBuffer(0) = 11
                     UsbIOBuffer(1) = 0
                     UsbIOBuffer(2) = &H9   'Will be writting to the device
@@ -340,7 +340,7 @@ Partial Module UsbCommandModule
         Dim temp As Byte
         Dim TransactionLen As Integer
         Select Case (GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family)
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 bufferAddress = (LoopIndex + 1) * 1024 + 512 + command * 2
                 temp = "&H" & GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Buffer(bufferAddress)
             Case "Manhattan", "ManhattanSVID"
@@ -358,7 +358,7 @@ Partial Module UsbCommandModule
 
         If (GlobalVariables.OnlineMode = True) Then
             Select Case (GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family)
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     UsbIOBuffer(0) = 11
                     UsbIOBuffer(1) = 0
                     UsbIOBuffer(2) = &H9   'Will be writting to the device

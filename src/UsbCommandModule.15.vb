@@ -14,7 +14,7 @@ Partial Module UsbCommandModule
         Dim RegisterAddress As Integer
 
         Select Case Device(SelectedDeviceIndex).Family
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 ' Each loop owns a 1024-entry block starting at 1024, its registers start 512
                 ' entries in, and each command takes two hex-text entries, low byte first. For
                 ' example, loop 0 and command &H21 give 1024 + 512 + 66 = 1602, so the word comes
@@ -53,7 +53,7 @@ Partial Module UsbCommandModule
         If OnlineMode Then
             ' command code = 11
             Select Case Device(SelectedDeviceIndex).Family
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
 
                     UsbIOBuffer(0) = 11 'low byte of USB page and word address
                     UsbIOBuffer(1) = 0 'high byte of USB page and word address
@@ -122,7 +122,7 @@ Partial Module UsbCommandModule
         Dim RegisterAddress As Integer
 
         Select Case Device(SelectedDeviceIndex).Family
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 RegisterAddress = (LoopIndex + 1) * 1024 + 512 + (command * 2)
                 RegisterHexText = Device(SelectedDeviceIndex).Buffer(RegisterAddress)
                 ResultBuffer(0) = CByte("&H" & RegisterHexText)
@@ -152,7 +152,7 @@ Partial Module UsbCommandModule
         If OnlineMode Then
             ' command code = 11
             Select Case Device(SelectedDeviceIndex).Family
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
 
                     UsbIOBuffer(0) = 11 'low byte of USB page and word address
                     UsbIOBuffer(1) = 0 'high byte of USB page and word address
@@ -210,7 +210,7 @@ Partial Module UsbCommandModule
         ' Only the Rocky and Acadia families have a local copy here. Every other family starts
         ' with six zero bytes.
         Select Case Device(SelectedDeviceIndex).Family
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 RegisterAddress = (SelectedLoopIndex + 1) * 1024 + 512 + (command * 2)
                 ' Six consecutive entries span three two-entry command slots. For example, loop 0
                 ' and command &H20 read entries 1600 to 1605, which are the slots of &H20, &H21
@@ -225,7 +225,7 @@ Partial Module UsbCommandModule
         If Device(SelectedDeviceIndex).LoopNumber(SelectedLoopIndex).PMBusOK = 2 Then
             ' This goes to the hardware when the loop's PMBusOK is 2, whatever OnlineMode is.
             Select Case Device(SelectedDeviceIndex).Family
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     UsbIOBuffer(0) = 11 'low byte of USB page and word address
                     UsbIOBuffer(1) = 0 'high byte of USB page and word address
                     UsbIOBuffer(2) = &H9 'packet control byte
@@ -284,7 +284,7 @@ Partial Module UsbCommandModule
         Dim RegisterAddress As Integer
 
         Select Case Device(SelectedDeviceIndex).Family
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 RegisterAddress = (LoopIndex + 1) * 1024 + 512 + (command * 2)
                 For DataByteCount = 0 To 5
                     RegisterHexText = Device(SelectedDeviceIndex).Buffer(RegisterAddress + DataByteCount)
@@ -295,7 +295,7 @@ Partial Module UsbCommandModule
         ' synchronize the corresponding register value on hardware
         If Device(SelectedDeviceIndex).LoopNumber(LoopIndex).PMBusOK = 2 Then
             Select Case Device(SelectedDeviceIndex).Family
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                     UsbIOBuffer(0) = 11 'low byte of USB page and word address
                     UsbIOBuffer(1) = 0 'high byte of USB page and word address
                     UsbIOBuffer(2) = &H9 'packet control byte
@@ -352,7 +352,7 @@ Partial Module UsbCommandModule
         ' The local copy is changed before anything is sent, so it keeps the new value even when
         ' the hardware write ends in a NACK or the device is offline.
         Select Case Device(SelectedDeviceIndex).Family
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 Dim RegisterAddress As Integer
                 RegisterAddress = (LoopIndex + 1) * 1024 + 512 + (command * 2)
                 ' Only the first entry of the two-entry slot is rewritten. A later pmbReadBlock2
@@ -380,7 +380,7 @@ Partial Module UsbCommandModule
         If OnlineMode Then
             ' command code = 12
             Select Case Device(SelectedDeviceIndex).Family
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
 
                     UsbIOBuffer(0) = 12 'low byte of USB page and word address
                     UsbIOBuffer(1) = 0 'high byte of USB page and word address
@@ -433,7 +433,7 @@ Partial Module UsbCommandModule
         Dim iJ As Integer
 
         Select Case Device(SelectedDeviceIndex).Family
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                 Dim RegisterAddress As Integer
                 RegisterAddress = (SelectedLoopIndex + 1) * 1024 + 512 + (command * 2)
                 Device(SelectedDeviceIndex).Buffer(RegisterAddress) = Hex(data).PadLeft(2, "0"c)
@@ -456,7 +456,7 @@ Partial Module UsbCommandModule
         If OnlineMode Then
             ' command code = 12
             Select Case Device(SelectedDeviceIndex).Family
-                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+                Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
 
                     UsbIOBuffer(0) = 12 'low byte of USB page and word address
                     UsbIOBuffer(1) = 0 'high byte of USB page and word address

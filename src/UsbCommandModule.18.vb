@@ -129,7 +129,7 @@ PMBUS_1_0:      UsbIOBuffer(0) = &H5
 PMBUS_1_1:
             Case "Baxter"
 PMBUS_1_2:
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
 ' Command 0 (PAGE) is sent directly to loop 0's address. Every other command uses pass-through
 ' opcode 9, with the loop index in byte 8.
 PMBUS_2_0:      If command = 0 Then
@@ -196,7 +196,7 @@ PMBUS_1_1:
             Case "Baxter"
 PMBUS_1_2:
 
-            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
+            Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
 PMBUS_2_0:      If command = 0 Then
                     UsbIOBuffer(0) = CByte(4 + writeData.Count)
                     UsbIOBuffer(1) = &H0

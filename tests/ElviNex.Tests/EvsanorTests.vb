@@ -194,7 +194,7 @@ Public Class EvsanorTests
     <Fact>
     Public Sub OcFaultResponseOnAnEvsanorLoopReadsBack()
         Using host As New Form
-            Dim c = OcFaultResponseEditor(host)
+            Dim c = CommandEditor(Of C47UC)(host, "IOUT_OC_FAULT_RESPONSE")
             c.radHCForever.Checked = True
             c.btnWrite.PerformClick()
             c.radShutdown.Checked = True
@@ -212,7 +212,7 @@ Public Class EvsanorTests
     <Fact>
     Public Sub OcFaultResponseOnLoop2StaysOnLoop2()
         Using host As New Form
-            Dim c = OcFaultResponseEditor(host)
+            Dim c = CommandEditor(Of C47UC)(host, "IOUT_OC_FAULT_RESPONSE")
             c.radHCForever.Checked = True
             c.btnWrite.PerformClick()
             SelectedLoopIndex = 1
@@ -228,9 +228,27 @@ Public Class EvsanorTests
         End Using
     End Sub
 
-    ' The IOUT_OC_FAULT_RESPONSE editor of the command panel, on the Evsanor chip of the bus with
-    ' its first loop selected.
-    Private Shared Function OcFaultResponseEditor(host As Form) As C47UC
+    ' MFR_MODEL, a block command, written on Loop 2 goes out at PAGE 1: the editor reads it back
+    ' there, and Loop 1 keeps its own.
+    <Fact>
+    Public Sub MfrModelOnLoop2StaysOnLoop2()
+        Using host As New Form
+            Dim c = CommandEditor(Of C9AUC)(host, "MFR_MODEL")
+            SelectedLoopIndex = 1
+            c.txtMFRModel.Text = "5A"
+            c.btnWrite.PerformClick()
+            c.txtMFRModel.Text = "0"
+            c.btnRead.PerformClick()
+            Assert.Equal("5A", c.txtMFRModel.Text)
+            SelectedLoopIndex = 0
+            c.btnRead.PerformClick()
+            Assert.Equal("00", c.txtMFRModel.Text)
+        End Using
+    End Sub
+
+    ' The editor of command in the command panel, on the Evsanor chip of the bus with its first
+    ' loop selected.
+    Private Shared Function CommandEditor(Of T As Control)(host As Form, command As String) As T
         EvsanorOnTheBus()
         UseDevice("IR35221")
         OnlineMode = True : UsbOk = True
@@ -239,8 +257,8 @@ Public Class EvsanorTests
         host.Show()
         uc.LoadPMBusCommand("Evsanor Switcher")
         uc.AdjustCommand()
-        uc.SetPMBusCommand("IOUT_OC_FAULT_RESPONSE")
-        Return uc.Controls.OfType(Of C47UC)().Single(Function(x) x.Visible)
+        uc.SetPMBusCommand(command)
+        Return uc.Controls.OfType(Of T)().Single(Function(x) x.Visible)
     End Function
 
     ' Offline, Read Once fills the loop rows from the image: IOUT_OC_FAULT_RESPONSE C0 at Loop 1's
