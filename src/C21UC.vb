@@ -100,7 +100,7 @@ Public Class C21UC
 
                     lblVoutScaleLoop.Visible = False
 
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor"
                     ChangeToBin = UtilityModule.Byte2Bin(GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(GlobalVariables.SelectedLoopIndex).PMBusReadBuffer(d, 1))
                     ChangeToBin = ChangeToBin.Substring(3)
                     exponent = Sbin2Sng(ChangeToBin)
@@ -224,7 +224,7 @@ Public Class C21UC
 
                     lblVoutScaleLoop.Visible = False
 
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor"
                     ChangeToBin = Byte2Bin(GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(GlobalVariables.SelectedLoopIndex).PMBusReadBuffer(d, 1))
                     ChangeToBin = ChangeToBin.Substring(3)
                     exponent = Sbin2Sng(ChangeToBin)
@@ -373,7 +373,7 @@ Public Class C21UC
                     Voltage = 5
                 End If
 
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Rocky", "RockyR2"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Rocky", "RockyR2"
                 ChangeToBin = Byte2Bin(GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(GlobalVariables.SelectedLoopIndex).PMBusReadBuffer(d, 1))
                 ChangeToBin = ChangeToBin.Substring(3)
                 exponent = Sbin2Sng(ChangeToBin)
@@ -415,7 +415,7 @@ Public Class C21UC
 
                 MantissaInt = CInt(Voltage / (2 ^ exponent))
 
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Rocky", "RockyR2"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Rocky", "RockyR2"
                 ChangeToBin = Byte2Bin(GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(GlobalVariables.SelectedLoopIndex).PMBusReadBuffer(d, 1))
                 ChangeToBin = ChangeToBin.Substring(3)
                 exponent = Sbin2Sng(ChangeToBin)

@@ -25,7 +25,7 @@ Public Class C22UC
 
                 Case "Comanche"
 
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadiaR2", "AcadieR0", "TerminatorR0", "Baxter", "Rocky", "RockyR2", "Salem"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Baxter", "Rocky", "RockyR2", "Salem"
                     commandIndex = CommandName2Index(SelectedDeviceIndex, SelectedLoopIndex, "VOUT_MODE")
                     returnedString = Byte2Bin(Device(SelectedDeviceIndex).LoopNumber(SelectedLoopIndex).PMBusReadBuffer(commandIndex, 1))
                     ' In PMBus the low five bits of VOUT_MODE hold the signed exponent. Dropping

@@ -48,7 +48,7 @@ Public Class C24UC
                     End If
                     SetValue(nudVoutMax, Vout)
 
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Rocky", "RockyR2"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Rocky", "RockyR2"
                     ' Only loops 0 to 3 are decoded. For other loops the control keeps its old
                     ' value.
                     If SelectedLoopIndex < 4 Then
@@ -116,7 +116,7 @@ Public Class C24UC
                     nudVoutMax.Maximum = Math.Round(2 ^ (8 + 8 + Exponent) - 2 ^ Exponent, 4)
                     Vout = (Byte2ByteHex * 2 ^ Exponent)
 
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Rocky", "RockyR2"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Rocky", "RockyR2"
                     If SelectedLoopIndex < 4 Then
                         Dim VmodeIndex As Integer = CommandName2Index(SelectedDeviceIndex, SelectedLoopIndex, "VOUT_MODE")
                         Dim sBin As String
@@ -160,7 +160,7 @@ Public Class C24UC
                 sBin = sBin.Substring(3)
                 Exponent = Sbin2Sng(sBin)
 
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Rocky", "RockyR2"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Rocky", "RockyR2"
                 If SelectedLoopIndex < 4 Then
                     Dim VmodeIndex As Integer = CommandName2Index(SelectedDeviceIndex, SelectedLoopIndex, "VOUT_MODE")
                     Dim sBin As String

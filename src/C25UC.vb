@@ -33,7 +33,7 @@ Public Class C25UC
                 Case "Manhattan", "ManhattanSVID", "ManhattanSVIDR1"
                     exponent = -8
 
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Baxter", "Comanche", "Salem", "Rocky", "RockyR2", "M2"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Baxter", "Comanche", "Salem", "Rocky", "RockyR2", "M2"
                     VoutCode = UtilityModule.CommandName2Index(SelectedDeviceIndex, SelectedLoopIndex, "VOUT_MODE")
                     Dim ExponentWord As String = Byte2Bin(Device(SelectedDeviceIndex).LoopNumber(SelectedLoopIndex).PMBusReadBuffer(VoutCode, 1))
                     ' Drops the first three characters of the VOUT_MODE bit string. The remaining
@@ -247,7 +247,7 @@ Public Class C25UC
                 Case "Manhattan", "ManhattanSVID", "ManhattanSVIDR1"
                     exponent = -8
 
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Baxter", "Comanche", "Salem", "Rocky", "RockyR2", "M2"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Baxter", "Comanche", "Salem", "Rocky", "RockyR2", "M2"
                     VoutCode = UtilityModule.CommandName2Index(SelectedDeviceIndex, SelectedLoopIndex, "VOUT_MODE")
                     Dim ExponentWord As String = UtilityModule.Byte2Bin(GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Loopnumber(GlobalVariables.SelectedLoopIndex).PMBusReadBuffer(VoutCode, 1))
                     ExponentWord = ExponentWord.Substring(3)

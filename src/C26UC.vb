@@ -25,7 +25,7 @@ Public Class C26UC
                 Case "Manhattan", "ManhattanSVID", "ManhattanSVIDR1"  'Manhattan uses linear values
                     exponent = -8     'uses 8 bit mantissa
                     'Sets the exponent if one of the following families
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Baxter", "Comanche", "Rocky", "RockyR2", "Salem", "M2"   'DirectMode is in linear11 format
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Baxter", "Comanche", "Rocky", "RockyR2", "Salem", "M2"   'DirectMode is in linear11 format
                     i = CommandName2Index(SelectedDeviceIndex, SelectedLoopIndex, "VOUT_MODE")
                     ' Only the 5-bit exponent field of the cached VOUT_MODE byte is used.
                     strValue = Byte2Bin(Device(SelectedDeviceIndex).LoopNumber(SelectedLoopIndex).PMBusReadBuffer(i, 1))
@@ -189,7 +189,7 @@ Public Class C26UC
             Case "Manhattan", "ManhattanSVID", "ManhattanSVIDR1"  'Manhattan uses linear values
                 exponent = -8     'uses 8 bit mantissa
                 'Sets the exponent if one of the following families
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Baxter", "Comanche", "Rocky", "RockyR2", "Salem", "M2"   'DirectMode is in linear11 format
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Baxter", "Comanche", "Rocky", "RockyR2", "Salem", "M2"   'DirectMode is in linear11 format
                 i = CommandName2Index(SelectedDeviceIndex, SelectedLoopIndex, "VOUT_MODE")
                 strValue = Byte2Bin(Device(SelectedDeviceIndex).LoopNumber(SelectedLoopIndex).PMBusReadBuffer(i, 1))
                 strValue = strValue.Substring(3)                            'get the 5 lsb's
