@@ -52,7 +52,7 @@ Public Class C79UC
                     lblBUSY.Enabled = False
                     lblOFF.Enabled = False
                     lblNONE.Enabled = False
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor"
                     lblFANS.Text = "Bit 2 : Unused"
                     lblOTHER.Text = "Bit 1 : Unused"
                     lblUNKNOWN.Text = "Bit 0 : Unused"

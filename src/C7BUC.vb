@@ -55,7 +55,7 @@ Public Class C7BUC
                     lblStatus(1).Enabled = False
                     lblStatus(0).Enabled = False
 
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor"
                     lblBit6.Text = "Bit 6 : Unused"
                     lblBit4.Text = "Bit 4 : Unused"
                     lblBit3.Text = "Bit 3 : IOUT Current Share"

@@ -63,7 +63,7 @@ Public Class C7CUC
                     lblStatus(1).Enabled = False            ' IIN_OC_WARNING
                     lblStatus(0).Enabled = False            ' PIN_OP_WARNING
 
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor"
                     ' Reassign some reserved bits
                     lblBit6.Text = "Bit 6 : Unused"
                     lblBit4.Text = "Bit 4 : Unused"

@@ -69,7 +69,7 @@ Public Class C7EUC
 
                 ' These are the same labels as lblStatus(4), (3), (2) and (0), reached through
                 ' their own names.
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor"
                     lblBit4.Text = "Bit 4 : Unused"
                     lblBit3.Text = "Bit 3 : Unused"
                     lblBit2.Text = "Bit 2 : Unused"

@@ -19,7 +19,7 @@ Public Class C8BUC
             Select Case Device(SelectedDeviceIndex).Family
                 Case "Manhattan", "ManhattanSVID", "ManhattanSVIDR1"
                     exponent = -8
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Baxter", "Rocky", "RockyR2", "Comanche", "Salem", "M2"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor", "Baxter", "Rocky", "RockyR2", "Comanche", "Salem", "M2"
                     Dim lsubIndex As Integer = CommandName2Index(SelectedDeviceIndex, SelectedLoopIndex, "VOUT_MODE")
                     Dim Readstr As String = Byte2Bin(Device(SelectedDeviceIndex).LoopNumber(SelectedLoopIndex).PMBusReadBuffer(lsubIndex, 1))
                     ' This drops the three VOUT_MODE mode bits and keeps the signed five-bit
@@ -53,7 +53,7 @@ Public Class C8BUC
             Select Case Device(SelectedDeviceIndex).Family
                 Case "Manhattan", "ManhattanSVID", "ManhattanSVIDR1"
                     exponent = -8
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Baxter", "Rocky", "RockyR2", "Comanche", "Salem", "M2"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Baxter", "Rocky", "RockyR2", "Comanche", "Salem", "M2"
                     Dim lsubIndex As Integer = CommandName2Index(SelectedDeviceIndex, SelectedLoopIndex, "VOUT_MODE")
                     Dim Readstr As String = Byte2Bin(Device(SelectedDeviceIndex).LoopNumber(SelectedLoopIndex).PMBusReadBuffer(lsubIndex, 1))
                     Readstr = Readstr.Substring(3)
