@@ -400,7 +400,7 @@ Public Class C33UC
                 picFswWarning.Visible = False
                 fswWarningMsg.Active = False
 
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor"
                 FswMax = 2000
                 FswMin = 200
                 AppendRegularText(txtHelp, "The FREQUENCY_SWITCH command sets the switching frequency (in KHz). This command has two data bytes formatted in the 11 Bit Linear Data format with only exponents of 0 or 1 supported." & vbCrLf & vbCrLf)        'Add a line in Help Message Box

@@ -107,7 +107,7 @@ Public Class C35UC
                     VInOn_MSB = Bin2Byte("11011000") + CByte(VInOnRaw \ 256)
                 End If
 
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "Evsanor", "AcadieR0"
                 VInOnExp = -2
                 VInOnRaw = Math.Round(nudVinOn.Value / 2 ^ VInOnExp)
                 VInOn_LSB = VInOnRaw Mod 256
@@ -176,7 +176,7 @@ Public Class C35UC
                 AppendRegularText(txtHelp, "For the LDO, thresholds of 0V to 7.96875V are supported with a 31.25mV resolution (a -5 exponent). Any values higher than 7.96875V will be rejected and result in an Invalid Data CML fault." & vbCrLf & vbCrLf)
                 AppendRegularText(txtHelp, "Any attempt to set an exponent other than -2 for the switchers or -5 for the LDO, or to set a negative threshold will be rejected and result in an Invalid Data CML fault.")
 
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "Evsanor"
                 nudVinOn.Maximum = 16
                 nudVinOn.Increment = 0.25
                 nudVinOn.DecimalPlaces = 2

@@ -71,7 +71,7 @@ Public Class C36UC
                     ' mantissa is 7.96875 / 0.03125 = 255, so the high three mantissa bits stay 0.
                     exponentByte = Bin2Byte("11011000") + CByte((Math.Round(MantissaERROR) \ 256))
                 End If
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor"
                 exp = -2
                 MantissaERROR = Math.Round(nudVinOff.Value / 2 ^ exp)
                 mantissaByte = CByte((MantissaERROR Mod 256))
@@ -155,7 +155,7 @@ Public Class C36UC
                 AppendRegularText(txtHelp, "For the LDO, thresholds of 0V to 7.96875V are supported with a 31.25mV resolution (a -5 exponent). Any values higher than 7.96875V will be rejected and result in an Invalid Data CML fault." & vbNewLine & vbNewLine)
                 AppendRegularText(txtHelp, "Any attempt to set an exponent other than -2 for the switchers or -5 for the LDO, or to set a negative threshold will be rejected and result in an Invalid Data CML fault.")
 
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "Evsanor"
 
                 nudVinOff.Maximum = 16
                 nudVinOff.Increment = 0.25

@@ -202,7 +202,7 @@ Public Class C55UC
                 AppendRegularText(txtHelp, "   F060 : 24V" + vbCrLf + vbCrLf)
                 AppendRegularText(txtHelp, "Any intermediate commands (still with 0.25V resolution or -2 exponent) are rounded up to nearest higher supported value. Thresholds higher than 24V are saturated at 24V.")
 
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor"
                 nudVinOVFaultLimit.DecimalPlaces = 4
                 nudVinOVFaultLimit.Maximum = 63.9375D
                 nudVinOVFaultLimit.Increment = 0.0625D

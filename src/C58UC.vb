@@ -11,7 +11,7 @@ Public Class C58UC
         stemp = Device(SelectedDeviceIndex).Family
         ' A family not listed here keeps the previous limits and gets no help text.
         Select Case stemp
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Rocky"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Rocky"
                 nudVinUVWarnLimit.DecimalPlaces = 4
                 ' 63.9375 = 1023 * 0.0625, the largest positive 11-bit mantissa at exponent -4.
                 nudVinUVWarnLimit.Maximum = 63.9375

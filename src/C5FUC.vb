@@ -22,7 +22,7 @@ Public Class C5FUC
             Dim exp As Integer
             Dim str As String
             Select Case Device(SelectedDeviceIndex).Family
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0", "Baxter", "Rocky", "RockyR2", "Salem"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "Evsanor", "AcadieR0", "Baxter", "Rocky", "RockyR2", "Salem"
                     exp = CommandName2Index(SelectedDeviceIndex, SelectedLoopIndex, "VOUT_MODE")
                     str = Byte2Bin(Device(SelectedDeviceIndex).LoopNumber(SelectedLoopIndex).PMBusReadBuffer(exp, 1))
                     ' Drops the first three characters, the VOUT_MODE mode bits, so only the

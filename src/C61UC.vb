@@ -89,7 +89,7 @@ Public Class C61UC
                     MSB = Bin2Byte("11110000") + CByte(invalue \ 256)
                 Else
                 End If
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor"
                 'The TON_RISE in .25 ms per bit of resolution with an exponent of -2, 11bits.
                 If SelectedLoopIndex < 2 Then
                     invalue = Convert.ToDouble(nudVout.Value) / 0.25 'for linear format
@@ -173,7 +173,7 @@ Public Class C61UC
                 AppendRegularText(txtHelp, "Any attempt to set an exponent other than -2 or to set the rise time " &
                                   "to more than 31.75 mS or to a negative value will be rejected and result in an invalid data CML fault.")
 
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor"
                 nudVout.Maximum = 31.75
                 nudVout.Increment = 0.25
                 nudVout.DecimalPlaces = 2

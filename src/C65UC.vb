@@ -78,7 +78,7 @@ Public Class C65UC
                 Else
 
                 End If
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor"
                 If SelectedLoopIndex < 2 Then
                     intTemp = nudVout.Value / 0.25
                     byteCommandLow = (intTemp Mod 256)
@@ -125,7 +125,7 @@ Public Class C65UC
                 AppendRegularText(txtHelp, "Any attempt to set an exponent other than 0 or to set the delay more than 127 ms or to a negative value will be rejected and result in an invalid data CML " &
                                   "fault.")
 
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Rocky", "RockyR2"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Rocky", "RockyR2"
                 nudVout.Maximum = 31.75
                 nudVout.Increment = 0.25
                 nudVout.DecimalPlaces = 2
