@@ -34,6 +34,7 @@ Public Class C27UC
              And Device(SelectedDeviceIndex).Family <> "AcadiaR2" _
              And Device(SelectedDeviceIndex).Family <> "AcadieR0" _
              And Device(SelectedDeviceIndex).Family <> "TerminatorR0" _
+             And Device(SelectedDeviceIndex).Family <> "Evsanor" _
              And Device(SelectedDeviceIndex).Family <> "Rocky" _
              And Device(SelectedDeviceIndex).Family <> "RockyR2") Then
 
@@ -120,6 +121,7 @@ Public Class C27UC
              And Device(SelectedDeviceIndex).Family <> "AcadiaR2" _
              And Device(SelectedDeviceIndex).Family <> "AcadieR0" _
              And Device(SelectedDeviceIndex).Family <> "TerminatorR0" _
+             And Device(SelectedDeviceIndex).Family <> "Evsanor" _
              And Device(SelectedDeviceIndex).Family <> "Rocky" _
              And Device(SelectedDeviceIndex).Family <> "RockyR2") Then
 
@@ -182,7 +184,7 @@ Public Class C27UC
         Select Case Device(SelectedDeviceIndex).Family
 
             ' The Acadia, Terminator and Rocky devices LSB exponent reads as -3 instead of zero
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Rocky", "RockyR2"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Rocky", "RockyR2"
                 Exponent = -3
 
             Case Else
@@ -326,7 +328,7 @@ Public Class C27UC
                 ' whatever button is checked.
                 pnlResolution.Visible = False  'Not necessary for Rocky and LDO because resolution can only be one value
 
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor"
                 AppendRegularText(txtHelp, "This command specifies the output slew rate during regulation. " _
                                   & "It does not apply to the initial voltage ramp from 0 volts (turning on, controlled by TON_RISE) or the ramp to 0 volts (turning off, controlled by TOFF_FALL).")
                 pnlResolution.Visible = False  'Not necessary for Acadia and Terminator because resolution can only be one value

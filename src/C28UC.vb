@@ -15,7 +15,7 @@ Public Class C28UC
             Dim exponent As String = completeString.Substring(0, 5)
 
             Select Case Device(SelectedDeviceIndex).Family
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor"
                     ' The mantissa is unsigned here and each step is 5/256 mΩ. For example, raw
                     ' 0x0033 gives 51 * 5/256 ≈ 0.996 mΩ.
                     SetValue(nudVoutDroop, Bin2Int(mantissa, False) * Math.Pow(2, Sbin2Sng(exponent)) * (5 / 256))
@@ -54,7 +54,7 @@ Public Class C28UC
             Dim exponent As String = completeString.Substring(0, 5)
 
             Select Case Device(SelectedDeviceIndex).Family
-                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
+                Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor"
                     SetValue(nudVoutDroop, Bin2Int(mantissa, False) * Math.Pow(2, Sbin2Sng(exponent)) * (5 / 256))
                 Case Else
                     SetValue(nudVoutDroop, Sbin2Sng(mantissa) * Math.Pow(2, Sbin2Sng(exponent)))
@@ -91,7 +91,7 @@ Public Class C28UC
                 ' the low three.
                 TransmitBufferHigh = Bin2Byte("11001000") + CByte(numerator \ 256) 'evaluation of the weighted high Byte
                 transmitStr = pmbWriteWord(DeviceAddr, &H28, TransmitBufferLow, TransmitBufferHigh)
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "Evsanor"
                 nudVoutDroop.Maximum = 10
                 scalingFactor = 5 / 256 'note scaling is 20 mohm units, so 5/256 is the smallest resolution possible. Output here is in # of 5/256 mohm units
                 ' For example, 1 mΩ gives 51.2, rounded to 51 (0x33). The exponent bits stay 0, so

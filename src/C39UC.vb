@@ -177,7 +177,7 @@ Public Class C39UC
                     H_Byte = Bin2Byte("11010000") + CByte(WriteValue \ &H100)
                 End If
 
-            Case "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Acadia"
+            Case "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Acadia"
                 Dim WriteValue As Single = Math.Round(nudIoutCalOffset.Value / 0.25)
 
                 If WriteValue < 0 Then
@@ -288,7 +288,7 @@ Public Class C39UC
                 End If
 
 
-            Case "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Acadia"
+            Case "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor", "Acadia"
 
                 nudIoutCalOffset.Maximum = 15.75
                 nudIoutCalOffset.Minimum = -16

@@ -196,7 +196,7 @@ Public Class C46UC
                         nudIoutOCFaultLimit.Maximum = 128
                     End If
                 End If
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "AcadieR0"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "Evsanor", "AcadieR0"
                 ' Exponent bits 00001 give +1, a 2 A step. 100 A gives mantissa 50, low 0x32 and
                 ' high 0x08; 1022 A gives mantissa 511 and high 0x09.
                 Iout = Math.Round(nudIoutOCFaultLimit.Value / 2)
@@ -281,7 +281,7 @@ Public Class C46UC
                 nudIoutOCFaultLimit.Increment = 2
                 nudIoutOCFaultLimit.ReadOnly = False
                 nudIoutOCFaultLimit.DecimalPlaces = 0
-            Case "AcadiaR1", "AcadiaR2", "TerminatorR0"
+            Case "AcadiaR1", "AcadiaR2", "TerminatorR0", "Evsanor"
                 AppendRegularText(txtHelp, "The IOUT_OC_FAULT_LIMIT command sets the threshold, in amperes, for the overcurrent fault condition. " & ControlChars.NewLine & ControlChars.NewLine)
                 AppendRegularText(txtHelp, "The range is 0 to 511A with a resolution of 2A. Only an exponent of +1 is accepted." & ControlChars.NewLine & ControlChars.NewLine)
                 AppendRegularText(txtHelp, "Any attempt to set an exponent other than 1, or to set a negative threshold will be rejected and result in an Invalid Data CML fault as follows:" & ControlChars.NewLine & ControlChars.NewLine)

@@ -122,7 +122,7 @@ Public Class C4AUC
                     byteLow = CType(Temp Mod 256, Byte)
                     byteHigh = CType(Bin2Byte("11000000") + CByte(Temp \ 256), Byte)
                 End If
-            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
+            Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor"
                 ' Exponent 00001 = +1, step 2 A. A value of 1022 A gives mantissa 511, so byteHigh
                 ' is 0x09 and byteLow is 0xFF.
                 Temp = CSng(Math.Round(nudIoutOCWarnLimit.Value / 2))
@@ -231,7 +231,7 @@ Public Class C4AUC
                     nudIoutOCWarnLimit.DecimalPlaces = 0
                     nudIoutOCWarnLimit.ReadOnly = False
 
-                Case "AcadiaR1", "AcadiaR2", "TerminatorR0"
+                Case "AcadiaR1", "AcadiaR2", "TerminatorR0", "Evsanor"
 
                     AppendRegularText(Me.txtHelp, "The IOUT_OC_WARN_LIMIT command sets the threshold, in amperes, for" &
                      " the output overcurrent warning. " & vbCrLf & vbCrLf)
