@@ -246,6 +246,28 @@ Public Class EvsanorTests
         End Using
     End Sub
 
+    ' The value editors encode and decode as the Acadia group's: 1.25 V at VOUT_MODE -9 reaches the
+    ' chip as 0x0280, a 10 mV/A droop as 512 steps of 5/256, 60 A as 2 A steps at exponent +1, and
+    ' the editor's Read (which takes VOUT_MODE from the loop's rows) shows the value again.
+    <Theory>
+    <InlineData("VOUT_COMMAND", &H21, "nudVout", 1.25, &H280)>
+    <InlineData("VOUT_DROOP", &H28, "nudVoutDroop", 10, &H200)>
+    <InlineData("IOUT_OC_FAULT_LIMIT", &H46, "nudIoutOCFaultLimit", 60, &H81E)>
+    Public Sub ValueEditorsWriteTheAcadiaGroupsWord(command As String, code As Byte, box As String, value As Double, word As Integer)
+        Using host As New Form
+            Dim editor = CommandEditor(Of UserControl)(host, command)
+            Device(0).LoopNumber(0).PMBusReadBuffer(CommandName2Index(0, 0, "VOUT_MODE"), 1) = &H17
+            Button(editor, "btnRead").PerformClick()
+            Dim number = DirectCast(Find(editor, box), NumericUpDown)
+            number.Value = CDec(value)
+            Button(editor, "btnWrite").PerformClick()
+            Assert.Equal(word, CInt(BitConverter.ToUInt16(pmbReadWord(&H80, code), 0)))
+            number.Value = number.Minimum
+            Button(editor, "btnRead").PerformClick()
+            Assert.Equal(CDec(value), number.Value)
+        End Using
+    End Sub
+
     ' The editor of command in the command panel, on the Evsanor chip of the bus with its first
     ' loop selected.
     Private Shared Function CommandEditor(Of T As Control)(host As Form, command As String) As T
