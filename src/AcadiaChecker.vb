@@ -273,7 +273,7 @@ Public Class AcadiaChecker
         ' Worked example: an ICC max of 100 over 4 phases gives 100 * 1.5 / 4 = 37.5, so a
         ' register value of 37 is flagged. The 37.5 is converted to Integer when passed on, and
         ' banker's rounding makes it 38; a value of 36.5 would become 36.
-        If (registerValue < l1IccMax * 1.5 / loop1PhaseCount) Then
+        If (loop1PhaseCount > 0 AndAlso registerValue < l1IccMax * 1.5 / loop1PhaseCount) Then
             CheckRegisterValue(AcadiaRegisterList.Acadia.L0_PHASE_CURRENT_LIMIT, l1IccMax * 1.5 / loop1PhaseCount, "Check that the value is at least 1.5*Icc_max/#Phases so that at initial bring up, the PPCL does not get falsely tripped.")
         End If
 
