@@ -146,43 +146,47 @@ Public Class AcadiaDeviceStatus
         item = objNewListView.Items.Add("OTP")
         For index = 0 To 1
             item.SubItems.Add("")
-            item.SubItems(index).BackColor = Color.White
+            item.SubItems(index + 1).BackColor = Color.White
         Next
 
         item = objNewListView.Items.Add("OCP")
         For index = 0 To 1
             item.SubItems.Add("")
-            item.SubItems(index).BackColor = Color.White
+            item.SubItems(index + 1).BackColor = Color.White
         Next
 
         item = objNewListView.Items.Add("OVP")
         For index = 0 To 1
             item.SubItems.Add("")
-            item.SubItems(index).BackColor = Color.White
+            item.SubItems(index + 1).BackColor = Color.White
         Next
 
         item = objNewListView.Items.Add("UVP")
         For index = 0 To 1
             item.SubItems.Add("")
-            item.SubItems(index).BackColor = Color.White
+            item.SubItems(index + 1).BackColor = Color.White
         Next
 
         item = objNewListView.Items.Add("Vin")
         For index = 0 To 1
             item.SubItems.Add("")
-            item.SubItems(index).BackColor = Color.White
+            item.SubItems(index + 1).BackColor = Color.White
         Next
 
         item = objNewListView.Items.Add("Vcc")
         For index = 0 To 1
             item.SubItems.Add("")
-            item.SubItems(index).BackColor = Color.White
+            item.SubItems(index + 1).BackColor = Color.White
         Next
 
         item = objNewListView.Items.Add("SAlert")
         For index = 0 To 1
             item.SubItems.Add("")
-            item.SubItems(index).BackColor = Color.White
+            item.SubItems(index + 1).BackColor = Color.White
+        Next
+
+        For Each item In objNewListView.Items
+            item.UseItemStyleForSubItems = False
         Next
 
         lvwFault = objNewListView
@@ -245,11 +249,16 @@ Public Class AcadiaDeviceStatus
                     lvwCurrent.Items(indexCount + 1).SubItems(1).BackColor = Color.White
                 End If
             Next
+            For itemcnt = (loop1Phases + 1) To MAX_NUMBEROFPHASES
+                lvwCurrent.Items(itemcnt).SubItems(1).Text = ""
+                lvwCurrent.Items(itemcnt).SubItems(1).BackColor = Color.White
+            Next
         Else
             ' With no phases on the loop, the total row and all phase rows in this column are
             ' blanked. The loop reaches row MAX_NUMBEROFPHASES, so that row must exist.
             For itemcnt = 0 To (MAX_NUMBEROFPHASES)
                 lvwCurrent.Items(itemcnt).SubItems(1).Text = ""
+                lvwCurrent.Items(itemcnt).SubItems(1).BackColor = Color.White
             Next
         End If
         If (loop2Phases <> 0) Then
@@ -269,9 +278,14 @@ Public Class AcadiaDeviceStatus
                     lvwCurrent.Items(indexCount + 1).SubItems(2).BackColor = Color.White
                 End If
             Next
+            For itemcnt = (loop2Phases + 1) To MAX_NUMBEROFPHASES
+                lvwCurrent.Items(itemcnt).SubItems(2).Text = ""
+                lvwCurrent.Items(itemcnt).SubItems(2).BackColor = Color.White
+            Next
         Else
             For itemcnt = 0 To (MAX_NUMBEROFPHASES)
                 lvwCurrent.Items(itemcnt).SubItems(2).Text = ""
+                lvwCurrent.Items(itemcnt).SubItems(2).BackColor = Color.White
             Next
         End If
 
