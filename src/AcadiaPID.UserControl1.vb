@@ -21,10 +21,9 @@ Partial Public Class AcadiaPIDUC
             If swFreq > 1023 Then
                 ' Above 1023 kHz the word carries bit 11 as a flag and the low bits hold half the
                 ' frequency. For example, 1200 gives mb = 8 + 2 = 10 and lb = 600 Mod 256 = 88, so
-                ' the word is &H0A58 and &H258 = 600. Odd values lose their lowest bit to
-                ' rounding.
+                ' the word is &H0A58 and &H258 = 600. Odd values lose their lowest bit.
                 mb = CType(&H8 + swFreq \ 512, Byte)
-                lb = CType(swFreq / 2 Mod 256, Byte)
+                lb = CType((swFreq \ 2) Mod 256, Byte)
             Else
                 ' Up to 1023 kHz the frequency goes in the word unscaled.
                 mb = CType(swFreq \ 256, Byte)
@@ -50,9 +49,9 @@ Partial Public Class AcadiaPIDUC
             mb = itemp \ 256
             error_handler = pmbWriteWord(target_address, &H28, lb, mb)
             If error_handler = 0 Then
-                Device(SelectedDeviceIndex).LoopNumber(_loopNumber).VoutDroop = CType(txtLoadlineAT.Text, Double) / 1000
-                loadline = CType(txtLoadlineAT.Text, Double) / 1000
-                lblLoadline.Text = "Loadline : " & Format(CType(txtLoadlineAT.Text, Single), "0.0 mΩ")
+                Device(SelectedDeviceIndex).LoopNumber(_loopNumber).VoutDroop = lineLoad / 1000
+                loadline = lineLoad / 1000
+                lblLoadline.Text = "Loadline : " & Format(lineLoad, "0.0 mΩ")
             Else
                 error_string &= "PMBus Write to VOUT_DROOP failed."
             End If
@@ -72,7 +71,7 @@ Partial Public Class AcadiaPIDUC
             ElseIf result = MsgBoxResult.No Then
                 ' User chose No.
             ElseIf result = MsgBoxResult.Cancel Then
-                MsgBox("How did you select a result that isn't even available?!")
+                Exit Sub
 
             End If
         End If
@@ -145,7 +144,7 @@ Partial Public Class AcadiaPIDUC
             ElseIf result = MsgBoxResult.No Then
                 ' User chose No.
             ElseIf result = MsgBoxResult.Cancel Then
-                MsgBox("How did you select a result that isn't even available?!")
+                Exit Sub
             End If
         End If
     End Sub
@@ -218,10 +217,10 @@ Partial Public Class AcadiaPIDUC
         temp2 = T * Kd
         tempA = 4 * PI * PI * temp1 * temp2
         tempB = -Kp * temp1 * 2 * PI
-        ' The zeros are the roots of tempA*f^2 + tempB*f + 1 = 0, in Hz. A negative root is shown
-        ' as "Imaginary".
-        phasePointLow = (-tempB - Sqrt(Abs(tempB * tempB - 4 * tempA))) / (2 * tempA)
-        phasePointHigh = (-tempB + Sqrt(Abs(tempB * tempB - 4 * tempA))) / (2 * tempA)
+        ' The zeros are the roots of tempA*f^2 + tempB*f + 1 = 0, in Hz. A negative or complex
+        ' root is shown as "Imaginary".
+        phasePointLow = (-tempB - Sqrt(tempB * tempB - 4 * tempA)) / (2 * tempA)
+        phasePointHigh = (-tempB + Sqrt(tempB * tempB - 4 * tempA)) / (2 * tempA)
 
         'update Zero Values                                    
         'update nud and txt values                  
