@@ -4,7 +4,7 @@ Public Class AcadiaPIDHelpCapacitor
     ''' </summary>
     Public myCaller As BaxterPIDUC
     ''' <summary>
-    ''' Values of the row last clicked in ListView1, in the list's units of uF, mΩ and pH. The bank
+    ''' Values of the row last selected in ListView1, in the list's units of uF, mΩ and pH. The bank
     ''' buttons copy these cached values rather than re-reading the selection.
     ''' </summary>
     Private lvwCap, lvwESR, lvwESL As Single
@@ -67,7 +67,7 @@ Public Class AcadiaPIDHelpCapacitor
         End If
     End Sub
 
-    Private Sub ListView1_click(sender As System.Object, e As System.EventArgs) Handles ListView1.Click
+    Private Sub ListView1_click(sender As System.Object, e As System.EventArgs) Handles ListView1.Click, ListView1.SelectedIndexChanged
         If ListView1.SelectedItems.Count > 0 Then
             tssMessage.Text = "Click a Bank button to transfer the capacitor values to GUI"
             With ListView1.SelectedItems(0)
