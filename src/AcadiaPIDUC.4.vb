@@ -495,16 +495,26 @@ Partial Public Class AcadiaPIDUC
 
     Private Sub btnPoleZero2Pid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPoleZero2Pid.Click
 
-        ' Any exception is swallowed, so the controls already set keep their new values.
+        ' Any exception is reported, and the controls already set keep their new values.
         Try
-            ' Kp is set first because PoleZero2Ki and PoleZero2Kd decode Kp from nudKp.Value. The
-            ' Kp and Kd searches work on decoded codes, so the phase offset is added back here.
-            ' The pole searches get it subtracted instead. Ki has no phase offset.
+            ' Kp is set before the Ki and Kd searches because PoleZero2Ki and PoleZero2Kd decode Kp
+            ' from nudKp.Value. The Kp and Kd searches work on decoded codes, so the phase offset is
+            ' added back here. The pole searches get it subtracted instead. Ki has no phase offset.
+            ' Setting Kp recomputes the zero and pole controls, so the pole targets are searched
+            ' first and the zero targets are put back for the Ki and Kd searches.
+            Dim kpole1Code As Integer = ScaleDownKpole(PoleZero2Kpole1(), numberOfPhases)
+            Dim kpole2Code As Integer = ScaleDownKpole(PoleZero2Kpole2(), numberOfPhases)
+            Dim zero1 As Decimal = nudZero1.Value
+            Dim zero2 As Decimal = nudZero2.Value
             SetValue(nudKp, ScaleUpKp(PoleZero2Kp()))
-            SetValue(nudKi, PoleZero2Ki())
-            SetValue(nudKd, ScaleUpKd(PoleZero2Kd()))
-            SetValue(nudKpole1, ScaleDownKpole(PoleZero2Kpole1(), numberOfPhases))
-            SetValue(nudKpole2, ScaleDownKpole(PoleZero2Kpole2(), numberOfPhases))
+            nudZero1.Value = zero1
+            nudZero2.Value = zero2
+            Dim kiCode As Integer = PoleZero2Ki()
+            Dim kdCode As Integer = ScaleUpKd(PoleZero2Kd())
+            SetValue(nudKi, kiCode)
+            SetValue(nudKd, kdCode)
+            SetValue(nudKpole1, kpole1Code)
+            SetValue(nudKpole2, kpole2Code)
 
             bodeCrossoverFreq = -1
             bodePhaseMargin = -1
@@ -531,7 +541,7 @@ Partial Public Class AcadiaPIDUC
                 txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
             End If
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -825,13 +835,13 @@ Partial Public Class AcadiaPIDUC
             Case 4
                 value = value + 4
             Case 5
-                ' For 5 and 7 phases these offsets (4 and 5) differ from ScaleDownKp and ModifyKp
-                ' (5 and 6), so scaling down and back up need not return the starting code.
-                value = value + 4
+                ' For 5 and 7 phases these offsets (5 and 6) match ScaleDownKp and ModifyKp
+                ' (5 and 6), so scaling down and back up returns the starting code.
+                value = value + 5
             Case 6
                 value = value + 5
             Case 7
-                value = value + 5
+                value = value + 6
             Case 8
                 value = value + 6
         End Select
