@@ -5,9 +5,8 @@ Partial Public Class AcadiaPIDUC
     Inherits System.Windows.Forms.UserControl
 
     Private Sub btnBodePlot_Click(sender As Object, e As EventArgs) Handles btnBodePlot.Click
-        ' -1 marks a result not yet found. CalculateBodePhaseGain sets the crossover back to 0
-        ' before sweeping, while the two margins keep -1 when no crossing occurs and then show as
-        ' N/A.
+        ' -1 marks a result not yet found. All three keep -1 when no crossing occurs and then show
+        ' as --- or N/A.
         bodeCrossoverFreq = -1
         bodePhaseMargin = -1
         bodeGainMargin = -1
@@ -59,7 +58,7 @@ Partial Public Class AcadiaPIDUC
         Next k
         w(270) = 1000 * 1000 * 2 * Math.PI
 
-        bodeCrossoverFreq = 0
+        bodeCrossoverFreq = -1
         ZoutMax = 0
         ZoutOLMax = 0
         For i = 0 To 270
@@ -68,7 +67,7 @@ Partial Public Class AcadiaPIDUC
             bodePhase(i) = Bode.Phase
             bodeGain(i) = Bode.Gain
             'Find Fc and Phase Margin
-            If ((bodeGain(i) * GainSign) < 0) And ((i > 0) And (bodeCrossoverFreq = 0)) Then
+            If ((bodeGain(i) * GainSign) < 0) And ((i > 0) And (bodeCrossoverFreq = -1)) Then
                 Dim wCrossover As Single = FindCrossoverFreq(w(i - 1), w(i))
                 bodeCrossoverFreq = wCrossover / (2 * Math.PI)
                 bodePhaseMargin = Math.Abs(CalculateWcoPhaseGain(wCrossover).Phase)
@@ -716,6 +715,15 @@ Partial Public Class AcadiaPIDUC
             LP2.Y -= VerticalStep
             RP2.Y -= VerticalStep
         Next
+        p.Dispose()
+        pDashRed.Dispose()
+        pDot.Dispose()
+        pSDot.Dispose()
+        pRectangle.Dispose()
+        fontLevel.Dispose()
+        fontDecade.Dispose()
+        fontTitle.Dispose()
+        format.Dispose()
     End Sub
 
 End Class
