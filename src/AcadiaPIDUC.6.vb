@@ -78,6 +78,8 @@ Partial Public Class AcadiaPIDUC
 
         Dim GainPen As New Pen(Color.Green, 2)
         gBode.DrawPath(GainPen, bodeGainCurve)
+        GainPen.Dispose()
+        bodeGainCurve.Dispose()
         'Draw phase
         yScale = PGHeight / 360
 
@@ -88,7 +90,7 @@ Partial Public Class AcadiaPIDUC
         Ay1 = (180 - bodePhase(0)) * yScale + PGMarginT
         Ay2 = (180 - bodePhase(1)) * yScale + PGMarginT
         Dim bodePhaseCurve As New Drawing2D.GraphicsPath
-        If Ay1 > PGMarginT And Ay2 > PGMarginT Then bodePhaseCurve.AddLine(Ax1, Ay1, Ax2, Ay2)
+        If Ay1 > PGMarginT And Ay2 > PGMarginT And Ay1 < picBodePlot.Height - PGMarginB And Ay2 < picBodePlot.Height - PGMarginB Then bodePhaseCurve.AddLine(Ax1, Ay1, Ax2, Ay2)
 
 
         For j = 1 To 268
@@ -96,7 +98,7 @@ Partial Public Class AcadiaPIDUC
             Ax2 = x(j + 1)
             Ay1 = Ay2
             Ay2 = (180 - bodePhase(j + 1)) * yScale + PGMarginT
-            If Ay1 > PGMarginT And Ay2 > PGMarginT Then bodePhaseCurve.AddLine(Ax1, Ay1, Ax2, Ay2)
+            If Ay1 > PGMarginT And Ay2 > PGMarginT And Ay1 < picBodePlot.Height - PGMarginB And Ay2 < picBodePlot.Height - PGMarginB Then bodePhaseCurve.AddLine(Ax1, Ay1, Ax2, Ay2)
         Next
 
 
@@ -107,6 +109,8 @@ Partial Public Class AcadiaPIDUC
         phasePen.DashStyle = DashStyle.Custom
         phasePen.DashPattern = dashValues
         gBode.DrawPath(phasePen, bodePhaseCurve)
+        phasePen.Dispose()
+        bodePhaseCurve.Dispose()
 
     End Sub
 
@@ -124,6 +128,7 @@ Partial Public Class AcadiaPIDUC
         ' data.
         cboHsMosfet.Items.Add("IRF6810_25V")
         hsMosfet(i).PartNo = "IRF6810"
+        hsMosfet(i).Rds = 5.6
         hsMosfet(i).Rds10v = 4
         hsMosfet(i).Rg = 0.4
         hsMosfet(i).Vth = 1.6
