@@ -165,6 +165,16 @@ Partial Public Class AcadiaPIDUC
             pointPri.Y = pointPri.Y - YGridSpacing
             pointAux.Y = pointAux.Y - YGridSpacing
         Next
+        penGreenDash.Dispose()
+        penPIDOut.Dispose()
+        penLightGray.Dispose()
+        penDimGray.Dispose()
+        penBlack.Dispose()
+        FontGrid.Dispose()
+        FontAxis.Dispose()
+        FontGridBold.Dispose()
+        FontAxisBold.Dispose()
+        FmtCentre.Dispose()
     End Sub
     Sub DrawZoutPhaseGainCurve(ByVal gZout As Graphics)
         Const marginRight = 45
@@ -260,6 +270,8 @@ Partial Public Class AcadiaPIDUC
         ' end of the previous one. A run of dropped points therefore shows as one straight line
         ' across the gap, not as a break.
         gZout.DrawPath(penGreen, BodeGraphPath)
+        penGreen.Dispose()
+        BodeGraphPath.Dispose()
 
     End Sub
     Sub DrawZoutLCCurve(ByVal gZout As Graphics)
@@ -348,6 +360,8 @@ Partial Public Class AcadiaPIDUC
         Next xi
 
         gZout.DrawPath(penRed, BodeGraphPath)
+        penRed.Dispose()
+        BodeGraphPath.Dispose()
 
     End Sub
 
