@@ -356,9 +356,9 @@ Partial Public Class AcadiaPIDUC
             CalculateKpAT()
 
             ' Recalculate the Bode Plot
-            bodeCrossoverFreq = -1
-            bodePhaseMargin = -1
-            bodeGainMargin = -1
+            ATCrossoverFreq = -1
+            ATPhaseMargin = -1
+            ATGainMargin = -1
             CalculateBodePhaseGainAT()
 
             If ATCrossoverFreq = -1 Then
