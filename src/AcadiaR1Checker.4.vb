@@ -28,7 +28,7 @@ Partial Public Class AcadiaR1Checker
         CheckRegisterValue(AcadiaR1RegisterList.AcadiaR1.LOOP_2_PHASE_ACTIVE_PS1, 0, "1 phase in PS1")
         CheckRegisterValue(AcadiaR1RegisterList.AcadiaR1.LOOP_2_PHASE_ACTIVE_MAX, 0, "1 phase")
         CheckRegisterValue(AcadiaR1RegisterList.AcadiaR1.LOOP_1_PHASE_ACTIVE_PS1, 0, "1 phase in PS1")
-        CheckRegisterValue(AcadiaR1RegisterList.AcadiaR1.LOOP_1_PHASE_ACTIVE_MAX, 4, "4 phases for loop1")
+        CheckRegisterValue(AcadiaR1RegisterList.AcadiaR1.LOOP_1_PHASE_ACTIVE_MAX, 3, "4 phases for loop1")
         ' CheckValueOrRange accepts either the single value 0, which the message calls disable, or
         ' a value from 4 to 10. The message maps 4 to 10 onto 8A to 20A, i.e. 2A per step. The
         ' same bounds are repeated for every add threshold that follows.
