@@ -141,37 +141,40 @@ Public Class AcadiaR1DeviceStatus
         Dim newList As ListViewItem = newlvwFault.Items.Add("OTP")
         For x = 0 To 1
             newList.SubItems.Add("")
-            newList.SubItems(x).BackColor = Color.White
+            newList.SubItems(x + 1).BackColor = Color.White
         Next
         newList = newlvwFault.Items.Add("OCP")
         For x = 0 To 1
             newList.SubItems.Add("")
-            newList.SubItems(x).BackColor = Color.White
+            newList.SubItems(x + 1).BackColor = Color.White
         Next
         newList = newlvwFault.Items.Add("OVP")
         For x = 0 To 1
             newList.SubItems.Add("")
-            newList.SubItems(x).BackColor = Color.White
+            newList.SubItems(x + 1).BackColor = Color.White
         Next
         newList = newlvwFault.Items.Add("UVP")
         For x = 0 To 1
             newList.SubItems.Add("")
-            newList.SubItems(x).BackColor = Color.White
+            newList.SubItems(x + 1).BackColor = Color.White
         Next
         newList = newlvwFault.Items.Add("Vin")
         For x = 0 To 1
             newList.SubItems.Add("")
-            newList.SubItems(x).BackColor = Color.White
+            newList.SubItems(x + 1).BackColor = Color.White
         Next
         newList = newlvwFault.Items.Add("Vcc")
         For x = 0 To 1
             newList.SubItems.Add("")
-            newList.SubItems(x).BackColor = Color.White
+            newList.SubItems(x + 1).BackColor = Color.White
         Next
         newList = newlvwFault.Items.Add("SAlert")
         For x = 0 To 1
             newList.SubItems.Add("")
-            newList.SubItems(x).BackColor = Color.White
+            newList.SubItems(x + 1).BackColor = Color.White
+        Next
+        For Each faultRow As ListViewItem In newlvwFault.Items
+            faultRow.UseItemStyleForSubItems = False
         Next
         lvwFault = newlvwFault
         Me.Controls.Add(newlvwFault)
@@ -231,10 +234,15 @@ Public Class AcadiaR1DeviceStatus
                     lvwCurrent.Items(j + 1).SubItems(1).BackColor = Color.White
                 End If
             Next
+            For j = loop1PH To 7
+                lvwCurrent.Items(j + 1).SubItems(1).Text = ""
+                lvwCurrent.Items(j + 1).SubItems(1).BackColor = Color.White
+            Next
         Else
             ' A loop with no phases clears all nine rows of its column, Iout included.
             For i = 0 To 8
                 lvwCurrent.Items(i).SubItems(1).Text = ""
+                lvwCurrent.Items(i).SubItems(1).BackColor = Color.White
             Next
         End If
 
@@ -261,11 +269,16 @@ Public Class AcadiaR1DeviceStatus
                     lvwCurrent.Items(j + 1).SubItems(2).BackColor = Color.White
                 End If
             Next
+            For j = loop2PH To 7
+                lvwCurrent.Items(j + 1).SubItems(2).Text = ""
+                lvwCurrent.Items(j + 1).SubItems(2).BackColor = Color.White
+            Next
 
         Else
 
             For i = 0 To 8
                 lvwCurrent.Items(i).SubItems(2).Text = ""
+                lvwCurrent.Items(i).SubItems(2).BackColor = Color.White
             Next
 
         End If
