@@ -4,7 +4,7 @@ Public Class AcadiaR1PIDHelpCapacitor
     ''' </summary>
     Public myCaller As BaxterPIDUC
     ''' <summary>
-    ''' These keep the row last clicked and change only in ListView1_click, so a bank button sends
+    ''' These keep the row last selected and change only in ListView1_click, so a bank button sends
     ''' those values.
     ''' </summary>
     Dim lvwCap, lvwESR, lvwESL As Single
@@ -80,9 +80,9 @@ Public Class AcadiaR1PIDHelpCapacitor
         End If
     End Sub
 
-    Private Sub ListView1_click(sender As Object, e As EventArgs) Handles ListView1.Click
+    Private Sub ListView1_click(sender As Object, e As EventArgs) Handles ListView1.Click, ListView1.SelectedIndexChanged
         '***********************
-        'Any time the mouse changes you list box, show him something to say click a bank
+        'Any time the mouse or keyboard changes you list box, show him something to say click a bank
         'OR show the first element.  The shit can happen here.
         '***********************
         If ListView1.SelectedItems.Count > 0 Then
