@@ -294,6 +294,7 @@ Partial Public Class AcadiaR1PIDUC
             ' the failure keep their new contents.
             cboHsMosfet.SelectedIndex = 0
             cboLsMosfet.SelectedIndex = 0
+            System.Windows.Forms.MessageBox.Show("Loop settings could not be fully restored: " & ex.Message)
         End Try
 
     End Sub
@@ -328,10 +329,10 @@ Partial Public Class AcadiaR1PIDUC
                         CalculateKdAT()
                         CalculateKpole1AT()
                         CalculateKpole2AT()
+                        txtCoutAT.Text = Format((nudBank1Cap.Value * nudBank1Quantity.Value) + (nudBank2Cap.Value * nudBank2Quantity.Value) + (nudBank3Cap.Value * nudBank3Quantity.Value) + (nudBank4Cap.Value * nudBank4Quantity.Value), "")
                         ' Lout is in nH and Cout in µF. Fo = 1 / (2π√(LC)) in Hz, so 100 nH with
                         ' 1000 µF gives about 15915.5 Hz.
                         txtFoAT.Text = Format(1 / (2 * Math.PI * Math.Sqrt(CDbl(txtLoutAT.Text) * 0.000000001 * CDbl(txtCoutAT.Text) * 0.000001)), "##0.0")
-                        txtCoutAT.Text = Format((nudBank1Cap.Value * nudBank1Quantity.Value) + (nudBank2Cap.Value * nudBank2Quantity.Value) + (nudBank3Cap.Value * nudBank3Quantity.Value) + (nudBank4Cap.Value * nudBank4Quantity.Value), "")
                         Call Pid2ZeroAT()
                         ATCrossoverFreq = -1
                         ATPhaseMargin = -1
