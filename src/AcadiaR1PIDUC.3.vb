@@ -755,11 +755,11 @@ Partial Public Class AcadiaR1PIDUC
             Case 4
                 value = value + 4
             Case 5
-                value = value + 4
+                value = value + 5
             Case 6
                 value = value + 5
             Case 7
-                value = value + 5
+                value = value + 6
             Case 8
                 value = value + 6
         End Select
