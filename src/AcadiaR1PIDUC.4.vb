@@ -823,6 +823,16 @@ Partial Public Class AcadiaR1PIDUC
             FirstPointInner.Y -= gainGridSpacing
             SecondPointInner.Y -= gainGridSpacing
         Next i
+
+        innerPen.Dispose()
+        innerPenRed.Dispose()
+        outerPen.Dispose()
+        subGrid.Dispose()
+        frame.Dispose()
+        gridLabelFont.Dispose()
+        axisTitleFont.Dispose()
+        bodePlotTitle.Dispose()
+        centerFormat.Dispose()
     End Sub
 
 
