@@ -111,6 +111,8 @@ Partial Public Class AcadiaR1PIDUC
         ' phase line.
         Dim gainTrace As New Pen(Color.Green, 2)
         gBode.DrawPath(gainTrace, gainPath)
+        gainTrace.Dispose()
+        gainPath.Dispose()
 
         '-----------------------------------------------
         ''''''''''''''''''''''''''''''''''''''''''''''''
@@ -126,7 +128,9 @@ Partial Public Class AcadiaR1PIDUC
         Dim phasePath As New Drawing2D.GraphicsPath
 
         'DRAW FIRST LINE
-        If plotPhaseHoriz > TOP_MARGIN And nxtPlotPhaseHoriz > TOP_MARGIN Then
+        If plotPhaseHoriz > TOP_MARGIN And nxtPlotPhaseHoriz > TOP_MARGIN _
+        And plotPhaseHoriz < (picBodePlot.Height - BOTTOM_MARGIN) _
+        And nxtPlotPhaseHoriz < (picBodePlot.Height - BOTTOM_MARGIN) Then
             phasePath.AddLine(pltPhaseVert, plotPhaseHoriz, _
             nxtPlTvert, nxtPlotPhaseHoriz)
         End If
@@ -136,7 +140,9 @@ Partial Public Class AcadiaR1PIDUC
             nxtPlTvert = plotVert(j + 1)
             plotPhaseHoriz = nxtPlotPhaseHoriz
             nxtPlotPhaseHoriz = ((180 - bodePhase(j + 1)) * vertUnitSize) + TOP_MARGIN
-            If plotPhaseHoriz > TOP_MARGIN And nxtPlotPhaseHoriz > TOP_MARGIN Then
+            If plotPhaseHoriz > TOP_MARGIN And nxtPlotPhaseHoriz > TOP_MARGIN _
+            And plotPhaseHoriz < (picBodePlot.Height - BOTTOM_MARGIN) _
+            And nxtPlotPhaseHoriz < (picBodePlot.Height - BOTTOM_MARGIN) Then
                 phasePath.AddLine(pltPhaseVert, plotPhaseHoriz, _
                 nxtPlTvert, nxtPlotPhaseHoriz)
             End If
@@ -149,6 +155,8 @@ Partial Public Class AcadiaR1PIDUC
         phoseTrace.DashStyle = Drawing2D.DashStyle.Custom
         phoseTrace.DashPattern = dashVals
         gBode.DrawPath(phoseTrace, phasePath)
+        phoseTrace.Dispose()
+        phasePath.Dispose()
     End Sub
 
     ''' <summary>
@@ -165,6 +173,7 @@ Partial Public Class AcadiaR1PIDUC
         ' in both the HS list and the LS list.
         cboHsMosfet.Items.Add("IRF6810_25V")
         hsMosfet(i).PartNo = "IRF6810"
+        hsMosfet(i).Rds = 5.6
         hsMosfet(i).Rds10v = 4.0
         hsMosfet(i).Rg = 0.4
         hsMosfet(i).Vth = 1.6
