@@ -147,8 +147,8 @@ Partial Public Class AcadiaR1PIDUC
         ' The loop runs from 1 to N - 1 because the bottom and top lines are the axes.
         For i = 1 To (NumOfDivLeft - 1)
             gZout.DrawLine(PenMajorLoad, p3, P4)      ' Drawing Horizontal gridlines
-            p3.Y = p3.Y - incrementY
-            P4.Y = P4.Y - incrementY
+            p3.Y = p1.Y - incrementY * (i + 1)
+            P4.Y = p3.Y
         Next
 
         ' OPEN LOOP IMPEDANCE GRIDLINES
@@ -159,10 +159,20 @@ Partial Public Class AcadiaR1PIDUC
         P4 = New Point(p2.X, p1.Y - incrementY)
         For i = 1 To (NumOfDecades - 1)
             gZout.DrawLine(PenMinorLoad, p3, P4)      ' Drawing Horizontal gridlines
-            p3.Y = p3.Y - incrementY
-            P4.Y = P4.Y - incrementY
+            p3.Y = p1.Y - incrementY * (i + 1)
+            P4.Y = p3.Y
         Next
 
+        PenMajorLoad.Dispose()
+        PenMinorLoad.Dispose()
+        PenMajor.Dispose()
+        PenMinor.Dispose()
+        PenAxis.Dispose()
+        fontLabelSmall.Dispose()
+        fontLabel.Dispose()
+        fontInsideSmall.Dispose()
+        fontInside.Dispose()
+        StrgFormat.Dispose()
     End Sub
 
     ' Draw amplifier loop gain curve
@@ -226,6 +236,8 @@ Partial Public Class AcadiaR1PIDUC
 
         Dim LoopCurve As New Pen(Color.Green, 2)
         gZout.DrawPath(LoopCurve, LoopPath)
+        LoopCurve.Dispose()
+        LoopPath.Dispose()
     End Sub
 
     ' Draw amplifier open loop Zout curve
@@ -286,6 +298,8 @@ Partial Public Class AcadiaR1PIDUC
 
         Dim LoopCurve As New Pen(Color.Red, 2)
         gZout.DrawPath(LoopCurve, LoopPath)
+        LoopCurve.Dispose()
+        LoopPath.Dispose()
     End Sub
 #End Region
 
