@@ -30,9 +30,8 @@ Partial Public Class AcadiaR1PIDUC
             If switchFreq > 1023 Then
                 ' Since we're using Direct Format where Fsw resolution is 0.5 Khz
                 DataHiByte = 8 + switchFreq \ 512
-                ' The division gives a Double, so an odd Fsw leaves a .5 that the Byte conversion
-                ' rounds to even: 1501 gives 238.5, stored as 238.
-                DataLowByte = switchFreq / 2 Mod 256
+                ' Integer division drops the .5 of an odd Fsw: 1501 gives 750, stored as 238.
+                DataLowByte = (switchFreq \ 2) Mod 256
             Else
                 ' Up to 1023 the value is sent in whole kHz, so 600 gives high 2 and low 88.
                 DataHiByte = switchFreq \ 256
@@ -53,8 +52,8 @@ Partial Public Class AcadiaR1PIDUC
 
             ' Write DROOP - Loadline
             newDROOP = CSng(txtLoadlineAT.Text)
-            ' The clamp limits only the register code; the model, the loadline field and the label
-            ' below still take the typed text.
+            ' The clamp limits the register code, and the model, the loadline field and the label
+            ' below take the clamped value.
             If newDROOP > 10 Then newDROOP = 10
             loadlineLSB = 1.953125 / 100.0
 
@@ -67,11 +66,11 @@ Partial Public Class AcadiaR1PIDUC
 
             returnValue = pmbWriteWord(pmbaddress, &H28, DataLowByte, DataHiByte)
             If returnValue = 0 Then
-                ' The droop is stored in ohms, as the typed mOhm / 1000.
-                Device(SelectedDeviceIndex).LoopNumber(_loopNumber).VoutDroop = CDbl(txtLoadlineAT.Text) / 1000.0
-                loadline = CDbl(txtLoadlineAT.Text) / 1000.0
+                ' The droop is stored in ohms, as the clamped mOhm / 1000.
+                Device(SelectedDeviceIndex).LoopNumber(_loopNumber).VoutDroop = newDROOP / 1000.0
+                loadline = newDROOP / 1000.0
                 ' Save loadline to the form (in mOhms)
-                lblLoadline.Text = "Loadline : " + Format(CSng(txtLoadlineAT.Text), "0.0 mΩ")
+                lblLoadline.Text = "Loadline : " + Format(newDROOP, "0.0 mΩ")
             Else
                 errormsg &= "PMBus Write to VOUT_DROOP failed."
             End If
@@ -79,8 +78,7 @@ Partial Public Class AcadiaR1PIDUC
             ' one box.
             If errormsg <> "" Then MsgBox(errormsg, MsgBoxStyle.OkOnly)
         Else
-            ' Cancel reaches Case Else, and whichever button is chosen, the gain section below
-            ' still runs.
+            ' Cancel ends the method here; Yes and No both go on to the gain section below.
             retval = MsgBox("No PMBus Connection. Update model values for Switching Frequency & Loadline?", MsgBoxStyle.YesNoCancel)
             Select Case retval
                 Case MsgBoxResult.Yes
@@ -93,6 +91,8 @@ Partial Public Class AcadiaR1PIDUC
                     ' Save loadline to the form (in mOhms)
                     lblLoadline.Text = "Loadline : " + Format(CSng(txtLoadlineAT.Text), "0.0 mΩ")
                 Case MsgBoxResult.No
+                Case MsgBoxResult.Cancel
+                    Exit Sub
                 Case Else
                     MsgBox("How did you select a result that isn't even available?!")
             End Select
@@ -174,6 +174,7 @@ Partial Public Class AcadiaR1PIDUC
                     SetValue(nudKpole2, nudKpole2AT.Value)
 
                 Case MsgBoxResult.No
+                Case MsgBoxResult.Cancel
                 Case Else
                     MsgBox("How did you select a result that isn't even available?!")
             End Select
@@ -257,11 +258,11 @@ Partial Public Class AcadiaR1PIDUC
         ' Now solve for the zeros of the compensator
         cl_int = ((2 * Math.PI) ^ 2) * Lactual * tempSingle
         cl_lin = -Kpactual * Lactual * 2 * Math.PI
-        ' The zeros solve cl_int·f² + cl_lin·f + 1 = 0. The discriminant is made absolute so Sqrt
-        ' never gets a negative. A zero cl_int gives Infinity or NaN, and NaN fails the >= 0 test
-        ' and shows "Imaginary".
-        LRoot1 = (-cl_lin - Math.Sqrt(Math.Abs(cl_lin * cl_lin - 4 * cl_int))) / (2 * cl_int) ' in Hz
-        LRoot2 = (-cl_lin + Math.Sqrt(Math.Abs(cl_lin * cl_lin - 4 * cl_int))) / (2 * cl_int) ' in Hz
+        ' The zeros solve cl_int·f² + cl_lin·f + 1 = 0. A negative discriminant makes Sqrt return
+        ' NaN, and a zero cl_int gives Infinity or NaN; NaN fails the >= 0 test and shows
+        ' "Imaginary".
+        LRoot1 = (-cl_lin - Math.Sqrt(cl_lin * cl_lin - 4 * cl_int)) / (2 * cl_int) ' in Hz
+        LRoot2 = (-cl_lin + Math.Sqrt(cl_lin * cl_lin - 4 * cl_int)) / (2 * cl_int) ' in Hz
 
         If (LRoot1 >= 0) Then
             txtZero1AT.Text = Format(LRoot1 / 1000, "##0.0")
