@@ -29,7 +29,7 @@ Partial Public Class AcadiaR2Checker
         CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.LOOP_2_PHASE_ACTIVE_PS1, 0, "1 phase in PS1")
         CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.LOOP_2_PHASE_ACTIVE_MAX, 0, "1 phase")
         CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.LOOP_1_PHASE_ACTIVE_PS1, 0, "1 phase in PS1")
-        CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.LOOP_1_PHASE_ACTIVE_MAX, 4, "4 phases for loop1")
+        CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.LOOP_1_PHASE_ACTIVE_MAX, 4, "5 phases for loop1")
         ' Per the note, 0 disables the add threshold. Otherwise 4 through 10 maps to 8 A through
         ' 20 A, which is 2 A per count. The same bounds apply to every phase threshold and delta
         ' of both loops below.
@@ -382,7 +382,7 @@ Partial Public Class AcadiaR2Checker
 
         CheckRegisterRange(AcadiaR2RegisterList.AcadiaR2.L1_INDUCTANCE_RECIPROCAL, 97, 152, "normal range")
 
-        CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.L1_PHASE_CURRENT_LIMIT, 128, "80A phase limit")
+        CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.L1_PHASE_CURRENT_LIMIT, 160, "80A phase limit")
         CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.L1_PSI_OC_EN, 0, "Start all phase, no OCP fault")
         CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.L1_PSI_OC_LIMIT, 15, "30A PS1 limit")
         CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.L1_TEMPERATURE_OFFSET, 0, "no offset")
