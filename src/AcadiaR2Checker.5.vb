@@ -280,7 +280,8 @@ Partial Public Class AcadiaR2Checker
         CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.L0_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
         CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.L0_CMD_VOUT_UV_FAULT_RESPONSE, &H80, "UVP shutdown enabled")
 
-        CheckRegisterRange(AcadiaR2RegisterList.AcadiaR2.L0_CMD_IOUT_OC_FAULT_LIMIT, 2173, 2179, "110% to 115% of ICCMAX")
+        ' Exponent +1 as on loop L1: 2103 (0837h) is 55 x 2 = 110A and 2105 is 57 x 2 = 114A.
+        CheckRegisterRange(AcadiaR2RegisterList.AcadiaR2.L0_CMD_IOUT_OC_FAULT_LIMIT, 2103, 2105, "110% to 115% of ICCMAX")
 
         ' In C0h, bits 7:6 = 11 shut the output down, and the zero retry field means no automatic
         ' restart.
@@ -374,7 +375,7 @@ Partial Public Class AcadiaR2Checker
         CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.L1_FC_SLOPE_TH, 1, "Set to min slope")
         CheckRegisterRange(AcadiaR2RegisterList.AcadiaR2.L1_INDUCTANCE_RECIPROCAL, 97, 152, "normal range")
 
-        CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.L1_PHASE_CURRENT_LIMIT, 128, "80A phase limit")
+        CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.L1_PHASE_CURRENT_LIMIT, 160, "80A phase limit")
         CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.L1_PSI_OC_EN, 0, "Start all phase, no OCP fault")
         CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.L1_PSI_OC_LIMIT, 15, "30A PS1 limit")
         CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.L1_TEMPERATURE_OFFSET, 0, "no offset")
