@@ -276,7 +276,7 @@ Partial Public Class AcadiaR2Checker
             CheckRegisterRange(.L1_LOADLINE_BW, 7, 14, "Normal range")
             CheckRegisterValue(.L1_FC_SLOPE_TH, 1, "Set to min slope")
             CheckRegisterRange(.L1_INDUCTANCE_RECIPROCAL, 97, 152, "normal range")
-            CheckRegisterValue(.L1_PHASE_CURRENT_LIMIT, 128, "80A phase limit")
+            CheckRegisterValue(.L1_PHASE_CURRENT_LIMIT, 160, "80A phase limit")
             CheckRegisterValue(.L1_PSI_OC_EN, 0, "Start all phase, no OCP fault")
             CheckRegisterValue(.L1_PSI_OC_LIMIT, 15, "30A PS1 limit")
             CheckRegisterValue(.L1_TEMPERATURE_OFFSET, 0, "no offset")
