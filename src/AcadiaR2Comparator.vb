@@ -18,8 +18,10 @@ Public Class AcadiaR2Comparator
         For row As Integer = 0 To 191
             For col As Integer = 0 To 7
                 If f1.dgvRegisterMap(col + 1, row).Value.ToString = f2.dgvRegisterMap(col + 1, row).Value.ToString Then
+                    ' A mismatch mark left by an earlier comparison is cleared; region colours stay.
+                    If f1.dgvRegisterMap(col + 1, row).Style.BackColor = Color.Tomato Then f1.dgvRegisterMap(col + 1, row).Style.BackColor = Color.Empty
+                    If f2.dgvRegisterMap(col + 1, row).Style.BackColor = Color.Tomato Then f2.dgvRegisterMap(col + 1, row).Style.BackColor = Color.Empty
                 Else
-                    ' Highlights are never cleared, so they carry over into the next comparison.
                     f1.dgvRegisterMap(col + 1, row).Style.BackColor = Color.Tomato
                     f2.dgvRegisterMap(col + 1, row).Style.BackColor = Color.Tomato
                 End If
