@@ -281,13 +281,16 @@ Public Class AcadiaR2ComparatorUC
                 Catch ex As Exception
                     MsgBox("Invalid config file")
                 Finally
-                    reader.Close()
+                    If reader IsNot Nothing Then reader.Close()
                 End Try
 
                 grp1.Text = oFile.FileName.Substring(oFile.FileName.LastIndexOf("\") + 1)
             End If
             oFile.Dispose()
             oFile = Nothing
+
+            ColorComRegmapR1()
+            ColorLoopRegmapR1()
 
             For i = 0 To &HBF
                 For j = 0 To 7
@@ -302,9 +305,6 @@ Public Class AcadiaR2ComparatorUC
                 Next j
             Next i
         End If
-
-        ColorComRegmapR1()
-        ColorLoopRegmapR1()
 
     End Sub
 
@@ -338,9 +338,10 @@ Public Class AcadiaR2ComparatorUC
 
         If oFile.ShowDialog = DialogResult.OK Then
             Me.Text = oFile.FileName
-            Dim SR As New StreamReader(oFile.FileName)
+            Dim SR As StreamReader = Nothing
 
             Try
+                SR = New StreamReader(oFile.FileName)
                 data = SR.ReadLine
 
                 ' If no CRC line exists, ReadLine eventually returns Nothing and Contains throws,
@@ -443,7 +444,7 @@ Public Class AcadiaR2ComparatorUC
                 MsgBox("The config file is corrupted!", MsgBoxStyle.Critical)
                 Exit Sub
             Finally
-                SR.Close()
+                If SR IsNot Nothing Then SR.Close()
             End Try
 
             If oMicFileSelector.ShowDialog = DialogResult.OK Then
@@ -470,6 +471,7 @@ Public Class AcadiaR2ComparatorUC
             Next
             oFile.InitialDirectory = Mid(oFile.FileName, 1, latest_ - 1)
         End If
+        oMicFileSelector.Dispose()
 
     End Sub
 
