@@ -65,7 +65,7 @@ Public Class AcadiaR2ConfigFileListUC
                     MsgBox("Warning: auto_low_power_en 0x0040[10:10] must be set to 0 always.", MsgBoxStyle.Critical)
                 End If
             Catch ex As Exception
-
+                MsgBox("Error reading config file " & ofd.FileName & ": " & ex.Message, MsgBoxStyle.Critical)
             Finally
                 If r IsNot Nothing Then
                     r.Close()
