@@ -89,10 +89,10 @@ Public Class AcadiaR2CurrentSynthesis
         '============ LOOP 1 ============================
         ' Save settings
         Device(SelectedDeviceIndex).LoopNumber(0).nudInductor = CSng(nudLoop1Inductor.Value)
-        ' This is the inverse of the conversion in RestoreSettings, rounded up. Example: 150 nH
-        ' gives 142.22, stored as 143, which reads back as 149. Minimum 1 on the control keeps the
+        ' This is the inverse of the conversion in RestoreSettings, rounded to nearest. Example: 150 nH
+        ' gives 142.22, stored as 142, which reads back as 150. Minimum 1 on the control keeps the
         ' divisor nonzero, so results run from 21333 at 1 nH down to 11 at 2000 nH.
-        value = CInt(Math.Ceiling(21332.992 / CDbl(nudLoop1Inductor.Value)))
+        value = CInt(Math.Round(21332.992 / CDbl(nudLoop1Inductor.Value)))
         UsbCommandModule.UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaR2RegisterList.AcadiaR2.L0_INDUCTANCE_RECIPROCAL, value)
         ' Gain, window, delay and blade mode registers take the raw control codes. The displayed
         ' units are derived only in the labels.
@@ -109,7 +109,7 @@ Public Class AcadiaR2CurrentSynthesis
         '============ LOOP 2 ============================
         ' Save settings
         Device(SelectedDeviceIndex).LoopNumber(1).nudInductor = CSng(nudLoop2Inductor.Value)
-        value = CInt(Math.Ceiling(21332.992 / CDbl(nudLoop2Inductor.Value)))
+        value = CInt(Math.Round(21332.992 / CDbl(nudLoop2Inductor.Value)))
         UsbCommandModule.UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaR2RegisterList.AcadiaR2.L1_INDUCTANCE_RECIPROCAL, value)
         UsbCommandModule.UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaR2RegisterList.AcadiaR2.L1_ISYN_P, CInt(nudLoop2PTerm.Value))
         UsbCommandModule.UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaR2RegisterList.AcadiaR2.L1_ISYN_I, CInt(nudLoop2ITerm.Value))
