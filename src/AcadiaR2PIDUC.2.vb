@@ -55,13 +55,13 @@ Partial Public Class AcadiaR2PIDUC
         If bodePhaseMargin = -1 Then
             txtPhaseMargin.Text = "N/A"
         Else
-            txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+            txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
         End If
 
         If bodeGainMargin = -1 Then
             txtGainMargin.Text = "N/A"
         Else
-            txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+            txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
         End If
 
         ' A reference to the AutoTune page is kept in hideTabs before the page is taken off the
@@ -313,6 +313,7 @@ Partial Public Class AcadiaR2PIDUC
         Catch ex As Exception
             cboHsMosfet.SelectedIndex = 0
             cboLsMosfet.SelectedIndex = 0
+            System.Windows.Forms.MessageBox.Show("Reading the loop settings from the device did not complete. Some values shown may be out of date." + vbCrLf + ex.Message, "PID", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Warning)
         End Try
 
     End Sub
