@@ -31,10 +31,10 @@ Partial Public Class AcadiaR2PIDUC
                         CalculateKdAT()
                         CalculateKpole1AT()
                         CalculateKpole2AT()
+                        txtCoutAT.Text = Format(CDec(nudBank1Cap.Value * nudBank1Quantity.Value + nudBank2Cap.Value * nudBank2Quantity.Value + nudBank3Cap.Value * nudBank3Quantity.Value + nudBank4Cap.Value * nudBank4Quantity.Value), "")
                         ' Resonance is 1/(2π√(LC)), with L in nH and C in µF. For example, 100 nH
                         ' and 1000 µF give LC = 1e-10 and about 15915.2 Hz.
                         txtFoAT.Text = Format(1 / (2 * PI * Sqrt(txtLoutAT.Text * 0.000000001 * txtCoutAT.Text * 0.000001)), "##0.0")
-                        txtCoutAT.Text = Format(CDec(nudBank1Cap.Value * nudBank1Quantity.Value + nudBank2Cap.Value * nudBank2Quantity.Value + nudBank3Cap.Value * nudBank3Quantity.Value + nudBank4Cap.Value * nudBank4Quantity.Value), "")
                         Pid2ZeroAT()
                         ' -1 means "not found". The values are reset before each calculation so
                         ' that a run with no crossover shows "---" or "N/A" instead of the
@@ -107,12 +107,12 @@ Partial Public Class AcadiaR2PIDUC
             If bodePhaseMargin = -1.0 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1.0 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
             btnBodePlot.BackColor = Color.White
         End If
@@ -184,12 +184,12 @@ Partial Public Class AcadiaR2PIDUC
             If bodePhaseMargin = -1.0 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1.0 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
             btnBodePlot.BackColor = Color.White
         End If
@@ -256,12 +256,12 @@ Partial Public Class AcadiaR2PIDUC
             If bodePhaseMargin = -1.0 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1.0 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
             btnBodePlot.BackColor = Color.White
         End If
@@ -327,12 +327,12 @@ Partial Public Class AcadiaR2PIDUC
             If bodePhaseMargin = -1.0 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1.0 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
         End If
     End Sub
@@ -398,12 +398,12 @@ Partial Public Class AcadiaR2PIDUC
             If bodePhaseMargin = -1.0 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1.0 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
         End If
     End Sub
@@ -529,12 +529,12 @@ Partial Public Class AcadiaR2PIDUC
             If bodePhaseMargin = -1.0 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1.0 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
         Catch ex As Exception
         End Try
@@ -739,11 +739,11 @@ Partial Public Class AcadiaR2PIDUC
             Case 4
                 value = value + 4
             Case 5
-                value = value + 4
+                value = value + 5
             Case 6
                 value = value + 5
             Case 7
-                value = value + 5
+                value = value + 6
             Case 8
                 value = value + 6
         End Select
