@@ -223,12 +223,12 @@ Partial Public Class AcadiaR2PIDUC
         If bodePhaseMargin = -1 Then
             txtPhaseMargin.Text = "N/A"
         Else
-            txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
+            txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
         End If
         If bodeGainMargin = -1 Then
             txtGainMargin.Text = "N/A"
         Else
-            txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+            txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
         End If
 
     End Sub
@@ -259,7 +259,7 @@ Partial Public Class AcadiaR2PIDUC
         Dim structBodePointer As stBode
 
         'Calculate Open-Loop and Closed-Loop Output Impedance
-        bodeCrossoverFreq = 0
+        bodeCrossoverFreq = -1
         ' The Zout maxima accumulate inside CalculateZout, so they must be reset before the sweep.
         ZoutMax = 0
         ZoutOLMax = 0
@@ -274,13 +274,13 @@ Partial Public Class AcadiaR2PIDUC
             bodeGain(i) = structBodePointer.Gain
 
 
-            ' Only the first 0 dB crossing is taken, because bodeCrossoverFreq stays nonzero after
+            ' Only the first 0 dB crossing is taken, because bodeCrossoverFreq is no longer -1 after
             ' it. The phase margin is the shifted phase there, that is, its distance from -180
             ' degrees.
-            If bodeGain(i) * prev_BodeGain < 0 And i > 0 And bodeCrossoverFreq = 0 Then
+            If bodeGain(i) * prev_BodeGain < 0 And i > 0 And bodeCrossoverFreq = -1 Then
                 Dim wcross As Single = FindCrossoverFreq(w(i - 1), w(i))
                 bodeCrossoverFreq = wcross / (2 * PI)
-                bodePhaseMargin = Abs(CalculateWcoPhaseGain(wcross).Phase)
+                bodePhaseMargin = CalculateWcoPhaseGain(wcross).Phase
             End If
             prev_BodeGain = bodeGain(i)
 
