@@ -133,6 +133,15 @@ Partial Public Class AcadiaR2PIDUC
             start2.Y -= makrer
             end2.Y -= makrer
         Next
+        penFine.Dispose()
+        penRed.Dispose()
+        penFine2.Dispose()
+        penFineX.Dispose()
+        penAxis.Dispose()
+        fontLbl.Dispose()
+        fontLbl2.Dispose()
+        fontTitl.Dispose()
+        sf.Dispose()
     End Sub ' DrawGridLines
 
     Public Sub DrawPhaseGainCurve(ByVal gBode As Drawing.Graphics)
@@ -191,6 +200,7 @@ Partial Public Class AcadiaR2PIDUC
         ' Draw green line
         Dim penGain As New Drawing.Pen(Color.Green, 2)
         gBode.DrawPath(penGain, pth)
+        penGain.Dispose()
 
         ' PHASE
         sy = plotH / 360 ' 180 deg to -180 deg
@@ -199,6 +209,7 @@ Partial Public Class AcadiaR2PIDUC
         ' 180 degrees maps to the top edge and -180 degrees to the bottom edge.
         y1 = ((180 - bodePhase(0)) * sy) + top
         y2 = ((180 - bodePhase(1)) * sy) + top
+        pth.Dispose()
         pth = New GraphicsPath()
         ' Only segments reaching the top edge or above are dropped; phase has no lower-edge test.
         If y1 > top And y2 > top Then
@@ -222,6 +233,8 @@ Partial Public Class AcadiaR2PIDUC
             .DashPattern = dn
         End With
         gBode.DrawPath(penMagenta, pth)
+        penMagenta.Dispose()
+        pth.Dispose()
     End Sub
 
 #End Region
