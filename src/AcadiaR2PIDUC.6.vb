@@ -34,6 +34,7 @@ Partial Public Class AcadiaR2PIDUC
         '------------------------------------------------- IRF6810_25V ---------------------------------------------------------------
         cboHsMosfet.Items.Add("IRF6810_25V")
         hsMosfet(c).PartNo = "IRF6810"
+        hsMosfet(c).Rds = 5.6  'updated from design guide on 11/17/2014
         hsMosfet(c).Rds10v = 4.0  'updated from design guide on 11/17/2014
         hsMosfet(c).Rg = 0.4  'updated from design guide on 03/26/2015
         hsMosfet(c).Vth = 1.6  'updated from design guide on 03/26/2015
