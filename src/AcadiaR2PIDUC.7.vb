@@ -153,6 +153,17 @@ Partial Public Class AcadiaR2PIDUC
             L2.Y -= VertSpacing
         Next i
 
+        vertical_lines_loop1.Dispose()
+        vertical_lines_loop2.Dispose()
+        vertical_lines_second_order.Dispose()
+        vertical_lines_first_order.Dispose()
+        challis.Dispose()
+        fontdefault.Dispose()
+        fontx.Dispose()
+        fonty.Dispose()
+        fonttitle.Dispose()
+        titleFormat.Dispose()
+
     End Sub
 
     Public Sub DrawZoutPhaseGainCurve(ByVal gZout As Graphics)
@@ -228,6 +239,8 @@ Partial Public Class AcadiaR2PIDUC
 
         Dim GainPen As Pen = New Pen(Color.Green, 2)
         gZout.DrawPath(GainPen, PhasePath)
+        GainPen.Dispose()
+        PhasePath.Dispose()
 
     End Sub
 
@@ -292,6 +305,8 @@ Partial Public Class AcadiaR2PIDUC
 
         Dim LCpen As Pen = New Pen(Color.Red, 2)
         gZout.DrawPath(LCpen, damencourt)
+        LCpen.Dispose()
+        damencourt.Dispose()
     End Sub
 
     ''' <summary>
