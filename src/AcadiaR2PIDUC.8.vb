@@ -9,7 +9,13 @@ Partial Public Class AcadiaR2PIDUC
         Dim fswLowerByte As Byte
         Dim fswUpperByte As Byte
         Dim s As String = ""
-        Dim freqValue As Integer = CInt(txtFswAT.Text)
+        Dim freqNumber As Double
+        Dim loadlineNumber As Double
+        If Not Double.TryParse(txtFswAT.Text, freqNumber) OrElse Not Double.TryParse(txtLoadlineAT.Text, loadlineNumber) Then
+            MsgBox("Switching frequency and loadline must be numeric.")
+            Exit Sub
+        End If
+        Dim freqValue As Integer = CInt(freqNumber)
 
         If Device(SelectedDeviceIndex).LoopNumber(SelectedLoopIndex).PMBusOK = 2 Then
             ' If frequency value is above 1023 khz, need to use different formula
@@ -19,7 +25,7 @@ Partial Public Class AcadiaR2PIDUC
                 ' Mod 256 = 88, so the word is &H0A58 (600 × 2^1). The mantissa stays below its
                 ' sign bit only up to 2047 kHz.
                 fswUpperByte = 8 + freqValue \ 512
-                fswLowerByte = CByte((freqValue / 2) Mod (256))
+                fswLowerByte = CByte((freqValue \ 2) Mod (256))
             Else
                 ' Up to 1023 kHz the exponent is 0, so the mantissa is the frequency itself. For
                 ' example, 800 kHz gives upper 3 and lower 32.
@@ -42,8 +48,8 @@ Partial Public Class AcadiaR2PIDUC
 
 
             Dim loadlineValue As Single = CSng(txtLoadlineAT.Text)  ' Max value is 10mOhm
-            ' Only the value sent to the device is clamped; the model and label below take the
-            ' unclamped text.
+            ' The value sent to the device is clamped, and the model and label below take the
+            ' same clamped value.
             If loadlineValue > 10 Then
                 loadlineValue = 10
             End If
@@ -62,9 +68,9 @@ Partial Public Class AcadiaR2PIDUC
             result = pmbWriteWord(PMBusAddress, &H28, lowerByte, upperByte)
             If result = 0 Then
                 ' If no errors, reflect new value in model and labels
-                Device(SelectedDeviceIndex).LoopNumber(_loopNumber).VoutDroop = CDbl(txtLoadlineAT.Text) / 1000
-                loadline = CDbl(txtLoadlineAT.Text) / 1000
-                lblLoadline.Text = "Loadline : " & Format(CSng(txtLoadlineAT.Text), "0.0 mΩ")
+                Device(SelectedDeviceIndex).LoopNumber(_loopNumber).VoutDroop = CDbl(loadlineValue) / 1000
+                loadline = CDbl(loadlineValue) / 1000
+                lblLoadline.Text = "Loadline : " & Format(loadlineValue, "0.0 mΩ")
             Else
                 s = s & "PMBus Write to VOUT_DROOP failed."
             End If
@@ -85,7 +91,7 @@ Partial Public Class AcadiaR2PIDUC
             ElseIf mbr = MsgBoxResult.No Then
             Else
                 ' Cancel, or closing the box, reaches this branch; No leaves the model unchanged.
-                MsgBox("How did you select a result that isn't even available?!")
+                Exit Sub
             End If
         End If
 
@@ -153,7 +159,7 @@ Partial Public Class AcadiaR2PIDUC
                 SetValue(nudKpole2, CSng(nudKpole2AT.Value))
             ElseIf mbr = MsgBoxResult.No Then
             Else
-                MsgBox("How did you select a result that isn't even available?!")
+                Exit Sub
             End If
         End If
     End Sub
@@ -187,13 +193,13 @@ Partial Public Class AcadiaR2PIDUC
         If bodePhaseMargin = -1 Then
             txtPhaseMargin.Text = "N/A"
         Else
-            txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+            txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
         End If
 
         If bodeGainMargin = -1 Then
             txtGainMargin.Text = "N/A"
         Else
-            txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+            txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
         End If
     End Sub
 #End Region
@@ -242,10 +248,11 @@ Partial Public Class AcadiaR2PIDUC
         ' and kd0 are always positive.
         Dim A As Single = 4 * Math.PI * Math.PI * w0_t * kd0_t
         Dim B As Single = -kp0 * w0_t * 2 * Math.PI
-        Dim zero1 As Single = (-B - Math.Sqrt(Math.Abs((B * B - 4 * A)))) / (2 * A)
-        Dim zero2 As Single = (-B + Math.Sqrt(Math.Abs((B * B - 4 * A)))) / (2 * A)
+        Dim zero1 As Single = (-B - Math.Sqrt((B * B - 4 * A))) / (2 * A)
+        Dim zero2 As Single = (-B + Math.Sqrt((B * B - 4 * A))) / (2 * A)
 
-        ' A negative root is shown as "Imaginary"; otherwise it is shown in kHz.
+        ' A negative root, or the NaN left by a negative discriminant, is shown as "Imaginary";
+        ' otherwise it is shown in kHz.
         If zero1 >= 0 Then
             txtZero1AT.Text = Format(zero1 / 1000, "##0.0")
         Else
