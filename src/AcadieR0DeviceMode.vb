@@ -138,8 +138,7 @@ Public Class AcadieR0DeviceMode
 
 
         ' This second chain sets the SVID pad, pull-up and alert registers for each mode. Its
-        ' VRMode strings replace the ones set above, so VRMode ends as "VR13.0" for VR13HC as well
-        ' as for VR13.
+        ' VRMode strings repeat the ones set above, and VRMode stays "VR13HC" for VR13HC.
         If Me.radVR12.Checked Then
 
             UsbCommandModule.UpdateWordRegisterValue(GlobalVariables.SelectedDeviceIndex, AcadieR0RegisterList.AcadieR0.D2P_SVID_PAD_OUTPUT_MODE, 0)
@@ -188,7 +187,7 @@ Public Class AcadieR0DeviceMode
             UsbCommandModule.UpdateWordRegisterValue(GlobalVariables.SelectedDeviceIndex, AcadieR0RegisterList.AcadieR0.D2P_SVID_PAD_OUTPUT_MODE, 0)
             UsbCommandModule.UpdateWordRegisterValue(GlobalVariables.SelectedDeviceIndex, AcadieR0RegisterList.AcadieR0.SVID_CLK_DATA_PULLUP_EN, 0)
             UsbCommandModule.UpdateWordRegisterValue(GlobalVariables.SelectedDeviceIndex, AcadieR0RegisterList.AcadieR0.SVID_ALERT_PULLUP_EN, 0)
-            GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).VRMode = "VR13.0"
+            If Me.radVR13.Checked Then GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).VRMode = "VR13.0"
 
             'PS4 must be in PWM
             UsbCommandModule.UpdateWordRegisterValue(GlobalVariables.SelectedDeviceIndex, AcadieR0RegisterList.AcadieR0.PS4_DVID_OR_DECAY, 0)
