@@ -268,14 +268,13 @@ Partial Public Class AcadieR0PIDUC
                     CalculateKdAT()
                     CalculateKpole1AT()
                     CalculateKpole2AT()
-                    ' Fo = 1 / (2π√(L·C)) with L taken as nH and C as µF. For example, 100 nH and
-                    ' 1000 µF give about 15915.5. This line uses the Cout text as it stands before
-                    ' the next line refreshes it. Empty or non-numeric text throws, and the empty
-                    ' Catch then leaves all later auto-tune fields unchanged.
-                    txtFoAT.Text = Format(1 / (2 * PI * Sqrt((txtLoutAT.Text) * (0.000000001) * (txtCoutAT.Text) * (0.000001))), "##0.0")
                     ' The total output capacitance is the sum of capacitance times quantity over
                     ' the four banks.
                     txtCoutAT.Text = Format((nudBank1Cap.Value * nudBank1Quantity.Value + nudBank2Cap.Value * nudBank2Quantity.Value + nudBank3Cap.Value * nudBank3Quantity.Value + nudBank4Cap.Value * nudBank4Quantity.Value), "")
+                    ' Fo = 1 / (2π√(L·C)) with L taken as nH and C as µF. For example, 100 nH and
+                    ' 1000 µF give about 15915.5. Empty or non-numeric text throws, and the Catch
+                    ' then marks the auto-tune results as unavailable.
+                    txtFoAT.Text = Format(1 / (2 * PI * Sqrt((txtLoutAT.Text) * (0.000000001) * (txtCoutAT.Text) * (0.000001))), "##0.0")
                     Pid2ZeroAT()
                     ' The -1 sentinels are reset here for the same reason as in the Bode path.
                     ATCrossoverFreq = -1
@@ -299,7 +298,10 @@ Partial Public Class AcadieR0PIDUC
                     End If
 
                 Catch ex As Exception
-
+                    txtFoAT.Text = "---"
+                    txtFcoAT.Text = "---"
+                    txtPMAT.Text = "N/A"
+                    txtGMAT.Text = "N/A"
                 End Try
         End Select
     End Sub
