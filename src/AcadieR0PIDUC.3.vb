@@ -393,6 +393,10 @@ Partial Public Class AcadieR0PIDUC
             End If
 
         Catch ex As Exception
+            txtCrossOverFreq.Text = "---"
+            txtPhaseMargin.Text = "N/A"
+            txtGainMargin.Text = "N/A"
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -608,11 +612,11 @@ Partial Public Class AcadieR0PIDUC
             Case 4
                 value = value + 4
             Case 5
-                value = value + 4
+                value = value + 5
             Case 6
                 value = value + 5
             Case 7
-                value = value + 5
+                value = value + 6
             Case 8
                 value = value + 6
         End Select
