@@ -765,6 +765,16 @@ Partial Public Class AcadieR0PIDUC
             vMaxi3rd.Y -= y
             vMini3rd.Y -= y
         Next i
+
+        DotPen.Dispose()
+        DotPenRED.Dispose()
+        Pen2.Dispose()
+        PenDRK.Dispose()
+        PenBLACK.Dispose()
+        normalFont.Dispose()
+        BoldFont.Dispose()
+        BoldTitleFont.Dispose()
+        oFormat.Dispose()
     End Sub
 
 End Class
