@@ -83,6 +83,8 @@ Partial Public Class AcadieR0PIDUC
         Next
         Dim axPen1 As New Pen(Color.Green, 2)
         gBode.DrawPath(axPen1, axPath)
+        axPen1.Dispose()
+        axPath.Dispose()
 
         'draw bode Phase curve
         nYratio = nYmax / 360
@@ -113,6 +115,8 @@ Partial Public Class AcadieR0PIDUC
         axPen2.DashStyle = Drawing2D.DashStyle.Custom
         axPen2.DashPattern = dash
         gBode.DrawPath(axPen2, axPath)
+        axPen2.Dispose()
+        axPath.Dispose()
     End Sub
 
     ''' <summary>
@@ -135,6 +139,7 @@ Partial Public Class AcadieR0PIDUC
         cboHsMosfet.Items.Add("IRF6810_25V")
 
         hsMosfet(count).PartNo = "IRF6810"
+        hsMosfet(count).Rds = 5.6
         hsMosfet(count).Rds10v = 4.0
         hsMosfet(count).Rg = 0.4
         hsMosfet(count).Vth = 1.6
