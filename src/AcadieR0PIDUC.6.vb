@@ -156,6 +156,16 @@ Partial Public Class AcadieR0PIDUC
             o1.Y = CInt(o1.Y - fPixelsParUnite)
             o2.Y = CInt(o2.Y - fPixelsParUnite)
         Next i
+        xPen.Dispose()
+        zPen.Dispose()
+        x1Pen.Dispose()
+        horizontalPen.Dispose()
+        borderPen.Dispose()
+        fontVerticalAxis.Dispose()
+        fontHorizontalAxis.Dispose()
+        fontVerticalAxis2.Dispose()
+        fontAxisCentree.Dispose()
+        drawFormat.Dispose()
     End Sub
     Public Sub DrawZoutPhaseGainCurve(gZout As Graphics)
 
@@ -234,6 +244,8 @@ Partial Public Class AcadieR0PIDUC
         Next x
         Dim fLinePen As New Pen(Color.Green, 2) ' Curve color
         gZout.DrawPath(fLinePen, myPath)
+        fLinePen.Dispose()
+        myPath.Dispose()
     End Sub
     Public Sub DrawZoutLCCurve(gZout As Graphics)
         ' xGridLine(0) contains the position of the first decade, xGridLine(1) to xGridLine(89) contain the positions of its linear grid lines,
@@ -309,6 +321,8 @@ Partial Public Class AcadieR0PIDUC
 
         Dim fLinePen As New Pen(Color.Red, 2) ' Curve color
         gZout.DrawPath(fLinePen, myPath)
+        fLinePen.Dispose()
+        myPath.Dispose()
     End Sub
     ''' <summary>
     ''' Scroll is raised only by mouse or keyboard moves, so setting trkPreset.Value in code leaves
