@@ -41,7 +41,7 @@ Private Sub btnWriteToModelAT_Click(sender As System.Object, e As System.EventAr
             ' 1500 kHz the half is 750 = 2*256 + 238, so the high byte is 8 + 2 = 10 and the low
             ' byte is 238. Odd values cannot be sent exactly in this range.
             temp2 = 8 + (switchFreq \ 512)
-            temp1 = CInt((switchFreq / 2.0) Mod 256)
+            temp1 = CInt((switchFreq \ 2) Mod 256)
         Else
             ' Up to 1023 the value is sent unscaled. For 1000 kHz the high byte is 3 and the low
             ' byte is 232.
@@ -103,6 +103,8 @@ Private Sub btnWriteToModelAT_Click(sender As System.Object, e As System.EventAr
             lblFsw.Text = "Fsw : " & Format(CInt(txtFswAT.Text), "0 KHz")
             lblLoadline.Text = "Loadline : " & Format(CSng(txtLoadlineAT.Text), "0.0 mΩ")
         ElseIf result = MsgBoxResult.No Then
+        ElseIf result = MsgBoxResult.Cancel Then
+            Exit Sub
         Else
             MsgBox("How did you select a result that isn't even available?!")
         End If
@@ -184,6 +186,8 @@ Private Sub btnWriteToModelAT_Click(sender As System.Object, e As System.EventAr
             SetValue(nudKpole1, nudKpole1AT.Value)
             SetValue(nudKpole2, nudKpole2AT.Value)
         ElseIf result = MsgBoxResult.No Then
+            Exit Sub
+        ElseIf result = MsgBoxResult.Cancel Then
             Exit Sub
         Else
             MsgBox("How did you select a result that isn't even available?!")
@@ -331,18 +335,18 @@ End Sub
 
         ' Choose the + or - sign
         zero1 = (-bTerm - NegBSqrt4AC) / (2 * aTerm)
-        ' When operand is negative, Abs still yields two real numbers. Only the sign of each root
-        ' decides its label below.
+        ' When operand is negative, Abs still yields two real numbers. The sign of operand and of
+        ' each root decide its label below.
         zero2 = (-bTerm + NegBSqrt4AC) / (2 * aTerm)
 
         ' Display zeros in kHz and only if they're real
-        If zero1 >= 0 Then
+        If zero1 >= 0 AndAlso operand >= 0 Then
             txtZero1AT.Text = Format(zero1 / 1000.0F, "##0.0")
         Else
             txtZero1AT.Text = "Imaginary"
         End If
 
-        If zero2 >= 0 Then
+        If zero2 >= 0 AndAlso operand >= 0 Then
             txtZero2AT.Text = Format(zero2 / 1000.0F, "##0.0")
         Else
             txtZero2AT.Text = "Imaginary"
@@ -350,8 +354,8 @@ End Sub
     End Sub
 
     ''' <summary>
-    ''' Runs for every AutoTune input. An empty or non-numeric field throws inside the Try and
-    ''' leaves every output as it was, with no message.
+    ''' Runs for every AutoTune input. An empty or non-numeric field throws inside the Try, and
+    ''' the status shows an error in red.
     ''' </summary>
     Private Sub txtParametersChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCoutAT.TextChanged, txtLoutAT.TextChanged, txtNumOfPhasesAT.TextChanged, txtLoadlineAT.TextChanged, txtFswAT.TextChanged, nudKpole2AT.ValueChanged, nudKpole1AT.ValueChanged, nudKdAT.ValueChanged, nudKiAT.ValueChanged, nudKpAT.ValueChanged
         If formLoaded Then
@@ -416,7 +420,8 @@ End Sub
                 End If
 
             Catch ex As Exception
-
+                AcadiaPID.tssMessage.Text = "Check AutoTune input values: " & ex.Message
+                AcadiaPID.tssMessage.ForeColor = Color.Red
             End Try
 
 
