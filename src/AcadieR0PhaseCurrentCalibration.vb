@@ -135,10 +135,10 @@ Public Class AcadieR0PhaseCurrentCalibration
             Dim MaxTrueMaxNumPhasesLoop2 As Integer = CInt(2 ^ AcadieR0RegisterList.AcadieR0.LOOP_2_PHASE_ACTIVE_MAX.Length)
 
             ReadRegister(deviceIndex, AcadieR0RegisterList.AcadieR0.LOOP_2_PHASE_ACTIVE_MAX_TRIM)
-            Dim Loop2_Trim_Max_Phases As Integer = GetWordRegisterValue(deviceIndex, AcadieR0RegisterList.AcadieR0.LOOP_2_PHASE_ACTIVE_MAX_TRIM)
+            Dim Loop2_Trim_Max_Phases As Integer = GetWordRegisterValue(deviceIndex, AcadieR0RegisterList.AcadieR0.LOOP_2_PHASE_ACTIVE_MAX_TRIM) + 1
             Log("Trim Max: " & Loop2_Trim_Max_Phases)
             ReadRegister(deviceIndex, AcadieR0RegisterList.AcadieR0.LOOP_2_PHASE_ACTIVE_MAX)
-            Dim Loop2_User_Max_Phases As Integer = GetWordRegisterValue(deviceIndex, AcadieR0RegisterList.AcadieR0.LOOP_2_PHASE_ACTIVE_MAX)
+            Dim Loop2_User_Max_Phases As Integer = GetWordRegisterValue(deviceIndex, AcadieR0RegisterList.AcadieR0.LOOP_2_PHASE_ACTIVE_MAX) + 1
             Log("User Max: " & Loop2_User_Max_Phases)
 
             If Loop2_User_Max_Phases < Loop2_Trim_Max_Phases Then
@@ -244,6 +244,7 @@ Public Class AcadieR0PhaseCurrentCalibration
             Log("Error writing to IR Debug Lock")
             Log("Error code: " & PMBusWriteError)
             tssMessage.ForeColor = Color.Red
+            CleanupVRTT("Write failure when writing to ir_debug_lock. Aborting Phase Current Calibration.")
             Return
         End If
 
@@ -255,6 +256,7 @@ Public Class AcadieR0PhaseCurrentCalibration
             Log("Error writing to Phase Gating")
             Log("Error code: " & PMBusWriteError)
             tssMessage.ForeColor = Color.Red
+            CleanupVRTT("Write failure when writing to phase_gate. Aborting Phase Current Calibration.")
             Return
         End If
 
@@ -276,6 +278,7 @@ Public Class AcadieR0PhaseCurrentCalibration
                 tssMessage.Text = "Write failure when writing to l0_select_phase. Error code: " & PMBusWriteError
                 Log("Error writing to L1 select_phase")
                 tssMessage.ForeColor = Color.Red
+                CleanupVRTT("Write failure when writing to select_phase. Aborting Phase Current Calibration.")
                 Return
             End If
 
@@ -284,6 +287,7 @@ Public Class AcadieR0PhaseCurrentCalibration
                 Log("Error writing to L1 px_select")
                 tssMessage.Text = "Write failure when writing to px_select. Error code: " & PMBusWriteError
                 tssMessage.ForeColor = Color.Red
+                CleanupVRTT("Write failure when writing to px_select. Aborting Phase Current Calibration.")
                 Return
             End If
 
@@ -431,8 +435,9 @@ Public Class AcadieR0PhaseCurrentCalibration
                     Return
                 End If
                 ' Each pass moves gain by exactly one count and re-averages ten readings. The loop
-                ' ends only when the error is under 0.25 A or when the next step would leave
-                ' -32..31.
+                ' ends when the error is under 0.25 A, when the next step would leave -32..31, or
+                ' after more steps than the gain range spans.
+                Dim gainStepCount As Integer = 0
                 Do
                     Dim tempVal As Single = 0
                     'Average 10 current readings
@@ -478,6 +483,11 @@ Public Class AcadieR0PhaseCurrentCalibration
                         Log("We are within the expected tolerance.")
 
                         Exit Do
+                    End If
+                    gainStepCount += 1
+                    If gainStepCount > MAX_PHASE_IOUT_GAIN - MIN_PHASE_IOUT_GAIN + 1 Then
+                        CleanupVRTT("Phase Iout gain did not settle within tolerance. Aborting Phase Current Calibration.")
+                        Return
                     End If
                     Dim phaseIoutGainRegister As stRegisterList = phaseIoutRegisters(iPhaseNo)
                     Log("Read Isense Gain registers")
@@ -622,6 +632,11 @@ Public Class AcadieR0PhaseCurrentCalibration
             Log(message)
         End If
 
+        'Disable Phase Gating
+        WriteWordRegister(deviceIndex, AcadieR0RegisterList.AcadieR0.PHASE_GATE, 0)
+        'Enable IR Debug Lock
+        WriteWordRegister(deviceIndex, AcadieR0RegisterList.AcadieR0.IR_DEBUG_LOCK, 1)
+
         'Restore OPERATION
         pmbWriteByte(targetPMBusAddress, TargetLoopNumber, 1, origOPERATION)    'Address and Page refer to the DraleTia 4.0 User's guide issued as of 3/13/2014
         'Restore ON_OFF_CONFIG
@@ -735,6 +750,8 @@ Public Class AcadieR0PhaseCurrentCalibration
 
             Next
             manualControlsAlreadyLoaded = True
+            btnCalibratePhaseCurrent.Visible = False
+            txtCalibratePhaseCurrentsOutput.Visible = False
         Else
             ' Everything is shown first, then the two automatic-only controls are hidden again.
             For Each ctrl As Control In Me.Controls
@@ -824,6 +841,9 @@ Public Class AcadieR0PhaseCurrentCalibration
         szCmd = "0 Write Load Off"
         iErrCheck = IntelVRTTControl.GeneralAccess(szCmd, szOutput, &H7F)
         If iErrCheck <> 0 Then
+            Log("Unable to shut off load, VRTT communication failure.")
+            tssMessage.Text = "Unable to shut off load, VRTT communication failure."
+            tssMessage.ForeColor = Color.Red
         Else
             Log(iErrCheck)
         End If
