@@ -87,7 +87,7 @@ Partial Public Class BaxterChecker
 
         ' 40 = 28h and 50 = 32h, as quoted in the note.
         CheckRegisterRange(Baxter.LOOP_1_KD, 40, 50, "normal range for PID_D is 28h to 32h")                            ' PID_D (Loop1) - module 18
-        CheckRegisterRange(Baxter.LOOP_1_KI, 36, 55, "normal range for PID_I is 1Eh to 28h")                            ' PID_I (Loop1) - module 18       
+        CheckRegisterRange(Baxter.LOOP_1_KI, 30, 40, "normal range for PID_I is 1Eh to 28h")                            ' PID_I (Loop1) - module 18       
         ' 29 = 1Dh and 37 = 25h, as quoted in the note.
         CheckRegisterRange(Baxter.LOOP_1_KP, 29, 37, "normal range for PID_P is 1Dh to 25h")                            ' PID_P (Loop1) - module 18
         CheckRegisterRange(Baxter.LOOP_1_KPOLE1, 2, 8, "normal range for pole 1 is 2h to 8h")                           ' PID_pole 1 (Loop1) - module 18
