@@ -76,7 +76,7 @@ Partial Public Class BaxterChecker
         CheckRegisterValue(BaxterRegisterList.Baxter.LOOP_1_HSPB_HTH, 2, "set HSPBAL error threshold to 8mV")
         ' &H28 to &H32 is 40 to 50 decimal.
         CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_1_KD, &H28, &H32, "normal range for PID_D is 28h to 32h")
-        CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_1_KI, &H24, &H37, "normal range for PID_I is 1Eh to 28h")
+        CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_1_KI, &H1E, &H28, "normal range for PID_I is 1Eh to 28h")
         CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_1_KP, &H1D, &H25, "normal range for PID_P is 1Dh to 25h")
         CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_1_KPOLE1, 2, 8, "normal range for pole 1 is 2h to 8h")
         CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_1_KPOLE2, 3, 10, "normal range for pole 2 is 3h to Ah")
