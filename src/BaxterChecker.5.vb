@@ -99,9 +99,9 @@ Partial Public Class BaxterChecker
         CheckRegisterValue(BaxterRegisterList.Baxter.LOOP_1_HSPB_HTH, 2, "set HSPBAL error threshold to 8mV")
         ' The bounds are decimal and the note gives them in hex: 40 = 28h, 50 = 32h.
         CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_1_KD, 40, 50, "normal range for PID_D is 28h to 32h")
-        ' Loop 1 accepts 36 to 55. Loop 2 uses its own bounds of 30 to 40, so the PID_I limits are
-        ' not shared between loops.
-        CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_1_KI, 36, 55, "normal range for PID_I is 1Eh to 28h")
+        ' Loop 1 accepts 30 to 40 (1Eh to 28h). Loop 2 uses the same bounds, so the PID_I limits are
+        ' shared between loops.
+        CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_1_KI, 30, 40, "normal range for PID_I is 1Eh to 28h")
         ' 29 = 1Dh and 37 = 25h.
         CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_1_KP, 29, 37, "normal range for PID_P is 1Dh to 25h")
         CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_1_KPOLE1, 2, 8, "normal range for pole 1 is 2h to 8h")
@@ -172,7 +172,7 @@ Partial Public Class BaxterChecker
             CheckRegisterValue(BaxterRegisterList.Baxter.LOOP_2_HSPB_FTH, 1, "set HSPBAL frquency threshold to 46KHz")
             CheckRegisterValue(BaxterRegisterList.Baxter.LOOP_2_HSPB_HTH, 2, "set HSPBAL error threshold to 8mV")
             CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_2_KD, 40, 50, "normal range for PID_D is 28h to 32h")
-            ' 30 = 1Eh and 40 = 28h, matching the note. Loop 1 uses different bounds.
+            ' 30 = 1Eh and 40 = 28h, matching the note. Loop 1 uses the same bounds.
             CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_2_KI, 30, 40, "normal range for PID_I is 1Eh to 28h")
             CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_2_KP, 29, 37, "normal range for PID_P is 1Dh to 25h")
             CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_2_KPOLE1, 2, 8, "normal range for pole 1 is 2h to 8h")
