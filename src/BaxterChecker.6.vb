@@ -143,9 +143,9 @@ Partial Public Class BaxterChecker
         ' together.
         CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_1_KD, 40, 50, "normal range for PID_D is 28h to 32h")
 
-        ' The message gives 1Eh to 28h (30 to 40), as loop 2 uses, but the limits passed here are
-        ' 36 to 55.
-        CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_1_KI, 36, 55, "normal range for PID_I is 1Eh to 28h")
+        ' The message gives 1Eh to 28h (30 to 40), as loop 2 uses, and the limits passed here
+        ' match it.
+        CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_1_KI, 30, 40, "normal range for PID_I is 1Eh to 28h")
 
         ' 29 and 37 are the decimal forms of the 1Dh and 25h in the message.
         CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_1_KP, 29, 37, "normal range for PID_P is 1Dh to 25h")
