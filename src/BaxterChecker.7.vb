@@ -58,7 +58,7 @@ Partial Public Class BaxterChecker
         CheckRegisterValue(BaxterRegisterList.Baxter.LOOP_1_HSPB_HTH, 2, "set HSPBAL error threshold to 8mV")
         ' Bounds are passed in decimal, and the note quotes them in hex: 40 to 50 is 28h to 32h.
         CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_1_KD, 40, 50, "normal range for PID_D is 28h to 32h")
-        CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_1_KI, 36, 55, "normal range for PID_I is 1Eh to 28h")
+        CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_1_KI, 30, 40, "normal range for PID_I is 1Eh to 28h")
         ' 29 to 37 in decimal is 1Dh to 25h, as the note gives.
         CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_1_KP, 29, 37, "normal range for PID_P is 1Dh to 25h")
         CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_1_KPOLE1, 2, 8, "normal range for pole 1 is 2h to 8h")
@@ -126,8 +126,7 @@ Partial Public Class BaxterChecker
             CheckRegisterValue(BaxterRegisterList.Baxter.LOOP_2_HSPB_FTH, 1, "set HSPBAL frquency threshold to 46KHz")
             CheckRegisterValue(BaxterRegisterList.Baxter.LOOP_2_HSPB_HTH, 2, "set HSPBAL error threshold to 8mV")
             CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_2_KD, 40, 50, "normal range for PID_D is 28h to 32h")
-            ' Loop 2 uses 30 to 40 (1Eh to 28h) for PID_I, not the 36 to 55 used for loop 1. Keep
-            ' the two loops' ranges separate when editing either.
+            ' Loop 2 uses 30 to 40 (1Eh to 28h) for PID_I, the same range as loop 1.
             CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_2_KI, 30, 40, "normal range for PID_I is 1Eh to 28h")
             CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_2_KP, 29, 37, "normal range for PID_P is 1Dh to 25h")
             CheckRegisterRange(BaxterRegisterList.Baxter.LOOP_2_KPOLE1, 2, 8, "normal range for pole 1 is 2h to 8h")
