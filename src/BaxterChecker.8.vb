@@ -59,7 +59,7 @@ Partial Public Class BaxterChecker
         ' Bounds are written in decimal while the messages quote hex: 40 = 28h and 50 = 32h. KP
         ' below follows the same pattern, with 29 = 1Dh and 37 = 25h.
         CheckRegisterRange(Baxter.LOOP_1_KD, 40, 50, "normal range for PID_D is 28h to 32h")
-        CheckRegisterRange(Baxter.LOOP_1_KI, 36, 55, "normal range for PID_I is 1Eh to 28h")
+        CheckRegisterRange(Baxter.LOOP_1_KI, 30, 40, "normal range for PID_I is 1Eh to 28h")
         CheckRegisterRange(Baxter.LOOP_1_KP, 29, 37, "normal range for PID_P is 1Dh to 25h")
         CheckRegisterRange(Baxter.LOOP_1_KPOLE1, 2, 8, "normal range for pole 1 is 2h to 8h")
         CheckRegisterRange(Baxter.LOOP_1_KPOLE2, 3, 10, "normal range for pole 2 is 3h to Ah")
@@ -224,7 +224,7 @@ Partial Public Class BaxterChecker
             GlobalVariables.TotalCheckerList += 1
 
             CheckerList = Nothing
-            CheckerList.Register = Baxter.LOOP_1_SVID_LOCAL_ADDR
+            CheckerList.Register = Baxter.LOOP_2_SVID_LOCAL_ADDR
             CheckerList.Value = GetRegisterValue(GlobalVariables.SelectedDeviceIndex, Baxter.LOOP_2_SVID_LOCAL_ADDR)
             CheckerList.NewValue = "1"
             CheckerList.Explained = "Loop 2 SVID address is the same as loop 1"
@@ -267,7 +267,7 @@ Partial Public Class BaxterChecker
         If SvidAddress = &HE Or SvidAddress = &HF Then
 
             CheckerList = Nothing
-            CheckerList.Register = Baxter.LOOP_1_SVID_LOCAL_ADDR
+            CheckerList.Register = Baxter.LOOP_2_SVID_LOCAL_ADDR
             CheckerList.Value = GetRegisterValue(GlobalVariables.SelectedDeviceIndex, Baxter.LOOP_2_SVID_LOCAL_ADDR)
             CheckerList.NewValue = "1"
             CheckerList.Explained = "SVID address 0x" & Hex(SvidAddress) & " is reserved for broadcasting"
