@@ -463,9 +463,11 @@ Partial Public Class BaxterChecker
         Next
 
         ' halfBin is the distance down to the last entry not above freq, and searchFreq is the
-        ' first entry above it. A freq below the first entry returns -1, and a freq at or above
-        ' the last entry returns kpole.Length.
-        If searchFreq - freq > halfBin Then
+        ' first entry above it. A freq below the first entry returns 0, and a freq at or above
+        ' the last entry returns kpole.Length - 1.
+        If index = 0 Then
+            Return 0
+        ElseIf index = kpole.Length OrElse searchFreq - freq > halfBin Then
             Return index - 1
         Else
             Return index
