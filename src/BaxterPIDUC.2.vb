@@ -69,14 +69,14 @@ Partial Public Class BaxterPIDUC
     If bodePhaseMargin = -1 Then
       Me.txtPhaseMargin.Text = "N/A"
     Else
-      ' Abs drops the sign, so a negative margin reads the same as a positive one.
-      Me.txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
+      ' The sign is kept, so a negative margin reads as negative.
+      Me.txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
     End If
 
     If bodeGainMargin = -1 Then
       Me.txtGainMargin.Text = "N/A"
     Else
-      Me.txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+      Me.txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
     End If
 
   End Sub
