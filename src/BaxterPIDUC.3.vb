@@ -528,6 +528,15 @@ Partial Public Class BaxterPIDUC
             endLinePoint.Y -= sectionHeight
         Next
 
+        magHorizontalLine.Dispose()
+        magHorizontalLineZero.Dispose()
+        magLogVerticalLines.Dispose()
+        magLogVerticalgrid.Dispose()
+        magVertcalLine.Dispose()
+        shFmtFont.Dispose()
+        magnitudeShFmtFont.Dispose()
+        fontAngle.Dispose()
+        magnitudeShFmt.Dispose()
     End Sub
 
     'Draw phase and gain curves
@@ -607,6 +616,8 @@ Partial Public Class BaxterPIDUC
 
         Dim GainPen As New Pen(Color.Green, 2)
         gBode.DrawPath(GainPen, GainGrphPath)
+        GainPen.Dispose()
+        GainGrphPath.Dispose()
 
         ' -------------- Plotting the Bode Phase Curve --------------
 
@@ -639,5 +650,7 @@ Partial Public Class BaxterPIDUC
         PhasePen.DashStyle = Drawing2D.DashStyle.Custom
         PhasePen.DashPattern = shadowPattern
         gBode.DrawPath(PhasePen, PhaseGrphPath)
+        PhasePen.Dispose()
+        PhaseGrphPath.Dispose()
     End Sub
 End Class
