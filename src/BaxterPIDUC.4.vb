@@ -14,6 +14,7 @@ Partial Public Class BaxterPIDUC
         'Initialize the IRF6810 MOSFET
         cboHsMosfet.Items.Add("IRF6810_25V")
         hsMosfet(i).PartNo = "IRF6810"
+        hsMosfet(i).Rds = 5.6
         hsMosfet(i).Rds10v = 4.0
         hsMosfet(i).Rg = 0.4
         hsMosfet(i).Vth = 1.6
