@@ -192,6 +192,17 @@ Partial Public Class BaxterPIDUC
             pt4.Y = pt4.Y - sngDeltaY
         Next
 
+        PenZoutG.Dispose()
+        PenZoutL.Dispose()
+        PenMinor.Dispose()
+        PenMajor.Dispose()
+        PenAxis.Dispose()
+        FntPats.Dispose()
+        FntGrid.Dispose()
+        FntPhase.Dispose()
+        FntBode.Dispose()
+        sf.Dispose()
+
     End Sub
 
     ''' <summary>
@@ -284,6 +295,8 @@ Partial Public Class BaxterPIDUC
         Dim PenG As Pen
         PenG = New Pen(Color.Green, 2)
         gZout.DrawPath(PenG, gp)
+        PenG.Dispose()
+        gp.Dispose()
 
     End Sub
     ''' <summary>
@@ -372,6 +385,8 @@ Partial Public Class BaxterPIDUC
         Dim PenG As Pen
         PenG = New Pen(Color.Red, 2)
         gZout.DrawPath(PenG, gp)
+        PenG.Dispose()
+        gp.Dispose()
 
     End Sub
 
