@@ -298,7 +298,7 @@ Public Class BaxterProgrammer
 
         If ErrorCode = 0 And tmpStr = "000" Then
             txtLog.AppendText("   Read OTP succeeded" & vbCrLf)
-            Return False
+            Return True
         Else
             txtLog.AppendText("   Error : read OTP failed" & vbCrLf)
             Return False
@@ -320,7 +320,7 @@ Public Class BaxterProgrammer
 
         System.Threading.Thread.Sleep(50)
 
-        ErrorCode = UsbCommandModule.I2cReadRegister(Baxter.OTP_COMMAND.Address)
+        ErrorCode = ErrorCode Or UsbCommandModule.I2cReadRegister(Baxter.OTP_COMMAND.Address)
         ' Programming counts as done only if the write and read-back report no error and the first
         ' three bits of the status are "000".
         tmpStr = UtilityModule.Hex2Bin(GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Buffer(Baxter.OTP_COMMAND.Address), -1).Substring(0, 3)
@@ -351,7 +351,7 @@ Public Class BaxterProgrammer
         ' The user section waits 200 ms before reading the status back, where trim and mfr wait 50
         ' ms.
         System.Threading.Thread.Sleep(200)
-        ErrorCode = UsbCommandModule.I2cReadRegister(Baxter.OTP_COMMAND.Address)
+        ErrorCode = ErrorCode Or UsbCommandModule.I2cReadRegister(Baxter.OTP_COMMAND.Address)
         tmpStr = UtilityModule.Hex2Bin(GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Buffer(Baxter.OTP_COMMAND.Address), -1).Substring(0, 3)
         If ErrorCode = 0 And tmpStr.Substring(0, 3) = "000" Then
             chkUser.BackColor = Color.LightGreen
@@ -378,7 +378,7 @@ Public Class BaxterProgrammer
         ErrorCode = UsbCommandModule.i2cWriteRegister(Baxter.OTP_COMMAND.Address)
 
         System.Threading.Thread.Sleep(50)
-        ErrorCode = UsbCommandModule.I2cReadRegister(Baxter.OTP_COMMAND.Address)
+        ErrorCode = ErrorCode Or UsbCommandModule.I2cReadRegister(Baxter.OTP_COMMAND.Address)
 
         tmpStr = UtilityModule.Hex2Bin(GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Buffer(Baxter.OTP_COMMAND.Address), -1).Substring(0, 3)
         If ErrorCode = 0 And tmpStr.Substring(0, 3) = "000" Then
