@@ -90,7 +90,7 @@ Partial Public Class BaxterRegisterMapUC
 
         ' An orange message label marks a bus operation in progress, and clicks arriving while it
         ' is orange do nothing.
-        If usbOK And tssMessage.BackColor <> Color.Orange Then
+        If tssMessage.BackColor <> Color.Orange Then
             tssMessage.BackColor = Color.Orange
             If usbOK Then 'use usb wait 5mS
                 If SvidWriteRegB() = 0 Then
@@ -320,7 +320,7 @@ Partial Public Class BaxterRegisterMapUC
     Private Sub tsmStandard_Click(sender As System.Object, e As System.EventArgs)
         Dim tsm As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
         Dim strFileName As String
-        Dim reader As IO.StreamReader
+        Dim reader As IO.StreamReader = Nothing
         Dim strLine As String
         Dim strRegisterValue As String
 
@@ -398,6 +398,7 @@ Partial Public Class BaxterRegisterMapUC
                 End While
                 reader.Close()
             Catch ex As Exception
+                If reader IsNot Nothing Then reader.Close()
                 MsgBox("Invalid config file")
                 Exit Sub
             End Try
