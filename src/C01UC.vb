@@ -141,6 +141,7 @@ Public Class C01UC
 
         ' The box is cleared first so repeated calls replace the text instead of adding to it.
         txtHelp.Clear()
+        radSoftOff.Enabled = True
 
         Select Case GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family
             Case "Baxter", "Salem"
@@ -170,9 +171,8 @@ Public Class C01UC
                 AppendRegularText(txtHelp, "Any value not shown in the table is invalid or unsupported data, and will cause a CML fault. Bits [1:0] are reserved.")
 
             Case "Rocky", "RockyR2"
-                ' Only this branch changes Enabled. It is not set back to True anywhere in this
-                ' control, so the button stays disabled after a later call for another device or
-                ' loop.
+                ' Only this branch disables the button. It is set back to True at the start of
+                ' each call, so a later call for another device or loop enables it again.
                 If GlobalVariables.SelectedLoopIndex = 4 Then radSoftOff.Enabled = False
                 AppendRegularText(txtHelp, "[7:6] [5:4] [3:2] [1:0]" & vbNewLine)
                 AppendRegularText(txtHelp, " 01    XX     XX    XX   Soft Off" & vbNewLine)
