@@ -92,8 +92,8 @@ Public Class C02MUC
         End If
     End Sub
     ''' <summary>
-    ''' If no stop mode is selected (index -1), no inner case matches and bitString keeps its last
-    ''' read or written value.
+    ''' If no stop mode is selected (index -1) for an Enable pin setting, no inner case matches and
+    ''' bitString keeps its last read or written value. Operation only then uses hard stop.
     ''' </summary>
     Private Sub setBitString()
         Select Case cboOnOffConfigSetting.SelectedIndex
@@ -105,6 +105,8 @@ Public Class C02MUC
                         Me.bitString = Me.operationOnlyHard
                     Case softStop
                         Me.bitString = Me.operationOnlySoft
+                    Case Else
+                        Me.bitString = Me.operationOnlyHard
                 End Select
             Case enOnly
                 Select Case cboStopMode.SelectedIndex
