@@ -121,20 +121,26 @@ Public Class C1BUC
 
                     ' MaxLength 2 keeps the hex text within 00 to FF, e.g. "C0" becomes C0h, the
                     ' mask for bits 7 and 6.
-                    byte1byte0 = pmbWriteWord(data1bAddr, GlobalVariables.SelectedLoopIndex, &H1B, command(i), CByte("&H" & txtMask(i).Text))
+                    If txtMask(i).Text <> "" Then
+                        byte1byte0 = pmbWriteWord(data1bAddr, GlobalVariables.SelectedLoopIndex, &H1B, command(i), CByte("&H" & txtMask(i).Text))
+                    End If
                 Next 
             Case "Comanche"
             Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Baxter", "Salem"
 
                 For i = 0 To 5
 
-                    byte1byte0 = pmbWriteWord(data1bAddr, GlobalVariables.SelectedLoopIndex, &H1B, command(i), CByte("&H" & txtMask(i).Text))
+                    If txtMask(i).Text <> "" Then
+                        byte1byte0 = pmbWriteWord(data1bAddr, GlobalVariables.SelectedLoopIndex, &H1B, command(i), CByte("&H" & txtMask(i).Text))
+                    End If
                 Next 
             Case "Rocky", "RockyR2"
 
                 For i = 0 To 4
 
-                    byte1byte0 = pmbWriteWord(data1bAddr, GlobalVariables.SelectedLoopIndex, &H1B, command(i), CByte("&H" & txtMask(i).Text))
+                    If txtMask(i).Text <> "" Then
+                        byte1byte0 = pmbWriteWord(data1bAddr, GlobalVariables.SelectedLoopIndex, &H1B, command(i), CByte("&H" & txtMask(i).Text))
+                    End If
                 Next 
         End Select
 
