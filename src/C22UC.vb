@@ -101,8 +101,8 @@ Public Class C22UC
     End Sub
 
     ''' <summary>
-    ''' Only Salem/Baxter and the Manhattan families set Minimum. The other families keep whatever
-    ''' Minimum was set last.
+    ''' Every listed family sets Minimum: 0 for Salem/Baxter, -128 for the signed-trim families.
+    ''' Unlisted families keep whatever Minimum was set last.
     ''' </summary>
     Public Sub CustomizeUC()
         txtHelp.Clear()
@@ -118,6 +118,7 @@ Public Class C22UC
                 AppendRegularText(txtHelp, "The VOUT_TRIM has two data bytes formatted as a two’s complement binary integer. " & vbCrLf)
                 AppendRegularText(txtHelp, "The default value is 0000h. The range is -128 V to 127 V.")
             Case "AcadiaR2", "AcadiaR1", "Acadia", "AcadieR0", "TerminatorR0", "Rocky", "RockyR2"
+                nudVout.Minimum = -128
                 AppendRegularText(txtHelp, "The VOUT_TRIM command is a 2’s compliment number used to trim the commanded output voltage by adding an offset. It is most often used by the end user to trim the output voltage at the time of assembly. This might be done, for example, to adjust the voltage at the pins of a critical IC to optimize its performance. VOUT_TRIM is applied to VOUT_COMMAND, VOUT_MARGIN_HIGH and VOUT_MARGIN_LOW." & vbCrLf & vbCrLf)
                 AppendRegularText(txtHelp, "The resolution for VOUT_TRIM is determined by VOUT_MODE. With VOUT_MODE set to -8, the resolution is +/- 3.91mV / LSB. For VOUT_MODE = -9, the resolution is +/- 1.95mV / LSB. For a VOUT_MODE of -12 the resolution is +/- 0.24mV / LSB." & vbCrLf & vbCrLf)
                 AppendRegularText(txtHelp, "The output voltage will slew the specified difference at the VOUT_TRANSITION_RATE rate.")
