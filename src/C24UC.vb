@@ -152,6 +152,7 @@ Public Class C24UC
 
             Case "Comanche"
                 'No XDP support for XDP, only GUI mode
+                Exit Sub
 
             Case "Baxter", "Salem"
                 Dim VmodeIndex As Integer = CommandName2Index(SelectedDeviceIndex, SelectedLoopIndex, "VOUT_MODE")
@@ -168,12 +169,14 @@ Public Class C24UC
                     sBin = sBin.Substring(3)
                     Exponent = Sbin2Sng(sBin)
 
+                Else
+                    Exit Sub
                 End If
         End Select
 
-        ' Exponent stays 0 for Comanche and for loops 4 and up, so the volts are sent unscaled.
-        ' 1.2 V at exponent -8 gives 307.2.
-        u16data = (nudVoutMax.Value / (2 ^ Exponent))
+        ' Nothing is written for Comanche or for loops 4 and up, as no exponent is known there.
+        ' 1.2 V at exponent -8 gives 307.2, rounded to 307.
+        u16data = Math.Round(nudVoutMax.Value / (2 ^ Exponent))
 
         ' &H24 is VOUT_MAX. The low byte goes first, then the high byte. 307.2 goes out as about
         ' &H33 then &H01.
