@@ -46,9 +46,9 @@ Public Class C25UC
 
             FbVoltage = VoutNumber * 2 ^ exponent
 
-            ' Values above 5 V are shown as 5 here, while Read limits at 128.
-            If FbVoltage > 5 Then
-                UtilityModule.SetValue(nudVout, 5)
+            ' 128 matches nudVout.Maximum, the same limit Read uses.
+            If FbVoltage > 128 Then
+                UtilityModule.SetValue(nudVout, 128)
             Else
                 UtilityModule.SetValue(nudVout, FbVoltage)
             End If
