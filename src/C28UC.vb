@@ -80,8 +80,9 @@ Public Class C28UC
 
         Select Case Device(SelectedDeviceIndex).Family
             Case "Manhattan", "Baxter", "Salem", "ManhattanSVID", "ManhattanSVIDR1"
-                ' Lowering Maximum clamps a larger entry before it is encoded.
-                nudVoutDroop.Maximum = 16
+                ' Lowering Maximum clamps a larger entry before it is encoded. 7.992 is 1023/128 at
+                ' three decimals, so the mantissa stays within 11 signed bits and a read of it fits.
+                nudVoutDroop.Maximum = 7.992
                 scalingFactor = -7
                 ' With exponent -7 the mantissa is value * 128. For example, 1.2 mΩ gives 153.6,
                 ' rounded to 154.
