@@ -67,7 +67,7 @@ Public Class C33UC
                         If (nudFsw.Value < 166) Then
                             lblWarning.Visible = True
                             lblWarning.Text = "The range of switching frequency" & vbCrLf & " is from 166KHz to 1500 KHz."
-                        Else
+                        ElseIf FswKHz >= FswMin And FswKHz <= FswMax Then
                             lblWarning.Visible = False
                         End If
 
@@ -122,7 +122,7 @@ Public Class C33UC
             If (nudFsw.Value < 200) Then
                 lblWarning.Visible = True
                 lblWarning.Text = "The range of switching frequency" & vbCrLf & " is from 200KHz to 2MHz."
-            Else
+            ElseIf FswKHz >= FswMin And FswKHz <= FswMax Then
                 lblWarning.Visible = False
             End If
 
@@ -179,7 +179,7 @@ Public Class C33UC
                         If (nudFsw.Value < 166) Then
                             lblWarning.Visible = True
                             lblWarning.Text = "The range of switching frequency" & vbCrLf & " is from 166KHz to 1500 KHz."
-                        Else
+                        ElseIf FswKHz >= FswMin And FswKHz <= FswMax Then
                             lblWarning.Visible = False
                         End If
 
@@ -229,7 +229,7 @@ Public Class C33UC
                     If (nudFsw.Value < 200) Then
                         lblWarning.Visible = True
                         lblWarning.Text = "The range of switching frequency" & vbCrLf & " is from 200KHz to 2MHz."
-                    Else
+                    ElseIf FswKHz >= FswMin And FswKHz <= FswMax Then
                         lblWarning.Visible = False
                     End If
             End Select
@@ -277,10 +277,10 @@ Public Class C33UC
         ' gives higherbyte 10 (&H0A) and lowerbyte 238 (&HEE), mantissa 750.
         If Fsw > 1023 Then
             higherbyte = 8 + Fsw \ 512
-            ' / binds tighter than Mod, so this is (Fsw / 2) Mod 256. With exponent 1 only even
-            ' frequencies can be represented, and an odd Fsw is rounded when it is stored in the
-            ' Byte.
-            lowerbyte = Fsw / 2 Mod 256
+            ' This is (Fsw \ 2) Mod 256. With exponent 1 only even
+            ' frequencies can be represented, and an odd Fsw is truncated to the even value
+            ' below.
+            lowerbyte = (Fsw \ 2) Mod 256
         Else
             If radExp0.Checked = True Then
                 ' With exponent 0 the mantissa is Fsw itself. For example, 800 gives &H03 and
@@ -289,7 +289,7 @@ Public Class C33UC
                 lowerbyte = Fsw Mod 256
             ElseIf radExp1.Checked = True Then
                 higherbyte = 8 + Fsw \ 512
-                lowerbyte = Fsw / 2 Mod 256
+                lowerbyte = (Fsw \ 2) Mod 256
             End If
         End If
 
