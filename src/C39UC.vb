@@ -267,7 +267,7 @@ Public Class C39UC
 
                         nudIoutCalOffset.Maximum = 0.999
                         nudIoutCalOffset.Minimum = -1
-                        nudIoutCalOffset.Increment = 0.0009675625
+                        nudIoutCalOffset.Increment = 0.0009765625
                         nudIoutCalOffset.DecimalPlaces = 3
 
                     Else
