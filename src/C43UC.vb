@@ -135,11 +135,11 @@ Public Class C43UC
 
     ''' <summary>
     ''' This rebuilds the help text for the device family, and an unlisted family leaves it empty.
-    ''' Only the Rocky branch sets btnWrite visible again, so other branches keep the visibility the
-    ''' previous call left.
+    ''' btnWrite is made visible first, and a branch hides it for a read-only loop.
     ''' </summary>
     Sub CustomizeUC()
         txtHelp.Clear()
+        btnWrite.Visible = True
         Select Case Device(SelectedDeviceIndex).Family
             Case "Baxter", "Salem"
                 AppendRegularText(txtHelp, "The VOUT_UV_WARN_LIMIT command sets threshold for the output voltage low warning. " & _
