@@ -164,6 +164,11 @@ Public Class C46UC
                 Else
                     ' The list entry is a string converted for the division. "12" gives mantissa
                     ' 24, word 0xF818.
+                    If cboOCFaultLimit.SelectedItem Is Nothing Then
+                        lblWarning.Visible = True
+                        picWrite.Image = My.Resources.Close
+                        Exit Sub
+                    End If
                     Iout = Math.Round(cboOCFaultLimit.SelectedItem / 0.5)
                     lowByte = Iout Mod 256
                     highByte = Bin2Byte("11111000") + (Iout \ 256)
@@ -183,7 +188,7 @@ Public Class C46UC
                         lowByte = Iout Mod 256
                         highByte = Bin2Byte("11110000") + (Iout \ 256)
                         'Enabling 255.75A for Loop1 as per spec version 2.6.
-                        nudIoutOCFaultLimit.Maximum = 256
+                        nudIoutOCFaultLimit.Maximum = 25575 / 100
                     Else
                         ' 0.03125 is 2^-5, exponent bits 11011. 15.969 A rounds to mantissa 511,
                         ' so the low byte is 0xFF and the high byte 0xD9.
@@ -193,7 +198,7 @@ Public Class C46UC
                         highByte = Bin2Byte("11011000") + (Iout \ 256)
                         ' Both Maximum changes in this case happen after the value was taken for
                         ' encoding, so they affect later entry, not this write.
-                        nudIoutOCFaultLimit.Maximum = 128
+                        nudIoutOCFaultLimit.Maximum = 15969 / 1000
                     End If
                 End If
             Case "Acadia", "AcadiaR1", "AcadiaR2", "TerminatorR0", "Evsanor", "AcadieR0"
@@ -202,6 +207,10 @@ Public Class C46UC
                 Iout = Math.Round(nudIoutOCFaultLimit.Value / 2)
                 lowByte = Iout Mod 256
                 highByte = Bin2Byte("00001000") + (Iout \ 256)
+            Case Else
+                Iout = Math.Round(nudIoutOCFaultLimit.Value / 0.5)
+                lowByte = Iout Mod 256
+                highByte = Bin2Byte("11111000") + (Iout \ 256)
         End Select
 
         arrayByte = pmbWriteWord(nIndex, &H46, lowByte, highByte)
