@@ -139,6 +139,8 @@ Public Class C47UC
                     DataByte = &HB8
                 End If
             Case Else
+                Me.picWrite.Image = My.Resources.Close
+                Exit Sub
         End Select
         Result = pmbWriteByte(DA, &H47, DataByte)
         ' A result of 0 means the write succeeded.
