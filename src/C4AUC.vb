@@ -189,8 +189,8 @@ Public Class C4AUC
 
                         AppendRegularText(Me.txtHelp, "The range is 0 to 0.9960375A with a resolution of 0.0039625A. The exponent is -8." & vbCrLf & vbCrLf)
                         nudIoutOCWarnLimit.DecimalPlaces = 4
-                        nudIoutOCWarnLimit.Increment = New Decimal(3.9625 * 10 ^ (-3))
-                        nudIoutOCWarnLimit.Maximum = New Decimal(9.660375 * 10 ^ -1)
+                        nudIoutOCWarnLimit.Increment = New Decimal(3.90625 * 10 ^ (-3))
+                        nudIoutOCWarnLimit.Maximum = New Decimal(9.960375 * 10 ^ -1)
                         nudIoutOCWarnLimit.ReadOnly = False
 
                         btnWrite.Visible = True
