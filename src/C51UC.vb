@@ -32,6 +32,10 @@ Public Class C51UC
 
                 SetValue(trkOvtpThresh, trkOvtpThresh.Maximum)
 
+            ElseIf (NewValue < trkOvtpThresh.Minimum) Then
+
+                SetValue(trkOvtpThresh, trkOvtpThresh.Minimum)
+
             Else
 
                 SetValue(trkOvtpThresh, NewValue)
@@ -72,6 +76,7 @@ Public Class C51UC
 
 
                 Case "Acadia"
+                    trkOvtpThresh.Minimum = 0
 
                     If (GlobalVariables.SelectedLoopIndex = 0) Then
                         TsenseMethod = GetWordRegisterValue(GlobalVariables.SelectedDeviceIndex, AcadiaRegisterList.Acadia.L0_D2A_TSEN_SEL_MODE_TSEN)
@@ -86,6 +91,7 @@ Public Class C51UC
                     End If
 
                 Case "AcadiaR1"
+                    trkOvtpThresh.Minimum = 0
                     If (GlobalVariables.SelectedLoopIndex = 0) Then
                         TsenseMethod = GetWordRegisterValue(GlobalVariables.SelectedDeviceIndex, AcadiaR1RegisterList.AcadiaR1.CNFG_TSEN_SEL_MODE_TSEN1)
                     Else
@@ -101,6 +107,7 @@ Public Class C51UC
 
                 ' TerminatorR0 is read through the AcadiaR2 register list.
                 Case "AcadiaR2", "TerminatorR0"
+                    trkOvtpThresh.Minimum = 0
                     If (GlobalVariables.SelectedLoopIndex = 0) Then
                         TsenseMethod = GetWordRegisterValue(GlobalVariables.SelectedDeviceIndex, AcadiaR2RegisterList.AcadiaR2.CNFG_TSEN_SEL_MODE_TSEN1)
                     Else
@@ -114,6 +121,7 @@ Public Class C51UC
                     End If
 
                 Case "AcadieR0"
+                    trkOvtpThresh.Minimum = 0
                     If (GlobalVariables.SelectedLoopIndex = 0) Then
                         TsenseMethod = GetWordRegisterValue(GlobalVariables.SelectedDeviceIndex, AcadieR0RegisterList.AcadieR0.CNFG_TSEN_SEL_MODE_TSEN1)
                     Else
@@ -149,6 +157,7 @@ Public Class C51UC
                     trkOvtpThresh.Maximum = 255
                     trkOvtpThresh.Minimum = 0
             End Select
+            lblOvtpThresh.Text = "VR_HOT : " + trkOvtpThresh.Value.ToString() + " °C"
         End Set
     End Property
 
@@ -208,6 +217,10 @@ Public Class C51UC
 
         ' OT_FAULT_LIMIT
         Dim buffr() As Byte = pmbReadWord(pmbusAddress, &H4F)
+        If (0 <> UsbError) Then
+            picWrite.Image = My.Resources.close
+            Exit Sub
+        End If
 
         ' Only the low byte of the fault limit is compared. Equal limits are allowed.
         DataFault = buffr(0)
