@@ -88,7 +88,7 @@ Public Class C5EUC
 
             'Update GUI
             vout_big_endian_buff = Byte2Bin(vout_sf_buffer(1)) + Byte2Bin(vout_sf_buffer(0))
-            vout = Sbin2Sng(vout_big_endian_buff) * (2 ^ exponent)
+            vout = Convert.ToInt32(vout_big_endian_buff, 2) * (2 ^ exponent)
             If vout > 128 Then
                 SetValue(nudVout, 128)
             ElseIf vout < 0 Then
