@@ -76,7 +76,8 @@ Public Class C65UC
                     ' carries only the exponent bits.
                     byteCommandHigh = Bin2Byte("11110000") + CByte(intTemp \ 256)
                 Else
-
+                    picWrite.Image = My.Resources.Resources.Close
+                    Exit Sub
                 End If
             Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor"
                 If SelectedLoopIndex < 2 Then
@@ -84,7 +85,8 @@ Public Class C65UC
                     byteCommandLow = (intTemp Mod 256)
                     byteCommandHigh = Bin2Byte("11110000") + CByte(intTemp \ 256)
                 Else
-
+                    picWrite.Image = My.Resources.Resources.Close
+                    Exit Sub
                 End If
         End Select
         Result = pmbWriteWord(pmbAddr, &H65, byteCommandLow, byteCommandHigh)
