@@ -1,10 +1,11 @@
 Public Class C78UC
 
     ''' <summary>
-    ''' Filled only in UpdateUC, but the Read handler also indexes it, so UpdateUC must be set
-    ''' before Read is clicked.
+    ''' Filled in the constructor and again in UpdateUC; the Read handler indexes it.
     ''' </summary>
     Dim lblStatus(7) As Label
+    Dim strBusyText, strOffText, strNoneText As String
+    Dim blnBusyEnabled, blnOffEnabled, blnNoneEnabled As Boolean
 
     Sub New()
 
@@ -12,6 +13,13 @@ Public Class C78UC
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
+        strBusyText = lblBUSY.Text
+        strOffText = lblOFF.Text
+        strNoneText = lblNONE.Text
+        blnBusyEnabled = lblBUSY.Enabled
+        blnOffEnabled = lblOFF.Enabled
+        blnNoneEnabled = lblNONE.Enabled
+        lblStatus = New Label() {lblNONE, lblCML, lblTEMP, lblVIN, lblIOUT, lblVOUt, lblOFF, lblBUSY}
 
     End Sub
 
@@ -27,6 +35,12 @@ Public Class C78UC
             lblStatus(2) = lblTEMP
             lblStatus(1) = lblCML
             lblStatus(0) = lblNONE
+            lblStatus(7).Text = strBusyText
+            lblStatus(6).Text = strOffText
+            lblStatus(0).Text = strNoneText
+            lblStatus(7).Enabled = blnBusyEnabled
+            lblStatus(6).Enabled = blnOffEnabled
+            lblStatus(0).Enabled = blnNoneEnabled
             Select Case Device(SelectedDeviceIndex).Family
                 Case "Comanche"
                     lblStatus(7).Text = "Bit 7 : Reserved"
