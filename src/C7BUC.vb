@@ -3,6 +3,8 @@ Public Class C7BUC
     Protected CommandCode As Byte = &H7B
 #Region "Variables"
     Dim lblStatus(7) As Label
+    Dim lblText(7) As String
+    Dim lblEnabled(7) As Boolean
 
 #End Region
 
@@ -14,8 +16,8 @@ Public Class C7BUC
             ' Only the first byte is used, so the array must hold at least one element.
             Dim Bits As String = Byte2Bin(value(0))
 
-            ' Read relies on this array too, so UpdateUC must be set before the Read button is
-            ' used.
+            ' Read relies on this array too; the constructor also fills it so Read works before
+            ' UpdateUC is set.
             lblStatus(7) = lblBit7
             lblStatus(6) = lblBit6
             lblStatus(5) = lblBit5
@@ -24,6 +26,12 @@ Public Class C7BUC
             lblStatus(2) = lblBit2
             lblStatus(1) = lblBit1
             lblStatus(0) = lblBit0
+
+            ' The designer's captions and states are put back before a family changes them.
+            For I As Integer = 0 To 7
+                lblStatus(I).Text = lblText(I)
+                lblStatus(I).Enabled = lblEnabled(I)
+            Next
 
             For I As Integer = 0 To 7
                 If (Bits.Substring(I, 1) = "1") Then
@@ -85,6 +93,18 @@ Public Class C7BUC
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
+        lblStatus(7) = lblBit7
+        lblStatus(6) = lblBit6
+        lblStatus(5) = lblBit5
+        lblStatus(4) = lblBit4
+        lblStatus(3) = lblBit3
+        lblStatus(2) = lblBit2
+        lblStatus(1) = lblBit1
+        lblStatus(0) = lblBit0
+        For I As Integer = 0 To 7
+            lblText(I) = lblStatus(I).Text
+            lblEnabled(I) = lblStatus(I).Enabled
+        Next
 
     End Sub
 
