@@ -5,6 +5,17 @@ Public Class C7CUC
 
     ' Status Bit label handle array
     Private lblStatus(7) As Label
+    Private lblText(7) As String
+    Private lblEnabled(7) As Boolean
+
+    Public Sub New()
+        InitializeComponent()
+        lblStatus = New Label() {lblBit0, lblBit1, lblBit2, lblBit3, lblBit4, lblBit5, lblBit6, lblBit7}
+        For idx As Integer = 0 To 7
+            lblText(idx) = lblStatus(idx).Text
+            lblEnabled(idx) = lblStatus(idx).Enabled
+        Next
+    End Sub
 
     '================================================================
     ' Purpose: Update status bit value for selected status byte
@@ -28,6 +39,12 @@ Public Class C7CUC
             lblStatus(1) = lblBit1
             lblStatus(0) = lblBit0
 
+            ' The designer's captions and states are put back before a family changes them.
+            For idx = 0 To 7
+                lblStatus(idx).Text = lblText(idx)
+                lblStatus(idx).Enabled = lblEnabled(idx)
+            Next idx
+
             ' Set status bit label array according to bit pattern in binary string
             For idx = 0 To 7
                 ' Character idx is taken as bit 7 - idx, so this needs an eight-character string
@@ -40,8 +57,6 @@ Public Class C7CUC
                 End If
             Next idx
 
-            ' Labels are only disabled or relabelled here and never restored, so a family's
-            ' changes stay for the life of the control.
             Select Case GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Family
                 Case "Manhattan", "ManhattanSVID", "ManhattanSVIDR1"
                     ' Disable unused status bit reporting for ISL6388
@@ -93,8 +108,7 @@ Public Class C7CUC
         Dim regval As Byte
         Dim idx As Integer
 
-        ' lblStatus is filled only when UpdateUC is set, so a read before that finds no labels to
-        ' colour.
+        ' lblStatus is filled when the control is made, so every label is present to colour.
         picRead.Image = Nothing                     ' Clear previous indicator
 
         ' Read PMBus
