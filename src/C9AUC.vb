@@ -81,6 +81,12 @@ Public Class C9AUC
         loop_pmb_addr = Device(SelectedDeviceIndex).LoopNumber(SelectedLoopIndex).PMBusAddress * 2
         picRead.Image = Nothing
         picWrite.Image = Nothing
+        For Each c As Char In txtMFRModel.Text
+            If Not isHex(c) Then
+                picWrite.Image = My.Resources.Resources.Close
+                Exit Sub
+            End If
+        Next
         Select Case Device(SelectedDeviceIndex).Family
             Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
                 ReDim bDataTemp(1)
