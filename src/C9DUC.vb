@@ -54,6 +54,10 @@ Public Class C9DUC
         picWrite.Image = Nothing
 
         Dim data1, data2 As Byte
+        If txtLow.Text = "" Or txtHigh.Text = "" Then
+            picWrite.Image = My.Resources.Close
+            Exit Sub
+        End If
         ' Each box must hold one or two hex digits; the "&H" prefix makes the implicit conversion
         ' read them as hex, so "1A" gives 26.
         data1 = "&H" & txtLow.Text
