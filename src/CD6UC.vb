@@ -65,7 +65,12 @@ Public Class CD6UC
         ' MaxLength 2 and the hex-only key filter keep typed input between 00 and FF, so the
         ' parsed value fits in a byte. For Baxter and Comanche, a value shown after a read has bit
         ' 7 already cleared, so it is written as 0.
-        DataW = CByte("&H" + txtLow.Text)
+        Try
+            DataW = CByte("&H" + txtLow.Text)
+        Catch ex As InvalidCastException
+            picWrite.Image = My.Resources.Close
+            Exit Sub
+        End Try
         ' A return of 0 from pmbWriteByte is treated as success.
         If pmbWriteByte(SADDR, &HD6, DataW) = 0 Then
             picWrite.Image = My.Resources.Ok
