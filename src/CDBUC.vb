@@ -21,7 +21,7 @@ Public Class CDBUC
                 value16 += value(i) * (2 ^ (8 * i))
             Next
             Select Case Device(SelectedDeviceIndex).Family
-                Case "Manhattan", "ManhattanSVID"
+                Case "Manhattan", "ManhattanSVID", "ManhattanSVIDR1"
                     exponent = -8
                 Case "Baxter", "Rocky", "RockyR2"
                     CommandIdx = CommandName2Index(SelectedDeviceIndex, SelectedLoopIndex, "VOUT_MODE")
