@@ -296,7 +296,7 @@ Public Class ComancheProgrammer
 
         If Value = 0 And VersionValue = "000" Then
             txtLog.AppendText("   Read OTP succeeded" & vbCrLf)
-            Return False
+            Return True
         Else
             txtLog.AppendText("   Error : read OTP failed" & vbCrLf)
             Return False
@@ -316,9 +316,9 @@ Public Class ComancheProgrammer
         Value = i2cWriteRegister(Comanche.OTP_COMMAND.Address)
         System.Threading.Thread.Sleep(50)
 
-        ' The burn counts as done only if the read succeeds and the top three bits of the command
-        ' register read back as "000".
-        Value = I2cReadRegister(Comanche.OTP_COMMAND.Address)
+        ' The burn counts as done only if the write and the read succeed and the top three bits of
+        ' the command register read back as "000".
+        Value = Value Or I2cReadRegister(Comanche.OTP_COMMAND.Address)
         VersionValue = Hex2Bin(Device(SelectedDeviceIndex).Buffer(Comanche.OTP_COMMAND.Address), -1)
         VersionValue = VersionValue.Substring(0, 3)
 
@@ -347,7 +347,7 @@ Public Class ComancheProgrammer
         ' ms.
         System.Threading.Thread.Sleep(200)
 
-        Value = I2cReadRegister(Comanche.OTP_COMMAND.Address)
+        Value = Value Or I2cReadRegister(Comanche.OTP_COMMAND.Address)
         VersionValue = Hex2Bin(Device(SelectedDeviceIndex).Buffer(Comanche.OTP_COMMAND.Address), -1)
         VersionValue = VersionValue.Substring(0, 3)
 
@@ -373,7 +373,7 @@ Public Class ComancheProgrammer
         Value = i2cWriteRegister(Comanche.OTP_COMMAND.Address)
         System.Threading.Thread.Sleep(50)
 
-        Value = I2cReadRegister(Comanche.OTP_COMMAND.Address)
+        Value = Value Or I2cReadRegister(Comanche.OTP_COMMAND.Address)
         VersionValue = Hex2Bin(Device(SelectedDeviceIndex).Buffer(Comanche.OTP_COMMAND.Address), -1)
         VersionValue = VersionValue.Substring(0, 3)
 
