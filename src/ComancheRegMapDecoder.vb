@@ -40,9 +40,11 @@ Public Class ComancheRegMapDecoder
         'm = counter to start writting information in Array for list view window.
         Try
 
-            ' Reads at most the first 275 rows of the designer table. Any exception ends the loop
-            ' early, and the rows already written are still shown.
+            ' Reads at most the first 275 rows of the designer table, stopping at its end or at the
+            ' first row without a name. Any exception ends the loop early, is reported, and the
+            ' rows already written are still shown.
             Do While j < 275
+                If j > reg.GetUpperBound(0) OrElse String.IsNullOrEmpty(reg(j, 2)) Then Exit Do
                 currentCatagory = reg(j, 1)
 
                 'Group registers in catagories to create master array for list view.
@@ -82,7 +84,7 @@ Public Class ComancheRegMapDecoder
                 m += 1
             Loop
         Catch ex As Exception
-
+            MessageBox.Show("The register map could not be read completely; the list is incomplete." & Environment.NewLine & ex.Message, "Register Map", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
         'Subtract one to get to index in lvwDecodeItem with a register inside.
