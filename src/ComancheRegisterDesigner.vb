@@ -174,7 +174,7 @@ Module ComancheRegisterDesigner
 {"Common", "Phase Balance", "Loop 1 HSPB Error Threshold", "loop_1_hspb_hth", "54", "0", "4", "If error exceeds this window, high speed phase balance starts. 4 mV Q."},
 {"Loop2", "Phase Balance", "Loop 2 HSPB Error Threshold", "loop_2_hspb_hth", "54", "4", "4", "If error exceeds this window, high speed phase balance starts. 4 mV Q."},
 {"Common", "Phase Balance", "Loop 1 HSPB Delta", "loop_1_hspb_delta", "5C", "0", "4", "The maximum delta during high speed phase balance. A value of 0 disables HSPB. Unit is 40 ns."},
-{"Common", "Phase Balance", "Loop 2 HSPB Delta", "loop_2_hspb_delta", "5C", "4", "4", "The maximum delta during high speed phase balance. A value of 0 disables HSPB. Unit is 40 ns."},
+{"Loop2", "Phase Balance", "Loop 2 HSPB Delta", "loop_2_hspb_delta", "5C", "4", "4", "The maximum delta during high speed phase balance. A value of 0 disables HSPB. Unit is 40 ns."},
 {"Common", "PID", "Loop 1 Kp", "loop_1_kp", "29", "2", "6", "Single-phase proportional coefficient for loop 1. Value = (4+loop_1_kp[1:0]) * 2^(loop_1_kp[5:2]-13)."},
 {"Common", "PID", "Loop 1 Ki", "loop_1_ki", "2A", "2", "6", "Single-phase integration coefficient for loop 1. Value = (4+loop_1_ki[1:0]) * 2^(loop_1_ki[5:2]-23).  "},
 {"Common", "PID", "Loop 1 Kd", "loop_1_kd", "2B", "2", "6", "Single-phase differentiation coefficient for loop 1. Value = (4+loop_1_kd[1:0]) * 2^(loop_1_kd[5:2]-10)."},
