@@ -344,6 +344,7 @@ Public Class DeviceClass
                             ' and NumberOfLoops stays 0, although Family, ProductID and the phase
                             ' limits are already set. Callers must not index the loops or the
                             ' buffer of a device built this way.
+                            dfContainer.Dispose()
                             Exit Sub
                         End If
                         AcadiaR2RegisterMapUC.CheckConfigFile(AcadiaR2EEContent, _partNumber)
@@ -365,6 +366,7 @@ Public Class DeviceClass
                         Dim DF As DefaultConfigurationFile = CType(dfContainer.cboConfigFileSelector.SelectedItem, DefaultConfigurationFile)
                         AcadiaR2CdEepromContent = DF.ConfigurationFile
                 End Select
+                dfContainer.Dispose()
 
                 _numberOfLoops = 2          ' 2 switchers
                 ReDim LoopNumber(_numberOfLoops - 1)
