@@ -24,8 +24,8 @@ Public Class EvsanorATAUC
             SetValue(nudDbDuration, GetWordRegisterValue(SelectedDeviceIndex, AcadiaR1.L0_DB_DURATION))
             SetValue(nudVLift, GetWordRegisterValue(SelectedDeviceIndex, AcadiaR1.L0_V_LIFT))
             ' Tuning on/off is kept per loop on the device record, not in a register.
-            chkTuningOn.Checked = Device(SelectedDeviceIndex).LoopNumber(0).chkATATuningOn
             SetValue(nudFcP, GetWordRegisterValue(SelectedDeviceIndex, AcadiaR1.L0_FC_P))
+            chkTuningOn.Checked = Device(SelectedDeviceIndex).LoopNumber(0).chkATATuningOn
         Else
             chkEnableDiodeBrake.Checked = Int2Bln(GetWordRegisterValue(SelectedDeviceIndex, AcadiaR1.L1_DIODE_BRAKE))
             SetValue(nudErrLth, GetWordRegisterValue(SelectedDeviceIndex, AcadiaR1.L1_ERR_LTH))
@@ -35,8 +35,8 @@ Public Class EvsanorATAUC
             SetValue(nudFcD, GetWordRegisterValue(SelectedDeviceIndex, AcadiaR1.L1_FC_D))
             SetValue(nudDbDuration, GetWordRegisterValue(SelectedDeviceIndex, AcadiaR1.L1_DB_DURATION))
             SetValue(nudVLift, GetWordRegisterValue(SelectedDeviceIndex, AcadiaR1.L1_V_LIFT))
-            chkTuningOn.Checked = Device(SelectedDeviceIndex).LoopNumber(1).chkATATuningOn
             SetValue(nudFcP, GetWordRegisterValue(SelectedDeviceIndex, AcadiaR1.L1_FC_P))
+            chkTuningOn.Checked = Device(SelectedDeviceIndex).LoopNumber(1).chkATATuningOn
         End If
 
         'disable fields depdening on ATA value
@@ -429,6 +429,8 @@ Public Class EvsanorATAUC
 
         Dim pThreshold As New Pen(Color.Red, 2)
         gBode.DrawPath(pThreshold, gpThreshold)
+        pThreshold.Dispose()
+        gpThreshold.Dispose()
 
     End Sub
 
@@ -470,6 +472,8 @@ Public Class EvsanorATAUC
 
         Dim pThreshold As New Pen(Color.Red, 2)
         gBode.DrawPath(pThreshold, gpThreshold)
+        pThreshold.Dispose()
+        gpThreshold.Dispose()
 
     End Sub
 
@@ -510,6 +514,8 @@ Public Class EvsanorATAUC
 
         Dim pThreshold As New Pen(Color.Red, 2)
         gBode.DrawPath(pThreshold, gpThreshold)
+        pThreshold.Dispose()
+        gpThreshold.Dispose()
 
     End Sub
 
