@@ -43,6 +43,7 @@ Public Class EvsanorOffset
             UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaR1.L0_TEMPERATURE_OFFSET, CInt(nudLoop1TemperatureOffset.Value))
             UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaR1.L0_SVID_FINE_OFFSET, CInt(nudLoop1VoutOffset.Value))
             UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaR1.L0_DUTYC_ADJ, CInt(nudLoop1DutyCycle.Value))
+            UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaR1.L0_SVID_VOUT_OFFSET, CInt(nudLoop1SVIDVoutOffset.Value))
 
             ' Loop 2
             iOffset = CInt(Math.Round(nudLoop2IoutOffset.Value))
@@ -55,6 +56,7 @@ Public Class EvsanorOffset
             UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaR1.L1_TEMPERATURE_OFFSET, CInt(nudLoop2TemperatureOffset.Value))
             UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaR1.L1_SVID_FINE_OFFSET, CInt(nudLoop2VoutOffset.Value))
             UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaR1.L1_DUTYC_ADJ, CInt(nudLoop2DutyCycle.Value))
+            UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaR1.L1_SVID_VOUT_OFFSET, CInt(nudLoop2SVIDVoutOffset.Value))
 
             ' Send to device
             If Device(SelectedDeviceIndex).i2cOK = 2 Then
