@@ -88,13 +88,13 @@ Partial Public Class EvsanorPIDUC
         If bodePhaseMargin = -1 Then
             txtPhaseMargin.Text = "N/A"
         Else
-            txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
+            txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
         End If
 
         If bodeGainMargin = -1 Then
             txtGainMargin.Text = "N/A"
         Else
-            txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+            txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
         End If
         ' The auto-tune tab is hidden from the start but kept in hideTabs, and shown again for the
         ' designer user levels.
@@ -338,12 +338,12 @@ Partial Public Class EvsanorPIDUC
                         CalculateKpole1AT()
                         CalculateKpole2AT()
 
-                        ' fo = 1/(2π√(L·C)) with L in nH and C in µF. For example, 100 nH and 1000
-                        ' µF give LC = 1e-10, so fo ≈ 15915.5 Hz.
-                        txtFoAT.Text = Format(1 / (2 * PI * (Sqrt(CDbl(txtLoutAT.Text) * 1 * 10 ^ (-9) * CDbl(txtCoutAT.Text) * 1 * 10 ^ (-6)))), "##0.0")
                         ' Total output capacitance is the sum over the four banks of capacitance ×
                         ' quantity.
                         txtCoutAT.Text = Format(nudBank1Cap.Value * nudBank1Quantity.Value + nudBank2Cap.Value * nudBank2Quantity.Value + nudBank3Cap.Value * nudBank3Quantity.Value + nudBank4Cap.Value * nudBank4Quantity.Value, "")
+                        ' fo = 1/(2π√(L·C)) with L in nH and C in µF. For example, 100 nH and 1000
+                        ' µF give LC = 1e-10, so fo ≈ 15915.5 Hz.
+                        txtFoAT.Text = Format(1 / (2 * PI * (Sqrt(CDbl(txtLoutAT.Text) * 1 * 10 ^ (-9) * CDbl(txtCoutAT.Text) * 1 * 10 ^ (-6)))), "##0.0")
 
                         Pid2ZeroAT()
 
@@ -442,13 +442,13 @@ Partial Public Class EvsanorPIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
 
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
             btnBodePlot.BackColor = Color.White
 
