@@ -50,18 +50,18 @@ Partial Public Class EvsanorPIDUC
             If bodeCrossoverFreq = -1.0 Then
                 txtCrossOverFreq.Text = "---"
             Else
-                ' Crossover is shown in kHz and the margins as magnitudes, so any sign is dropped.
+                ' Crossover is shown in kHz and the margins with their sign.
                 txtCrossOverFreq.Text = Format(Math.Abs(bodeCrossoverFreq / 1000), "##0.0")
             End If
             If bodePhaseMargin = -1.0 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1.0 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
 
             btnBodePlot.BackColor = Color.White
@@ -120,12 +120,12 @@ Partial Public Class EvsanorPIDUC
             If bodePhaseMargin = -1.0 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1.0 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
 
             btnBodePlot.BackColor = Color.White
@@ -184,12 +184,12 @@ Partial Public Class EvsanorPIDUC
             If bodePhaseMargin = -1.0 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1.0 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
         End If
     End Sub
@@ -245,12 +245,12 @@ Partial Public Class EvsanorPIDUC
             If bodePhaseMargin = -1.0 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1.0 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
         End If
     End Sub
@@ -379,14 +379,15 @@ Partial Public Class EvsanorPIDUC
             If bodePhaseMargin = -1.0 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1.0 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -704,7 +705,7 @@ Partial Public Class EvsanorPIDUC
         Dim a As String = Int2Bin(ScaleDownKp(nudKp.Value, numberOfPhases), 6)
         manBits = Bin2Int(a.Substring(0, 4), False)
         expBits = Bin2Int(a.Substring(4, 2), False)
-        Kp = (4 + expBits) * 2 ^ (manBits - 9)
+        Kp = (4 + expBits) * 2 ^ (manBits - 13)
         ' The gain is rounded to whole dB before display.
         SetValue(nudPoleZeroGain, CSng(Math.Round(20 * Math.Log10(Kp))))
     End Sub
@@ -747,10 +748,10 @@ Partial Public Class EvsanorPIDUC
 
     Private Sub Pid2Pole1()
         Dim manBits, expBits, Q, c, f1 As Single
-        ' The pole code is scaled up and clamped to 15 before decoding.
-        Dim a As String = Int2Bin(ScaleUpKpole(nudKpole1.Value), 4)
-        manBits = Bin2Int(a.Substring(0, 2), False)
-        expBits = Bin2Int(a.Substring(2, 2), False)
+        ' The pole code is scaled up the same way as in CalculateKpole1 before decoding.
+        Dim nudKpoleValue As Integer = ModifyKpoles(nudKpole1.Value, numberOfPhases)
+        manBits = Math.Floor(nudKpoleValue / 4)
+        expBits = nudKpoleValue Mod 4
         Q = (4 + expBits) * 2 ^ (manBits - 9)
         c = 48000000
         ' Same relation as CalculateKpole1, with the same limit on Q.
@@ -764,9 +765,9 @@ Partial Public Class EvsanorPIDUC
 
     Private Sub Pid2Pole2()
         Dim manBits, expBits, Q, c, f1 As Single
-        Dim a As String = Int2Bin(ScaleUpKpole(nudKpole2.Value), 4)
-        manBits = Bin2Int(a.Substring(0, 2), False)
-        expBits = Bin2Int(a.Substring(2, 2), False)
+        Dim nudKpoleValue As Integer = ModifyKpoles(nudKpole2.Value, numberOfPhases)
+        manBits = Math.Floor(nudKpoleValue / 4)
+        expBits = nudKpoleValue Mod 4
         Q = (4 + expBits) * 2 ^ (manBits - 8)
         c = 24000000
         ' Same relation as CalculateKpole2, with the same limit on Q.
