@@ -16,7 +16,7 @@ Partial Public Class EvsanorPIDUC
         CalculateBodePhaseGain()
         picBodePlot.Invalidate()
 
-        If bodeCrossoverFreq = -1 Then
+        If bodeCrossoverFreq <= 0 Then
             txtCrossOverFreq.Text = "---"
         Else
             ' The value is already in Hz; dividing by 1000 shows kHz, e.g. 45300 becomes "45.3".
@@ -25,12 +25,12 @@ Partial Public Class EvsanorPIDUC
         If bodePhaseMargin = -1 Then
             txtPhaseMargin.Text = "N/A"
         Else
-            txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
+            txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
         End If
         If bodeGainMargin = -1 Then
             txtGainMargin.Text = "N/A"
         Else
-            txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+            txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
         End If
 
     End Sub
@@ -96,9 +96,9 @@ Partial Public Class EvsanorPIDUC
                 ' crossover detected
                 wCoPhasePM0 = FindCrossoverFreq(CSng(bodeFreqArray(i - 1)), CSng(bodeFreqArray(i)))
                 bodeCrossoverFreq = wCoPhasePM0 / (2 * PI)
-                ' The phase is already moved by 180 degrees, so its magnitude at crossover is read
+                ' The phase is already moved by 180 degrees, so its signed value at crossover is read
                 ' directly as the margin.
-                phaseMargin = Abs(CalculateWcoPhaseGain(wCoPhasePM0).Phase)
+                phaseMargin = CalculateWcoPhaseGain(wCoPhasePM0).Phase
                 bodePhaseMargin = phaseMargin
             End If
             ' wPhaseMargin holds the previous sample's gain. The test fires on a sign change in
@@ -119,6 +119,8 @@ Partial Public Class EvsanorPIDUC
             wGainMargin = bodePhase(i)
 
         Next
+        ' No crossover in the sweep: back to the -1 marker that the callers show as "---".
+        If bodeCrossoverFreq = 0 Then bodeCrossoverFreq = -1
 
     End Sub
 
@@ -802,6 +804,16 @@ Partial Public Class EvsanorPIDUC
             p3.Y = p3.Y - Sections1
             P4.Y = P4.Y - Sections1
         Next
+
+        DashedPenDimGray.Dispose()
+        DashedPenRed.Dispose()
+        SolidPenDarkGray.Dispose()
+        SolidPenGray.Dispose()
+        SolidPenBlack.Dispose()
+        Font1.Dispose()
+        Font2.Dispose()
+        fontHeading.Dispose()
+        sf.Dispose()
 
     End Sub
 
