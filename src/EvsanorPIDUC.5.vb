@@ -73,6 +73,8 @@ Partial Public Class EvsanorPIDUC
         Next
         penCurve = New Pen(Color.Green, 2)
         gBode.DrawPath(penCurve, bodePotGain)
+        penCurve.Dispose()
+        bodePotGain.Dispose()
 
 
         ' Phase +180 maps to the top margin and -180 to the bottom; 360 units span the height.
@@ -100,6 +102,8 @@ Partial Public Class EvsanorPIDUC
         ' The dash pattern is in pen widths: 6 drawn, 2 blank.
         penCurve.DashPattern = dashes
         gBode.DrawPath(penCurve, bodePotPhase)
+        penCurve.Dispose()
+        bodePotPhase.Dispose()
     End Sub
 #End Region
 #Region "Mosfet selection"
@@ -120,6 +124,7 @@ Partial Public Class EvsanorPIDUC
         cboHsMosfet.Items.Add("IRF6810_25V")
         With hsMosfet(idx)
             .PartNo = "IRF6810"
+            .Rds = 5.6
             .Rds10v = 4.0
             .Rg = 0.4
             .Vth = 1.6
