@@ -210,7 +210,7 @@ Partial Public Class EvsanorPIDUC
                 loadline = CDbl(txtLoadlineAT.Text) / 1000
                 lblFsw.Text = "Fsw : " + Format(CInt(txtFswAT.Text), "0 KHz")
                 lblLoadline.Text = "Loadline : " + Format(CSng(txtLoadlineAT.Text), "0.0 mΩ")
-            ElseIf result2 = MsgBoxResult.No Then
+            ElseIf result2 = MsgBoxResult.No OrElse result2 = MsgBoxResult.Cancel Then
             Else
                 MsgBox("How did you select a result that isn't even available?!")
             End If
@@ -285,7 +285,7 @@ Partial Public Class EvsanorPIDUC
                 SetValue(nudKd, nudKdAT.Value)
                 SetValue(nudKpole1, nudKpole1AT.Value)
                 SetValue(nudKpole2, nudKpole2AT.Value)
-            ElseIf result2 = MsgBoxResult.No Then
+            ElseIf result2 = MsgBoxResult.No OrElse result2 = MsgBoxResult.Cancel Then
             Else
                 MsgBox("How did you select a result that isn't even available?!")
             End If
@@ -311,13 +311,13 @@ Partial Public Class EvsanorPIDUC
         If bodePhaseMargin = -1 Then
             txtPhaseMargin.Text = "N/A"
         Else
-            txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
+            txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
         End If
 
         If bodeGainMargin = -1 Then
             txtGainMargin.Text = "N/A"
         Else
-            txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+            txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
         End If
     End Sub
 
@@ -361,8 +361,8 @@ Partial Public Class EvsanorPIDUC
         TwdZeroRP = -z0 * C2 * 2 * Pi
         ' The zeros are the roots in Hz of TWaZero*f^2 + TwdZeroRP*f + 1 = 0. TwdZeroRP is
         ' negative, so -TwdZeroRP is positive. The zeros are shown in kHz.
-        z1R = (-TwdZeroRP - Sqrt(Abs(TwdZeroRP * TwdZeroRP - 4 * TWaZero))) / (2 * TWaZero)
-        z2R = (-TwdZeroRP + Sqrt(Abs(TwdZeroRP * TwdZeroRP - 4 * TWaZero))) / (2 * TWaZero)
+        z1R = (-TwdZeroRP - Sqrt(TwdZeroRP * TwdZeroRP - 4 * TWaZero)) / (2 * TWaZero)
+        z2R = (-TwdZeroRP + Sqrt(TwdZeroRP * TwdZeroRP - 4 * TWaZero)) / (2 * TWaZero)
 
         If z1R >= 0 Then
             txtZero1AT.Text = Format(z1R / 1000, "##0.0")
