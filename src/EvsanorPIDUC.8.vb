@@ -415,9 +415,9 @@ Partial Public Class EvsanorPIDUC
         If formLoaded = True Then
             CalculateKpAT()
 
-            bodeCrossoverFreq = -1
-            bodePhaseMargin = -1
-            bodeGainMargin = -1
+            ATCrossoverFreq = -1
+            ATPhaseMargin = -1
+            ATGainMargin = -1
 
             CalculateBodePhaseGainAT()
             If ATCrossoverFreq = -1 Then
