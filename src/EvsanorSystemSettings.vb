@@ -275,7 +275,9 @@ Public Class EvsanorSystemSettings
                 ' The SVID loop address is saved as the list index, which equals the hex digit
                 ' shown.
                 UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaRegisterList.Acadia.SVID_LOCAL_ADDR_1, cboLoop1Address.SelectedIndex)
-                UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaRegisterList.Acadia.SVID_LOCAL_ADDR_2, cboLoop2Address.SelectedIndex)
+                If cboLoop2Address.SelectedIndex >= 0 Then
+                    UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaRegisterList.Acadia.SVID_LOCAL_ADDR_2, cboLoop2Address.SelectedIndex)
+                End If
 
                 ' Both loops write the one PMB_DEVICE_ADDR register. The value-changed handlers
                 ' keep the two boxes equal, so the second write repeats the first.
@@ -382,7 +384,7 @@ Public Class EvsanorSystemSettings
         Device(SelectedDeviceIndex).i2cAddress = nudI2cAddress.Value
         Device(SelectedDeviceIndex).LoopNumber(0).PMBusAddress = nudLoop1PMBus.Value
         Device(SelectedDeviceIndex).LoopNumber(1).PMBusAddress = nudLoop2PMBus.Value
-        ErrCode = i2cWriteAcadiaDevice()
+        ErrCode = ErrCode + i2cWriteAcadiaDevice()
 
         ' 0 means success and -1 points at the USB adapter. Any other code is reported as a device
         ' power or i2c address problem.
