@@ -12,10 +12,19 @@ Public Class FlickerFreeListView
         SetStyle(ControlStyles.EnableNotifyMessage, True)
     End Sub
 
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        If m.Msg = &H14 Then
+            'Swallow the 0x14 (WM_ERASEBKGND) message before it is processed so the background is not
+            'erased before painting, which stops the list from flickering.
+            Return
+        End If
+        MyBase.WndProc(m)
+    End Sub
+
     Protected Overrides Sub OnNotifyMessage(ByVal m As Message)
         If m.Msg = &H14 Then
-            'Swallow the 0x14 (WM_ERASEBKGND) message so the background is not erased before painting,
-            'which stops the list from flickering. Any other message is passed on to the base class.
+            'The 0x14 (WM_ERASEBKGND) message is swallowed in WndProc, so it is not passed on here.
+            'Any other message is passed on to the base class.
         Else
             MyBase.OnNotifyMessage(m)
         End If
