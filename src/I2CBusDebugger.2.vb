@@ -86,7 +86,7 @@ Partial Public Class I2CBusDebugger
         ' Expects the requested bytes plus one, and the reply overwrites UsbIOBuffer from index 1.
         status = UsbTxRequest(UsbIOBuffer(0) + 2, UsbIOBuffer(4) + 1, 10)
 
-        CrcReg(0) = UsbIOBuffer(3)
+        CrcReg(0) = CByte("&H" & txtSlaveAddress.Text) * 2 Or 1
 
         If status = 0 Then
             picReceive.Image = My.Resources.Ok
@@ -300,7 +300,7 @@ Partial Public Class I2CBusDebugger
         MrwBufferIndex = MrwBufferIndex + 1
 
         ' The count includes both ends, so 10 to 1F gives 16. It relies on To not being below
-        ' From, which the handlers below keep on click.
+        ' From, which the handlers below keep when a value changes.
         MrwCmdBuffer(MrwBufferIndex) = (Convert.ToByte(nudToAddress.Value) - Convert.ToByte(nudFromAddress.Value)) + 1
         MrwBufferIndex = MrwBufferIndex + 1
 
@@ -311,15 +311,15 @@ Partial Public Class I2CBusDebugger
 
 
     ''' <summary>
-    ''' Wired to Click; it keeps From no larger than To by lowering From.
+    ''' Wired to ValueChanged; it keeps From no larger than To by lowering From.
     ''' </summary>
-    Private Sub nudFromAddress_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudFromAddress.Click
+    Private Sub nudFromAddress_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudFromAddress.ValueChanged
         If nudFromAddress.Value > nudToAddress.Value Then
             SetValue(nudFromAddress, nudToAddress.Value)
         End If
     End Sub
 
-    Private Sub nudToAddress_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudToAddress.Click
+    Private Sub nudToAddress_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudToAddress.ValueChanged
         If nudToAddress.Value < nudFromAddress.Value Then
             SetValue(nudToAddress, nudFromAddress.Value)
         End If
@@ -353,7 +353,7 @@ Partial Public Class I2CBusDebugger
         Dim i As Integer
 
 
-        Dim objStreamReader As StreamReader
+        Dim objStreamReader As StreamReader = Nothing
         Dim openFileDlg As New OpenFileDialog
 
         With openFileDlg
@@ -410,6 +410,7 @@ Partial Public Class I2CBusDebugger
                 End While
                 objStreamReader.Close()
             Catch Ex As Exception
+                If objStreamReader IsNot Nothing Then objStreamReader.Close()
                 MessageBox.Show(Ex.ToString)
             End Try
             ' Runs whether or not loading failed, on whatever rows were loaded.
