@@ -68,6 +68,11 @@ Public Class IoutTelemetryCorrectionTool
         ' The factor is trim/mfr, so the new mfr slope is trim/factor. For example, trim 1000 and
         ' factor 1.250 give 800, which is written as high byte 3 and low byte 32. The assignment
         ' to Integer rounds the quotient.
+        If Me.nudCorrectFactor.Value = 0 Then
+            Me.lblStatus.Text = "Correction factor must not be zero"
+            Me.lblStatus.ForeColor = Color.Red
+            Exit Sub
+        End If
         Dim Value5vslope4trim As Integer = trimSlope5v / Me.nudCorrectFactor.Value
 
         ' Both bytes fit only while the result stays within 0 to 65535.
@@ -79,6 +84,11 @@ Public Class IoutTelemetryCorrectionTool
 
     Private Sub btnProgramToDevice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProgramToDevice.Click
         'generate new value
+        If Me.nudCorrectFactor.Value = 0 Then
+            Me.lblStatus.Text = "Correction factor must not be zero"
+            Me.lblStatus.ForeColor = Color.Red
+            Exit Sub
+        End If
         Dim Value5vslope4trim As Integer = trimSlope5v / Me.nudCorrectFactor.Value
 
         'program newly generated value to register
@@ -96,18 +106,21 @@ Public Class IoutTelemetryCorrectionTool
         error_result = i2cWriteRegister(ManhattanSVIDR1RegisterList.ManhattanSVIDR1.LOW_POWER_ON_ENABLE.Address)
 
         UpdateRegisterValue(ManhattanSVIDR1RegisterList.ManhattanSVIDR1.OTP_CLOCK_EN, 1)
-        error_result = i2cWriteRegister(ManhattanSVIDR1RegisterList.ManhattanSVIDR1.OTP_CLOCK_EN.Address)
+        error_result = error_result Or i2cWriteRegister(ManhattanSVIDR1RegisterList.ManhattanSVIDR1.OTP_CLOCK_EN.Address)
         UpdateRegisterValue(ManhattanSVIDR1RegisterList.ManhattanSVIDR1.IR_LOCK, 0)
-        error_result = i2cWriteRegister(ManhattanSVIDR1RegisterList.ManhattanSVIDR1.IR_LOCK.Address)
+        error_result = error_result Or i2cWriteRegister(ManhattanSVIDR1RegisterList.ManhattanSVIDR1.IR_LOCK.Address)
         UpdateRegisterValue(ManhattanSVIDR1RegisterList.ManhattanSVIDR1.TM_OTP_INPEN, 1)
-        error_result = i2cWriteRegister(ManhattanSVIDR1RegisterList.ManhattanSVIDR1.TM_OTP_INPEN.Address)
+        error_result = error_result Or i2cWriteRegister(ManhattanSVIDR1RegisterList.ManhattanSVIDR1.TM_OTP_INPEN.Address)
 
         Dim nextPtr As Integer = 0
         ' Slots are used in order, so the next pointer is the count already used. With 3 left it
         ' is 0, with 2 left it is 1, and with 1 left it is 2.
         nextPtr = Manhattan_OTP_MFR_MAX - mfrLeft
         'program MFR
-        If ProgramMfr(nextPtr) = True Then
+        If error_result <> 0 Then
+            Me.lblStatus.Text = "Programming failed."
+            Me.lblStatus.ForeColor = Color.Red
+        ElseIf ProgramMfr(nextPtr) = True Then
             Me.lblStatus.Text = "Programming successful."
             Me.lblStatus.ForeColor = Color.Green
         Else
