@@ -81,13 +81,13 @@ Public Class KatahdinATA
             e1 = i2cWriteBlockRegister(0, 256)
             If e1 = 0 Then
                 MainForm.tssMessage.Text = "Ready"
-                MainForm.ForeColor = Color.Black
+                MainForm.tssMessage.ForeColor = Color.Black
             ElseIf e1 = -1 Then
                 MainForm.tssMessage.Text = "Check USB cable connections"
-                MainForm.ForeColor = Color.Red
+                MainForm.tssMessage.ForeColor = Color.Red
             Else
                 MainForm.tssMessage.Text = "Check device 3.3V and i2c connections"
-                MainForm.ForeColor = Color.Red
+                MainForm.tssMessage.ForeColor = Color.Red
             End If
         End If
         Me.Close()
@@ -236,6 +236,8 @@ Public Class KatahdinATA
 
         ' Draw path to screen.
         gBode.DrawPath(pen, path)
+        pen.Dispose()
+        path.Dispose()
 
     End Sub
 
@@ -275,6 +277,8 @@ Public Class KatahdinATA
 
         ' Draw path to screen.
         gBode.DrawPath(pen, path)
+        pen.Dispose()
+        path.Dispose()
     End Sub
 
     Private Sub picOvershootThreshold_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs) Handles picOvershootThreshold.Paint
@@ -312,6 +316,8 @@ Public Class KatahdinATA
 
         ' Draw path to screen.
         gBode.DrawPath(pen, path)
+        pen.Dispose()
+        path.Dispose()
     End Sub
 
     Private Sub SaveDefaults()
