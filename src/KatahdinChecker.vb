@@ -257,7 +257,7 @@ Public Class KatahdinChecker
         CheckRegisterValue(Katahdin.DELAY_OCP, 0, "Delay OCP reaction by 10 us for fast and 20 us for slow OCP. 0 = disable, 1 = enable - Do not delay for Intel")
         ' At 2 A per code, 10 gives 20 A per phase.
         CheckRegisterValue(Katahdin.LOOP_1_OCP_THR, 10, "The per-phase overcurrent threshold (the number of phases scale during phase multiplication). Values are in 2A resolution. - Set this to 20A (0Ah) for 2 phase VR and set it to 40A (14h) for 1 phase VR")
-        CheckRegisterValue(Katahdin.LOOP_1_ICC_MAX, 20, "The maximum total Icc the platform supports for loop 1.Note:In AMD mode this is the Icritical value. Values are in 1A resolution - 32A")
+        CheckRegisterValue(Katahdin.LOOP_1_ICC_MAX, 32, "The maximum total Icc the platform supports for loop 1.Note:In AMD mode this is the Icritical value. Values are in 1A resolution - 32A")
         CheckRegisterValue(Katahdin.LOOP_1_SLOW_IPH_MAX, 0, "The per phase over-current threshold for the heavily filtered loop current reading on loop 1. Values are in 2A resolution. Slow ocp is disabled when value is 0 - Disabled")
         CheckRegisterValue(Katahdin.OC_EN, 1, "Enable overcurrent (OCP) fault - Enable")
         CheckRegisterValue(Katahdin.OCP_MODE, 0, "0=shutdown immediately, 1=shutdown after 2 tries, 2=continuous hiccup, 3=shutdown after 2 tries at startup/shutdown immediately during operation - Shutdown immediately")
