@@ -21,13 +21,13 @@ Public Class KatahdinDVID
             Select Case returnValue
                 Case 0
                     MainForm.tssMessage.Text = "Ready"
-                    MainForm.ForeColor = Color.Black
+                    MainForm.tssMessage.ForeColor = Color.Black
                 Case -1
                     MainForm.tssMessage.Text = "Check USB cable connections"
-                    MainForm.ForeColor = Color.Red
+                    MainForm.tssMessage.ForeColor = Color.Red
                 Case Else
                     MainForm.tssMessage.Text = "Check device 3.3V and i2c connections"
-                    MainForm.ForeColor = Color.Red
+                    MainForm.tssMessage.ForeColor = Color.Red
             End Select
         End If
 
