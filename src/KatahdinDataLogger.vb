@@ -187,8 +187,8 @@ Public Class KatahdinDataLogger
             Case 3
                 If activePhases = 1 Then
                     tmpString(0) = (CurrentADC * CurrentADCRes).ToString
-                    tmpString(1) = "0 A"
-                    tmpString(2) = "0 A"
+                    tmpString(1) = "0"
+                    tmpString(2) = "0"
                 ElseIf activePhases = 2 Then
                     TotalPhaseCurrent = Device(SelectedDeviceIndex).PhaseCurrent(0) + Device(SelectedDeviceIndex).PhaseCurrent(1)
                     If TotalPhaseCurrent = 0 Then
