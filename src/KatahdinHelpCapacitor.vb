@@ -6,7 +6,7 @@ Public Class KatahdinHelpCapacitor
     ''' </summary>
     Public myCaller As Object
     ''' <summary>
-    ''' These hold the last clicked row and stay 0 until a row is clicked.
+    ''' These hold the last selected row and stay 0 until a row is selected.
     ''' </summary>
     Dim lvwCap As Single
     Dim lvwESR As Single
@@ -66,10 +66,10 @@ Public Class KatahdinHelpCapacitor
     End Sub
 
     ''' <summary>
-    ''' Only a mouse click on a row refreshes the cached values, so the bank buttons copy the row
-    ''' last clicked.
+    ''' A click or a change of selection refreshes the cached values, so the bank buttons copy the
+    ''' selected row.
     ''' </summary>
-    Private Sub ListView1_click(sender As System.Object, e As System.EventArgs) Handles ListView1.Click
+    Private Sub ListView1_click(sender As System.Object, e As System.EventArgs) Handles ListView1.Click, ListView1.SelectedIndexChanged
         If ListView1.SelectedItems.Count > 0 Then
             tssMessage.Text = "Click a Bank button to transfer the capacitor values to GUI"
             Dim myListViewdetails As ListViewItem = CType(ListView1.SelectedItems(0), ListViewItem)
