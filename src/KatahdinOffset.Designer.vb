@@ -141,7 +141,7 @@ Partial Class KatahdinOffset
         Me.nudIinOffset.Size = New System.Drawing.Size(18, 20)
         Me.nudIinOffset.TabIndex = 815
         Me.nudIinOffset.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
-        Me.nudIinOffset.Value = New Decimal(New Integer() {21725, 0, 0, 327680})
+        Me.nudIinOffset.Value = New Decimal(New Integer() {21875, 0, 0, 327680})
         '
         'Label183
         '
