@@ -82,15 +82,15 @@ Public Class KatahdinOffset
             ' device side.
             If js = 0 Then
                 MainForm.tssMessage.Text = "Ready"
-                MainForm.ForeColor = Color.Black
+                MainForm.tssMessage.ForeColor = Color.Black
 
             ElseIf js = -1 Then
                 MainForm.tssMessage.Text = "Check USB cable connections"
-                MainForm.ForeColor = Color.Red
+                MainForm.tssMessage.ForeColor = Color.Red
 
             Else
                 MainForm.tssMessage.Text = "Check device 3.3V and i2c connections"
-                MainForm.ForeColor = Color.Red
+                MainForm.tssMessage.ForeColor = Color.Red
             End If
         End If
 
