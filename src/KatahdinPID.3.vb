@@ -586,7 +586,7 @@ Partial Public Class KatahdinPID
             ' with J=0. So the first sign change of the difference puts the target between this
             ' code and the one before it. Kp_close starts at 1, so a gain below the smallest Kp
             ' stops at code 0.
-            If diff * Kp_close < 0 Then
+            If diff * Kp_close <= 0 Then
                 Exit For
             Else
                 Kp_close = diff
@@ -595,7 +595,7 @@ Partial Public Class KatahdinPID
         ' Returns whichever of the two codes around the target is nearer. For example, 6 dB is a
         ' gain of 1.995; Ml=10, J=3 gives 1.75 and Ml=11, J=0 gives 2.0, so the code with Ml=11,
         ' J=0 is returned.
-        If Abs(diff) > Abs(Kp_close) Then
+        If Kptemp > 63 OrElse Abs(diff) > Abs(Kp_close) Then
             Return Kptemp - 1
         Else
             Return Kptemp
