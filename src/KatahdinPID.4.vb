@@ -124,6 +124,15 @@ Partial Public Class KatahdinPID
             starboardTop.Y -= vSpacing
             portboardTop.Y -= vSpacing
         Next
+        graphPen.Dispose()
+        redPen.Dispose()
+        darkPen.Dispose()
+        greyPen.Dispose()
+        blackPen.Dispose()
+        axisFont.Dispose()
+        fontSize11.Dispose()
+        fontSize13bold.Dispose()
+        s.Dispose()
     End Sub
     Public Sub DrawPhaseGainCurve(ByVal gBode As Graphics)
         Dim i As Integer, j As Integer, k As Integer
@@ -183,6 +192,8 @@ Partial Public Class KatahdinPID
         Next
         graphPen = New Pen(Color.Green, 2)
         gBode.DrawPath(graphPen, gainCurve)
+        graphPen.Dispose()
+        gainCurve.Dispose()
 
         'create and draw the PHASE FUNC curve (magenta)
         pixelsPerYunit = vHgt / 360
@@ -191,19 +202,21 @@ Partial Public Class KatahdinPID
         yPx1 = (180 - bodePhase(0)) * pixelsPerYunit + topIndent
         yPx2 = (180 - bodePhase(1)) * pixelsPerYunit + topIndent
         phaseCurve = New Drawing2D.GraphicsPath
-        If yPx1 > topIndent And yPx2 > topIndent Then phaseCurve.AddLine(xPx1, yPx1, xPx2, yPx2)
+        If (yPx1 > topIndent And yPx2 > topIndent) And (yPx1 < picBodePlot.Height - bottomIndent And yPx2 < picBodePlot.Height - bottomIndent) Then phaseCurve.AddLine(xPx1, yPx1, xPx2, yPx2)
         For i = 1 To 268
             xPx1 = vertPixLoc(i)
             xPx2 = vertPixLoc(i + 1)
             yPx1 = yPx2
             yPx2 = (180 - bodePhase(i + 1)) * pixelsPerYunit + topIndent
-            If yPx1 > topIndent And yPx2 > topIndent Then phaseCurve.AddLine(xPx1, yPx1, xPx2, yPx2)
+            If (yPx1 > topIndent And yPx2 > topIndent) And (yPx1 < picBodePlot.Height - bottomIndent And yPx2 < picBodePlot.Height - bottomIndent) Then phaseCurve.AddLine(xPx1, yPx1, xPx2, yPx2)
         Next
         Dim dashValues() As Single = {6, 2}
         graphPen = New Pen(Color.Magenta, 2)
         graphPen.DashStyle = Drawing.Drawing2D.DashStyle.Custom
         graphPen.DashPattern = dashValues
         gBode.DrawPath(graphPen, phaseCurve)
+        graphPen.Dispose()
+        phaseCurve.Dispose()
     End Sub
 
 End Class
