@@ -41,13 +41,13 @@ Public Class KatahdinPowerSaving
             Select Case i2cWriteBlockRegister(0, 256)
                 Case 0
                     MainForm.tssMessage.Text = "Ready"
-                    MainForm.ForeColor = Color.Black
+                    MainForm.tssMessage.ForeColor = Color.Black
                 Case -1
                     MainForm.tssMessage.Text = "Check USB cable connections"
-                    MainForm.ForeColor = Color.Red
+                    MainForm.tssMessage.ForeColor = Color.Red
                 Case Else
                     MainForm.tssMessage.Text = "Check device 3.3V and i2c connections"
-                    MainForm.ForeColor = Color.Red
+                    MainForm.tssMessage.ForeColor = Color.Red
             End Select
         End If
         Me.Close()
