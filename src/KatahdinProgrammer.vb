@@ -294,7 +294,11 @@ Public Class KatahdinProgrammer
         RegVal = i2cReadAllRegister()
 
         ' Update the MTP left
-        UpdateMtpLeft()
+        If RegVal = FT_OK Then
+            UpdateMtpLeft()
+        Else
+            txtLog.AppendText("    Error : Check i2c/USB connections and the device Vcc" & vbCrLf)
+        End If
         txtLog.AppendText("Programming done")
         btnProgram.BackColor = Color.White
         ' Program stays disabled until Check MTP Left is run again, so slot counts are refreshed
@@ -330,7 +334,7 @@ Public Class KatahdinProgrammer
 
         If Ret = FT_OK And Status = "000" Then ' FT_OK and SPI_DONE is correct. 
             txtLog.AppendText("   Read OTP succeeded" & vbCrLf)
-            Return False
+            Return True
         Else
             txtLog.AppendText("   Error : read OTP failed" & vbCrLf)
             Return False
@@ -352,6 +356,11 @@ Public Class KatahdinProgrammer
         Device(SelectedDeviceIndex).Buffer(KatahdinRegisterList.Katahdin.OTP_COMMAND.Address) = Bin2Hex("01010" & Int2Bin(nextPtr, 3))
         ' The command byte is "01010" plus a 3-bit slot. For example, slot 2 gives "01010010".
         Ret = i2cWriteRegister(KatahdinRegisterList.Katahdin.OTP_COMMAND.Address)
+        If Ret <> FT_OK Then
+            chkTrim.BackColor = Color.Tomato
+            txtLog.AppendText("   Error : programming failed" & vbCrLf)
+            Return False
+        End If
 
         ' Need to wait the OTP memory to be transferred to the register
         Thread.Sleep(50)
@@ -392,6 +401,11 @@ Public Class KatahdinProgrammer
         Device(SelectedDeviceIndex).Buffer(KatahdinRegisterList.Katahdin.OTP_COMMAND.Address) = Bin2Hex("0100" & Int2Bin(nextPtr, 4))
         ' The command byte is "0100" plus a 4-bit slot. For example, slot 5 gives "01000101".
         Ret = i2cWriteRegister(KatahdinRegisterList.Katahdin.OTP_COMMAND.Address)
+        If Ret <> FT_OK Then
+            chkUser.BackColor = Color.Tomato
+            txtLog.AppendText("   Error : programming failed" & vbCrLf)
+            Return False
+        End If
 
         ' Need to wait the OTP memory to be transferred to the register
         Thread.Sleep(200)
@@ -432,6 +446,11 @@ Public Class KatahdinProgrammer
         Device(SelectedDeviceIndex).Buffer(KatahdinRegisterList.Katahdin.OTP_COMMAND.Address) = Bin2Hex("01011" & Int2Bin(nextPtr, 3))
         ' The command byte is "01011" plus a 3-bit slot. For example, slot 1 gives "01011001".
         Ret = i2cWriteRegister(KatahdinRegisterList.Katahdin.OTP_COMMAND.Address)
+        If Ret <> FT_OK Then
+            chkMfr.BackColor = Color.Tomato
+            txtLog.AppendText("   Error : programming failed" & vbCrLf)
+            Return False
+        End If
 
         ' Need to wait the OTP memory to be transferred to the register
         Thread.Sleep(50)
