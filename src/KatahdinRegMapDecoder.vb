@@ -62,7 +62,7 @@ Public Class KatahdinRegMapDecoder
                 j = j + 1
             End While
         Catch ex As Exception
-
+            MessageBox.Show("Register decode stopped early: " & ex.Message, "Register Map", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
         ' After the loop, j is one past the last filled row, so this makes j the last index. Any
         ' exception ends the loop, and the rows filled so far are still listed.
@@ -127,32 +127,34 @@ Public Class KatahdinRegMapDecoder
             k = 0
 
             xlApp = New Microsoft.Office.Interop.Excel.Application
-            xlApp.Visible = False
-            xlWb = xlApp.Workbooks.Add()
-            xlWh = xlWb.ActiveSheet()
-            xlSheets = xlWb.Sheets
-            ' The new sheet goes before the default sheet and becomes the one written.
-            xlWh = xlSheets.Add(xlWh)
+            Try
+                xlApp.Visible = False
+                xlWb = xlApp.Workbooks.Add()
+                xlWh = xlWb.ActiveSheet()
+                xlSheets = xlWb.Sheets
+                ' The new sheet goes before the default sheet and becomes the one written.
+                xlWh = xlSheets.Add(xlWh)
 
-            xlWh.Range("A1").Value = "Register"
-            xlWh.Range("B1").Value = "Register Value"
-            xlWh.Range("C1").Value = "Decoded Meaning"
-            xlWh.Range("A1").Font.Bold = True
-            xlWh.Range("B1").Font.Bold = True
-            xlWh.Range("C1").Font.Bold = True
-            xlWh.Range("A2").Resize(500, 3).Value = paarr
+                xlWh.Range("A1").Value = "Register"
+                xlWh.Range("B1").Value = "Register Value"
+                xlWh.Range("C1").Value = "Decoded Meaning"
+                xlWh.Range("A1").Font.Bold = True
+                xlWh.Range("B1").Font.Bold = True
+                xlWh.Range("C1").Font.Bold = True
+                xlWh.Range("A2").Resize(500, 3).Value = paarr
 
-            xlWb.SaveAs(xlSaveFileDialog.FileName)
-
-            ' Release object references.
-            xlWh = Nothing
-            xlWb = Nothing
-            ' Excel was started hidden, so it must be quit here or it keeps running unseen.
-            xlApp.Quit()
-            xlApp = Nothing
-            GC.Collect()
-            xlSaveFileDialog.Dispose()
-            xlSaveFileDialog = Nothing
+                xlWb.SaveAs(xlSaveFileDialog.FileName)
+            Finally
+                ' Release object references.
+                xlWh = Nothing
+                xlWb = Nothing
+                ' Excel was started hidden, so it must be quit here or it keeps running unseen.
+                xlApp.Quit()
+                xlApp = Nothing
+                GC.Collect()
+                xlSaveFileDialog.Dispose()
+                xlSaveFileDialog = Nothing
+            End Try
         End If
 
     End Sub
