@@ -90,7 +90,7 @@ Public Class KatahdinRipple
                 ' Holds the last on-time sample, which is reused below for itot1 and itot2.
                 Iripplep = IoutStep
             Else
-                IoutStep = IncM * 0.5 - RPLnudVout.Value * Tnsec / Ls
+                IoutStep = IncM * 0.5 - RPLnudVout.Value * (Tnsec - Ton) / Ls
             End If
 
             Vripplep = 0
