@@ -43,5 +43,6 @@ Public Class LoopSeqUC
         If (myColor.ShowDialog() = DialogResult.OK) Then
             btnColor.BackColor = myColor.Color
         End If
+        myColor.Dispose()
     End Sub
 End Class
