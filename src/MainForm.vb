@@ -111,6 +111,7 @@ Partial Public Class MainForm
                                     DeviceStatus(Card).LoopStatus(0).Fault = "STATUS_WORD "
                                 Else
                                     DeviceStatus(Card).LoopStatus(0).TitleColor = ColorGreen
+                                    DeviceStatus(Card).LoopStatus(0).Fault = ""
                                 End If
                             End If
                         Else
@@ -151,6 +152,7 @@ Partial Public Class MainForm
                                             Else
                                                 DeviceStatus(Card).LoopStatus(0).TitleColor = ColorGreen
                                                 FaultStr = ""
+                                                DeviceStatus(Card).LoopStatus(0).Fault = FaultStr
                                             End If
                                         End If
                                     Case Else
@@ -255,6 +257,7 @@ Partial Public Class MainForm
                                     DeviceStatus(Card).LoopStatus(0).Fault = "STATUS_WORD "
                                 Else
                                     DeviceStatus(Card).LoopStatus(0).TitleColor = ColorGreen
+                                    DeviceStatus(Card).LoopStatus(0).Fault = ""
                                 End If
                             End If
                         Else
@@ -282,6 +285,7 @@ Partial Public Class MainForm
                                             Else
                                                 DeviceStatus(Card).LoopStatus(0).TitleColor = ColorGreen
                                                 FaultStr = ""
+                                                DeviceStatus(Card).LoopStatus(0).Fault = FaultStr
                                             End If
                                         End If
                                     Case Else
@@ -993,11 +997,11 @@ Partial Public Class MainForm
                         Next Loop_Renamed
                         ' For AcadiaR2 with I2C at 2, a non-empty CalranexPrebiasError is shown in
                         ' a modal box. The box holds this refresh until it is closed, before the
-                        ' card title colour is set. This method neither clears the text nor reads
-                        ' AcadiaPreBiasWarningShown, so the box appears on each call while both
-                        ' conditions hold.
+                        ' card title colour is set. This method does not clear the text, but it
+                        ' skips the box once AcadiaPreBiasWarningShown is set, so the box does not
+                        ' appear again while that flag stays set.
                         If Device(Card).Family = "AcadiaR2" And Device(Card).i2cOK = 2 Then
-                            If CalranexPrebiasError <> "" Then
+                            If CalranexPrebiasError <> "" And Not AcadiaPreBiasWarningShown Then
                                 MsgBox(CalranexPrebiasError, MsgBoxStyle.Critical)
                                 AcadiaPreBiasWarningShown = True
                             End If
