@@ -16,6 +16,11 @@ Public Class ManhattanMapViewComparator
     ''' from this path, and it always contains a backslash because it comes from a dialog FileName.
     ''' </summary>
     Dim recentlyLoadedRegMap As String
+    ''' <summary>
+    ''' Directory of the last config file chosen for either map. Both config loaders open their
+    ''' dialog here.
+    ''' </summary>
+    Dim recentConfigDir As String
     '===========================================================
     '===========================================================
     '===========================================================
@@ -39,6 +44,7 @@ Public Class ManhattanMapViewComparator
             .FilterIndex = 1
             .Title = "Open File"
             .CheckFileExists = False
+            If recentConfigDir <> "" Then .InitialDirectory = recentConfigDir
         End With
 
         If OpenFileDialog1.ShowDialog = DialogResult.OK Then
@@ -72,6 +78,7 @@ Public Class ManhattanMapViewComparator
 
                 Catch Excep As Exception
                     ' Any parse failure ends the load here with the map partly updated.
+                    If objReader IsNot Nothing Then objReader.Close()
                     MsgBox("Invalid config file")
                 End Try
 
@@ -84,7 +91,7 @@ Public Class ManhattanMapViewComparator
             For i = 1 To OpenFileDialog1.FileName.Length
                 If Mid(OpenFileDialog1.FileName, i, 1) = "\" Then DirIndex = i
             Next
-            OpenFileDialog1.InitialDirectory = Mid(OpenFileDialog1.FileName, 1, DirIndex - 1)
+            recentConfigDir = Mid(OpenFileDialog1.FileName, 1, DirIndex - 1)
             OpenFileDialog1.Dispose()
             OpenFileDialog1 = Nothing
         End If
@@ -101,6 +108,7 @@ Public Class ManhattanMapViewComparator
             .FilterIndex = 1
             .Title = "Open File"
             .CheckFileExists = False
+            If recentConfigDir <> "" Then .InitialDirectory = recentConfigDir
         End With
 
         If OpenFileDialog1.ShowDialog = DialogResult.OK Then
@@ -124,6 +132,7 @@ Public Class ManhattanMapViewComparator
                     grp2.Text = OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOf("\") + 1)
 
                 Catch Excep As Exception
+                    If objReader IsNot Nothing Then objReader.Close()
                     MsgBox("Invalid config file")
                 End Try
 
@@ -134,7 +143,7 @@ Public Class ManhattanMapViewComparator
             For i = 1 To OpenFileDialog1.FileName.Length
                 If Mid(OpenFileDialog1.FileName, i, 1) = "\" Then DirIndex = i
             Next
-            OpenFileDialog1.InitialDirectory = Mid(OpenFileDialog1.FileName, 1, DirIndex - 1)
+            recentConfigDir = Mid(OpenFileDialog1.FileName, 1, DirIndex - 1)
             OpenFileDialog1.Dispose()
             OpenFileDialog1 = Nothing
         End If
@@ -701,18 +710,19 @@ Public Class ManhattanMapViewComparator
                         lblRegMap1(Reg).Text = Dat
                         data = objReader.ReadLine
                     Loop
+                    ' The title is set only when the whole file parsed.
+                    grp1.Text = openFile.FileName.Substring(openFile.FileName.LastIndexOf("\") + 1)
 
                 Catch Excep As Exception
+                    MsgBox("Invalid CRC32 file")
                 Finally
-                    ' The reader is closed on every path. Exceptions are dropped without a
-                    ' message, so a bad file leaves the map partly updated.
+                    ' The reader is closed on every path. A bad file shows a message and leaves
+                    ' the map partly updated.
                     objReader.Close()
 
                 End Try
 
             End If
-            ' The title is set even when the file was missing or failed to parse.
-            grp1.Text = openFile.FileName.Substring(openFile.FileName.LastIndexOf("\") + 1)
 
             openFile.Dispose()
             openFile = Nothing
@@ -781,15 +791,16 @@ Public Class ManhattanMapViewComparator
                         lblRegMap2(Reg).Text = Dat
                         data = objReader.ReadLine
                     Loop
+                    grp2.Text = openFile.FileName.Substring(openFile.FileName.LastIndexOf("\") + 1)
 
                 Catch Excep As Exception
+                    MsgBox("Invalid CRC32 file")
                 Finally
                     objReader.Close()
 
                 End Try
 
             End If
-            grp2.Text = openFile.FileName.Substring(openFile.FileName.LastIndexOf("\") + 1)
 
             openFile.Dispose()
             openFile = Nothing
