@@ -45,11 +45,9 @@ Public Class ManhattanSVIDR1Checker
             ' The 8 is bit 11 of the word, which is bit 3 of the high byte. Fsw \ 512 supplies the
             ' top bits of the halved value. Example 1091: 8 + 2 = 0x0A.
             USER_FSW_HIGH = CByte(8 + USER_FSW \ 512)
-            ' The / binds before Mod, so this is (Fsw / 2) Mod 256 as a Double. CByte then rounds
-            ' a .5 to the even integer. Example 1091: 545.5 Mod 256 = 33.5, which rounds to 34 =
-            ' 0x22. The word 0x0A22 therefore holds 546 as the halved value, which reads back as
-            ' 1092 kHz. Example 1333: 154.5 rounds to 154 = 0x9A, which reads back as 1332 kHz.
-            USER_FSW_LOW = CByte(USER_FSW / 2 Mod 256)
+            ' Integer division drops the .5 of an odd Fsw. Example 1091: 545 Mod 256 = 33 = 0x21,
+            ' so the word 0x0A21 reads back as 1090 kHz.
+            USER_FSW_LOW = CByte((USER_FSW \ 2) Mod 256)
         Else
             ' This uses integer \ and Mod, so 607 gives a high byte of 0x02 and a low byte of
             ' 0x5F.
@@ -884,7 +882,7 @@ Public Class ManhattanSVIDR1Checker
         ' / 0.00390625 = 217.6. The Double is rounded to 218 before \ 256, so the high byte is 0.
         ' CInt(217.6) gives a low byte of 218 = 0xDA. Example 1.2 V: 261.12 gives 01 and 05. The
         ' quoted default 0x00C0 is 192 steps, which is 0.75 V.
-        CheckRegisterValue(ManhattanSVIDR1RegisterList.ManhattanSVIDR1.VOUT_UV_WARN_LIMIT_LOW, CInt(0.85 * USER_VOUT_VAL / 0.00390625 Mod 256),
+        CheckRegisterValue(ManhattanSVIDR1RegisterList.ManhattanSVIDR1.VOUT_UV_WARN_LIMIT_LOW, CInt(0.85 * USER_VOUT_VAL / 0.00390625) Mod 256,
                         "Default Value 0xC0 (0.75V)")
 
 
@@ -2680,7 +2678,7 @@ Public Class ManhattanSVIDR1Checker
         ch = New stManhattanCheckerList
         ch.Register = register
         ch.ValueHex = Hex(devValue).PadLeft(2, "0"c)
-        ch.NewValueHex = Hex(devValue + 5).PadLeft(2, "0"c)
+        ch.NewValueHex = Hex(defaultValue).PadLeft(2, "0"c)
         ch.Explained = reason
         ch.Warning = ""
 
