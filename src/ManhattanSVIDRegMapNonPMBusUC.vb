@@ -81,13 +81,13 @@ Public Class ManhattanSVIDRegMapNonPMBusUC
                 .FileName = recentlyLoadedRegMap.Substring(recentlyLoadedRegMap.LastIndexOf("\") + 1)
             End If
         End With
-        If file.ShowDialog = Windows.Forms.DialogResult.OK Then
+        If file.ShowDialog = Windows.Forms.DialogResult.OK AndAlso (file.FilterIndex < 3 OrElse (file.FilterIndex = 3 AndAlso (GlobalVariables.Board.UserLevel = "MOUNTAIN" Or GlobalVariables.Board.UserLevel = "POWERUSER"))) Then
             Dim WriteFile As New StreamWriter(file.FileName)
             GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).ConfigFile = file.FileName
             ' FilterIndex is 1-based and counts entries in the filter shown: 1 is 3-column, 2 is
             ' ATE, and 3 is Intel HEX for the two user levels that get it. For other users 3 is
-            ' "All files", and Case 3 writes nothing for them. Index 4 matches no case. In both
-            ' cases the file is still created and closed empty.
+            ' "All files", and Case 3 writes nothing for them. Index 4 matches no case. Neither
+            ' index gets past the check above, so no file is opened for them.
             Select Case file.FilterIndex
                 Case 1
                     If GlobalVariables.Board.UserLevel = "MOUNTAIN" Or GlobalVariables.Board.UserLevel = "POWERUSER" Then
@@ -233,6 +233,7 @@ Public Class ManhattanSVIDRegMapNonPMBusUC
         Dim Line() As String
         Dim CRC32 As Integer
         Dim Checksum As Integer
+        Dim fileLoaded As Boolean = False
 
         Dim file As New OpenFileDialog
         Dim NVMLength As Integer = ManhattanSVIDRegisterList.ManhattanSVID.MtpUserLength - 4
@@ -293,6 +294,7 @@ Public Class ManhattanSVIDRegMapNonPMBusUC
                             'Skip header: "//CRC32=0x4310FF9A"
                             lineString = Reader.ReadLine
                             k = 0
+                            Dim ateValues(255) As String
                             ' The read before this one consumed the single line after the CRC
                             ' header, so the save path must keep exactly one line between the CRC
                             ' line and the data.
@@ -317,7 +319,7 @@ Public Class ManhattanSVIDRegMapNonPMBusUC
                                         Offset = ManhattanSVIDRegisterList.ManhattanSVID.RDSON_TC.Address Then
                                         'skip overwriting special register in MTP section
                                     Else
-                                        GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Buffer(Offset) = Hex(DataArray(k * 3 + 1)).PadLeft(2, "0")
+                                        ateValues(Offset) = Hex(DataArray(k * 3 + 1)).PadLeft(2, "0")
                                     End If
                                 End If
                                 lineString = Reader.ReadLine
@@ -331,11 +333,12 @@ Public Class ManhattanSVIDRegMapNonPMBusUC
                                 Reader.Close()
                                 Exit Sub
                             End If
+                            For k = 0 To 255
+                                If ateValues(k) IsNot Nothing Then GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Buffer(k) = ateValues(k)
+                            Next
                         Case ":1"
                             'Intel HEX format supported in PowIRCenter V7.3
                             If GlobalVariables.Board.UserLevel = "MOUNTAIN" Or GlobalVariables.Board.UserLevel = "POWERUSER" Then
-                                Offset = DataArray(k * 3)
-                                GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Buffer(Offset) = Hex(DataArray(k * 3 + 1)).PadLeft(2, "0")
                                 k = 0
                                 ' The record type is not inspected: every line except the exact
                                 ' uppercase ":00000001FF" is parsed as data. A file without that
@@ -434,6 +437,7 @@ Public Class ManhattanSVIDRegMapNonPMBusUC
 
                     'Close read file
                     Reader.Close()
+                    fileLoaded = True
 
                 Catch ex As Exception
                     ' Exit Sub here skips the auto-write below.
@@ -446,7 +450,7 @@ Public Class ManhattanSVIDRegMapNonPMBusUC
             file = Nothing
         End If
         'Load file to device
-        If GlobalVariables.AutoWrite And GlobalVariables.OnlineMode Then 'No update prompt during online mode
+        If fileLoaded And GlobalVariables.AutoWrite And GlobalVariables.OnlineMode Then 'No update prompt during online mode
             Dim status As Integer
             ' The offset comes from the buffer as loaded, with no device read and no
             ' I2C_DISABLE_ADDR_OFFSET check, unlike Write All.
@@ -658,12 +662,14 @@ Public Class ManhattanSVIDRegMapNonPMBusUC
                     'Close read file
                     Reader.Close()
                 Catch ex As Exception
-
+                    MsgBox("Invalid config file.")
+                    If Reader IsNot Nothing Then Reader.Close()
+                    Exit Sub
                 End Try
             End If
-            ' The empty Catch above swallows parse errors, so the comparison still runs on the
-            ' rows read before the error. A missing file also reaches this point with mAlist empty
-            ' and gives Fail. A HEX checksum mismatch returns instead and leaves the label blank.
+            ' A parse error returns from the Catch above and leaves the label blank. A missing
+            ' file reaches this point with mAlist empty and gives Fail. A HEX checksum mismatch
+            ' also returns and leaves the label blank.
             file.Dispose()
             file = Nothing
             'Read NVM Section from GUI
@@ -808,6 +814,7 @@ Public Class ManhattanSVIDRegMapNonPMBusUC
         If index = 0 Then
             Dim prompt As MsgBoxResult = MsgBox("WARNING: Disable the device before continuing. Leaving the device enabled while using the Design Wizard may cause issues. Do you wish to continue?", MsgBoxStyle.YesNo)
             If prompt = MsgBoxResult.No Then
+                If Showform IsNot Nothing Then Showform.Dispose()
                 Exit Sub
             End If
         End If
