@@ -182,9 +182,9 @@ Public Class MapViewComparatorUC
 
         For row_nb = 0 To 63
             For col_nb = 1 To 8
-                ' Example: row 2, column 3 gives 2 * 16 + 3 - 1 = 34. Because col_nb runs 1 to 8,
-                ' only offsets 0 to 7 of each 16 are produced.
-                reg_nb = row_nb * 16 + col_nb - 1
+                ' Example: row 2, column 3 gives 2 * 16 + (3 - 1) * 2 = 36. Because col_nb runs 1 to 8,
+                ' only the even offsets 0 to 14 of each 16 are produced.
+                reg_nb = row_nb * 16 + (col_nb - 1) * 2
                 ' Select Case takes the first matching branch, so each bound must be greater than
                 ' the one tested before it. The "Is <" branches catch the gaps between ranges and
                 ' leave them WhiteSmoke with no tooltip.
@@ -229,12 +229,12 @@ Public Class MapViewComparatorUC
         Next row_nb
 
         ' loop_nb 1 and 2 paint the same pattern, offset by 64 rows. For example, loop_nb 2 and
-        ' row_nb 5 write grid row 133 with reg_nb 80 to 87. reg_nb comes from the row within the
+        ' row_nb 5 write grid row 133 with reg_nb 80, 82 ... 94. reg_nb comes from the row within the
         ' block, so both blocks get identical colours.
         For loop_nb = 1 To 2
             For row_nb = 0 To 63
                 For col_nb = 1 To 8
-                    reg_nb = row_nb * 16 + col_nb - 1
+                    reg_nb = row_nb * 16 + (col_nb - 1) * 2
                     Select Case reg_nb
                         ' The loop blocks have no configuration range, so the trim range starts at
                         ' the first cell of the block.
@@ -279,7 +279,7 @@ Public Class MapViewComparatorUC
 
         For row_nb = 0 To 63
             For col_nb = 1 To 8
-                reg_nb = row_nb * 16 + col_nb - 1
+                reg_nb = row_nb * 16 + (col_nb - 1) * 2
                 Select Case reg_nb
                     Case Is <= AcadiaR1RegisterList.AcadiaR1.ComCnfgEnd
                         dgvRegisterMap.Item(col_nb, row_nb).Style.BackColor = Color.Aquamarine
@@ -322,7 +322,7 @@ Public Class MapViewComparatorUC
         For loop_nb = 1 To 2
             For row_nb = 0 To 63
                 For col_nb = 1 To 8
-                    reg_nb = row_nb * 16 + col_nb - 1
+                    reg_nb = row_nb * 16 + (col_nb - 1) * 2
                     Select Case reg_nb
                         Case Is <= AcadiaR1RegisterList.AcadiaR1.LoopTrimEnd
                             dgvRegisterMap.Item(col_nb, loop_nb * 64 + row_nb).Style.BackColor = Color.Khaki
@@ -365,7 +365,7 @@ Public Class MapViewComparatorUC
 
         For row_nb = 0 To 63
             For col_nb = 1 To 8
-                reg_nb = row_nb * 16 + col_nb - 1
+                reg_nb = row_nb * 16 + (col_nb - 1) * 2
                 Select Case reg_nb
                     Case Is <= AcadiaR2RegisterList.AcadiaR2.ComCnfgEnd
                         dgvRegisterMap.Item(col_nb, row_nb).Style.BackColor = Color.Aquamarine
@@ -408,7 +408,7 @@ Public Class MapViewComparatorUC
         For loop_nb = 1 To 2
             For row_nb = 0 To 63
                 For col_nb = 1 To 8
-                    reg_nb = row_nb * 16 + col_nb - 1
+                    reg_nb = row_nb * 16 + (col_nb - 1) * 2
                     Select Case reg_nb
                         Case Is <= AcadiaR2RegisterList.AcadiaR2.LoopTrimEnd
                             dgvRegisterMap.Item(col_nb, loop_nb * 64 + row_nb).Style.BackColor = Color.Khaki
@@ -451,7 +451,7 @@ Public Class MapViewComparatorUC
 
         For row_nb = 0 To 63
             For col_nb = 1 To 8
-                reg_nb = row_nb * 16 + col_nb - 1
+                reg_nb = row_nb * 16 + (col_nb - 1) * 2
                 Select Case reg_nb
                     Case Is <= AcadieR0RegisterList.AcadieR0.ComCnfgEnd
                         dgvRegisterMap.Item(col_nb, row_nb).Style.BackColor = Color.Aquamarine
@@ -494,7 +494,7 @@ Public Class MapViewComparatorUC
         For loop_nb = 1 To 2
             For row_nb = 0 To 63
                 For col_nb = 1 To 8
-                    reg_nb = row_nb * 16 + col_nb - 1
+                    reg_nb = row_nb * 16 + (col_nb - 1) * 2
                     Select Case reg_nb
                         Case Is <= AcadieR0RegisterList.AcadieR0.LoopTrimEnd
                             dgvRegisterMap.Item(col_nb, loop_nb * 64 + row_nb).Style.BackColor = Color.Khaki
