@@ -20,6 +20,7 @@ Public Class MeldaraATA
     Dim Loop1FcSlopeTh As Integer
     Dim Loop1FcD As Integer
     Dim Loop1TruncEN As Boolean
+    Dim Loop1VliftErrThr As Integer
 
     Dim Loop2EnableDiodeBrake As Boolean
     Dim Loop2TuningOn As Boolean
@@ -30,6 +31,7 @@ Public Class MeldaraATA
     Dim Loop2FcSlopeTh As Integer
     Dim Loop2FcD As Integer
     Dim Loop2TruncEN As Boolean
+    Dim Loop2VliftErrThr As Integer
 
     Private Sub AtaForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         f1 = New MeldaraATAUC(0)
@@ -212,6 +214,7 @@ Public Class MeldaraATA
             Loop1FcSlopeTh = GetRegisterValue(SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_1_FC_SLOPE_TH)
             Loop1FcD = GetRegisterValue(SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_1_D_BOOST)
             Loop1TruncEN = Int2Bln(GetRegisterValue(SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_1_TRUNC_EN))
+            Loop1VliftErrThr = GetRegisterValue(SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_1_V_LIFT_ERR_TH)
             ' Tuning-on is kept per loop on the device object, so restoring it depends on what
             ' Apply or OK last stored there.
             Loop1TuningOn = Device(SelectedDeviceIndex).LoopNumber(0).chkATATuningOn
@@ -225,6 +228,7 @@ Public Class MeldaraATA
                 Loop2FcSlopeTh = GetRegisterValue(SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_2_FC_SLOPE_TH)
                 Loop2FcD = GetRegisterValue(SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_2_D_BOOST)
                 Loop2TruncEN = Int2Bln(GetRegisterValue(SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_2_TRUNC_EN))
+                Loop2VliftErrThr = GetRegisterValue(SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_2_V_LIFT_ERR_TH)
                 Loop2TuningOn = Device(SelectedDeviceIndex).LoopNumber(1).chkATATuningOn
             End If
 
@@ -238,6 +242,7 @@ Public Class MeldaraATA
             Loop1FcSlopeTh = GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_1_FC_SLOPE_TH)
             Loop1FcD = GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_1_D_BOOST)
             Loop1TruncEN = Int2Bln(GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_1_TRUNC_EN))
+            Loop1VliftErrThr = GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_1_V_LIFT_ERR_TH)
             Loop1TuningOn = Device(SelectedDeviceIndex).LoopNumber(0).chkATATuningOn
 
             If Device(SelectedDeviceIndex).NumberOfLoops = 2 Then
@@ -250,6 +255,7 @@ Public Class MeldaraATA
                 Loop2FcSlopeTh = GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_2_FC_SLOPE_TH)
                 Loop2FcD = GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_2_D_BOOST)
                 Loop2TruncEN = Int2Bln(GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_2_TRUNC_EN))
+                Loop2VliftErrThr = GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_2_V_LIFT_ERR_TH)
                 Loop2TuningOn = Device(SelectedDeviceIndex).LoopNumber(1).chkATATuningOn
             End If
         End If
@@ -269,6 +275,7 @@ Public Class MeldaraATA
         SetValue(f1.nudFcD, Loop1FcD)
         f1.chkTuningOn.Checked = Loop1TuningOn
         f1.chkTruncEn.Checked = Loop1TruncEN
+        SetValue(f1.nudVliftErrThr, Loop1VliftErrThr)
 
         ' The loop-2 fields were only filled when two loops were present, which matches this
         ' guard.
@@ -282,6 +289,7 @@ Public Class MeldaraATA
             SetValue(f2.nudFcD, Loop2FcD)
             f2.chkTuningOn.Checked = Loop2TuningOn
             f2.chkTruncEn.Checked = Loop2TruncEN
+            SetValue(f2.nudVliftErrThr, Loop2VliftErrThr)
         End If
     End Sub
 
