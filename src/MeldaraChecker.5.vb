@@ -161,7 +161,7 @@ Partial Public Class MeldaraChecker
         ' The register is compared as count plus one, so a value of 3 allows 4 phases. It is
         ' flagged only when Loops Config asks for more phases than that.
         If l1Phases > UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_1_P_ACTIVE_REGISTER) + 1 Then
-            CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_1_P_ACTIVE_REGISTER, l1Phases, "Set so that it allows the maximum phases as set by Loops Config for Loop 1.")
+            CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_1_P_ACTIVE_REGISTER, l1Phases - 1, "Set so that it allows the maximum phases as set by Loops Config for Loop 1.")
         End If
 
         Dim kpole1Text As String
@@ -174,7 +174,7 @@ Partial Public Class MeldaraChecker
         If GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).NumberOfLoops = 2 Then
             Dim l2Phases As Integer = GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(1).NumberOfPhases
             If l2Phases > UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_2_P_ACTIVE_REGISTER) + 1 Then
-                CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_2_P_ACTIVE_REGISTER, l2Phases, "Set so that it allows the maximum phases as set by Loops Config for Loop 2.")
+                CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_2_P_ACTIVE_REGISTER, l2Phases - 1, "Set so that it allows the maximum phases as set by Loops Config for Loop 2.")
             End If
         End If
 
@@ -217,7 +217,7 @@ Partial Public Class MeldaraChecker
             ' the table. The check only runs when the decoded pole lies outside 0.25 * fsw to fsw.
             CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_1_KPOLE1, ReverseKpoles(FindBestKpole(kpole1Table, CSng(0.75 * fsw * 1000)), l1NoPhases), "Recommended Range is between 1/4 Fsw and Fsw.")
         End If
-        If kpole2Freq < fsw * 0.25 Or kpole2Freq > fsw Then
+        If kpole2Freq < fsw * 0.5 Or kpole2Freq > fsw * 1.5 Then
             CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_1_KPOLE2, ReverseKpoles(FindBestKpole(kpole2Table, CSng(0.75 * fsw * 1000)), l1NoPhases), "Recommended Range is between 1/2 Fsw and 1.5 Fsw.")
         End If
 
@@ -242,12 +242,13 @@ Partial Public Class MeldaraChecker
             Dim l2Fsw As Single = CSng(l2FswText.Substring(0, l2FswText.IndexOf(" ")))
 
             ' Loop 2 compares each pole with its own switching frequency, using the window from
-            ' half to one and a half times l2Fsw.
-            If l2Kpole1Freq < l2Fsw * 0.5 Or l2Kpole1Freq > l2Fsw * 1.5 Then
-                CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_2_KPOLE1, ReverseKpoles(FindBestKpole(kpole1Table, CSng(0.75 * l2Fsw * 1000)), l1NoPhases), "Recommended Range is between 1/4 Fsw and Fsw.")
+            ' a quarter to one times l2Fsw for the first pole and from half to one and a half
+            ' times l2Fsw for the second.
+            If l2Kpole1Freq < l2Fsw * 0.25 Or l2Kpole1Freq > l2Fsw Then
+                CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_2_KPOLE1, ReverseKpoles(FindBestKpole(kpole1Table, CSng(0.75 * l2Fsw * 1000)), GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(1).NumberOfPhases), "Recommended Range is between 1/4 Fsw and Fsw.")
             End If
             If l2Kpole2Freq < l2Fsw * 0.5 Or l2Kpole2Freq > l2Fsw * 1.5 Then
-                CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_2_KPOLE2, ReverseKpoles(FindBestKpole(kpole2Table, CSng(0.75 * l2Fsw * 1000)), l1NoPhases), "Recommended Range is between 1/2 Fsw and 1.5 Fsw.")
+                CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_2_KPOLE2, ReverseKpoles(FindBestKpole(kpole2Table, CSng(0.75 * l2Fsw * 1000)), GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(1).NumberOfPhases), "Recommended Range is between 1/2 Fsw and 1.5 Fsw.")
             End If
         End If
     End Sub
@@ -301,16 +302,18 @@ Partial Public Class MeldaraChecker
         CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_1_I_GAIN, Icc_Gain, "Recommended loop 1 Igain value")
 
         ' With Ri 0.5, Iin_comp_coeff2 8 and scale 1 this is 1.25 / (1023 * 0.5 * 0.001 * 8) *
-        ' 2048, about 625.6. An LL_REG of 0 makes the divisor zero, so the value is infinite
-        ' before Int2Bin gets it.
-        Iin_currentepn = (1.25 / (1023 * Ri * 0.001 * Iin_comp_coeff2) * 2048) * scale
-        ' The expected MSB register value comes from the first five characters of the 13-character
-        ' string from Int2Bin, and the LSB value from the rest. Both checks rely on the same
-        ' split.
-        Dim Loop1_ISCALE_MSB As Integer = Bin2Int(Int2Bin(Iin_currentepn, 13).Substring(0, 5), False)
-        Dim Loop1_ISCALE_LSB As Integer = Bin2Int(Int2Bin(Iin_currentepn, 13).Substring(5), False)
-        CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_1_ISCALE_MSB, Loop1_ISCALE_MSB, "Recommended loop 1 Iscale MSB value")
-        CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_1_ISCALE_LSB, Loop1_ISCALE_LSB, "Recommended loop 1 Iscale LSB value")
+        ' 2048, about 625.6. An LL_REG of 0 would make the divisor zero, so the Iscale checks
+        ' are skipped then.
+        If Ri > 0 Then
+            Iin_currentepn = (1.25 / (1023 * Ri * 0.001 * Iin_comp_coeff2) * 2048) * scale
+            ' The expected MSB register value comes from the first five characters of the 13-character
+            ' string from Int2Bin, and the LSB value from the rest. Both checks rely on the same
+            ' split.
+            Dim Loop1_ISCALE_MSB As Integer = Bin2Int(Int2Bin(Iin_currentepn, 13).Substring(0, 5), False)
+            Dim Loop1_ISCALE_LSB As Integer = Bin2Int(Int2Bin(Iin_currentepn, 13).Substring(5), False)
+            CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_1_ISCALE_MSB, Loop1_ISCALE_MSB, "Recommended loop 1 Iscale MSB value")
+            CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_1_ISCALE_LSB, Loop1_ISCALE_LSB, "Recommended loop 1 Iscale LSB value")
+        End If
 
 
         If GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).NumberOfLoops = 2 Then
@@ -333,11 +336,13 @@ Partial Public Class MeldaraChecker
             End If
             CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_2_I_GAIN, Icc_Gain, "Recommended loop 2 Igain value")
 
-            Iin_currentepn = (1.25 / (1023 * Rf2 * 0.001 * Iin_comp_coeff3) * 2048)
-            Dim Loop2_ISCALE_MSB As Integer = Bin2Int(Int2Bin(Iin_currentepn, 13).Substring(0, 5), False)
-            Dim Loop2_ISCALE_LSB As Integer = Bin2Int(Int2Bin(Iin_currentepn, 13).Substring(5), False)
-            CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_2_ISCALE_MSB, Loop2_ISCALE_MSB, "Recommended loop 2 Iscale MSB value")
-            CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_2_ISCALE_LSB, Loop2_ISCALE_LSB, "Recommended loop 2 Iscale LSB value")
+            If Rf2 > 0 Then
+                Iin_currentepn = (1.25 / (1023 * Rf2 * 0.001 * Iin_comp_coeff3) * 2048)
+                Dim Loop2_ISCALE_MSB As Integer = Bin2Int(Int2Bin(Iin_currentepn, 13).Substring(0, 5), False)
+                Dim Loop2_ISCALE_LSB As Integer = Bin2Int(Int2Bin(Iin_currentepn, 13).Substring(5), False)
+                CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_2_ISCALE_MSB, Loop2_ISCALE_MSB, "Recommended loop 2 Iscale MSB value")
+                CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_2_ISCALE_LSB, Loop2_ISCALE_LSB, "Recommended loop 2 Iscale LSB value")
+            End If
         End If
 
     End Sub
