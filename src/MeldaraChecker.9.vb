@@ -40,11 +40,11 @@ Partial Public Class MeldaraChecker
 
         ' The register holds the active phase count minus one. A value of 2 allows 3 phases, so 4
         ' phases configured for the loop are flagged.
-        If PhaseNo > GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_1_P_ACTIVE_REGISTER) + 1 Then CheckRegisterValue(MeldaraBRegisterList.MeldaraB.LOOP_1_P_ACTIVE_REGISTER, PhaseNo, "Set so that it allows the maximum phases as set by Loops Config for Loop 1.")
+        If PhaseNo > GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_1_P_ACTIVE_REGISTER) + 1 Then CheckRegisterValue(MeldaraBRegisterList.MeldaraB.LOOP_1_P_ACTIVE_REGISTER, PhaseNo - 1, "Set so that it allows the maximum phases as set by Loops Config for Loop 1.")
 
         If Device(SelectedDeviceIndex).NumberOfLoops = 2 Then
             PhaseNo = Device(SelectedDeviceIndex).LoopNumber(1).NumberOfPhases
-            If PhaseNo > GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_2_P_ACTIVE_REGISTER) + 1 Then CheckRegisterValue(MeldaraBRegisterList.MeldaraB.LOOP_2_P_ACTIVE_REGISTER, PhaseNo, "Set so that it allows the maximum phases as set by Loops Config for Loop 2.")
+            If PhaseNo > GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_2_P_ACTIVE_REGISTER) + 1 Then CheckRegisterValue(MeldaraBRegisterList.MeldaraB.LOOP_2_P_ACTIVE_REGISTER, PhaseNo - 1, "Set so that it allows the maximum phases as set by Loops Config for Loop 2.")
         End If
 
         If GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_1_ICC_MAX) > 64 Then CheckRegisterValue(MeldaraBRegisterList.MeldaraB.CURRENT_REPORT_RESOLUTION, 0, "Iout Reporting runs out of range if set to 0.25A resolution and Icc_max > 64A.")
@@ -80,7 +80,7 @@ Partial Public Class MeldaraChecker
         ' The suggestion is the table index nearest 0.75 × swPeriod × 1000, shifted down by the
         ' phase count in ReverseKpoles, which also lifts a -1 index to 0.
         If displayarg < swPeriod * 0.25 Or displayarg > swPeriod Then CheckRegisterValue(MeldaraBRegisterList.MeldaraB.LOOP_1_KPOLE1, ReverseKpoles(FindBestKpole(Kpole, 0.75 * swPeriod * 1000), l1NoPhases), "Recommended Range is between 1/4 Fsw and Fsw.")
-        If displayarg2 < swPeriod * 0.25 Or displayarg2 > swPeriod Then CheckRegisterValue(MeldaraBRegisterList.MeldaraB.LOOP_1_KPOLE2, ReverseKpoles(FindBestKpole(Kpole2, 0.75 * swPeriod * 1000), l1NoPhases), "Recommended Range is between 1/2 Fsw and 1.5 Fsw.")
+        If displayarg2 < swPeriod * 0.5 Or displayarg2 > swPeriod * 1.5 Then CheckRegisterValue(MeldaraBRegisterList.MeldaraB.LOOP_1_KPOLE2, ReverseKpoles(FindBestKpole(Kpole2, 0.75 * swPeriod * 1000), l1NoPhases), "Recommended Range is between 1/2 Fsw and 1.5 Fsw.")
 
         If Device(SelectedDeviceIndex).NumberOfLoops = 2 Then
             If GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_2_LL_REG) * 0.05 <= 1 Then
@@ -102,8 +102,8 @@ Partial Public Class MeldaraChecker
             Dim displayarg5 As Single = displayargument.Substring(0, displayargument.IndexOf(" "))
             displayargument = DecodeRegisterValue("Meldara", MeldaraBRegisterList.MeldaraB.LOOP_2_SW_PERIOD.Name, GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_2_SW_PERIOD), Nothing)
             Dim swPeriod2 As Single = displayargument.Substring(0, displayargument.IndexOf(" "))
-            If displayarg4 < swPeriod2 * 0.5 Or displayarg4 > swPeriod2 * 1.5 Then CheckRegisterValue(MeldaraBRegisterList.MeldaraB.LOOP_2_KPOLE1, ReverseKpoles(FindBestKpole(Kpole, 0.75 * swPeriod2 * 1000), l1NoPhases), "Recommended Range is between 1/4 Fsw and Fsw.")
-            If displayarg5 < swPeriod2 * 0.5 Or displayarg5 > swPeriod2 * 1.5 Then CheckRegisterValue(MeldaraBRegisterList.MeldaraB.LOOP_2_KPOLE2, ReverseKpoles(FindBestKpole(Kpole2, 0.75 * swPeriod2 * 1000), l1NoPhases), "Recommended Range is between 1/2 Fsw and 1.5 Fsw.")
+            If displayarg4 < swPeriod2 * 0.25 Or displayarg4 > swPeriod2 Then CheckRegisterValue(MeldaraBRegisterList.MeldaraB.LOOP_2_KPOLE1, ReverseKpoles(FindBestKpole(Kpole, 0.75 * swPeriod2 * 1000), Device(SelectedDeviceIndex).LoopNumber(1).NumberOfPhases), "Recommended Range is between 1/4 Fsw and Fsw.")
+            If displayarg5 < swPeriod2 * 0.5 Or displayarg5 > swPeriod2 * 1.5 Then CheckRegisterValue(MeldaraBRegisterList.MeldaraB.LOOP_2_KPOLE2, ReverseKpoles(FindBestKpole(Kpole2, 0.75 * swPeriod2 * 1000), Device(SelectedDeviceIndex).LoopNumber(1).NumberOfPhases), "Recommended Range is between 1/2 Fsw and 1.5 Fsw.")
         End If
 
     End Sub
@@ -137,17 +137,23 @@ Partial Public Class MeldaraChecker
         CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_1_I_GAIN, IgainL1, "Recommended loop 1 Igain value")
         ' The Igain factor is 2 ^ (Igain + 1). Example: OCP register 120 (30), 4 phases and LL_REG
         ' 10 (0.5) give a product of 60, so Igain is 2 and the factor is 8. That makes 1.25 /
-        ' (1023 × 0.5 × 0.001 × 8) × 2048, about 625.6. LL_REG must be nonzero, or the quotient is
-        ' infinite.
-        Dim lRegisterFloat As Single = (1.25 / (1023 * Rslope * 0.001 * Igain_factorL1)) * 2048
-        ' Iscale spans 13 bits over two registers: the first five characters go to the MSB
-        ' register and the remaining eight to the LSB register.
-        Dim lRegisterBinary As String = Int2Bin(lRegisterFloat, 13)
-        Dim iscale_high As Integer = Bin2Int(lRegisterBinary.Substring(0, 5), False)
-        Dim iscale_low As Integer = Bin2Int(lRegisterBinary.Substring(5), False)
+        ' (1023 × 0.5 × 0.001 × 8) × 2048, about 625.6. With LL_REG at zero there is no Iscale to
+        ' suggest, so the loop 1 Iscale check is skipped.
+        Dim lRegisterFloat As Single
+        Dim lRegisterBinary As String
+        Dim iscale_high As Integer
+        Dim iscale_low As Integer
+        If Rslope <> 0 Then
+            lRegisterFloat = (1.25 / (1023 * Rslope * 0.001 * Igain_factorL1)) * 2048
+            ' Iscale spans 13 bits over two registers: the first five characters go to the MSB
+            ' register and the remaining eight to the LSB register.
+            lRegisterBinary = Int2Bin(lRegisterFloat, 13)
+            iscale_high = Bin2Int(lRegisterBinary.Substring(0, 5), False)
+            iscale_low = Bin2Int(lRegisterBinary.Substring(5), False)
 
-        CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_1_ISCALE_MSB, iscale_high, "Recommended loop 1 Iscale MSB value")
-        CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_1_ISCALE_LSB, iscale_low, "Recommended loop 1 Iscale LSB value")
+            CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_1_ISCALE_MSB, iscale_high, "Recommended loop 1 Iscale MSB value")
+            CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_1_ISCALE_LSB, iscale_low, "Recommended loop 1 Iscale LSB value")
+        End If
 
         If Device(SelectedDeviceIndex).NumberOfLoops = 2 Then
 
@@ -496,7 +502,7 @@ Partial Public Class MeldaraChecker
         Dim regLength As Integer = register.Length
         '--- Convert register value to binary code
 
-        If registerValue > 2 ^ register.Length Then registerValue = 2 ^ register.Length
+        If registerValue >= 2 ^ register.Length Then registerValue = 2 ^ register.Length - 1
 
         ' The iscale LSB fields are rewritten as a full 8-bit byte, so their length on write
         ' differs from register.Length.
