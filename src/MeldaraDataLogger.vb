@@ -12,6 +12,7 @@ Public Class MeldaraDataLogger
     ''' header and the rows.
     ''' </summary>
     Dim loop2On As Boolean = False
+    Dim LastLogDirectory As String = ""    'folder of the last log file
 
     Private Sub btnDataLog_Click(sender As Object, e As EventArgs) Handles btnDataLog.Click
         Dim oDlgLog As New SaveFileDialog      'dialog to ask user what file to write data to
@@ -22,6 +23,7 @@ Public Class MeldaraDataLogger
 
         phaseNumberL1 = Device(SelectedDeviceIndex).LoopNumber(0).NumberOfPhases
         phaseNumberL2 = 0
+        loop2On = False
         If Device(SelectedDeviceIndex).NumberOfLoops = 2 Then
             loop2On = True
             phaseNumberL2 = Device(SelectedDeviceIndex).LoopNumber(1).NumberOfPhases
@@ -35,6 +37,7 @@ Public Class MeldaraDataLogger
                 .FilterIndex = 1
                 .OverwritePrompt = True
                 .Title = "Save File"
+                .InitialDirectory = LastLogDirectory
             End With
 
             If oDlgLog.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -76,7 +79,7 @@ Public Class MeldaraDataLogger
                 For index = 1 To oDlgLog.FileName.Length
                     If Mid(oDlgLog.FileName, index, 1) = "\" Then FilenameIndex = index
                 Next
-                oDlgLog.InitialDirectory = Mid(oDlgLog.FileName, 1, FilenameIndex - 1)
+                LastLogDirectory = Mid(oDlgLog.FileName, 1, FilenameIndex - 1)
 
                 oDlgLog.Dispose()
                 oDlgLog = Nothing
@@ -161,7 +164,6 @@ Public Class MeldaraDataLogger
                     tssMessage.ForeColor = Color.Red
             End Select
             tssMessage.BackColor = Color.White
-            tssMessage.Text = "Ready"
         End If
     End Sub
     ''' <summary>
