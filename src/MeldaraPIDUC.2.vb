@@ -255,6 +255,7 @@ Partial Public Class MeldaraPIDUC
         Catch ex As Exception
             ' Reached when any step above throws, including a stored MOSFET index outside the
             ' combo's item range. Only the two combos are reset here, to their first entry.
+            MessageBox.Show("Settings could not be fully restored: " & ex.Message, "Restore Settings", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             cboHsMosfet.SelectedIndex = 0
             cboLsMosfet.SelectedIndex = 0
         End Try
