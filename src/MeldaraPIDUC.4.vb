@@ -389,6 +389,16 @@ Partial Public Class MeldaraPIDUC
             point4.Y = point4.Y - VerticalInterval
         Next
 
+        axisPen.Dispose()
+        axisPenLower.Dispose()
+        axisPenRed.Dispose()
+        pHertzPen.Dispose()
+        pGridPen.Dispose()
+        YFont.Dispose()
+        PhaseGainFont.Dispose()
+        TitleFont.Dispose()
+        sf.Dispose()
+
     End Sub
 
     Public Sub DrawPhaseGainCurve(ByVal gBode As Graphics)
@@ -461,7 +471,10 @@ Partial Public Class MeldaraPIDUC
 
         Next
 
-        gBode.DrawPath(New Pen(Color.Green, 2), myGraph)
+        Using greenPen As New Pen(Color.Green, 2)
+            gBode.DrawPath(greenPen, myGraph)
+        End Using
+        myGraph.Dispose()
 
         ' 360 degrees span the plot height, with +180 at the top and -180 at the bottom.
         unitPerDegreeY = fMaxGain / 360
@@ -485,7 +498,10 @@ Partial Public Class MeldaraPIDUC
 
         Next
 
-        gBode.DrawPath(New Pen(Color.Magenta, 2) With {.DashStyle = DashStyle.Custom, .DashPattern = myDashValues}, myGraph1)
+        Using magentaPen As New Pen(Color.Magenta, 2) With {.DashStyle = DashStyle.Custom, .DashPattern = myDashValues}
+            gBode.DrawPath(magentaPen, myGraph1)
+        End Using
+        myGraph1.Dispose()
 
     End Sub
 
