@@ -16,6 +16,7 @@ Partial Public Class MeldaraPIDUC
         ' IRF6810_25V
         cboHsMosfet.Items.Add("IRF6810_25V")
         hsMosfet(c).PartNo = "IRF6810"
+        hsMosfet(c).Rds = 5.6!
         hsMosfet(c).Rds10v = 4.0!
         hsMosfet(c).Rg = 0.4!
         hsMosfet(c).Vth = 1.6!
