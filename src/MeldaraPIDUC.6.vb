@@ -187,6 +187,17 @@ Partial Public Class MeldaraPIDUC
             XX3.Y = XX3.Y - dY
         Next
 
+        customDashPenGreen.Dispose()
+        customDashPenMagenta.Dispose()
+        PenGrid.Dispose()
+        PenSubMajor.Dispose()
+        PenSubMinor.Dispose()
+        vfont.Dispose()
+        vfont2.Dispose()
+        vfontgrid.Dispose()
+        vfontgridTitle.Dispose()
+        drawFormat.Dispose()
+
     End Sub
 
     ''' <summary>
@@ -268,6 +279,8 @@ Partial Public Class MeldaraPIDUC
 
         Dim vpouzin As New Pen(Color.Green, 2)
         gZout.DrawPath(vpouzin, path)
+        vpouzin.Dispose()
+        path.Dispose()
 
     End Sub
     ''' <summary>
@@ -346,6 +359,8 @@ Partial Public Class MeldaraPIDUC
         ' PATH
         Dim vpouzin As New Pen(Color.Red, 2)
         gZout.DrawPath(vpouzin, path)
+        vpouzin.Dispose()
+        path.Dispose()
 
     End Sub
 
