@@ -140,6 +140,21 @@ Public Class MeldaraTests
         Assert.Equal(1, GetRegisterValue(0, MeldaraB.OC_EN))
     End Sub
 
+    ' Checker tile: the active-phase register holds the phase count minus one, and with no loadline
+    ' (LL_REG 0) there is no Iscale to suggest, so the check still lists its rows.
+    <Fact>
+    Public Sub CheckerSuggestsPhasesMinusOneAndSkipsIscaleWithoutLoadline()
+        UseDevice("IR3595")
+        Device(0).LoopNumber(0).NumberOfPhases = 4
+        UpdateRegisterValue(Meldara.LOOP_1_P_ACTIVE_REGISTER, 1)
+        UpdateRegisterValue(Meldara.LOOP_1_LL_REG, 0)
+        Using tiles As New MeldaraUtilitiesUC, f = DirectCast(tiles.ToolForm(0), MeldaraChecker)
+            f.Show()
+            f.btnCheck.PerformClick()
+            Assert.Equal("3", RowOf(f.lvwChecker, Meldara.LOOP_1_P_ACTIVE_REGISTER.Name).SubItems(4).Text)
+        End Using
+    End Sub
+
     ' Security tile: write protection of all registers with the lock-forever mode is stored as
     ' section 3 and mode 3, and the reopened tool shows it so.
     <Fact>
