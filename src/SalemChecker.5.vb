@@ -213,7 +213,7 @@ Partial Public Class SalemChecker
 
         ' Decimal bounds against hex notes: 40 to 50 is 28h to 32h.
         CheckRegisterRange(Salem.LOOP_1_KD, 40, 50, "normal range for PID_D is 28h to 32h")
-        CheckRegisterRange(Salem.LOOP_1_KI, 36, 55, "normal range for PID_I is 1Eh to 28h")
+        CheckRegisterRange(Salem.LOOP_1_KI, 30, 40, "normal range for PID_I is 1Eh to 28h")
         ' 29 to 37 is 1Dh to 25h.
         CheckRegisterRange(Salem.LOOP_1_KP, 29, 37, "normal range for PID_P is 1Dh to 25h")
         ' Pole bounds are small enough that decimal and hex read the same, except 10 for Ah in
