@@ -37,7 +37,7 @@ Partial Public Class BaxterPIDUC
             If ((bodeGain(i) * GainSign) < 0) And ((i > 0) And (bodeCrossoverFreq = 0)) Then
                 Dim wCrossover As Single = FindCrossoverFreq(CSng(w(i - 1)), CSng(w(i)))
                 bodeCrossoverFreq = wCrossover / (2 * Math.PI)
-                bodePhaseMargin = Math.Abs(CalculateWcoPhaseGain(wCrossover).Phase)
+                bodePhaseMargin = CalculateWcoPhaseGain(wCrossover).Phase
             End If
             GainSign = bodeGain(i)
 
