@@ -168,8 +168,8 @@ Partial Public Class BaxterPIDUC
         picBodePlot.Invalidate()
         picZoutPlot.Invalidate()
         txtCrossOverFreq.Text = If(bodeCrossoverFreq = -1, "---", Format(Abs(bodeCrossoverFreq / 1000), "##0.0"))
-        txtPhaseMargin.Text = If(bodePhaseMargin = -1, "N/A", Format(Abs(bodePhaseMargin), "##0.0"))
-        txtGainMargin.Text = If(bodeGainMargin = -1, "N/A", Format(Abs(bodeGainMargin), "##0.0"))
+        txtPhaseMargin.Text = If(bodePhaseMargin = -1, "N/A", Format(bodePhaseMargin, "##0.0"))
+        txtGainMargin.Text = If(bodeGainMargin = -1, "N/A", Format(bodeGainMargin, "##0.0"))
     End Sub
 
     ''' <summary>
