@@ -75,6 +75,29 @@ Public Class BaxterTests
         End Using
     End Sub
 
+    ' Checker tile, each mode: loop 1 PID_I has the range its note gives, 1Eh to 28h, as loop 2
+    ' has: 20h passes and 29h is listed.
+    <Theory>
+    <InlineData("radIntelVR12")>
+    <InlineData("radIntelVR125")>
+    <InlineData("radMpolVDDVTT")>
+    <InlineData("radMPOLVDDVPP")>
+    <InlineData("radPVIDGPU")>
+    <InlineData("radPMBusTelecom")>
+    Public Sub CheckerTakesLoop1PidIFrom1EhTo28h(mode As String)
+        UseDevice("IR3581")
+        Using tiles As New BaxterUtilitiesUC, f = tiles.ToolForm(0)
+            f.Show()
+            DirectCast(Find(f, mode), RadioButton).Checked = True
+            UpdateRegisterValue(Baxter.LOOP_1_KI, &H20)
+            Button(f, "btnCheck").PerformClick()
+            Assert.Null(RowOf(DirectCast(Find(f, "lvwChecker"), ListView), "loop_1_ki"))
+            UpdateRegisterValue(Baxter.LOOP_1_KI, &H29)
+            Button(f, "btnCheck").PerformClick()
+            Assert.NotNull(RowOf(DirectCast(Find(f, "lvwChecker"), ListView), "loop_1_ki"))
+        End Using
+    End Sub
+
     ' Device Mode tile: MPOL with VR12.5 goes into the mode registers, and the mode the program
     ' reads back from them (UpdateDeviceMode/UpdateVRMode, as the register map does) is the same.
     <Fact>
