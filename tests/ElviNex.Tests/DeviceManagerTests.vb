@@ -153,6 +153,27 @@ Public Class DeviceManagerTests
         End Try
     End Sub
 
+    ' A Manhattan loop's fault shows on its status card; once the fault clears, the card shows none.
+    <Fact>
+    Public Sub AClearedFaultLeavesTheStatusCard()
+        Using f As New MainForm
+            f.Show()
+            f.AddDevice("IR38060", True)
+            f.trvDeviceMgr.SelectedNode = f.trvDeviceMgr.Nodes("Board")
+            Dim refresh = Sub() GetType(MainForm).GetMethod("UpdateBoardStatus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
+            Dim card = DeviceStatus(0).LoopStatus(0)
+            Device(0).i2cOK = 2 : Device(0).LoopNumber(0).PMBusOK = 2
+            Device(0).LoopNumber(0).FailCode = &H80
+            refresh()
+            Assert.Equal("OTP ", card.ToolTip1.GetToolTip(card.lblTitle))
+            Device(0).LoopNumber(0).FailCode = 0
+            Device(0).LoopNumber(0).StatusWord = 0
+            refresh()
+            Assert.Equal("", card.ToolTip1.GetToolTip(card.lblTitle))
+            f.Text = f.Text.Replace("*", "")
+        End Using
+    End Sub
+
     ' Runs job and closes each window it opens besides the main window (a file dialog is so
     ' cancelled, a message box answered); the start-configuration chooser is answered with "load
     ' custom file" instead.
