@@ -771,7 +771,7 @@ Partial Public Class AcadiaR2Checker
         CheckRegisterRange(AcadiaR2RegisterList.AcadiaR2.L1_INDUCTANCE_RECIPROCAL, 97, 152, "normal range")
 
         '0x16F8h, L1_PHASE_CURRENT_LIMIT
-        CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.L1_PHASE_CURRENT_LIMIT, 128, "80A phase limit")
+        CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.L1_PHASE_CURRENT_LIMIT, 160, "80A phase limit")
 
         '0x16FBh, L1_PSI_OC_EN
         CheckRegisterValue(AcadiaR2RegisterList.AcadiaR2.L1_PSI_OC_EN, 0, "Start all phase, no OCP fault")
