@@ -38,7 +38,7 @@ Public Class AcadiaConfigFileListUC
             Exit Sub
         End If
 
-        ' A malformed line ends loading silently, and entries already stored stay in the table.
+        ' A malformed line ends loading with an error message, and entries already stored stay in the table.
         Try
             sr = New IO.StreamReader(ofd.FileName)
             configLine = sr.ReadLine
@@ -58,6 +58,7 @@ Public Class AcadiaConfigFileListUC
                 configLine = sr.ReadLine
             Loop
         Catch ex As Exception
+            MsgBox("Error reading config file " & ofd.FileName & ": " & ex.Message, MsgBoxStyle.Critical)
         Finally
             If sr IsNot Nothing Then sr.Close()
         End Try
