@@ -54,7 +54,7 @@ Public Class AcadiaR2Tests
     End Sub
 
     ' Current Synthesis tile: an inductor in nH is stored as its reciprocal code (21333 / L rounded
-    ' up), and the P term as given.
+    ' to nearest, so it reads back as the same nH), and the P term as given.
     <Fact>
     Public Sub CurrentSynthesisStoresTheInductorReciprocal()
         AddPart("IR35215R2", 0)
@@ -67,7 +67,7 @@ Public Class AcadiaR2Tests
                     f.btnApply.PerformClick()
                 End Sub)
         End Using
-        Assert.Equal(143, GetWordRegisterValue(0, AcadiaR2.L0_INDUCTANCE_RECIPROCAL))
+        Assert.Equal(142, GetWordRegisterValue(0, AcadiaR2.L0_INDUCTANCE_RECIPROCAL))
         Assert.Equal(6, GetWordRegisterValue(0, AcadiaR2.L0_ISYN_P))
     End Sub
 
@@ -157,8 +157,36 @@ Public Class AcadiaR2Tests
         Assert.Equal(64, GetWordRegisterValue(0, AcadiaR2.PMB_DEVICE_ADDR))
     End Sub
 
+    ' Checker tile: the set-ups' notes hold; loop 2's 80 A phase limit is 160 (0.5 A per count)
+    ' and the 3+1 VDD/VPP loop 1 overcurrent limit of 110% to 115% of 100 A is 2103 to 2105.
+    <Fact>
+    Public Sub CheckerAcceptsTheLimitsItsNotesGive()
+        AddPart("IR35215R2", 0)
+        ' settings the checker warns about in a message box are kept as it wants them
+        UpdateWordRegisterValue(0, AcadiaR2.AUTO_LOW_POWER_EN, 0)
+        UpdateWordRegisterValue(0, AcadiaR2.PS3_ISENSE_SHUTDOWN_DISABLE, 1)
+        UpdateWordRegisterValue(0, AcadiaR2.PWM_EN_ATS_LOOP_1, 0)
+        UpdateWordRegisterValue(0, AcadiaR2.PWM_EN_ATS_LOOP_2, 0)
+        UpdateWordRegisterValue(0, AcadiaR2.POR_SLEEP_MODE_EN, 0)
+        UpdateWordRegisterValue(0, AcadiaR2.L1_PHASE_CURRENT_LIMIT, 160)
+        UpdateWordRegisterValue(0, AcadiaR2.L0_CMD_IOUT_OC_FAULT_LIMIT, 2104)
+        Using host = Hosted(New AcadiaR2UtilitiesUC)
+            Dim tiles = DirectCast(host.Controls(0), AcadiaR2UtilitiesUC)
+            OnDialog(Of AcadiaR2Checker)(Sub() Click(tiles.PicBox(0)),
+                Sub(f)
+                    f.radIR3521541PMBUSPOL.Checked = True
+                    f.btnCheck.PerformClick()
+                    Assert.Null(RowOf(f.lvwChecker, "L1_phase_current_limit"))
+                    f.radIR3520731VDDVPPVR13.Checked = True
+                    f.btnCheck.PerformClick()
+                    Assert.Null(RowOf(f.lvwChecker, "L0_CMD_IOUT_OC_FAULT_LIMIT"))
+                End Sub)
+        End Using
+    End Sub
+
     ' Comparator tile: the left panel shows the image, the right one a config file; Compare marks
-    ' the word where they differ, and only that word.
+    ' the word where they differ, and only that word. The loaded file goes into the image, so once
+    ' the left panel is read again a second Compare takes the mark off.
     <Fact>
     Public Sub ComparatorMarksTheWordsThatDiffer()
         AddPart("IR35215R2", 0)
@@ -178,6 +206,9 @@ Public Class AcadiaR2Tests
                         Assert.Equal(Color.Tomato, panels(0).dgvRegisterMap(1, 2).Style.BackColor)
                         Assert.Equal(Color.Tomato, panels(1).dgvRegisterMap(1, 2).Style.BackColor)
                         Assert.NotEqual(Color.Tomato, panels(0).dgvRegisterMap(2, 2).Style.BackColor)
+                        panels(0).btnReadRegisters.PerformClick()
+                        f.btnCompare.PerformClick()
+                        Assert.NotEqual(Color.Tomato, panels(1).dgvRegisterMap(1, 2).Style.BackColor)
                     End Sub)
             End Using
         Finally
