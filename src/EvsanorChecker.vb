@@ -311,15 +311,13 @@ Public Class EvsanorChecker
         ' Double, so the register value is compared with the unrounded quotient. Example: ICC max
         ' 100 on 4 phases gives 37.5, so a value of 37 is flagged. Passing the quotient to the
         ' Integer parameter rounds it to the nearest whole number, with halves going to the even
-        ' neighbour, so the suggestion is 38. Precondition: the phase count must be non-zero. With
-        ' 0 phases and a non-zero ICC max the quotient is Infinity, the test is true, and the
-        ' conversion to Integer throws OverflowException.
-        If (myData < (l1IccMax * 1.5 / l1Phases)) Then
+        ' neighbour, so the suggestion is 38. A loop with no phases skips the check.
+        If (l1Phases > 0 AndAlso myData < (l1IccMax * 1.5 / l1Phases)) Then
             CheckRegisterValue(Acadia.L0_PHASE_CURRENT_LIMIT, (l1IccMax * 1.5 / l1Phases), "Check that the value is at least 1.5*Icc_max/#Phases so that at initial bring up, the PPCL does not get falsely tripped.")
         End If
 
         myData = GetWordRegisterValue(SelectedDeviceIndex, Acadia.L1_PHASE_CURRENT_LIMIT)
-        If (myData < (l2IccMax * 1.5 / l2Phases)) Then
+        If (l2Phases > 0 AndAlso myData < (l2IccMax * 1.5 / l2Phases)) Then
             CheckRegisterValue(Acadia.L1_PHASE_CURRENT_LIMIT, (l2IccMax * 1.5 / l2Phases), "Check that the value is at least 1.5*Icc_max/#Phases so that at initial bring up, the PPCL does not get falsely tripped.")
         End If
 
@@ -346,12 +344,12 @@ Public Class EvsanorChecker
         Dim l2Phases As Integer = Device(SelectedDeviceIndex).LoopNumber(1).NumberOfPhases
 
         myData = GetWordRegisterValue(SelectedDeviceIndex, AcadiaR1.L0_PHASE_CURRENT_LIMIT)
-        If (myData < (l1IccMax * 1.5 / l1Phases)) Then
+        If (l1Phases > 0 AndAlso myData < (l1IccMax * 1.5 / l1Phases)) Then
             CheckRegisterValue(AcadiaR1.L0_PHASE_CURRENT_LIMIT, (l1IccMax * 1.5 / l1Phases), "Check that the value is at least 1.5*Icc_max/#Phases so that at initial bring up, the PPCL does not get falsely tripped.")
         End If
 
         myData = GetWordRegisterValue(SelectedDeviceIndex, AcadiaR1.L1_PHASE_CURRENT_LIMIT)
-        If (myData < (l2IccMax * 1.5 / l2Phases)) Then
+        If (l2Phases > 0 AndAlso myData < (l2IccMax * 1.5 / l2Phases)) Then
             CheckRegisterValue(AcadiaR1.L1_PHASE_CURRENT_LIMIT, (l2IccMax * 1.5 / l2Phases), "Check that the value is at least 1.5*Icc_max/#Phases so that at initial bring up, the PPCL does not get falsely tripped.")
         End If
 
