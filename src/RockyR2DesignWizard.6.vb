@@ -351,7 +351,7 @@ Partial Public Class RockyR2DesignWizard
             Case 51
                 If value > 1023 Then
                     msb = 8 + CInt(value) \ 512
-                    lsb = (value / 2) Mod 256
+                    lsb = (CInt(value) \ 2) Mod 256
                 Else
                     msb = CInt(value) \ 256
                     lsb = value Mod 256
