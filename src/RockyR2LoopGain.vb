@@ -38,9 +38,9 @@ Public Class RockyR2LoopGain
                 If (fsw > 1023) Then
                     ' Above 1023 the value is stored halved, with 8 added to the high byte; for
                     ' example 1500 gives high 10, low 238 and a word of 2798. This form holds
-                    ' while fsw stays below 4096, and CByte rounds odd values.
+                    ' while fsw stays below 4096, and odd values lose their lowest bit.
                     btemp = CByte(8 + fsw \ 512)
-                    ctemp = CByte((fsw / 2) Mod 256)
+                    ctemp = CByte((fsw \ 2) Mod 256)
                 Else
                     ' Up to 1023 the word equals fsw itself, split into high and low bytes.
                     btemp = CByte(fsw \ 256)
