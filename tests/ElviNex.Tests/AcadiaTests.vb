@@ -219,4 +219,46 @@ Public Class AcadiaTests
         End Using
     End Sub
 
+    ' Checker rules: a loop 1 with its output disabled has no phases, so its phase current limit
+    ' (1.5 x ICC max / phases) is not checked.
+    <Fact>
+    Public Sub CheckerSkipsThePhaseLimitOfALoopWithNoPhases()
+        UseDevice("IR35212")
+        UpdateWordRegisterValue(0, Acadia.DISABLE_OUTPUT, 1)
+        UpdateWordRegisterValue(0, Acadia.L0_ICC_MAX, 40)
+        Using host = Hosted(New AcadiaUtilitiesUC)
+            Dim tiles = DirectCast(host.Controls(0), AcadiaUtilitiesUC)
+            OnDialog(Of AcadiaChecker)(Sub() Click(tiles.PicBox(0)),
+                Sub(f)
+                    f.btnCheck.PerformClick()
+                    Assert.Null(RowOf(f.lvwChecker, "L0_phase_current_limit"))
+                End Sub)
+        End Using
+    End Sub
+
+    ' PID panel on a 5-phase loop: Pole/Zero to PID on the gain, zeros and poles that a set of
+    ' gains shows gives those gains back.
+    <Fact>
+    Public Sub PoleZeroToPidGivesBackTheGainsOfItsTargets()
+        UseDevice("IR35212")
+        UpdateWordRegisterValue(0, Acadia.LOOP_1_PHASE_ACTIVE_MAX_TRIM, 7)
+        UpdateWordRegisterValue(0, Acadia.LOOP_1_PHASE_ACTIVE_MAX, 4)
+        Using host = Hosted(New AcadiaDesignToolsUC)
+            Dim tiles = DirectCast(host.Controls(0), AcadiaDesignToolsUC)
+            OnDialog(Of AcadiaPID)(Sub() Click(tiles.PicBox(1)),
+                Sub(f)
+                    Dim loop1 = f.Controls.OfType(Of AcadiaPIDUC)().First()
+                    Dim gains = {loop1.nudKp, loop1.nudKi, loop1.nudKd, loop1.nudKpole1, loop1.nudKpole2}
+                    Dim targets = {loop1.nudPoleZeroGain, loop1.nudZero1, loop1.nudZero2, loop1.nudPole1, loop1.nudPole2}
+                    Dim codes = {30D, 30D, 30D, 8D, 8D}
+                    For k = 0 To 4 : gains(k).Value = codes(k) : Next
+                    Dim shown = targets.Select(Function(t) t.Value).ToArray()
+                    For k = 0 To 4 : gains(k).Value = codes(k) - 3 : Next
+                    For k = 0 To 4 : targets(k).Value = shown(k) : Next
+                    loop1.btnPoleZero2Pid.PerformClick()
+                    Assert.Equal(codes, gains.Select(Function(g) g.Value).ToArray())
+                End Sub)
+        End Using
+    End Sub
+
 End Class
