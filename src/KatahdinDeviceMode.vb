@@ -57,13 +57,13 @@ Public Class KatahdinDeviceMode
             retVal = UsbCommandModule.i2cWriteBlockRegister(0, 256)
             If retVal = 0 Then
                 MainForm.tssMessage.Text = "Ready"
-                MainForm.ForeColor = Color.Black
+                MainForm.tssMessage.ForeColor = Color.Black
             ElseIf retVal = -1 Then
                 MainForm.tssMessage.Text = "Check USB cable connections"
-                MainForm.ForeColor = Color.Red
+                MainForm.tssMessage.ForeColor = Color.Red
             Else
                 MainForm.tssMessage.Text = "Check device 3.3V and i2c connections"
-                MainForm.ForeColor = Color.Red
+                MainForm.tssMessage.ForeColor = Color.Red
             End If
         End If
         Me.Close()
