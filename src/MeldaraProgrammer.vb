@@ -299,7 +299,11 @@ Public Class MeldaraProgrammer
             ReadOTP()
             Dim stautus As Integer
             stautus = UsbCommandModule.i2cReadAllRegister
-            UpdateMtpLeft()
+            If stautus = 0 Then
+                UpdateMtpLeft()
+            Else
+                txtLog.AppendText("    Error : Check i2c/USB connections and the device Vcc" & vbNewLine)
+            End If
 
             txtLog.AppendText("Programming done")
             btnProgram.BackColor = Color.White
@@ -345,7 +349,7 @@ Public Class MeldaraProgrammer
 
         If ret = 0 And OTP_REG = "000" Then
             txtLog.AppendText("   Read OTP succeeded" & vbNewLine)
-            Return False
+            Return True
         Else
             txtLog.AppendText("   Error : read OTP failed" & vbNewLine)
             Return False
@@ -375,6 +379,11 @@ Public Class MeldaraProgrammer
             ret = UsbCommandModule.i2cWriteRegister(MeldaraBRegisterList.MeldaraB.OTP_CLOCK_EN.Address)
             GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Buffer(MeldaraBRegisterList.MeldaraB.OTP_COMMAND.Address) = UtilityModule.Bin2Hex("01010" & UtilityModule.Int2Bin(nextPtr, 3))
             ret = UsbCommandModule.i2cWriteRegister(MeldaraBRegisterList.MeldaraB.OTP_COMMAND.Address)
+        End If
+        If ret <> 0 Then
+            chkTrim.BackColor = Color.Tomato
+            txtLog.AppendText("   Error : programming failed" & vbNewLine)
+            Return False
         End If
 
         Thread.Sleep(50)
@@ -425,6 +434,11 @@ Public Class MeldaraProgrammer
             GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Buffer(MeldaraBRegisterList.MeldaraB.OTP_COMMAND.Address) = UtilityModule.Bin2Hex("0100" & UtilityModule.Int2Bin(nextPtr, 4))
             ret = UsbCommandModule.i2cWriteRegister(MeldaraBRegisterList.MeldaraB.OTP_COMMAND.Address)
         End If
+        If ret <> 0 Then
+            chkUser.BackColor = Color.Tomato
+            txtLog.AppendText("   Error : programming failed" & vbNewLine)
+            Return False
+        End If
 
         ' The user burn waits 200 ms before its single status read, while the trim and
         ' manufacturer burns wait 50 ms.
@@ -470,6 +484,11 @@ Public Class MeldaraProgrammer
             ' program next Mfr
             GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Buffer(MeldaraBRegisterList.MeldaraB.OTP_COMMAND.Address) = UtilityModule.Bin2Hex("01011" & UtilityModule.Int2Bin(nextPtr, 3))
             ret = UsbCommandModule.i2cWriteRegister(MeldaraBRegisterList.MeldaraB.OTP_COMMAND.Address)
+        End If
+        If ret <> 0 Then
+            chkMfr.BackColor = Color.Tomato
+            txtLog.AppendText("   Error : programming failed" & vbNewLine)
+            Return False
         End If
 
 
