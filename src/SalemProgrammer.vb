@@ -237,7 +237,11 @@ Public Class SalemProgrammer
             'at this point the register value in PIC18 buffer struct are the content after programming
 
             'display MTPs left
-            Call UpdateMtpLeft()
+            If status = 0 Then
+                Call UpdateMtpLeft()
+            Else
+                txtLog.AppendText("    Error : Check i2c/USB connections and the device Vcc" & vbCrLf)
+            End If
             txtLog.AppendText("Programming done")
             btnProgram.BackColor = Color.White
             ' Disabled so the next run needs a new "Check MTP Left". Otherwise the stale counts
@@ -270,7 +274,7 @@ Public Class SalemProgrammer
         extractData = UtilityModule.Hex2Bin(GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Buffer(SalemRegisterList.Salem.OTP_COMMAND.Address), -1).Substring(0, 3)
         If status = 0 And extractData = "000" Then  'last command is done
             txtLog.AppendText("   Read OTP succeeded" & vbCrLf)
-            Return False
+            Return True
         End If
         txtLog.AppendText("   Error : read OTP failed" & vbCrLf)
         Return False
@@ -292,6 +296,11 @@ Public Class SalemProgrammer
         status = UsbCommandModule.i2cWriteRegister(SalemRegisterList.Salem.OTP_CLOCK_EN.Address)
         GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Buffer(SalemRegisterList.Salem.OTP_COMMAND.Address) = UtilityModule.Bin2Hex("01010" & UtilityModule.Int2Bin(nextPtr, 3))
         status = UsbCommandModule.i2cWriteRegister(SalemRegisterList.Salem.OTP_COMMAND.Address)
+        If status <> 0 Then
+            chkTrim.BackColor = Color.Tomato
+            txtLog.AppendText("   Error : programming failed" & vbCrLf)
+            Return False
+        End If
 
         Dim register As String
         Dim extractData As String
@@ -322,6 +331,11 @@ Public Class SalemProgrammer
         'write new otpReadCommand to buffer   
         GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Buffer(SalemRegisterList.Salem.OTP_COMMAND.Address) = UtilityModule.Bin2Hex("0100" & UtilityModule.Int2Bin(nextPtr, 4))
         status = UsbCommandModule.i2cWriteRegister(SalemRegisterList.Salem.OTP_COMMAND.Address)
+        If status <> 0 Then
+            chkUser.BackColor = Color.Tomato
+            txtLog.AppendText("   Error : programming failed" & vbCrLf)
+            Return False
+        End If
 
         ' The user section waits 200 ms instead of the 50 ms used for trim and MFR.
         Threading.Thread.Sleep(200)
@@ -351,6 +365,11 @@ Public Class SalemProgrammer
         'write new otpReadCommand to buffer   
         GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Buffer(SalemRegisterList.Salem.OTP_COMMAND.Address) = UtilityModule.Bin2Hex("01011" & UtilityModule.Int2Bin(nextPtr, 3))
         status = UsbCommandModule.i2cWriteRegister(SalemRegisterList.Salem.OTP_COMMAND.Address)
+        If status <> 0 Then
+            chkMfr.BackColor = Color.Tomato
+            txtLog.AppendText("   Error : programming failed" & vbCrLf)
+            Return False
+        End If
 
         Threading.Thread.Sleep(50)
         status = UsbCommandModule.I2cReadRegister(SalemRegisterList.Salem.OTP_COMMAND.Address)
