@@ -99,7 +99,7 @@ Public Class BaxterRipple
                 ' The last on-time sample is kept for the input RMS step below.
                 ILpeaktemp = cp
             Else
-                cp = (0.5 * vinpp) - CDbl(RPLnudVout.Value) * djt / Lvalue
+                cp = (0.5 * vinpp) - CDbl(RPLnudVout.Value) * (djt - ton) / Lvalue
             End If
             vin_temp = 0
             vin_temp = Math.Round(vin_temp, 1)
