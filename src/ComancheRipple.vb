@@ -99,7 +99,7 @@ Public Class ComancheRipple
                 ' uses it below.
                 Mp = Vomin
             Else
-                Vomin = (Vop * 0.5) - (CDbl(RPLnudVout.Value) * Vx / Lpoly2)
+                Vomin = (Vop * 0.5) - (CDbl(RPLnudVout.Value) * (Vx - HalfOnTime) / Lpoly2)
             End If
             Modifyf = 0.0
             Modifyf = Math.Round(Modifyf, 1)
