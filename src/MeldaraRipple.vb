@@ -114,7 +114,7 @@ Public Class MeldaraRipple
                 ' Il_avg keeps the last on-time value and is used for X and C below.
                 Il_avg = IL_ripple_pp
             Else
-                IL_ripple_pp = IL_ripple_ipk * 0.5 - (RPLnudVout.Value * ts) / L
+                IL_ripple_pp = IL_ripple_ipk * 0.5 - (RPLnudVout.Value * (ts - t_on)) / L
             End If
 
             deltaV = 0.0
