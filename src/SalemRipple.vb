@@ -90,7 +90,7 @@ Public Class SalemRipple
                 ' its use further down.
                 dblIinp = (dblIin)
             Else  '* Region 2
-                dblIin = (dbldeltaI * 0.5) - RPLnudVout.Value * dblt / dblIn
+                dblIin = (dbldeltaI * 0.5) - RPLnudVout.Value * (dblt - dbltp) / dblIn
             End If
             dblVend = 0.0#
             dblVend = Math.Round(dblVend, 1)
