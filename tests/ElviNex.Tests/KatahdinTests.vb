@@ -84,6 +84,19 @@ Public Class KatahdinTests
         Assert.Equal(33, GetRegisterValue(0, Katahdin.LOOP_1_KD))
     End Sub
 
+    ' PID tile: PID to pole-zero and back keeps Kp, whose gain (code 44, 6 dB) is a Kp step.
+    <Fact>
+    Public Sub PidToPoleZeroAndBackKeepsKp()
+        UseDevice("IR3588")
+        Using tiles As New KatahdinDesignToolsUC, f = DirectCast(tiles.ToolForm(4), KatahdinPID)
+            f.Show()
+            f.nudKp.Value = 44
+            f.btnPid2PoleZero.PerformClick()
+            f.btnPoleZero2Pid.PerformClick()
+            Assert.Equal(44D, f.nudKp.Value)
+        End Using
+    End Sub
+
     ' Offset tile: a negative Vout offset is stored in 5 mV VID steps as two's complement (VR12.0),
     ' and OK leaves the offsets it was not asked to change as they were.
     <Fact>
@@ -213,6 +226,18 @@ Public Class KatahdinTests
             f.btnFixAll.PerformClick()
         End Using
         Assert.Equal(0, GetRegisterValue(0, Katahdin.PSI_PIN_MODE))
+    End Sub
+
+    ' Checker tile: VR12.6 passes the loop 1 Icc max its row text asks for (32 A at 1 A a code).
+    <Fact>
+    Public Sub CheckerPassesTheStatedIccMax()
+        UseDevice("IR3588")
+        UpdateRegisterValue(Katahdin.LOOP_1_ICC_MAX, 32)
+        Using tiles As New KatahdinUtilitiesUC, f = DirectCast(tiles.ToolForm(0), KatahdinChecker)
+            f.Show()
+            f.btnCheck.PerformClick()
+            Assert.Null(RowOf(f.lvwChecker, "loop_1_icc_max"))
+        End Using
     End Sub
 
 End Class
