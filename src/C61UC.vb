@@ -88,6 +88,8 @@ Public Class C61UC
                     ' &HF0.
                     MSB = Bin2Byte("11110000") + CByte(invalue \ 256)
                 Else
+                    picWrite.Image = My.Resources.Close
+                    Exit Sub
                 End If
             Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0", "Evsanor"
                 'The TON_RISE in .25 ms per bit of resolution with an exponent of -2, 11bits.
@@ -96,6 +98,8 @@ Public Class C61UC
                     LSB = invalue Mod 256
                     MSB = Bin2Byte("11110000") + CByte(invalue \ 256)
                 Else
+                    picWrite.Image = My.Resources.Close
+                    Exit Sub
                 End If
         End Select
 
