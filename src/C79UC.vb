@@ -1,6 +1,8 @@
 Public Class C79UC
 
     Private lblStatus(0 To 15) As Label
+    Private lblText(0 To 15) As String
+    Private lblEnabled(0 To 15) As Boolean
 
     Public Sub New()
 
@@ -8,6 +10,11 @@ Public Class C79UC
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
+        lblStatus = New Label() {lblNONE, lblCML, lblTEMP, lblVIN, lblIoutOC, lblVOutOV, lblOFF, lblBUSY, lblUNKNOWN, lblOTHER, lblFANS, lblPOWER, lblMFR, lblINPUT, lblIOUT, lblVOUT}
+        For i As Integer = 0 To 15
+            lblText(i) = lblStatus(i).Text
+            lblEnabled(i) = lblStatus(i).Enabled
+        Next
 
     End Sub
 
@@ -18,8 +25,7 @@ Public Class C79UC
             Dim strOperatingByte As String = Byte2Bin(value(1)) & Byte2Bin(value(0))
             Dim i As Integer
 
-            ' The bit-to-label map is only filled here, so btnRead_Click depends on UpdateUC
-            ' having been set at least once.
+            ' The bit-to-label map is also filled in the constructor, for btnRead_Click.
             lblStatus(15) = lblVOUT
             lblStatus(14) = lblIOUT
             lblStatus(13) = lblINPUT
@@ -36,6 +42,12 @@ Public Class C79UC
             lblStatus(2) = lblTEMP
             lblStatus(1) = lblCML
             lblStatus(0) = lblNONE
+
+            ' The designer's captions and states are put back before a family changes them.
+            For i = 0 To 15
+                lblStatus(i).Text = lblText(i)
+                lblStatus(i).Enabled = lblEnabled(i)
+            Next
 
             Select Case Device(SelectedDeviceIndex).Family
                 Case "Comanche"
