@@ -5,10 +5,21 @@
 Public Class C7EUC
 
     ''' <summary>
-    ''' Index equals bit number. The array is filled only in the UpdateUC setter, so UpdateUC must
-    ''' be set before Read is clicked.
+    ''' Index equals bit number. The array is filled when the control is made and again in the
+    ''' UpdateUC setter.
     ''' </summary>
     Private lblStatus(7) As Label
+    Private lblText(7) As String
+    Private lblEnabled(7) As Boolean
+
+    Public Sub New()
+        InitializeComponent()
+        lblStatus = New Label() {lblBit0, lblBit1, lblBit2, lblBit3, lblBit4, lblBit5, lblBit6, lblBit7}
+        For i As Integer = 0 To 7
+            lblText(i) = lblStatus(i).Text
+            lblEnabled(i) = lblStatus(i).Enabled
+        Next
+    End Sub
 
     Public WriteOnly Property UpdateUC() As Byte()
         Set(value As Byte())
@@ -25,6 +36,12 @@ Public Class C7EUC
             lblStatus(2) = lblBit2
             lblStatus(1) = lblBit1
             lblStatus(0) = lblBit0
+
+            ' The designer's captions and states are put back before a family changes them.
+            For i = 0 To 7
+                lblStatus(i).Text = lblText(i)
+                lblStatus(i).Enabled = lblEnabled(i)
+            Next
 
             'Bit status change
             For i = 0 To 7
