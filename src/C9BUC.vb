@@ -83,6 +83,10 @@ Public Class C9BUC
         Dim Page As Byte = 1
         picRead.Image = Nothing
         picWrite.Image = Nothing
+        If Not isHex(txtMFRRev.Text) Then
+            picWrite.Image = My.Resources.Close
+            Exit Sub
+        End If
         Dim byteData() As Byte
         Select Case device(SelectedDeviceIndex).Family
             Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "TerminatorR0"
