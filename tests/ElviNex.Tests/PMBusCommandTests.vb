@@ -187,6 +187,47 @@ Public Class PMBusCommandTests
         End Using
     End Sub
 
+    ' A cleared mask field is left out of the write; the other masks are still written.
+    <Fact>
+    Public Sub SmbalertMaskWritesTheOtherMasksWhenOneIsCleared()
+        Using host As New Form
+            Dim c As C1BUC = ShowCommand(Of C1BUC)(host, "SMBALERT_MASK")
+            c.txtVoutMask.Text = ""
+            c.txtCmlMask.Text = "C0"
+            c.btnWrite.PerformClick()
+            c.txtCmlMask.Text = "00"
+            c.btnRead.PerformClick()
+            Assert.Equal("C0", c.txtCmlMask.Text)
+        End Using
+    End Sub
+
+    ' At Manhattan's exponent -8, 0.999 V rounds to the count 256, which is 1 V.
+    <Fact>
+    Public Sub VoutMaxWritesAValueThatRoundsToTheNextByte()
+        Using host As New Form
+            Dim c As C24UC = ShowCommand(Of C24UC)(host, "VOUT_MAX")
+            c.nudVoutMax.Value = 0.999D
+            c.btnWrite.PerformClick()
+            c.nudVoutMax.Value = 0
+            c.btnRead.PerformClick()
+            Assert.Equal(1D, c.nudVoutMax.Value)
+        End Using
+    End Sub
+
+    ' Baxter's droop is an 11-bit signed mantissa at exponent -7, so 9 mOhm is written as the
+    ' largest one, 1023/128 mOhm.
+    <Fact>
+    Public Sub VoutDroopAboveTheMantissaWritesTheLargestDroop()
+        Using host As New Form
+            Dim c As C28UC = ShowCommand(Of C28UC)(host, "VOUT_DROOP", "IR3580", "Baxter:0x47")
+            c.nudVoutDroop.Value = 9D
+            c.btnWrite.PerformClick()
+            c.nudVoutDroop.Value = 0
+            c.btnRead.PerformClick()
+            Assert.Equal(7.992D, Math.Round(c.nudVoutDroop.Value, 3))
+        End Using
+    End Sub
+
     ' Runs job and returns the message of each message box it showed (Mono's form keeps it in
     ' msgbox_text), closing them.
     Friend Shared Function MessagesDuring(job As Action) As List(Of String)
