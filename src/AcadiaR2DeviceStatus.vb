@@ -180,44 +180,44 @@ Public Class AcadiaR2DeviceStatus
         lvi.UseItemStyleForSubItems = False
         For i = 0 To 1
             lvi.SubItems.Add("")
-            lvi.SubItems(i).BackColor = Color.White
+            lvi.SubItems(i + 1).BackColor = Color.White
         Next i
         lvi = targetListView.Items.Add("OCP")
         lvi.UseItemStyleForSubItems = False
         For i = 0 To 1
             lvi.SubItems.Add("")
-            lvi.SubItems(i).BackColor = Color.White
+            lvi.SubItems(i + 1).BackColor = Color.White
         Next i
         lvi = targetListView.Items.Add("OVP")
         lvi.UseItemStyleForSubItems = False
         For i = 0 To 1
             lvi.SubItems.Add("")
-            lvi.SubItems(i).BackColor = Color.White
+            lvi.SubItems(i + 1).BackColor = Color.White
 
         Next i
         lvi = targetListView.Items.Add("UVP")
         lvi.UseItemStyleForSubItems = False
         For i = 0 To 1
             lvi.SubItems.Add("")
-            lvi.SubItems(i).BackColor = Color.White
+            lvi.SubItems(i + 1).BackColor = Color.White
         Next i
         lvi = targetListView.Items.Add("Vin")
         lvi.UseItemStyleForSubItems = False
         For i = 0 To 1
             lvi.SubItems.Add("")
-            lvi.SubItems(i).BackColor = Color.White
+            lvi.SubItems(i + 1).BackColor = Color.White
         Next i
         lvi = targetListView.Items.Add("Vcc")
         lvi.UseItemStyleForSubItems = False
         For i = 0 To 1
             lvi.SubItems.Add("")
-            lvi.SubItems(i).BackColor = Color.White
+            lvi.SubItems(i + 1).BackColor = Color.White
         Next i
         lvi = targetListView.Items.Add("SAlert")
         lvi.UseItemStyleForSubItems = False
         For i = 0 To 1
             lvi.SubItems.Add("")
-            lvi.SubItems(i).BackColor = Color.White
+            lvi.SubItems(i + 1).BackColor = Color.White
         Next i
 
 
@@ -275,9 +275,14 @@ Public Class AcadiaR2DeviceStatus
                 End If
 
             Next
+            For j = loop1PhaseCount To 7
+                lvwCurrent.Items(1 + j).SubItems(1).Text = ""
+                lvwCurrent.Items(1 + j).SubItems(1).BackColor = Color.White
+            Next
         Else
             For i = 0 To 8
                 lvwCurrent.Items(i).SubItems(1).Text = ""
+                lvwCurrent.Items(i).SubItems(1).BackColor = Color.White
             Next
         End If
 
@@ -300,9 +305,14 @@ Public Class AcadiaR2DeviceStatus
                     lvwCurrent.Items(1 + j).SubItems(2).BackColor = Color.White
                 End If
             Next
+            For j = loop2PhaseCount To 7
+                lvwCurrent.Items(1 + j).SubItems(2).Text = ""
+                lvwCurrent.Items(1 + j).SubItems(2).BackColor = Color.White
+            Next
         Else
             For i = 0 To 8
                 lvwCurrent.Items(i).SubItems(2).Text = ""
+                lvwCurrent.Items(i).SubItems(2).BackColor = Color.White
             Next
         End If
 
