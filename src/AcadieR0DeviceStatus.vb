@@ -138,43 +138,43 @@ Partial Public Class AcadieR0DeviceStatus
         SubItem = lvw.Items.Add("OTP")
         For i = 0 To 1
             SubItem.SubItems.Add("")
-            SubItem.SubItems(i).BackColor = Color.White
+            SubItem.SubItems(i + 1).BackColor = Color.White
         Next
 
         SubItem = lvw.Items.Add("OCP")
         For i = 0 To 1
             SubItem.SubItems.Add("")
-            SubItem.SubItems(i).BackColor = Color.White
+            SubItem.SubItems(i + 1).BackColor = Color.White
         Next
 
         SubItem = lvw.Items.Add("OVP")
         For i = 0 To 1
             SubItem.SubItems.Add("")
-            SubItem.SubItems(i).BackColor = Color.White
+            SubItem.SubItems(i + 1).BackColor = Color.White
         Next
 
         SubItem = lvw.Items.Add("UVP")
         For i = 0 To 1
             SubItem.SubItems.Add("")
-            SubItem.SubItems(i).BackColor = Color.White
+            SubItem.SubItems(i + 1).BackColor = Color.White
         Next
 
         SubItem = lvw.Items.Add("Vin")
         For i = 0 To 1
             SubItem.SubItems.Add("")
-            SubItem.SubItems(i).BackColor = Color.White
+            SubItem.SubItems(i + 1).BackColor = Color.White
         Next
 
         SubItem = lvw.Items.Add("Vcc")
         For i = 0 To 1
             SubItem.SubItems.Add("")
-            SubItem.SubItems(i).BackColor = Color.White
+            SubItem.SubItems(i + 1).BackColor = Color.White
         Next
 
         SubItem = lvw.Items.Add("SAlert")
         For i = 0 To 1
             SubItem.SubItems.Add("")
-            SubItem.SubItems(i).BackColor = Color.White
+            SubItem.SubItems(i + 1).BackColor = Color.White
         Next
 
         lvwFault = lvw
@@ -230,11 +230,15 @@ Partial Public Class AcadieR0DeviceStatus
                     lvwCurrent.Items(i + 1).SubItems(1).BackColor = Color.White
                 End If
             Next
+            For i = rail1PhaseNum To 7
+                lvwCurrent.Items(i + 1).SubItems(1).Text = ""
+                lvwCurrent.Items(i + 1).SubItems(1).BackColor = Color.White
+            Next
         Else
-            ' With no phases, all nine rows of this column are blanked, total included. Back
-            ' colours are left as they were.
+            ' With no phases, all nine rows of this column are blanked, total included.
             For j = 0 To 8
                 lvwCurrent.Items(j).SubItems(1).Text = ""
+                lvwCurrent.Items(j).SubItems(1).BackColor = Color.White
             Next
         End If
 
@@ -256,9 +260,14 @@ Partial Public Class AcadieR0DeviceStatus
                     lvwCurrent.Items(i + 1).SubItems(2).BackColor = Color.White
                 End If
             Next
+            For i = rail2PhaseNum To 7
+                lvwCurrent.Items(i + 1).SubItems(2).Text = ""
+                lvwCurrent.Items(i + 1).SubItems(2).BackColor = Color.White
+            Next
         Else
             For j = 0 To 8
                 lvwCurrent.Items(j).SubItems(2).Text = ""
+                lvwCurrent.Items(j).SubItems(2).BackColor = Color.White
             Next
         End If
     End Sub
