@@ -14,6 +14,10 @@ Public Class ManhattanComparator
     ''' Full path of the last CRC32 file loaded on either side; empty until the first load.
     ''' </summary>
     Dim recentlyLoadedRegMap As String
+    ''' <summary>
+    ''' Directory of the last config file chosen on either side; both config loaders open there.
+    ''' </summary>
+    Dim recentConfigDir As String
 
     Private Sub RegMapCompare_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -40,6 +44,7 @@ Public Class ManhattanComparator
             .FilterIndex = 1
             .Title = "Open File"
             .CheckFileExists = False
+            If recentConfigDir <> "" Then .InitialDirectory = recentConfigDir
         End With
 
         ' User selects a text file, then opens it and reads each line.
@@ -69,6 +74,7 @@ Public Class ManhattanComparator
                     ' The caption shows only the file name, the text after the last backslash.
                     grp1.Text = ofdFile.FileName.Substring(ofdFile.FileName.LastIndexOf("\") + 1)
                 Catch ex As Exception
+                    If fReader IsNot Nothing Then fReader.Close()
                     MsgBox("Invalid config file")
                 End Try
             End If
@@ -82,7 +88,7 @@ Public Class ManhattanComparator
             For I = 1 To ofdFile.FileName.Length
                 If Mid(ofdFile.FileName, I, 1) = "\" Then J = I
             Next
-            ofdFile.InitialDirectory = Mid(ofdFile.FileName, 1, J - 1)
+            recentConfigDir = Mid(ofdFile.FileName, 1, J - 1)
 
             ofdFile.Dispose()
             ofdFile = Nothing
@@ -106,6 +112,7 @@ Public Class ManhattanComparator
             .FilterIndex = 1
             .Title = "Open File"
             .CheckFileExists = False
+            If recentConfigDir <> "" Then .InitialDirectory = recentConfigDir
         End With
 
         ' User selects a text file, then opens it and reads each line.
@@ -124,6 +131,7 @@ Public Class ManhattanComparator
 
                     grp2.Text = ofdFile.FileName.Substring(ofdFile.FileName.LastIndexOf("\") + 1)
                 Catch ex As Exception
+                    If fReader IsNot Nothing Then fReader.Close()
                     MsgBox("Invalid config file")
                 End Try
             End If
@@ -135,7 +143,7 @@ Public Class ManhattanComparator
             For I = 1 To ofdFile.FileName.Length
                 If Mid(ofdFile.FileName, I, 1) = "\" Then J = I
             Next
-            ofdFile.InitialDirectory = Mid(ofdFile.FileName, 1, J - 1)
+            recentConfigDir = Mid(ofdFile.FileName, 1, J - 1)
 
             ofdFile.Dispose()
             ofdFile = Nothing
@@ -630,7 +638,7 @@ Public Class ManhattanComparator
                 recentlyLoadedRegMap = ofdFile.FileName
 
                 fStreamInput = New System.IO.StreamReader(ofdFile.FileName)
-                ' Any parse error ends the load with no message. Labels set before the error keep
+                ' Any parse error ends the load with a message. Labels set before the error keep
                 ' their new text, and Finally closes the reader either way.
                 Try
 
@@ -682,14 +690,14 @@ Public Class ManhattanComparator
                         ' Read next line
                         strLine = fStreamInput.ReadLine()
                     End While
+                    grp1.Text = ofdFile.FileName.Substring(ofdFile.FileName.LastIndexOf("\") + 1)
 
                 Catch ex As Exception
+                    MsgBox("Invalid CRC32 file")
                 Finally
                     fStreamInput.Close()
                 End Try
             End If
-
-            grp1.Text = ofdFile.FileName.Substring(ofdFile.FileName.LastIndexOf("\") + 1)
 
             ofdFile.Dispose()
             ofdFile = Nothing
@@ -774,14 +782,14 @@ Public Class ManhattanComparator
                         ' Read next line
                         strLine = fStreamInput.ReadLine()
                     End While
+                    grp2.Text = ofdFile.FileName.Substring(ofdFile.FileName.LastIndexOf("\") + 1)
 
                 Catch ex As Exception
+                    MsgBox("Invalid CRC32 file")
                 Finally
                     fStreamInput.Close()
                 End Try
             End If
-
-            grp2.Text = ofdFile.FileName.Substring(ofdFile.FileName.LastIndexOf("\") + 1)
 
             ofdFile.Dispose()
             ofdFile = Nothing
