@@ -19,6 +19,10 @@ Public Class ManhattanSVIDComparator
     ''' it, so each one preselects the other's last file.
     ''' </summary>
     Dim recentlyLoadedRegMap As String
+    ''' <summary>
+    ''' Directory of the last config file chosen on either side; both config loaders open there.
+    ''' </summary>
+    Dim recentConfigDir As String
 
     Private Sub RegMapCompare_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AddRegMap1()
@@ -36,12 +40,14 @@ Public Class ManhattanSVIDComparator
             ' The dialog may return a name that does not exist, hence the File.Exists check below.
             ' A missing file changes nothing and shows no message.
             .CheckFileExists = False
+            If recentConfigDir <> "" Then .InitialDirectory = recentConfigDir
         End With
 
         If dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             If File.Exists(dialog.FileName) Then ' Path of file to read
+                Dim strmreader As StreamReader
                 Try
-                    Dim strmreader As New StreamReader(dialog.FileName)
+                    strmreader = New StreamReader(dialog.FileName)
                     Dim dataline As String = strmreader.ReadLine
                     Dim intAddr As Integer
 
@@ -60,6 +66,7 @@ Public Class ManhattanSVIDComparator
                     strmreader.Close()
                     grp1.Text = dialog.FileName.Substring(dialog.FileName.LastIndexOf("\") + 1)
                 Catch ex As Exception
+                    If strmreader IsNot Nothing Then strmreader.Close()
                     MsgBox("Invalid config file")
                 End Try
             End If
@@ -70,7 +77,7 @@ Public Class ManhattanSVIDComparator
                     intTemp = j
                 End If
             Next j
-            dialog.InitialDirectory = Mid(dialog.FileName, 1, intTemp - 1)
+            recentConfigDir = Mid(dialog.FileName, 1, intTemp - 1)
             dialog.Dispose()
             dialog = Nothing
         End If
@@ -88,12 +95,14 @@ Public Class ManhattanSVIDComparator
             .FilterIndex = 1
             .Title = "Open File"
             .CheckFileExists = False
+            If recentConfigDir <> "" Then .InitialDirectory = recentConfigDir
         End With
 
         If dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             If File.Exists(dialog.FileName) Then ' Path of file to read
+                Dim strmreader As StreamReader
                 Try
-                    Dim strmreader As New StreamReader(dialog.FileName)
+                    strmreader = New StreamReader(dialog.FileName)
                     Dim dataline As String = strmreader.ReadLine
                     Dim intAddr As Integer
 
@@ -105,6 +114,7 @@ Public Class ManhattanSVIDComparator
                     strmreader.Close()
                     grp2.Text = dialog.FileName.Substring(dialog.FileName.LastIndexOf("\") + 1)
                 Catch ex As Exception
+                    If strmreader IsNot Nothing Then strmreader.Close()
                     MsgBox("Invalid config file")
                 End Try
             End If
@@ -115,7 +125,7 @@ Public Class ManhattanSVIDComparator
                     intTemp = j
                 End If
             Next j
-            dialog.InitialDirectory = Mid(dialog.FileName, 1, intTemp - 1)
+            recentConfigDir = Mid(dialog.FileName, 1, intTemp - 1)
             dialog.Dispose()
             dialog = Nothing
         End If
@@ -503,8 +513,8 @@ Public Class ManhattanSVIDComparator
                 sr = New StreamReader(Dialog.FileName)
                 Try
                     strFileLine = sr.ReadLine()
-                    ' The Catch below swallows any error silently, so cells written so far keep
-                    ' their new text. Errors come from a line shorter than two characters, a "//"
+                    ' The Catch below reports any error, and cells written so far keep their new
+                    ' text. Errors come from a line shorter than two characters, a "//"
                     ' line shorter than seven, or end of file before the data ends, since ReadLine
                     ' then gives Nothing.
                     strKeyWord = strFileLine.Substring(0, 2)
@@ -552,16 +562,14 @@ Public Class ManhattanSVIDComparator
 
                         strFileLine = sr.ReadLine()
                     Loop
+                    grp1.Text = Dialog.FileName.Substring(Dialog.FileName.LastIndexOf("\") + 1)
 
                 Catch ex As Exception
+                    MsgBox("Invalid CRC32 file")
                 Finally
                     sr.Close()
                 End Try
             End If
-
-            ' The title is set whenever the dialog returns OK, even if the file was missing or
-            ' parsing stopped early, since this line is outside the File.Exists block and the Try.
-            grp1.Text = Dialog.FileName.Substring(Dialog.FileName.LastIndexOf("\") + 1)
 
             Dialog.Dispose()
             Dialog = Nothing
@@ -640,14 +648,14 @@ Public Class ManhattanSVIDComparator
 
                         strFileLine = sr.ReadLine()
                     Loop
+                    grp2.Text = Dialog.FileName.Substring(Dialog.FileName.LastIndexOf("\") + 1)
 
                 Catch ex As Exception
+                    MsgBox("Invalid CRC32 file")
                 Finally
                     sr.Close()
                 End Try
             End If
-
-            grp2.Text = Dialog.FileName.Substring(Dialog.FileName.LastIndexOf("\") + 1)
 
             Dialog.Dispose()
             Dialog = Nothing
