@@ -168,4 +168,24 @@ Public Class AcadiaR1Tests
         Assert.Equal(&H10, GetWordRegisterValue(0, AcadiaR1.I2C_DEVICE_ADDR))
     End Sub
 
+    ' Checker tile, IR35212 5+1 layout: loop 1 set to four phases (count minus one = 3) passes.
+    <Fact>
+    Public Sub CheckerPassesAFourPhaseLoop1()
+        UseDevice("IR35212R1")
+        UpdateWordRegisterValue(0, AcadiaR1.LOOP_1_PHASE_ACTIVE_MAX, 3)
+        UpdateWordRegisterValue(0, AcadiaR1.AUTO_LOW_POWER_EN, 0)
+        UpdateWordRegisterValue(0, AcadiaR1.PS3_ISENSE_SHUTDOWN_DISABLE, 1)
+        UpdateWordRegisterValue(0, AcadiaR1.PWM_EN_ATS_LOOP_1, 0)
+        UpdateWordRegisterValue(0, AcadiaR1.PWM_EN_ATS_LOOP_2, 0)
+        Using host = Hosted(New AcadiaR1UtilitiesUC)
+            Dim tiles = DirectCast(host.Controls(0), AcadiaR1UtilitiesUC)
+            OnDialog(Of AcadiaR1Checker)(Sub() Click(tiles.PicBox(0)),
+                Sub(f)
+                    f.radIR3521251VR13.Checked = True
+                    f.btnCheck.PerformClick()
+                    Assert.Null(RowOf(f.lvwChecker, "loop_1_phase_active_max"))
+                End Sub)
+        End Using
+    End Sub
+
 End Class

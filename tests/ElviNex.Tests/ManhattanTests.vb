@@ -256,6 +256,22 @@ Public Class ManhattanTests
         Assert.Equal(0, GetRegisterValue(0, ManhattanSVIDR1.OT_FAULT_LIMIT_HIGH))
     End Sub
 
+    ' R1 Config Checker tile: a zero SVID_VBOOT is listed with its default 0x76 as the new value.
+    <Fact>
+    Public Sub R1CheckerProposesTheDefaultForAZeroVboot()
+        UseDevice("IR38164")
+        Device(0).DeviceMode = "SVIDPmbus"
+        UpdateRegisterValue(ManhattanSVIDR1.SVID_PVID_MODE, 1)
+        UpdateRegisterValue(ManhattanSVIDR1.SVID_VBOOT, 0)
+        Using tiles As New ManhattanSVIDR1DesignToolsUC, f = tiles.ToolForm(1)
+            f.Show()
+            Button(f, "btnCheck").PerformClick()
+            Dim row = RowOf(DirectCast(Find(f, "lvwChecker"), ListView), ManhattanSVIDR1.SVID_VBOOT.Name)
+            Assert.NotNull(row)
+            Assert.Equal("76", row.SubItems(4).Text)
+        End Using
+    End Sub
+
     ' Configuration Comparator tile: two config files that differ in one byte mark that byte, and
     ' only that byte, in both grids.
     <Fact>
