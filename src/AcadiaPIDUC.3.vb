@@ -355,13 +355,12 @@ Partial Public Class AcadiaPIDUC
                         CalculateKdAT()
                         CalculateKpole1AT()
                         CalculateKpole2AT()
-                        ' Lout is read in nH and Cout in µF, and the result is shown in Hz. For
-                        ' example, 100 nH and 1000 µF give 1/(2π·√1E-10), which is about 15915.5.
-                        ' The Cout text is read here before the next line rewrites it.
-                        txtFoAT.Text = Format(1 / (2 * PI * Sqrt(CDbl(txtLoutAT.Text) * 0.000000001 * CDbl(txtCoutAT.Text) * 0.000001)), "##0.0")
                         ' Cout is the sum over the four banks of capacitance times quantity, e.g.
                         ' 22 × 10 + 470 × 2 = 1160.
                         txtCoutAT.Text = Format(nudBank1Cap.Value * nudBank1Quantity.Value + nudBank2Cap.Value * nudBank2Quantity.Value + nudBank3Cap.Value * nudBank3Quantity.Value + nudBank4Cap.Value * nudBank4Quantity.Value, "")
+                        ' Lout is read in nH and Cout in µF, and the result is shown in Hz. For
+                        ' example, 100 nH and 1000 µF give 1/(2π·√1E-10), which is about 15915.5.
+                        txtFoAT.Text = Format(1 / (2 * PI * Sqrt(CDbl(txtLoutAT.Text) * 0.000000001 * CDbl(txtCoutAT.Text) * 0.000001)), "##0.0")
                         Pid2ZeroAT()
 
                         ' Reset before each calculation, so results from an earlier run don't show
