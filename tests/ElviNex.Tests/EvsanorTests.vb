@@ -44,6 +44,23 @@ Public Class EvsanorTests
         End Using
     End Sub
 
+    ' Offset tile: each loop's SVID Vout offset goes into its register on Apply.
+    <Fact>
+    Public Sub OffsetStoresTheSvidVoutOffsets()
+        UseDevice("IR35221")
+        Using host = Hosted(New EvsanorDesignToolsUC)
+            Dim tiles = DirectCast(host.Controls(0), EvsanorDesignToolsUC)
+            OnDialog(Of EvsanorOffset)(Sub() Click(tiles.PicBox(4)),
+                Sub(f)
+                    f.nudLoop1SVIDVoutOffset.Value = 5
+                    f.nudLoop2SVIDVoutOffset.Value = 6
+                    f.btnApply.PerformClick()
+                End Sub)
+        End Using
+        Assert.Equal(5, GetWordRegisterValue(0, AcadiaR1.L0_SVID_VOUT_OFFSET))
+        Assert.Equal(6, GetWordRegisterValue(0, AcadiaR1.L1_SVID_VOUT_OFFSET))
+    End Sub
+
     ' ATA tile: the host form holds one EvsanorATAUC per loop; with real-time tuning on, loop 2's
     ' overshoot threshold (4 mV steps) goes into loop 2's register only.
     <Fact>
@@ -136,6 +153,23 @@ Public Class EvsanorTests
                     Dim loop1 = f.Controls.OfType(Of EvsanorPIDUC)().First()
                     loop1.nudKp.Value = If(loop1.nudKp.Value = 30, 31, 30)
                     Assert.Equal(CInt(loop1.nudKp.Value), GetWordRegisterValue(0, AcadiaR1.L0_KP))
+                End Sub)
+        End Using
+    End Sub
+
+    ' PID panel: a 0 dB pole/zero gain turned into a Kp shows 0 dB again when turned back.
+    <Fact>
+    Public Sub PidKpGivesBackItsPoleZeroGain()
+        UseDevice("IR35221")
+        Using host = Hosted(New EvsanorDesignToolsUC)
+            Dim tiles = DirectCast(host.Controls(0), EvsanorDesignToolsUC)
+            OnDialog(Of AcadiaPID)(Sub() Click(tiles.PicBox(1)),
+                Sub(f)
+                    Dim loop1 = f.Controls.OfType(Of EvsanorPIDUC)().First()
+                    loop1.nudPoleZeroGain.Value = 0
+                    loop1.btnPoleZero2Pid.PerformClick()
+                    loop1.btnPid2PoleZero.PerformClick()
+                    Assert.Equal(0D, loop1.nudPoleZeroGain.Value)
                 End Sub)
         End Using
     End Sub
