@@ -470,7 +470,7 @@ Partial Public Class AcadiaR2Protection
                 ' before dividing, so 0x011A = 282 is written.
                 vout_max = V18 / (2 ^ (Bin2Int(Int2Bin(iOutDcCurrentLSBweight, 5), True)))
 
-                UpdatePmbRegisterValue(SelectedDeviceIndex, 0, &H40, CInt(vout_max Mod 256), vout_max \ 256)
+                UpdatePmbRegisterValue(SelectedDeviceIndex, 0, &H40, CInt(vout_max) Mod 256, CInt(vout_max) \ 256)
 
             End If
 
@@ -488,7 +488,7 @@ Partial Public Class AcadiaR2Protection
 
                 vout_max = V18 / (2 ^ (Bin2Int(Int2Bin(iOutDcCurrent2LSBweight, 5), True)))
 
-                UpdatePmbRegisterValue(SelectedDeviceIndex, 1, &H40, CInt(vout_max Mod 256), vout_max \ 256)
+                UpdatePmbRegisterValue(SelectedDeviceIndex, 1, &H40, CInt(vout_max) Mod 256, CInt(vout_max) \ 256)
 
             End If
 
@@ -499,9 +499,11 @@ Partial Public Class AcadiaR2Protection
                 UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaR2RegisterList.AcadiaR2.L0_RELATIVE_UVP_THRESH, cboLoop1UvpThreshold.SelectedIndex)
             Else
 
-                ' This uses the voltage and exponent read in the loop 1 absolute-OVP branch above,
-                ' so this block must stay after it. The limit sits 0.05 V per combo step below the
+                ' This reads the voltage and exponent the same way as the loop 1 absolute-OVP branch
+                ' above. The limit sits 0.05 V per combo step below the
                 ' output voltage.
+                vout1MaxPeakAndDcIntVolt = GetPmbRegisterValue(SelectedDeviceIndex, 0, &H8B, True)
+                iOutDcCurrentLSBweight = GetPmbRegisterValue(SelectedDeviceIndex, 0, &H20, False)
                 V18 = vout1MaxPeakAndDcIntVolt - (cboLoop1UvpThreshold.SelectedIndex + 1) * 0.05
 
                 ' A negative threshold cannot be written, so it stops at 0. For example, 0.05 V
@@ -510,7 +512,7 @@ Partial Public Class AcadiaR2Protection
 
                 vout_max = V18 / (2 ^ (Bin2Int(Int2Bin(iOutDcCurrentLSBweight, 5), True)))
 
-                UpdatePmbRegisterValue(SelectedDeviceIndex, 0, &H44, CInt(vout_max Mod 256), vout_max \ 256)
+                UpdatePmbRegisterValue(SelectedDeviceIndex, 0, &H44, CInt(vout_max) Mod 256, CInt(vout_max) \ 256)
 
             End If
 
@@ -520,15 +522,17 @@ Partial Public Class AcadiaR2Protection
                 UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaR2RegisterList.AcadiaR2.L1_RELATIVE_UVP_THRESH, cboLoop2UvpThreshold.SelectedIndex)
             Else
 
-                ' This uses the voltage and exponent read in the loop 2 absolute-OVP branch above,
-                ' so it must stay after that branch.
+                ' This reads the voltage and exponent the same way as the loop 2 absolute-OVP branch
+                ' above.
+                vout2MaxPeakAndDcIntVolt = GetPmbRegisterValue(SelectedDeviceIndex, 1, &H8B, True)
+                iOutDcCurrent2LSBweight = GetPmbRegisterValue(SelectedDeviceIndex, 1, &H20, False)
                 V18 = vout2MaxPeakAndDcIntVolt - (cboLoop2UvpThreshold.SelectedIndex + 1) * 0.05
 
                 If V18 < 0 Then V18 = 0
 
                 vout_max = V18 / (2 ^ (Bin2Int(Int2Bin(iOutDcCurrent2LSBweight, 5), True)))
 
-                UpdatePmbRegisterValue(SelectedDeviceIndex, 1, &H44, CInt(vout_max Mod 256), vout_max \ 256)
+                UpdatePmbRegisterValue(SelectedDeviceIndex, 1, &H44, CInt(vout_max) Mod 256, CInt(vout_max) \ 256)
 
             End If
 
@@ -583,6 +587,8 @@ Partial Public Class AcadiaR2Protection
                     Else
                         strPackageConfigHiNibble = "01"
                     End If
+                Case Else
+                    strPackageConfigHiNibble = strPackageConfig.Substring(0, 2)
             End Select
 
             strPackageConfig = strPackageConfigHiNibble & strPackageConfig.Substring(2, 2)
