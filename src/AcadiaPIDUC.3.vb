@@ -345,8 +345,8 @@ Partial Public Class AcadiaPIDUC
             Case "tabPIDAutoTune"
                 ' Auto-tune work is skipped until Load has run.
                 If formLoaded Then
-                    ' Non-numeric text in the Lout or Cout box makes CDbl throw. The empty Catch
-                    ' then leaves every later auto-tune field unchanged.
+                    ' Non-numeric text in the Lout or Cout box makes CDbl throw. The Catch then
+                    ' marks the auto-tune results as unavailable.
                     Try
 
 
@@ -376,6 +376,10 @@ Partial Public Class AcadiaPIDUC
                         If ATGainMargin = -1 Then txtGMAT.Text = "N/A" Else txtGMAT.Text = Format(ATGainMargin, "##0.0")
 
                     Catch ex As Exception
+                        txtFoAT.Text = "---"
+                        txtFcoAT.Text = "---"
+                        txtPMAT.Text = "N/A"
+                        txtGMAT.Text = "N/A"
                     End Try
 
                 End If
