@@ -178,6 +178,43 @@ Public Class AcadieR0Tests
         End Using
     End Sub
 
+    ' Device Mode tile: VR13 HC applied stays the device's VR mode, the name Protection checks for
+    ' its HC ICC_MAX.
+    <Fact>
+    Public Sub DeviceModeKeepsVr13HcAsTheVrMode()
+        UseDevice("XDPE11280AR0")
+        UpdateWordRegisterValue(0, AcadieR0.SVID_PROTOCOL_ID, 4)
+        Using host = Hosted(New AcadieR0DesignToolsUC)
+            Dim tiles = DirectCast(host.Controls(0), AcadieR0DesignToolsUC)
+            OnDialog(Of AcadieR0DeviceMode)(Sub() Click(tiles.PicBox(0)),
+                Sub(f)
+                    f.radVR13HC.Checked = True
+                    f.btnApply.PerformClick()
+                End Sub)
+        End Using
+        Assert.Equal("VR13HC", Device(0).VRMode)
+    End Sub
+
+    ' Protection tile: with loop 1 OVP relative and UVP absolute, the UV limit sits one combo step
+    ' per 0.05 V below Vout (1.0 V, exponent -9): step 1 gives 0.9 V, not 0.
+    <Fact>
+    Public Sub ProtectionWritesTheAbsoluteUvpLimitBelowVout()
+        UseDevice("XDPE11280AR0")
+        UpdatePmbRegisterValue(0, 0, &H20, &H17, 0)
+        UpdatePmbRegisterValue(0, 0, &H8B, 0, 2)
+        Using host = Hosted(New AcadieR0DesignToolsUC)
+            Dim tiles = DirectCast(host.Controls(0), AcadieR0DesignToolsUC)
+            OnDialog(Of AcadieR0Protection)(Sub() Click(tiles.PicBox(4)),
+                Sub(f)
+                    f.cboLoop1ReltiveOVPThrEn.SelectedIndex = 1
+                    f.cboLoop1ReltiveUVPThrEn.SelectedIndex = 0
+                    f.cboLoop1UvpThreshold.SelectedIndex = 1
+                    f.btnApply.PerformClick()
+                End Sub)
+        End Using
+        Assert.Equal(0.9, GetPmbRegisterValue(0, 0, &H44, True), 2)
+    End Sub
+
     ' Protection tile: phase current limits go in 0.5 A codes; the top value 127.5 A means the limit
     ' is off (code 255).
     <Fact>
