@@ -34,13 +34,13 @@ Partial Public Class AcadiaPIDUC
         CalculateGainZeroPole()
         picBodePlot.Invalidate()
         ' -1 is the sentinel for "not found", so a computed value of exactly -1 is shown as "---"
-        ' or "N/A" too. Other values are shown as magnitudes, in kHz for the crossover.
+        ' or "N/A" too. The crossover is shown as a magnitude in kHz, the margins with their sign.
         If bodeCrossoverFreq = -1 Then txtCrossOverFreq.Text = "---" _
         Else txtCrossOverFreq.Text = Format(Abs(bodeCrossoverFreq / 1000), "##0.0")
         If bodePhaseMargin = -1 Then txtPhaseMargin.Text = "N/A" _
-        Else txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
+        Else txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
         If bodeGainMargin = -1 Then txtGainMargin.Text = "N/A" _
-        Else txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+        Else txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
         ' The auto-tune tab is kept in hideTabs after removal, so the same TabPage instance is
         ' added back for the designer user levels.
         hideTabs.Add(tabPIDAutoTune)
@@ -404,8 +404,8 @@ Partial Public Class AcadiaPIDUC
             CalculateBodePhaseGain()
             picBodePlot.Invalidate()
             If bodeCrossoverFreq = -1 Then txtCrossOverFreq.Text = "---" Else txtCrossOverFreq.Text = Format(Abs(bodeCrossoverFreq / 1000), "##0.0")
-            If bodePhaseMargin = -1 Then txtPhaseMargin.Text = "N/A" Else txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
-            If bodeGainMargin = -1 Then txtGainMargin.Text = "N/A" Else txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+            If bodePhaseMargin = -1 Then txtPhaseMargin.Text = "N/A" Else txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
+            If bodeGainMargin = -1 Then txtGainMargin.Text = "N/A" Else txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
         End If
     End Sub
 
@@ -441,8 +441,8 @@ Partial Public Class AcadiaPIDUC
             CalculateBodePhaseGain()
             picBodePlot.Invalidate()
             If bodeCrossoverFreq = -1 Then txtCrossOverFreq.Text = "---" Else txtCrossOverFreq.Text = Format(Abs(bodeCrossoverFreq / 1000), "##0.0")
-            If bodePhaseMargin = -1 Then txtPhaseMargin.Text = "N/A" Else txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
-            If bodeGainMargin = -1 Then txtGainMargin.Text = "N/A" Else txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+            If bodePhaseMargin = -1 Then txtPhaseMargin.Text = "N/A" Else txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
+            If bodeGainMargin = -1 Then txtGainMargin.Text = "N/A" Else txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             btnBodePlot.BackColor = Color.White
         End If
     End Sub

@@ -97,13 +97,13 @@ Partial Public Class AcadiaPIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
 
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
 
             btnBodePlot.BackColor = Color.White
@@ -184,13 +184,13 @@ Partial Public Class AcadiaPIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
 
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
 
             btnBodePlot.BackColor = Color.White
@@ -270,13 +270,13 @@ Partial Public Class AcadiaPIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
 
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
 
         End If
@@ -363,13 +363,13 @@ Partial Public Class AcadiaPIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
 
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
 
         End If
@@ -532,13 +532,13 @@ Partial Public Class AcadiaPIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
 
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
         Catch ex As Exception
             System.Windows.Forms.MessageBox.Show(ex.Message)

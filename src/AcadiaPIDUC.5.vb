@@ -25,12 +25,12 @@ Partial Public Class AcadiaPIDUC
         If bodePhaseMargin = -1 Then
             txtPhaseMargin.Text = "N/A"
         Else
-            txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+            txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
         End If
         If bodeGainMargin = -1 Then
             txtGainMargin.Text = "N/A"
         Else
-            txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+            txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
         End If
     End Sub
 
@@ -70,7 +70,7 @@ Partial Public Class AcadiaPIDUC
             If ((bodeGain(i) * GainSign) < 0) And ((i > 0) And (bodeCrossoverFreq = -1)) Then
                 Dim wCrossover As Single = FindCrossoverFreq(w(i - 1), w(i))
                 bodeCrossoverFreq = wCrossover / (2 * Math.PI)
-                bodePhaseMargin = Math.Abs(CalculateWcoPhaseGain(wCrossover).Phase)
+                bodePhaseMargin = CalculateWcoPhaseGain(wCrossover).Phase
             End If
             GainSign = bodeGain(i)
 
@@ -347,7 +347,7 @@ Partial Public Class AcadiaPIDUC
         phaseTmp = 180 / Math.PI * Math.Atan2(ZV_accv_Closed.Imaginary, ZV_accv_Closed.Real)
         ' Atan2 returns (-180, 180], so this branch takes every non-positive angle and the other
         ' branch every positive one. The result is the loop phase measured from ±180 degrees,
-        ' which is why its absolute value at crossover is the phase margin. Example: -135 becomes
+        ' which is why its signed value at crossover is the phase margin. Example: -135 becomes
         ' 45, and +30 becomes -150.
         If phaseTmp <= 0 And phaseTmp >= -360 Then
             phaseTmp += 180
