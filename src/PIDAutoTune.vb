@@ -222,7 +222,7 @@ Public Module PIDAutoTune
             If ((Point.Gain * GainSign) < 0) And (i > 0) And (crossoverFound = False) Then
                 Dim wCrossover As Single = findCrossover(CSng(w(i - 1)), CSng(w(i)))
                 crossoverFreq = wCrossover / (2 * Math.PI)
-                phaseMargin = Math.Abs(bode(wCrossover).Phase)
+                phaseMargin = bode(wCrossover).Phase
                 crossoverFound = True
             End If
             GainSign = Point.Gain
