@@ -33,12 +33,12 @@ Partial Public Class AcadiaR1PIDUC
         If bodePhaseMargin = -1 Then
             txtPhaseMargin.Text = "N/A"
         Else
-            txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+            txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
         End If
         If bodeGainMargin = -1 Then
             txtGainMargin.Text = "N/A"
         Else
-            txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+            txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
         End If
 
         hideTabs.Add(tabPIDAutoTune)
@@ -417,12 +417,12 @@ Partial Public Class AcadiaR1PIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
             ' Clears the busy flag set above.
             btnBodePlot.BackColor = Color.White

@@ -59,12 +59,12 @@ Partial Public Class AcadiaR1PIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
 
 
@@ -146,12 +146,12 @@ Partial Public Class AcadiaR1PIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
 
 
@@ -226,12 +226,12 @@ Partial Public Class AcadiaR1PIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
 
         End If
@@ -300,12 +300,12 @@ Partial Public Class AcadiaR1PIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
 
         End If
@@ -446,12 +446,12 @@ Partial Public Class AcadiaR1PIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
 
 
@@ -1035,12 +1035,12 @@ Partial Public Class AcadiaR1PIDUC
         If bodePhaseMargin = -1 Then
             txtPhaseMargin.Text = "N/A"
         Else
-            txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+            txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
         End If
         If bodeGainMargin = -1 Then
             txtGainMargin.Text = "N/A"
         Else
-            txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+            txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
         End If
 
     End Sub

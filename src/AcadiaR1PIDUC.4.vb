@@ -82,7 +82,7 @@ Partial Public Class AcadiaR1PIDUC
                 ' crossoverFreq is in rad/s; the stored value is in Hz.
                 bodeCrossoverFreq = crossoverFreq / (2 * PI)
                 ' Capture phase at crossover (this is PM)
-                bodePhaseMargin = Abs(CalculateWcoPhaseGain(crossoverFreq).Phase)
+                bodePhaseMargin = CalculateWcoPhaseGain(crossoverFreq).Phase
             End If
             gainAtLastFreq = bodeGain(i)
 

@@ -202,8 +202,8 @@ Partial Public Class AcadiaR1PIDUC
         Else
             txtCrossOverFreq.Text = Format(Math.Abs(bodeCrossoverFreq / 1000), "##0.0")
         End If
-        If bodePhaseMargin = -1 Then txtPhaseMargin.Text = "N/A" Else txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
-        If bodeGainMargin = -1 Then txtGainMargin.Text = "N/A" Else txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+        If bodePhaseMargin = -1 Then txtPhaseMargin.Text = "N/A" Else txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
+        If bodeGainMargin = -1 Then txtGainMargin.Text = "N/A" Else txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
 
     End Sub
 
