@@ -29,19 +29,18 @@ Partial Public Class AcadieR0PIDUC
         If (bodeCrossoverFreq = -1) Then
             txtCrossOverFreq.Text = "---"
         Else
-            ' The crossover frequency is shown in kHz as a magnitude, and the margins are also
-            ' shown without their sign.
+            ' The crossover frequency is shown in kHz as a magnitude; the margins keep their sign.
             txtCrossOverFreq.Text = Format(Abs(bodeCrossoverFreq / 1000), "##0.0")
         End If
         If (bodePhaseMargin = -1) Then
             txtPhaseMargin.Text = "N/A"
         Else
-            txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
+            txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
         End If
         If (bodeGainMargin = -1) Then
             txtGainMargin.Text = "N/A"
         Else
-            txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+            txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
         End If
         ' The auto-tune tab is kept in hideTabs, so it is added back for the designer user levels
         ' after it is removed from the control.
@@ -351,12 +350,12 @@ Partial Public Class AcadieR0PIDUC
             If (bodePhaseMargin = -1) Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
             If (bodeGainMargin = -1) Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
             btnBodePlot.BackColor = Color.White
         End If

@@ -47,21 +47,21 @@ Partial Public Class AcadieR0PIDUC
             If bodeCrossoverFreq = -1 Then
                 txtCrossOverFreq.Text = "---"
             Else
-                ' The crossover is shown divided by 1000. Abs drops the sign on all three
-                ' readouts.
+                ' The crossover is shown divided by 1000. Abs drops its sign; the margins keep
+                ' theirs.
                 txtCrossOverFreq.Text = Format(Math.Abs(bodeCrossoverFreq / 1000), "##0.0")
             End If
 
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
 
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
 
             btnBodePlot.BackColor = Color.White
@@ -118,13 +118,13 @@ Partial Public Class AcadieR0PIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
 
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
 
             btnBodePlot.BackColor = Color.White
@@ -181,13 +181,13 @@ Partial Public Class AcadieR0PIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
 
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
         End If
     End Sub
@@ -245,13 +245,13 @@ Partial Public Class AcadieR0PIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
 
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
         End If
     End Sub
@@ -383,13 +383,13 @@ Partial Public Class AcadieR0PIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
             End If
 
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
             End If
 
         Catch ex As Exception
@@ -858,13 +858,13 @@ Partial Public Class AcadieR0PIDUC
         If bodePhaseMargin = -1 Then
             txtPhaseMargin.Text = "N/A"
         Else
-            txtPhaseMargin.Text = Format(Math.Abs(bodePhaseMargin), "##0.0")
+            txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
         End If
 
         If bodeGainMargin = -1 Then
             txtGainMargin.Text = "N/A"
         Else
-            txtGainMargin.Text = Format(Math.Abs(bodeGainMargin), "##0.0")
+            txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
         End If
     End Sub
 End Class

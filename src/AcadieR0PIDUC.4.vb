@@ -55,9 +55,9 @@ Partial Public Class AcadieR0PIDUC
                 Dim crossOverFreq As Single
                 crossOverFreq = FindCrossoverFreq(Wco(index - 1), Wco(index))
                 bodeCrossoverFreq = crossOverFreq / (2 * Math.PI)
-                ' The phase is already shifted by 180 degrees, so its absolute value at crossover
+                ' The phase is already shifted by 180 degrees, so its signed value at crossover
                 ' is the phase margin.
-                bodePhaseMargin = Math.Abs(CalculateWcoPhaseGain(crossOverFreq).Phase)
+                bodePhaseMargin = CalculateWcoPhaseGain(crossOverFreq).Phase
             End If
             GainPrevious = bodeGain(index)
 
