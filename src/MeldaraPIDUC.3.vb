@@ -82,12 +82,12 @@ Partial Public Class MeldaraPIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format$(Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format$(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format$(Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format$(bodeGainMargin, "##0.0")
             End If
 
             btnBodePlot.BackColor = Color.White
@@ -176,12 +176,12 @@ Partial Public Class MeldaraPIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format$(Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format$(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format$(Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format$(bodeGainMargin, "##0.0")
             End If
 
             btnBodePlot.BackColor = Color.White
@@ -257,12 +257,12 @@ Partial Public Class MeldaraPIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format$(Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format$(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format$(Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format$(bodeGainMargin, "##0.0")
             End If
 
             btnBodePlot.BackColor = Color.White
@@ -352,12 +352,12 @@ Partial Public Class MeldaraPIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format$(Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format$(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format$(Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format$(bodeGainMargin, "##0.0")
             End If
         End If
     End Sub
@@ -438,12 +438,12 @@ Partial Public Class MeldaraPIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format$(Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format$(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format$(Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format$(bodeGainMargin, "##0.0")
             End If
         End If
     End Sub
@@ -588,12 +588,12 @@ Partial Public Class MeldaraPIDUC
             If bodePhaseMargin = -1 Then
                 txtPhaseMargin.Text = "N/A"
             Else
-                txtPhaseMargin.Text = Format$(Abs(bodePhaseMargin), "##0.0")
+                txtPhaseMargin.Text = Format$(bodePhaseMargin, "##0.0")
             End If
             If bodeGainMargin = -1 Then
                 txtGainMargin.Text = "N/A"
             Else
-                txtGainMargin.Text = Format$(Abs(bodeGainMargin), "##0.0")
+                txtGainMargin.Text = Format$(bodeGainMargin, "##0.0")
             End If
         Catch ex As Exception
         End Try

@@ -134,7 +134,7 @@ Partial Public Class MeldaraPIDUC
                 If gain(i) * gainSign < 0 And i > 0 And Not crossed Then
                     Dim wc As Single = FindSignChange(w(i - 1), w(i), True)
                     crossoverFreq = CSng(wc / (2 * PI))
-                    phaseMargin = Abs(Bode(wc).Phase)
+                    phaseMargin = Bode(wc).Phase
                     crossed = True
                 End If
                 gainSign = gain(i)
@@ -277,8 +277,8 @@ Partial Public Class MeldaraPIDUC
         CalculateBodePhaseGain()
         picBodePlot.Invalidate()
         txtCrossOverFreq.Text = If(bodeCrossoverFreq = -1, "---", Format(Abs(bodeCrossoverFreq / 1000), "##0.0"))
-        txtPhaseMargin.Text = If(bodePhaseMargin = -1, "N/A", Format(Abs(bodePhaseMargin), "##0.0"))
-        txtGainMargin.Text = If(bodeGainMargin = -1, "N/A", Format(Abs(bodeGainMargin), "##0.0"))
+        txtPhaseMargin.Text = If(bodePhaseMargin = -1, "N/A", Format(bodePhaseMargin, "##0.0"))
+        txtGainMargin.Text = If(bodeGainMargin = -1, "N/A", Format(bodeGainMargin, "##0.0"))
     End Sub
 
 #Region "Translate between PID and Equivalent Pole/Zero"

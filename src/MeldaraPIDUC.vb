@@ -106,20 +106,20 @@ Partial Public Class MeldaraPIDUC
         If bodeCrossoverFreq = -1 Then
             txtCrossOverFreq.Text = "---"
         Else
-            ' Converts Hz to kHz with one decimal, e.g. 12500 gives "12.5". Abs drops the sign, as
-            ' it does for both margins below.
+            ' Converts Hz to kHz with one decimal, e.g. 12500 gives "12.5". Abs drops the sign; the
+            ' margins below keep theirs.
             txtCrossOverFreq.Text = Format(System.Math.Abs(bodeCrossoverFreq / 1000), "##0.0")
         End If
         ' A margin that works out to exactly -1 also shows as "N/A".
         If bodePhaseMargin = -1 Then
             txtPhaseMargin.Text = "N/A"
         Else
-            txtPhaseMargin.Text = Format(System.Math.Abs(bodePhaseMargin), "##0.0")
+            txtPhaseMargin.Text = Format(bodePhaseMargin, "##0.0")
         End If
         If bodeGainMargin = -1 Then
             txtGainMargin.Text = "N/A"
         Else
-            txtGainMargin.Text = Format(System.Math.Abs(bodeGainMargin), "##0.0")
+            txtGainMargin.Text = Format(bodeGainMargin, "##0.0")
         End If
     End Sub
 
