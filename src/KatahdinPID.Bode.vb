@@ -60,8 +60,8 @@ Partial Public Class KatahdinPID
         CalculateBodePhaseGain()
         picBodePlot.Invalidate()
         txtCrossOverFreq.Text = If(bodeCrossoverFreq = -1, "---", Format(Abs(bodeCrossoverFreq / 1000), "##0.0"))
-        txtPhaseMargin.Text = If(bodePhaseMargin = -1, "N/A", Format(Abs(bodePhaseMargin), "##0.0"))
-        txtGainMargin.Text = If(bodeGainMargin = -1, "N/A", Format(Abs(bodeGainMargin), "##0.0"))
+        txtPhaseMargin.Text = If(bodePhaseMargin = -1, "N/A", Format(bodePhaseMargin, "##0.0"))
+        txtGainMargin.Text = If(bodeGainMargin = -1, "N/A", Format(bodeGainMargin, "##0.0"))
     End Sub
 
     Private Sub picBodePlot_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picBodePlot.Paint
