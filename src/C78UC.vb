@@ -1,7 +1,7 @@
 Public Class C78UC
 
     ''' <summary>
-    ''' Filled in the constructor and again in UpdateUC; the Read handler indexes it.
+    ''' Filled in the constructor; UpdateUC and the Read handler index it.
     ''' </summary>
     Dim lblStatus(7) As Label
     Dim strBusyText, strOffText, strNoneText As String
@@ -27,14 +27,6 @@ Public Class C78UC
         Set(value As Byte())
             Dim strBin As String = Byte2Bin(value(0))
 
-            lblStatus(7) = lblBUSY
-            lblStatus(6) = lblOFF
-            lblStatus(5) = lblVOUt
-            lblStatus(4) = lblIOUT
-            lblStatus(3) = lblVIN
-            lblStatus(2) = lblTEMP
-            lblStatus(1) = lblCML
-            lblStatus(0) = lblNONE
             lblStatus(7).Text = strBusyText
             lblStatus(6).Text = strOffText
             lblStatus(0).Text = strNoneText

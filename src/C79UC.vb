@@ -25,24 +25,6 @@ Public Class C79UC
             Dim strOperatingByte As String = Byte2Bin(value(1)) & Byte2Bin(value(0))
             Dim i As Integer
 
-            ' The bit-to-label map is also filled in the constructor, for btnRead_Click.
-            lblStatus(15) = lblVOUT
-            lblStatus(14) = lblIOUT
-            lblStatus(13) = lblINPUT
-            lblStatus(12) = lblMFR
-            lblStatus(11) = lblPOWER
-            lblStatus(10) = lblFANS
-            lblStatus(9) = lblOTHER
-            lblStatus(8) = lblUNKNOWN
-            lblStatus(7) = lblBUSY
-            lblStatus(6) = lblOFF
-            lblStatus(5) = lblVOutOV
-            lblStatus(4) = lblIoutOC
-            lblStatus(3) = lblVIN
-            lblStatus(2) = lblTEMP
-            lblStatus(1) = lblCML
-            lblStatus(0) = lblNONE
-
             ' The designer's captions and states are put back before a family changes them.
             For i = 0 To 15
                 lblStatus(i).Text = lblText(i)

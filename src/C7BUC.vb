@@ -16,17 +16,6 @@ Public Class C7BUC
             ' Only the first byte is used, so the array must hold at least one element.
             Dim Bits As String = Byte2Bin(value(0))
 
-            ' Read relies on this array too; the constructor also fills it so Read works before
-            ' UpdateUC is set.
-            lblStatus(7) = lblBit7
-            lblStatus(6) = lblBit6
-            lblStatus(5) = lblBit5
-            lblStatus(4) = lblBit4
-            lblStatus(3) = lblBit3
-            lblStatus(2) = lblBit2
-            lblStatus(1) = lblBit1
-            lblStatus(0) = lblBit0
-
             ' The designer's captions and states are put back before a family changes them.
             For I As Integer = 0 To 7
                 lblStatus(I).Text = lblText(I)
@@ -93,14 +82,7 @@ Public Class C7BUC
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        lblStatus(7) = lblBit7
-        lblStatus(6) = lblBit6
-        lblStatus(5) = lblBit5
-        lblStatus(4) = lblBit4
-        lblStatus(3) = lblBit3
-        lblStatus(2) = lblBit2
-        lblStatus(1) = lblBit1
-        lblStatus(0) = lblBit0
+        lblStatus = New Label() {lblBit0, lblBit1, lblBit2, lblBit3, lblBit4, lblBit5, lblBit6, lblBit7}
         For I As Integer = 0 To 7
             lblText(I) = lblStatus(I).Text
             lblEnabled(I) = lblStatus(I).Enabled

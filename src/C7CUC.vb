@@ -29,16 +29,6 @@ Public Class C7CUC
             ' Only the first byte is used; the array must hold at least one element.
             Dim ValueBinString As String = Byte2Bin(value(0))   ' Parse register byte data into a binary string
 
-            ' Associate label array with each status label.
-            lblStatus(7) = lblBit7
-            lblStatus(6) = lblBit6
-            lblStatus(5) = lblBit5
-            lblStatus(4) = lblBit4
-            lblStatus(3) = lblBit3
-            lblStatus(2) = lblBit2
-            lblStatus(1) = lblBit1
-            lblStatus(0) = lblBit0
-
             ' The designer's captions and states are put back before a family changes them.
             For idx = 0 To 7
                 lblStatus(idx).Text = lblText(idx)

@@ -5,8 +5,7 @@
 Public Class C7EUC
 
     ''' <summary>
-    ''' Index equals bit number. The array is filled when the control is made and again in the
-    ''' UpdateUC setter.
+    ''' Index equals bit number. The array is filled when the control is made.
     ''' </summary>
     Private lblStatus(7) As Label
     Private lblText(7) As String
@@ -26,16 +25,6 @@ Public Class C7EUC
             ' Only the first byte is shown. An empty array throws here.
             Dim CommandValBIN As String = Byte2Bin(value(0))
             Dim i As Integer
-
-            'Bit assignment to label array
-            lblStatus(7) = lblBit7
-            lblStatus(6) = lblBit6
-            lblStatus(5) = lblBit5
-            lblStatus(4) = lblBit4
-            lblStatus(3) = lblBit3
-            lblStatus(2) = lblBit2
-            lblStatus(1) = lblBit1
-            lblStatus(0) = lblBit0
 
             ' The designer's captions and states are put back before a family changes them.
             For i = 0 To 7
