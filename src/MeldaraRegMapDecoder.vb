@@ -87,6 +87,7 @@ Public Class MeldaraRegMapDecoder
                         j += 1
                     Loop
                 Catch ex As Exception
+                    MessageBox.Show("The register table is incomplete: " & ex.Message, "Register Decode", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
             Case Else
                 reg = MeldaraBRegisterDesigner.MeldaraBDesignerReg
@@ -124,6 +125,7 @@ Public Class MeldaraRegMapDecoder
                         j += 1
                     Loop
                 Catch ex As Exception
+                    MessageBox.Show("The register table is incomplete: " & ex.Message, "Register Decode", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
         End Select
 
