@@ -261,9 +261,11 @@ Partial Public Class MeldaraRegisterMapUC
             End Select
 
         Catch myerror As Exception
+            tssMessage.Text = "Write failed: " & myerror.Message
+            tssMessage.ForeColor = Color.Red
         End Try
         ' This sits after the Try so the busy marker is cleared even when an exception was
-        ' swallowed.
+        ' caught.
         tssMessage.BackColor = Color.White
     End Sub
 
