@@ -135,11 +135,14 @@ Partial Public Class MeldaraRegisterMapUC
                             ' The CRC covers every stored record byte plus the next array byte,
                             ' which is always still zero. The file's value must be eight
                             ' upper-case hex digits because this is an exact string match. The
-                            ' labels and Buffer already hold the file's values, so a mismatch only
-                            ' reports and returns, skipping the device write.
+                            ' labels and Buffer already hold the file's values, so a mismatch
+                            ' reports, marks the map off sync and returns, skipping the device write.
                             If (Not ((strCRC = Hex(CRC32ByteArray(configArray, (addr * 3 + 1))).PadLeft(8, "0")))) Then
                                 MsgBox("CRC mismatches. Config file is corrupted")
                                 inFile.Close()
+                                Device(SelectedDeviceIndex).InSync = False
+                                tssSync.BackColor = Color.Yellow
+                                tssSync.Text = "Off Sync"
                                 Exit Sub
                             End If
 
@@ -219,6 +222,9 @@ Partial Public Class MeldaraRegisterMapUC
                 Catch myError As Exception
                     MsgBox("Invalid config file.")
                     If inFile IsNot Nothing Then inFile.Close()
+                    Device(SelectedDeviceIndex).InSync = False
+                    tssSync.BackColor = Color.Yellow
+                    tssSync.Text = "Off Sync"
                     Exit Sub
                 End Try
 
@@ -381,6 +387,9 @@ Partial Public Class MeldaraRegisterMapUC
                             If (Not ((strCRC = Hex(CRC32ByteArray(configArray, (addr * 3 + 1))).PadLeft(8, "0")))) Then
                                 MsgBox("CRC mismatches. Config file is corrupted")
                                 inFile.Close()
+                                Device(SelectedDeviceIndex).InSync = False
+                                tssSync.BackColor = Color.Yellow
+                                tssSync.Text = "Off Sync"
                                 Exit Sub
                             End If
 
