@@ -143,7 +143,8 @@ Public Class PMBusConfigComparison
 
                 'Open file in Excel
                 Dim objExcel As New Excel.Application
-                Dim objWorkbooks As Excel.Workbook
+                Dim objWorkbooks As Excel.Workbook = Nothing
+                Try
                 objWorkbooks = objExcel.Workbooks.Open(dlgLoadFile.FileName)
 
                 txtConfigPath1.Text = dlgLoadFile.FileName
@@ -155,6 +156,7 @@ Public Class PMBusConfigComparison
                 Dim rowIndex As Integer
                 Dim loopIndex As Integer
                 NumberOfWorksheet = objWorkbooks.Worksheets.Count
+                If Config1Loaded = False Then deviceCompareSets.Clear()
 
                 For loopIndex = 0 To (Device(SelectedDeviceIndex).NumberOfLoops - 1)
                     rowIndex = 2
@@ -191,8 +193,10 @@ Public Class PMBusConfigComparison
                     End If
                 Next
 
-                objWorkbooks.Close()
-                objExcel.Quit()
+                Finally
+                    If objWorkbooks IsNot Nothing Then objWorkbooks.Close()
+                    objExcel.Quit()
+                End Try
 
                 ' Set after the header text was assigned, so the TextChanged handler skipped it
                 ' and the headers are renamed just below.
@@ -239,7 +243,8 @@ Public Class PMBusConfigComparison
 
                 'Open file in Excel
                 Dim objExcel As New Excel.Application
-                Dim objWorkbooks As Excel.Workbook
+                Dim objWorkbooks As Excel.Workbook = Nothing
+                Try
                 objWorkbooks = objExcel.Workbooks.Open(dlgLoadFile.FileName)
 
                 txtConfigPath2.Text = dlgLoadFile.FileName
@@ -261,8 +266,10 @@ Public Class PMBusConfigComparison
                     Loop
                 Next
 
-                objWorkbooks.Close()
-                objExcel.Quit()
+                Finally
+                    If objWorkbooks IsNot Nothing Then objWorkbooks.Close()
+                    objExcel.Quit()
+                End Try
 
                 Config2Loaded = True
 
@@ -579,9 +586,11 @@ Public Class PMBusConfigComparison
                     deviceCompareSets(loopIndex)(commandIndex).IsDifferent = True
                 Else
                     If deviceCompareSets(loopIndex)(commandIndex).MeaningList(config1Index) <> deviceCompareSets(loopIndex)(commandIndex).MeaningList(config2Index) Then  '' For MFR_ID situation, when config_1 and config2 have same data for MFR_ID
-                        ' For MFR_ID a meaning-only difference leaves the flag as it was.
+                        ' For MFR_ID a meaning-only difference does not count as a difference.
                         If deviceCompareSets(loopIndex)(commandIndex).CommandName <> "MFR_ID" Then
                             deviceCompareSets(loopIndex)(commandIndex).IsDifferent = True
+                        Else
+                            deviceCompareSets(loopIndex)(commandIndex).IsDifferent = False
                         End If
                     Else
                         deviceCompareSets(loopIndex)(commandIndex).IsDifferent = False
