@@ -858,18 +858,18 @@ Module PMBusDataGenerator
                 Exit Select
             Case 243
                 ' Each value joins the page (2 characters), the phase number (3) and the phase
-                ' type (3) into one bit string, most significant first. The loops run 4 pages by 9
+                ' type (3) into one bit string, most significant first. The loops run 4 pages by 8
                 ' phase numbers by NumberOfPhases types.
                 For pageCount = 0 To 3
                     Dim msbNibble As String = Int2Bin(pageCount, 2)
-                    For phaseCount = 0 To 8
+                    For phaseCount = 0 To 7
                         Dim phaseNumberStr As String = Int2Bin(phaseCount, 3)
 
                         For phaseType = 0 To Device(deviceIndex).LoopNumber(loopIndex).NumberOfPhases - 1
                             Dim lsbBin As String = Int2Bin(phaseType, 3)
                             Dim finalStr = msbNibble & phaseNumberStr & lsbBin
                             Dim newData(command.NumberOfBytes - 1) As Byte
-                            newData(0) = CType(Bin2Int(finalStr, True), Byte)
+                            newData(0) = CType(Bin2Int(finalStr, False), Byte)
                             returnData.Add(newData)
                         Next
                     Next
@@ -904,7 +904,7 @@ Module PMBusDataGenerator
             Case 250
                 ' WARNING: Manufacturer Specific Command Code
                 Select Case _deviceMode
-                    Case 250
+                    Case "250"
                         Dim sampleData As List(Of Byte())
                         sampleData = generateSignedQpointValidData(8, -1)
                         returnData = sampleData
@@ -935,7 +935,7 @@ Module PMBusDataGenerator
     Private Function GenerateInvalidPMBusDataAcadiaR1(ByVal deviceIndex As Integer, ByVal loopIndex As Integer, ByVal command As stPMBusCommand)
 
         Dim returnData As New List(Of Byte())
-        Dim thisByte As Byte
+        Dim thisByte As Integer
         Dim thisBytes As Byte()
 
         Dim i As Integer
@@ -971,7 +971,7 @@ Module PMBusDataGenerator
 
             Case 2
                 For thisByte = 0 To 31
-                    If Not (thisByte And &B10) Then
+                    If (thisByte And &B10) = 0 Then
                         returnData.Add({thisByte})
                     End If
 
@@ -1014,9 +1014,9 @@ Module PMBusDataGenerator
                     returnData.Add({thisByte})
                 Next
 
-                returnData.RemoveAt(20)
-                returnData.RemoveAt(23)
                 returnData.RemoveAt(24)
+                returnData.RemoveAt(23)
+                returnData.RemoveAt(20)
 
                 Exit Select
 
@@ -3503,11 +3503,15 @@ Module PMBusDataGenerator
         Dim faultBitStream As String
         faultBitStream = Int2Bin(thisByteArray(0), 8) & Int2Bin(thisByteArray(1), 8)
 
+        statusFaults.Clear()
+
         For i As Integer = 0 To 15
             If (faultBitStream.Substring(i, 1) = 1) Then
 
                 statusFaults.Add(PMBusStatusModule.ACADIA_STATUS_WORD(i))
+                Dim collectedFaults As New List(Of String)(statusFaults)
                 determineFaults(loopIndex, PMBusStatusModule.ACADIA_STATUS_WORD(i))
+                statusFaults.InsertRange(0, collectedFaults)
 
             End If
         Next
