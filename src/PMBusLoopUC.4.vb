@@ -32,9 +32,9 @@ Partial Public Class PMBusLoopUC
                 NoPMBusCommand = NoManhattanSVIDR1PMBusCommand
                 pmbusCommandSet = ManhattanSVIDR1PMBusCommand
             Case "Rocky"
-                ' The loop type is read from the currently selected device. Any type other than
+                ' The loop type is read from the device given by deviceIndex. Any type other than
                 ' switcher takes the LDO table.
-                If GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(loopIndex).SwitcherType = DeviceClassConstants.CONST_SWITCHERTYPE_SWITCHER Then
+                If GlobalVariables.Device(deviceIndex).LoopNumber(loopIndex).SwitcherType = DeviceClassConstants.CONST_SWITCHERTYPE_SWITCHER Then
                     NoPMBusCommand = NoRockyPMBusCommandSwitcher
                     pmbusCommandSet = RockyPMBusCommandSwitcher
                 Else
@@ -42,7 +42,7 @@ Partial Public Class PMBusLoopUC
                     pmbusCommandSet = RockyPMBusCommandLDO
                 End If
             Case "RockyR2"
-                If GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(loopIndex).SwitcherType = DeviceClassConstants.CONST_SWITCHERTYPE_SWITCHER Then
+                If GlobalVariables.Device(deviceIndex).LoopNumber(loopIndex).SwitcherType = DeviceClassConstants.CONST_SWITCHERTYPE_SWITCHER Then
                     NoPMBusCommand = NoRockyR2PMBusCommandSwitcher
                     pmbusCommandSet = RockyR2PMBusCommandSwitcher
                 Else
