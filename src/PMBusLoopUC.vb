@@ -180,6 +180,12 @@ Partial Public Class PMBusLoopUC
     Public Sub AddStatusLabel()
         ' Clearing first stops repeated calls from stacking a second set of labels and decode
         ' buttons on top of the old ones.
+        Do While pnlPMBusStatus.Controls.Count > 0
+            Dim ctlOld As Control = pnlPMBusStatus.Controls(0)
+            Dim fntOld As Font = ctlOld.Font
+            ctlOld.Dispose()
+            If fntOld IsNot pnlPMBusStatus.Font Then fntOld.Dispose()
+        Loop
         pnlPMBusStatus.Controls.Clear()
 
         Dim lblTmp As Label
