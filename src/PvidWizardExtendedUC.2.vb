@@ -2,7 +2,7 @@ Partial Public Class PvidWizardExtendedUC
     Inherits System.Windows.Forms.UserControl
 
     Public Sub RestoreSettings()
-        ' Any exception ends the restore without a message, leaving the controls updated only up
+        ' Any exception ends the restore with a message, leaving the controls updated only up
         ' to the step that failed.
         Try
 
@@ -306,7 +306,7 @@ Partial Public Class PvidWizardExtendedUC
             SetValue(nudPvidVoltage7, GetBufferValue(ManhattanSVIDRegisterList.ManhattanSVID.PVID_V7))
 
         Catch ex As Exception
-
+            MsgBox("Restoring the settings failed: " & ex.Message)
         End Try
 
     End Sub
