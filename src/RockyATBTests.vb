@@ -91,9 +91,10 @@ Public Class RockyATBTests
     '----------------------------------------------------------------------
     Private Sub lvwCoreBuses_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwControlBuses.DoubleClick
         Dim SelectedItem As ListViewItem
-        Dim index As Integer = lvwControlBuses.SelectedItems(0).Index
+        Dim index As Integer
 
         If lvwControlBuses.SelectedItems.Count > 0 Then
+            index = lvwControlBuses.SelectedItems(0).Index
             SelectedItem = lvwControlBuses.SelectedItems(0)
             ' Blank separator rows are ignored, so they never reach the index mapping below.
             If SelectedItem.Text <> "" Then
@@ -382,6 +383,6 @@ Public Class RockyATBTests
     ''' </summary>
     Private ControlA() As String = {"0", "0", "0", "0", "0", "0", "1", "1"}
     Private ControlB() As String = {"1", "1", "0", "0", "0", "0", "0", "0"}
-    Private ControlC() As String = {"0", "0", "0", "0", "0", "0", "1", "1"}
-    Private ControlD() As String = {"0", "0", "0", "0", "0", "0", "1", "1"}
+    Private ControlC() As String = {"0", "0", "0", "0", "0", "0", "0", "0"}
+    Private ControlD() As String = {"0", "0", "0", "0", "0", "0", "0", "0"}
 End Class
