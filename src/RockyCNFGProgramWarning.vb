@@ -43,6 +43,10 @@ Public Class RockyCNFGProgramWarning
         'some changes are required from Slave side,  Prog_Mode command.
         'Slave should write Crc value "00" and command "12" to NVM_COMMAND.
         result = pmbWriteRegisterFast(Device(SelectedDeviceIndex).Family, Device(SelectedDeviceIndex).LoopNumber(0).PMBusAddress, RockyR2RegisterList.RockyR2.NVM_COMMAND.Address, writeByte)
+        If result <> 0 Then
+            txtLog.AppendText("    Error : check USB/i2c cconnection" & vbCrLf)
+            Return False
+        End If
         Thread.Sleep(10)
         i = 0
         ' Up to 31 reads (i = 0 to 30) with no delay between them.
