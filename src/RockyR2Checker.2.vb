@@ -175,13 +175,13 @@ Partial Public Class RockyR2Checker
             '-----VIN Register-----
             Dim exponentCoefficient As Integer = -4
             ' PMBus Linear11 with exponent -4 stores VIN_OFF as volts x 16, and the upper bits
-            ' 11100 are that exponent. The Byte holds at most 255, so a VIN_OFF above about 15.94
-            ' V overflows here. temporaryValue1 \ 256 is therefore always 0. Example: 10 V gives
+            ' 11100 are that exponent. A VIN_OFF above about 15.94 V exceeds 255 counts, and
+            ' temporaryValue1 \ 256 carries those upper mantissa bits. Example: 10 V gives
             ' 160, which is word 0xE0A0.
-            Dim temporaryValue1 As Byte = loopVinOff(index1) / (2 ^ exponentCoefficient)
+            Dim temporaryValue1 As Integer = loopVinOff(index1) / (2 ^ exponentCoefficient)
             Dim VinOffLowerHex As String = Hex(temporaryValue1 Mod 256).PadLeft(2, "0")
             Dim VinOffUpperHex As String = Hex(Bin2Byte("11100000") + CByte(temporaryValue1 \ 256)).PadLeft(2, "0")
-            Dim temporaryValue2 As Byte = loopVinOn(index1) / (2 ^ exponentCoefficient)
+            Dim temporaryValue2 As Integer = loopVinOn(index1) / (2 ^ exponentCoefficient)
             Dim VinOnLowerHex As String = Hex(temporaryValue2 Mod 256).PadLeft(2, "0")
             Dim VinOnUpperHex As String = Hex(Bin2Byte("11100000") + CByte(temporaryValue2 \ 256)).PadLeft(2, "0")
             ' With a 5 V input the VIN UV warn limit is not checked.
@@ -253,7 +253,7 @@ Partial Public Class RockyR2Checker
         ' both words carry the same exponent.
         Me.CheckRegisterRange(RockyR2RegisterList.RockyR2.LDO_CMD_VIN_OFF, CInt("&H" + PgValueLowerThreshold_LDO_High + PgValueLowerThreshold_LDO_Low), GetWordRegisterValue(SelectedDeviceIndex, RockyR2RegisterList.RockyR2.LDO_CMD_VIN_ON), "Should be > VOUT and less than VIN_ON")
         '-----LDO_CMD_VIN_UV_WARN_LIMIT-----
-        Me.CheckRegisterValue(RockyR2RegisterList.RockyR2.LDO_CMD_VIN_UV_WARN_LIMIT, 51623, "Due to errata, this value should be fixed at 0.49V.")
+        Me.CheckRegisterValue(RockyR2RegisterList.RockyR2.LDO_CMD_VIN_UV_WARN_LIMIT, 51263, "Due to errata, this value should be fixed at 0.49V.")
         '-----LDO_CMD_VIN_OV_FAULT_LIMIT-----
         Dim exponentLdoVinOvFaultLimit As Integer = -7
         ' Exponent -7 (upper bits 11001) scales volts by 128. The fixed upper bound 0xCA80 is
