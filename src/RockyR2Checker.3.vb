@@ -69,9 +69,9 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_FIXED_OVP_THRESH, 1, "Set to 2.75V")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L0_DIODE_EMU_PW, &H0, 4, "Normal range for DE pulse width is 0 to 4")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_POST_DE_PW, 2, "1st pulse after DE exit is forced to 3/4 DE pulse width")
-        ' Loop A only: external-drive mode uses a 0.25 A step, hence a different range from L1 to
-        ' L3, which accept 4 to 8 at 31 mA per step.
-        CheckRegisterRange(RockyR2RegisterList.RockyR2.L0_INDUCTOR_NI_THRESH, 8, 16, "0.25A per LSB in Loop A EXT mode---1A to 2A ")
+        ' Loop A only: external-drive mode uses a 0.25 A step, so 4 to 8 means 1 A to 2 A here,
+        ' while L1 to L3 accept 4 to 8 at 31 mA per step.
+        CheckRegisterRange(RockyR2RegisterList.RockyR2.L0_INDUCTOR_NI_THRESH, 4, 8, "0.25A per LSB in Loop A EXT mode---1A to 2A ")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_D2A_PWS_DRV_SEL, 0, "normal drive ~ 0.25Ohm")
         ' This gain check exists only in the L0 block; the other loops have no D2A_ECS_GAIN check.
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_D2A_ECS_GAIN, 0, "set loop A external ISEN gain to 10")
