@@ -109,7 +109,7 @@ Partial Public Class RockyR2Checker
         ' 2^-8 V LSB of 0.00390625 V. The result is split into a high byte (\ 256) and a low byte
         ' (Mod 256), joined as an "&H" hex string and parsed back with CInt. Example: 1.0 V gives
         ' 384 = &H0180. The same number is passed as both bounds.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_MAX, CInt(("&H" & Hex(CLng(1.5 * L0_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex((1.5 * L0_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c))), CInt(("&H" & Hex(CLng(1.5 * L0_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex((1.5 * L0_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_MAX, CInt(("&H" & Hex(CLng(1.5 * L0_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng(1.5 * L0_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c))), CInt(("&H" & Hex(CLng(1.5 * L0_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng(1.5 * L0_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
         ' The exponent bits &B11101 give -3, so the mantissa range 1 to 8 covers 0.125 to 1.0.
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_TRANSITION_RATE, &HE801, &HE808, "Transition rate for VOUT should be < 1mV/usec")
         ' This also uses exponent -3. &HE808 is 8 × 0.125 = 1.0, and &HE804 is 0.5, which matches
@@ -141,7 +141,7 @@ Partial Public Class RockyR2Checker
         ' This is an exact-match check, unlike the VOUT_MAX and OV fault checks. The target is 1.2
         ' × L0_voutCommand in 2^-8 V units. Example: 1.0 V gives 307.2, so 307 = &H0133 is
         ' expected. If L0_voutCommand is 0, every expectation derived from it becomes 0.
-        CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_WARN_LIMIT, CInt(("&H" & Hex(CLng((1.2 * L0_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(((1.2 * L0_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Recommend 120% of VOUT_COMMAND")
+        CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_WARN_LIMIT, CInt(("&H" & Hex(CLng((1.2 * L0_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng((1.2 * L0_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Recommend 120% of VOUT_COMMAND")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_UV_FAULT_RESPONSE, 128, "UVP shutdown enabled")
         ' 192 is &HC0, which puts 11 in bits 7:6 and 0 in the retry field. The other loops write
         ' the same value as &HC0.
