@@ -73,9 +73,9 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_FIXED_OVP_THRESH, &H1, "Set to 2.75V")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L0_DIODE_EMU_PW, &H0, &H4, "Normal range for DE pulse width is 0 to 4")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_POST_DE_PW, &H2, "1st pulse after DE exit is forced to 3/4 DE pulse width")
-        ' This range is twice the L1/L2 range of &H4 to &H8, because the message gives a different
+        ' This range uses the same &H4 to &H8 codes as L1/L2, but the message gives a different
         ' LSB weight for loop A in external mode.
-        CheckRegisterRange(RockyR2RegisterList.RockyR2.L0_INDUCTOR_NI_THRESH, &H8, &H10, "0.25A per LSB in Loop A EXT mode---1A to 2A ")
+        CheckRegisterRange(RockyR2RegisterList.RockyR2.L0_INDUCTOR_NI_THRESH, &H4, &H8, "0.25A per LSB in Loop A EXT mode---1A to 2A ")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_D2A_PWS_DRV_SEL, &H0, "normal drive ~ 0.25Ohm")
         ' This check exists only for L0. The L1 and L2 blocks have no ECS gain check.
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_D2A_ECS_GAIN, &H0, "set loop A external ISEN gain to 10")
@@ -132,7 +132,7 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
         ' This is an exact match, so the register must equal the rounded code. Example: 1.0 V
         ' gives 1.2 * 256 = 307.2 codes, which becomes &H0133 = 307.
-        CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" + Hex(CLng(1.2 * L0_voutCommand / 0.00390625) \ 256&).PadLeft(2, "0") + Hex((1.2 * L0_voutCommand / 0.00390625) Mod 256&).PadLeft(2, "0")), "Recommend 120% of VOUT_COMMAND")
+        CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" + Hex(CLng(1.2 * L0_voutCommand / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(CLng(1.2 * L0_voutCommand / 0.00390625) Mod 256&).PadLeft(2, "0")), "Recommend 120% of VOUT_COMMAND")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_UV_FAULT_RESPONSE, &H80, "UVP shutdown enabled")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_IOUT_OC_FAULT_RESPONSE, &HC0, "Shut down, 0 retries")
         ' These bounds are written in decimal rather than as Linear11 codes, and are compared as
@@ -152,8 +152,8 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_TOFF_FALL, &HF004, "Set to 1msec fall time")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_MFR_TPGDLY, &H0, "No delay to assert PG")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_MFR_FCCM, &H1, "Force continuous current mode operation")
-        ' This L1 block repeats the L0 checks, with these differences: NI threshold &H4 to &H8, no
-        ' ECS gain check, BCC_WIDTH 1, and IOUT_CAL_OFFSET &HD000.
+        ' This L1 block repeats the L0 checks, with these differences: NI threshold at 31 mA per
+        ' LSB, no ECS gain check, BCC_WIDTH 1, and IOUT_CAL_OFFSET &HD000.
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_IIN_OFFSET, &H0, "No Offset")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L1_KPOLE1, &H4, &H8, "Normal range for kpole 1 setting is 4 to 8h")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L1_KP, &H1E, &H28, "Normal Range for P is 1Eh to 28h")
