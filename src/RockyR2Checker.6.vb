@@ -132,7 +132,7 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
         ' Same encoding at 1.2 × VOUT_COMMAND, but checked as an exact value, not a minimum. For
         ' 1.0 V: 1.2 / 0.00390625 = 307.2, which gives &H0133 = 307.
-        CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" & Hex(CLng(1.2 * L0_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(1.2 * L0_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"c)), "Recommend 120% of VOUT_COMMAND")
+        CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" & Hex(CLng(1.2 * L0_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng(1.2 * L0_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c)), "Recommend 120% of VOUT_COMMAND")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_UV_FAULT_RESPONSE, &H80, "UVP shutdown enabled")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_IOUT_OC_FAULT_RESPONSE, &HC0, "Shut down, 0 retries")
         ' Exponent-0 linear11 again, so 115 and 135 are degrees Celsius as written.
