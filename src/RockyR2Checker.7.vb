@@ -130,7 +130,7 @@ Partial Public Class RockyR2Checker
         ' high byte + low byte, each padded to two hex digits. Example: L0_voutCommand = 1.25
         ' gives 1.875 / 0.00390625 = 480; 480 \ 256 = 1 and 480 Mod 256 = 224, so the string is
         ' "&H01E0". Both bound arguments come from the same expression.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_MAX, "&H" + Hex(ROUND(1.5 * L0_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(1.5 * L0_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"), "&H" + Hex(ROUND(1.5 * L0_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(1.5 * L0_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_MAX, "&H" + Hex(ROUND(1.5 * L0_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(ROUND(1.5 * L0_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"), "&H" + Hex(ROUND(1.5 * L0_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(ROUND(1.5 * L0_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
         ' In PMBus LINEAR11 the top five bits of E8xxh give exponent -3, so the accepted mantissas
         ' 1 to 8 span 0.125 to 1.0 in the unit the note refers to.
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_TRANSITION_RATE, &HE801, &HE808, "Transition rate for VOUT should be < 1mV/usec")
@@ -226,7 +226,7 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_TRIM, &H0, "0 = no trim")
         ' This uses the same derivation as loop 0 but from L1_voutCommand, so each loop is checked
         ' against its own command value.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_MAX, "&H" + Hex(ROUND(1.5 * L1_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(1.5 * L1_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"), "&H" + Hex(ROUND(1.5 * L1_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(1.5 * L1_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_MAX, "&H" + Hex(ROUND(1.5 * L1_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(ROUND(1.5 * L1_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"), "&H" + Hex(ROUND(1.5 * L1_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(ROUND(1.5 * L1_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_TRANSITION_RATE, &HE801, &HE808, "Transition rate for VOUT should be < 1mV/usec")
         CheckRegisterValues(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_SCALE_LOOP, &HE808, &HE804, "If set to E804, prompt user to verify 2:1 divider on board")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L1_CMD_FREQUENCY_SWITCH, &H1F4, &H320, "500KHz to 800KHz")
@@ -299,7 +299,7 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_MODE, &H18, "-8 exp, 3.95mV LSB")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_TRIM, &H0, "0 = no trim")
         ' This uses the same derivation as loop 0, taken from L2_voutCommand.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_MAX, "&H" + Hex(ROUND(1.5 * L2_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(1.5 * L2_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"), "&H" + Hex(ROUND(1.5 * L2_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(1.5 * L2_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_MAX, "&H" + Hex(ROUND(1.5 * L2_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(ROUND(1.5 * L2_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"), "&H" + Hex(ROUND(1.5 * L2_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(ROUND(1.5 * L2_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_TRANSITION_RATE, &HE801, &HE808, "Transition rate for VOUT should be < 1mV/usec")
         CheckRegisterValues(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_SCALE_LOOP, &HE808, &HE804, "If set to E804, prompt user to verify 2:1 divider on board")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L2_CMD_FREQUENCY_SWITCH, &H1F4, &H320, "500KHz to 800KHz")
@@ -365,7 +365,7 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_MODE, &H18, "-8 exp, 3.95mV LSB")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_TRIM, &H0, "0 = no trim")
         ' This uses the same derivation as loop 0, taken from L3_voutCommand.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_MAX, "&H" + Hex(ROUND(1.5 * L3_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(1.5 * L3_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"), "&H" + Hex(ROUND(1.5 * L3_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(1.5 * L3_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_MAX, "&H" + Hex(ROUND(1.5 * L3_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(ROUND(1.5 * L3_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"), "&H" + Hex(ROUND(1.5 * L3_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(ROUND(1.5 * L3_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_TRANSITION_RATE, &HE801, &HE808, "Transition rate for VOUT should be < 1mV/usec")
         CheckRegisterValues(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_SCALE_LOOP, &HE808, &HE804, "If set to E804, prompt user to verify 2:1 divider on board")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L3_CMD_FREQUENCY_SWITCH, &H1F4, &H320, "500KHz to 800KHz")
