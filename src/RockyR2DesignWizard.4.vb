@@ -134,9 +134,11 @@ Partial Public Class RockyR2DesignWizard
             Select Case Version
                 Case 2
                     MsgBox("This file version is not supported")
+                    ReadDesignFile.Close()
                     Exit Sub
                 Case 3
                     MsgBox("This file version is not supported")
+                    ReadDesignFile.Close()
                     Exit Sub
                 Case 4
 
@@ -257,6 +259,8 @@ Partial Public Class RockyR2DesignWizard
                                 ' keeps its previous value.
                                 If ReadDesignFile.EndOfStream = True Or Line.Contains("DeviceClass") = True Then
                                     outputText = outputText + "This design file does not contain a " + ClassName + " for Device" + CStr(GlobalVariables.Device.Count) + Environment.NewLine
+                                    MsgBox(outputText)
+                                    ReadDesignFile.Close()
                                     Exit Sub
                                 End If
                             Loop Until Line.Contains(ClassName)
@@ -356,10 +360,13 @@ Partial Public Class RockyR2DesignWizard
 
                         Next
                     Loop
-                ' Any version other than 2, 3 or 4 reads no data, yet execution still reaches the
+                ' Any version other than 2, 3 or 4 reads no data, and the load stops before the
                 ' line that sets DesignLoaded to True.
                 Case Else
                     outputText = outputText + "This version of the GUI cannot support Design File v" + CStr(Version) + Environment.NewLine
+                    MsgBox(outputText)
+                    ReadDesignFile.Close()
+                    Exit Sub
             End Select
 
             DesignLoaded = True
