@@ -104,6 +104,7 @@ Partial Public Class RockyR2DesignWizard
             Else
                 Me.picProgramToDevice.Image = My.Resources.Resources.Close
             End If
+            programmer.Dispose()
         End If
     End Sub
 
