@@ -404,7 +404,8 @@ Partial Public Class RockyR2EfficiencyTool
             End If
 
         Catch ex As Exception
-            ' Any error ends the sweep silently, and the charts keep their previous content.
+            ' Any error ends the sweep and is reported, and the charts keep their previous content.
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
     End Sub
