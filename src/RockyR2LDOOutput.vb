@@ -34,8 +34,8 @@ Public Class RockyR2LDOOutput
     Private Sub SaveSettings()
         UsbCommandModule.UpdateWordRegisterValue(SelectedDeviceIndex, RockyR2RegisterList.RockyR2.LDO_TRACK_CONFIG, Bln2Int(chkTrackingMode.Checked))
         UsbCommandModule.UpdateWordRegisterValue(SelectedDeviceIndex, RockyR2RegisterList.RockyR2.LDO_TARGET_VOUT, nudLDOTargetVout.Value)
-        UsbCommandModule.UpdateWordRegisterValue(SelectedDeviceIndex, RockyR2RegisterList.RockyR2.LDO_DISABLE, chkDisableLDO.Checked)
-        UsbCommandModule.UpdateWordRegisterValue(SelectedDeviceIndex, RockyR2RegisterList.RockyR2.LDO_IREPORT_DISABLE, chkDisableIReporting.Checked)
+        UsbCommandModule.UpdateWordRegisterValue(SelectedDeviceIndex, RockyR2RegisterList.RockyR2.LDO_DISABLE, Bln2Int(chkDisableLDO.Checked))
+        UsbCommandModule.UpdateWordRegisterValue(SelectedDeviceIndex, RockyR2RegisterList.RockyR2.LDO_IREPORT_DISABLE, Bln2Int(chkDisableIReporting.Checked))
     End Sub
     Private Sub UpdateRegister()
         Dim i2cStatus As Integer
