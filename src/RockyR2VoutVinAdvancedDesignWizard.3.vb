@@ -41,11 +41,12 @@ Partial Public Class RockyR2VoutVinAdvancedDesignWizard
         SetValue(nudSWAVoutMax, nudSWAVoutCommand.Value * 2)
         SetValue(nudSWAMarginHigh, nudSWAVoutCommand.Value * 1.1)
         SetValue(nudSWAMarginLow, nudSWAVoutCommand.Value * 0.9)
-        ' Fault limits sit a fixed 0.4 V off the command while warnings scale by 20 %, so the two
-        ' cross at 2 V. At 3 V the OV warn is 3.6 and the OV fault 3.4.
-        SetValue(nudSWAOvFaultLimit, nudSWAVoutCommand.Value + 0.4)
+        ' Fault limits sit 0.4 V off the command, or 30 % once that is wider, while warnings
+        ' scale by 20 %, so each warning stays between the command and its fault at any command.
+        ' At 3 V the OV warn is 3.6 and the OV fault 3.9.
+        SetValue(nudSWAOvFaultLimit, Math.Max(nudSWAVoutCommand.Value + 0.4, nudSWAVoutCommand.Value * 1.3))
         SetValue(nudSWAOvWarnLimit, nudSWAVoutCommand.Value * 1.2)
-        SetValue(nudSWAUvFaultLimit, nudSWAVoutCommand.Value - 0.4)
+        SetValue(nudSWAUvFaultLimit, Math.Min(nudSWAVoutCommand.Value - 0.4, nudSWAVoutCommand.Value * 0.7))
         SetValue(nudSWAUvWarnLimit, nudSWAVoutCommand.Value * 0.8)
         ' Power good off stays 0.1 V below power good on at any command.
         SetValue(nudSWAPowerGoodOn, nudSWAVoutCommand.Value - 0.1)
@@ -60,9 +61,9 @@ Partial Public Class RockyR2VoutVinAdvancedDesignWizard
         SetValue(nudSWBVoutMax, nudSWBVoutCommand.Value * 2)
         SetValue(nudSWBMarginHigh, nudSWBVoutCommand.Value * 1.1)
         SetValue(nudSWBMarginLow, nudSWBVoutCommand.Value * 0.9)
-        SetValue(nudSWBOvFaultLimit, nudSWBVoutCommand.Value + 0.4)
+        SetValue(nudSWBOvFaultLimit, Math.Max(nudSWBVoutCommand.Value + 0.4, nudSWBVoutCommand.Value * 1.3))
         SetValue(nudSWBOvWarnLimit, nudSWBVoutCommand.Value * 1.2)
-        SetValue(nudSWBUvFaultLimit, nudSWBVoutCommand.Value - 0.4)
+        SetValue(nudSWBUvFaultLimit, Math.Min(nudSWBVoutCommand.Value - 0.4, nudSWBVoutCommand.Value * 0.7))
         SetValue(nudSWBUvWarnLimit, nudSWBVoutCommand.Value * 0.8)
         SetValue(nudSWBPowerGoodOn, nudSWBVoutCommand.Value - 0.1)
         SetValue(nudSWBPowerGoodOff, nudSWBVoutCommand.Value - 0.2)
@@ -76,9 +77,9 @@ Partial Public Class RockyR2VoutVinAdvancedDesignWizard
         SetValue(nudSWCVoutMax, nudSWCVoutCommand.Value * 2)
         SetValue(nudSWCMarginHigh, nudSWCVoutCommand.Value * 1.1)
         SetValue(nudSWCMarginLow, nudSWCVoutCommand.Value * 0.9)
-        SetValue(nudSWCOvFaultLimit, nudSWCVoutCommand.Value + 0.4)
+        SetValue(nudSWCOvFaultLimit, Math.Max(nudSWCVoutCommand.Value + 0.4, nudSWCVoutCommand.Value * 1.3))
         SetValue(nudSWCOvWarnLimit, nudSWCVoutCommand.Value * 1.2)
-        SetValue(nudSWCUvFaultLimit, nudSWCVoutCommand.Value - 0.4)
+        SetValue(nudSWCUvFaultLimit, Math.Min(nudSWCVoutCommand.Value - 0.4, nudSWCVoutCommand.Value * 0.7))
         SetValue(nudSWCUvWarnLimit, nudSWCVoutCommand.Value * 0.8)
         SetValue(nudSWCPowerGoodOn, nudSWCVoutCommand.Value - 0.1)
         SetValue(nudSWCPowerGoodOff, nudSWCVoutCommand.Value - 0.2)
@@ -92,9 +93,9 @@ Partial Public Class RockyR2VoutVinAdvancedDesignWizard
         SetValue(nudSWDVoutMax, nudSWDVoutCommand.Value * 2)
         SetValue(nudSWDMarginHigh, nudSWDVoutCommand.Value * 1.1)
         SetValue(nudSWDMarginLow, nudSWDVoutCommand.Value * 0.9)
-        SetValue(nudSWDOvFaultLimit, nudSWDVoutCommand.Value + 0.4)
+        SetValue(nudSWDOvFaultLimit, Math.Max(nudSWDVoutCommand.Value + 0.4, nudSWDVoutCommand.Value * 1.3))
         SetValue(nudSWDOvWarnLimit, nudSWDVoutCommand.Value * 1.2)
-        SetValue(nudSWDUvFaultLimit, nudSWDVoutCommand.Value - 0.4)
+        SetValue(nudSWDUvFaultLimit, Math.Min(nudSWDVoutCommand.Value - 0.4, nudSWDVoutCommand.Value * 0.7))
         SetValue(nudSWDUvWarnLimit, nudSWDVoutCommand.Value * 0.8)
         SetValue(nudSWDPowerGoodOn, nudSWDVoutCommand.Value - 0.1)
         SetValue(nudSWDPowerGoodOff, nudSWDVoutCommand.Value - 0.2)
