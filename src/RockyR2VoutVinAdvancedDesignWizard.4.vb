@@ -39,7 +39,7 @@ Partial Public Class RockyR2VoutVinAdvancedDesignWizard
                     nudSWAPowerGoodOn.Increment = 0.01 : nudSWAPowerGoodOff.Increment = 0.01
                     ' Two decimals are enough to show a 0.01 step, e.g. 1.21.
                     nudSWAVoutCommand.DecimalPlaces = 2 : nudSWAVoutTrim.DecimalPlaces = 2 : nudSWAVoutMax.DecimalPlaces = 2 : nudSWAMarginHigh.DecimalPlaces = 2
-                    nudSWAMarginLow.DecimalPlaces = 2 : nudSWAOvFaultLimit.DecimalPlaces = 3 : nudSWAOvWarnLimit.DecimalPlaces = 2 : nudSWAUvFaultLimit.DecimalPlaces = 2
+                    nudSWAMarginLow.DecimalPlaces = 2 : nudSWAOvFaultLimit.DecimalPlaces = 2 : nudSWAOvWarnLimit.DecimalPlaces = 2 : nudSWAUvFaultLimit.DecimalPlaces = 2
                     nudSWAUvWarnLimit.DecimalPlaces = 2 : nudSWAPowerGoodOn.DecimalPlaces = 2 : nudSWAPowerGoodOff.DecimalPlaces = 2
                 End If
             Case DAC_6P25MV
