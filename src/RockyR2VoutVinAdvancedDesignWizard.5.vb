@@ -22,7 +22,7 @@ Partial Public Class RockyR2VoutVinAdvancedDesignWizard
         mant = value / 2 ^ exp
         ' CByte raises an overflow for negative values or a high byte above 255.
         bufferHi = CByte(Math.Round(mant) \ 256)
-        bufferLo = CByte(mant Mod 256)
+        bufferLo = CByte(Math.Round(mant) Mod 256)
 
         ' The low byte goes at bufferIndex and the high byte at the next entry.
         GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Buffer(bufferIndex + 1) = Hex(bufferHi).PadLeft(2, "0")
