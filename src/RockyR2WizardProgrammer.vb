@@ -475,6 +475,7 @@ NextField:
                                     Else
                                         txtLog.AppendText("    Error : Check i2c/USB connections and the device Vcc" & ControlChars.CrLf)
                                         btnCheckMtpLeft.BackColor = Color.White
+                                        failImageList &= If(failImageList <> "", ", user", "user")
                                         Exit For
                                     End If
                                 Else
@@ -505,7 +506,7 @@ NextField:
                 Else
                     ' Reached on the first pass when User is unchecked or no slot is free (index
                     ' 26). Only the second case counts as a failure.
-                    If UserLeft = 0 Then
+                    If UserLeft = 0 And chkUser.Checked = True Then
                         txtLog.AppendText("    The User section has no more write locations available." & ControlChars.CrLf)
                         txtLog.AppendText("    You will need a new device to program a new configuration file." & ControlChars.CrLf)
                         lblUserProgram.Image = Nothing
