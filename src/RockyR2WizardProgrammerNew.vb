@@ -307,6 +307,7 @@ ShowUserLeft:
                                 Else
                                     txtLog.AppendText("    Error : Check i2c/USB connections and the device Vcc" + vbCrLf)
                                     btnCheckMtpLeft.BackColor = Color.White
+                                    section = If(section <> "", section + ", user", "user")
                                     Exit For
                                 End If
                             Else
