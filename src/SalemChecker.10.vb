@@ -131,6 +131,8 @@ Partial Public Class SalemChecker
                     Igain = CSng((1.25 / (1.0741500000000002 * tmpSingle)) * 2048)
                 Case "VR13", "IMVP8"
                     Igain = CSng((1.25 / (1.0230000000000001 * tmpSingle)) * 2048)
+                Case Else
+                    Igain = CSng((1.25 / (0.8184000000000001 * tmpSingle)) * 2048)
             End Select
         Else
             ' With a loadline, the suggested Iscale is 1.25 / (1023 × LL_REG × 0.001 × gain) ×
