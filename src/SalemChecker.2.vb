@@ -299,7 +299,7 @@ Partial Public Class SalemChecker
         CheckRegisterValue(SalemRegisterList.Salem.LOOP_1_DE_X2, &H0, "set to 0 ")
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_DE_THRESH, &H1, &H4, "normal range for DE threshold is 1 to 4")
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_DE_PW, &H1, &H4, "normal range for DE pulse width is 1 to 4")
-        CheckValueOrRange(SalemRegisterList.Salem.LOOP_1_PHASE2_DELTA, &H0, &H4, &H6, "disable or set from 4 to 7")
+        CheckValueOrRange(SalemRegisterList.Salem.LOOP_1_PHASE2_DELTA, &H0, &H4, &H7, "disable or set from 4 to 7")
         CheckValueOrRange(SalemRegisterList.Salem.LOOP_1_PHASE3_DELTA, &H0, &H4, &H7, "disable or set from 4 to 7")
         CheckValueOrRange(SalemRegisterList.Salem.LOOP_1_PHASE4_DELTA, &H0, &H4, &H7, "disable or set from 4 to 7")
         CheckValueOrRange(SalemRegisterList.Salem.LOOP_1_PHASE5_DELTA, &H0, &H4, &H7, "disable or set from 4 to 7")
