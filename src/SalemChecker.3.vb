@@ -238,7 +238,7 @@ Partial Public Class SalemChecker
 
         'Gamer compensation settings
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KD, &H28, &H32, "normal range for PID_D is 28h to 32h")
-        CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KI, &H24, &H37, "normal range for PID_I is 1Eh to 28h")
+        CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KI, &H1E, &H28, "normal range for PID_I is 1Eh to 28h")
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KP, &H1D, &H25, "normal range for PID_P is 1Dh to 25h")
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KPOLE1, &H2, &H8, "normal range for pole 1 is 2h to 8h")
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KPOLE2, &H3, &HA, "normal range for pole 2 is 3h to Ah")
