@@ -195,7 +195,7 @@ Partial Public Class SalemChecker
         CheckRegisterValue(SalemRegisterList.Salem.VR125_MODE_NVM, 1, "set to 1 to enable VR12.5")
         CheckRegisterValue(SalemRegisterList.Salem.VR126_MODE, 0, "do not set VR12.6")
         CheckRegisterValue(SalemRegisterList.Salem.IMVP8_MODE, 0, "do not set IMVP8")
-        CheckRegisterValue(SalemRegisterList.Salem.VR13_MODE, 1, "do not set VR13")
+        CheckRegisterValue(SalemRegisterList.Salem.VR13_MODE, 0, "do not set VR13")
         ' Loop 1 keeps its load line while loop 2 has none. This split is why the loop 2 droop
         ' registers above are fixed at 0.
         CheckRegisterValue(SalemRegisterList.Salem.LOOP_1_LL_EN, 1, "enable load line")
@@ -214,7 +214,7 @@ Partial Public Class SalemChecker
 
         ' &H28 to &H32 is 40 to 50, and KP's &H1D to &H25 is 29 to 37.
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KD, &H28, &H32, "normal range for PID_D is 28h to 32h")
-        CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KI, &H24, &H37, "normal range for PID_I is 1Eh to 28h")
+        CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KI, &H1E, &H28, "normal range for PID_I is 1Eh to 28h")
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KP, &H1D, &H25, "normal range for PID_P is 1Dh to 25h")
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KPOLE1, 2, 8, "normal range for pole 1 is 2h to 8h")
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KPOLE2, 3, &HA, "normal range for pole 2 is 3h to Ah")
