@@ -217,7 +217,7 @@ Partial Public Class SalemChecker
 
         ' 40 to 50 is 28h to 32h for PID_D, and 29 to 37 is 1Dh to 25h for PID_P.
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KD, 40, 50, "normal range for PID_D is 28h to 32h")
-        CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KI, 36, 55, "normal range for PID_I is 1Eh to 28h")
+        CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KI, 30, 40, "normal range for PID_I is 1Eh to 28h")
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KP, 29, 37, "normal range for PID_P is 1Dh to 25h")
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KPOLE1, 2, 8, "normal range for pole 1 is 2h to 8h")
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KPOLE2, 3, 10, "normal range for pole 2 is 3h to Ah")
