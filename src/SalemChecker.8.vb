@@ -224,7 +224,7 @@ Partial Public Class SalemChecker
         'Compensation Block
         'Loop 1
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KD, 40, 50, "normal range for PID_D is 28h to 32h")
-        CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KI, 36, 55, "normal range for PID_I is 1Eh to 28h")
+        CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KI, 30, 40, "normal range for PID_I is 1Eh to 28h")
         ' 29 to 37 decimal are the note's 1Dh to 25h.
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KP, 29, 37, "normal range for PID_P is 1Dh to 25h")
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KPOLE1, 2, 8, "normal range for pole 1 is 2h to 8h")
