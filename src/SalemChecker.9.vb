@@ -154,9 +154,8 @@ Partial Public Class SalemChecker
 
         ' 40 to 50 decimal is 28h to 32h in the text.
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KD, 40, 50, "normal range for PID_D is 28h to 32h")
-        ' Bounds are decimal while the text is hex. 1Eh to 28h is 30 to 40, the pair loop 2 uses,
-        ' but here the call passes 36 to 55.
-        CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KI, 36, 55, "normal range for PID_I is 1Eh to 28h")
+        ' Bounds are decimal while the text is hex. 1Eh to 28h is 30 to 40, the pair loop 2 uses.
+        CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KI, 30, 40, "normal range for PID_I is 1Eh to 28h")
         ' 29 to 37 decimal is 1Dh to 25h in the text.
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KP, 29, 37, "normal range for PID_P is 1Dh to 25h")
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_1_KPOLE1, 2, 8, "normal range for pole 1 is 2h to 8h")
@@ -276,7 +275,7 @@ Partial Public Class SalemChecker
             ' A fresh instance is used so no field from the first finding carries over into the
             ' second.
             myStruct = New GlobalVariables.stCheckerList
-            myStruct.Register = SalemRegisterList.Salem.LOOP_1_SVID_LOCAL_ADDR
+            myStruct.Register = SalemRegisterList.Salem.LOOP_2_SVID_LOCAL_ADDR
             myStruct.Value = UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_2_SVID_LOCAL_ADDR)
             myStruct.NewValue = "1"
             myStruct.Explained = "Loop 2 SVID address is the same as loop 1"
@@ -314,8 +313,8 @@ Partial Public Class SalemChecker
         myValue = UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_2_SVID_LOCAL_ADDR)
         If myValue = 14 Or myValue = 15 Then
             myStruct = New GlobalVariables.stCheckerList
-            myStruct.Register = SalemRegisterList.Salem.LOOP_1_SVID_LOCAL_ADDR
-            myStruct.Value = UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_1_SVID_LOCAL_ADDR)
+            myStruct.Register = SalemRegisterList.Salem.LOOP_2_SVID_LOCAL_ADDR
+            myStruct.Value = UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_2_SVID_LOCAL_ADDR)
             myStruct.NewValue = "1"
             myStruct.Explained = "SVID address 0x" + Hex(myValue) + " is reserved for broadcasting"
             myStruct.Warning = ""
