@@ -350,8 +350,9 @@ Partial Public Class SalemChecker
         coloring(1) = Color.LightGray
         lvwChecker.Items.Clear()
         For i = 0 To GlobalVariables.TotalCheckerList - 1
-            ' If an entry throws, the rest of its sub-items are skipped, but the row already added
-            ' stays in the list.
+            ' If an entry throws, the rest of its sub-items are skipped, the row already added
+            ' is removed from the list, and the error is shown in the status bar.
+            lvi = Nothing
             Try
                 lvi = lvwChecker.Items.Add((i + 1).ToString)
 
@@ -371,7 +372,8 @@ Partial Public Class SalemChecker
                 ' Rows alternate, with even indexes white and odd indexes light gray.
                 lvi.SubItems(0).BackColor = coloring(i Mod 2)
             Catch ex As Exception
-
+                If lvi IsNot Nothing Then lvi.Remove()
+                tssMessage.Text = "Entry " & (i + 1).ToString & ": " & ex.Message
             End Try
         Next
 
