@@ -139,7 +139,6 @@ Public Class SalemDataLogger
                     tssMessage.ForeColor = Color.Red
             End Select
             tssMessage.BackColor = Color.White
-            tssMessage.Text = "Ready"
         End If
 
     End Sub
