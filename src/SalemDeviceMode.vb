@@ -205,9 +205,9 @@ Public Class SalemDeviceMode
 
     ''' <summary>
     ''' One handler serves all twelve radios. It rebuilds the whole state from the current checks
-    ''' and ignores the sender. It also runs for the radio being unchecked, so one click calls it
-    ''' twice. Setting Checked inside re-enters it, and this settles because checking an
-    ''' already-checked radio raises no event.
+    ''' and uses the sender only to keep a clicked VID step. It also runs for the radio being
+    ''' unchecked, so one click calls it twice. Setting Checked inside re-enters it, and this
+    ''' settles because checking an already-checked radio raises no event.
     ''' </summary>
     Private Sub radDeviceMode_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         If radIntel.Checked = True Then
@@ -229,18 +229,19 @@ Public Class SalemDeviceMode
             lstRadVIDStep1(CONST_10MV).Visible = True
             lstRadVIDStep2(CONST_10MV).Visible = True
             grpVRSVIMode.Enabled = True
-            ' VR12.0 forces 5mV and VR12.5 forces 10mV on both loops. The groups stay enabled, so
-            ' the user can still change the step afterwards.
+            ' VR12.0 forces 5mV and VR12.5 forces 10mV on both loops, except when a step radio
+            ' raised the event. The groups stay enabled, so the user can still change the step afterwards.
+            Dim blnStepClick As Boolean = lstRadVIDStep1.Contains(TryCast(sender, RadioButton)) OrElse lstRadVIDStep2.Contains(TryCast(sender, RadioButton))
             If lstRadVRMode(CONST_RADVR120).Checked = True Then 'VR12.0
-                lstRadVIDStep1(CONST_5MV).Checked = True
+                If Not blnStepClick Then lstRadVIDStep1(CONST_5MV).Checked = True
                 grpLoop1VIDStep.Enabled = True
-                lstRadVIDStep2(CONST_5MV).Checked = True
+                If Not blnStepClick Then lstRadVIDStep2(CONST_5MV).Checked = True
                 grpLoop2VIDStep.Enabled = True
 
             ElseIf lstRadVRMode(CONST_RADVR125).Checked = True Then 'VR12.5
-                lstRadVIDStep1(CONST_10MV).Checked = True
+                If Not blnStepClick Then lstRadVIDStep1(CONST_10MV).Checked = True
                 grpLoop1VIDStep.Enabled = True
-                lstRadVIDStep2(CONST_10MV).Checked = True
+                If Not blnStepClick Then lstRadVIDStep2(CONST_10MV).Checked = True
                 grpLoop2VIDStep.Enabled = True
 
             ElseIf lstRadVRMode(CONST_RADVR130).Checked = True Then 'VR13.0
@@ -324,6 +325,12 @@ Public Class SalemDeviceMode
             grpVRSVIMode.Enabled = True
 
         ElseIf radPMBus.Checked = True Then
+            lstRadVIDStep1(CONST_5MV).Text = CONST_5MV_TEXT
+            lstRadVIDStep1(CONST_10MV).Text = CONST_10MV_TEXT
+            lstRadVIDStep2(CONST_5MV).Text = CONST_5MV_TEXT
+            lstRadVIDStep2(CONST_10MV).Text = CONST_10MV_TEXT
+            lstRadVIDStep1(CONST_10MV).Visible = True
+            lstRadVIDStep2(CONST_10MV).Visible = True
             grpVRSVIMode.Enabled = False
             grpLoop1VIDStep.Enabled = True
             grpLoop2VIDStep.Enabled = True
