@@ -27,7 +27,7 @@ Public Class SalemRegMapDecoder
         Else
             reg = SalemRegisterDesigner.SalemDesignerReg
         End If
-        ' Any exception ends the loop without a message, and the rows filled before it are still
+        ' Any exception ends the loop with a message, and the rows filled before it are still
         ' listed.
         Try
             ' Each table row has 8 columns, so Length / 8 is the row count; for example, 120 rows
@@ -70,7 +70,7 @@ Public Class SalemRegMapDecoder
                 x += 1
             End While
         Catch ex As Exception
-
+            MessageBox.Show("Register list is incomplete: " & ex.Message)
         End Try
         ' After the loop, x is one past the last filled row. If no row was filled, x becomes -1
         ' and nothing is listed.
