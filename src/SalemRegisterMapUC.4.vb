@@ -481,7 +481,8 @@ Partial Public Class SalemRegisterMapUC
                     Dim hold_str As String = reg_str
 
                     ' value_off + value_len must not exceed the length of reg_str, or Substring
-                    ' throws. The exception is caught silently and nothing is written.
+                    ' throws. The exception is caught, its message is shown in the status text
+                    ' and nothing is written.
                     value_off = reg(trvIndex, 5)
                     value_len = reg(trvIndex, 6)
 
@@ -572,10 +573,11 @@ Partial Public Class SalemRegisterMapUC
                     End If
                 End If
             Catch ex As Exception
-
+                tssMessage.Text = ex.Message
+                tssMessage.ForeColor = Color.Red
             End Try
             ' This line is outside the Try block, so the busy colour is cleared even after a
-            ' swallowed exception.
+            ' caught exception.
             tssMessage.BackColor = Color.White
         End If
 
