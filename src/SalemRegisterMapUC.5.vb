@@ -167,11 +167,11 @@ Partial Public Class SalemRegisterMapUC
                 CheckUserInputWarnings(reg(trvIndex, 3))
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
-        ' The exception is swallowed, so this line always runs and the busy flag is always
-        ' cleared.
+        ' The exception is caught and reported, so this line always runs and the busy flag is
+        ' always cleared.
         tssMessage.BackColor = Color.White
     End Sub
     Private Sub SetRegisterDescription(ByVal registerName As String)
