@@ -230,7 +230,7 @@ Public Class SvidR1WizardExtendedUC
         ' I2C and PMBus address
         ' a New profile has been created, we are in offline mode and a switch device is selected
         ' Fill the actual address and set the offset to zero.
-        lblActualI2CAddr.Text = "0x" & Hex(nudI2cAddress.Value + GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).UserInputAddrOffset).PadLeft(2, "0")
+        lblActualI2CAddr.Text = "0x" & Hex(nudI2cAddress.Value + CByte(UtilityModule.Hex2Int(txtAddrOffset.Text))).PadLeft(2, "0")
 
         ' Single-address parts hide the PMBus row and move the I2C controls down to the PMBus row
         ' position. The PMBus actual address is only filled in for dual-address parts.
@@ -243,7 +243,7 @@ Public Class SvidR1WizardExtendedUC
                 nudI2cAddress.Location = New Point(117, 97)
                 picI2CAddrWarning.Location = New Point(194, 101)
             Case "IR38163R1", "IR38363R1", "IR38164" ' devices with dual address
-                lblActualPMBusAddr.Text = "0x" & Hex(nudPMbusAddress.Value + GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).UserInputAddrOffset).PadLeft(2, "0")
+                lblActualPMBusAddr.Text = "0x" & Hex(nudPMbusAddress.Value + CByte(UtilityModule.Hex2Int(txtAddrOffset.Text))).PadLeft(2, "0")
 
         End Select
 
@@ -576,7 +576,7 @@ Public Class SvidR1WizardExtendedUC
             vbootWarningMsg.SetToolTip(picVbootWarning, "0x00, 0x01 and 0xFF are not allowed. 0V can be set by using the value 0xFE.")
             picVbootWarning.Visible = True
             vbootWarningMsg.Active = True
-        ElseIf CSng(lblVboot.Text) > lblVboot_value Or CSng(lblVboot.Text) < validVbootMin Then
+        ElseIf nudVboot.Value <> 254 AndAlso (CSng(lblVboot.Text) > lblVboot_value Or CSng(lblVboot.Text) < validVbootMin) Then
             vbootWarningMsg.SetToolTip(picVbootWarning, "The range for vboot is " & validVbootMin & " V to " & lblVboot_value & " V")
             picVbootWarning.Visible = True
             vbootWarningMsg.Active = True
