@@ -181,7 +181,7 @@ Public Class SvidR1WizardSummaryUC
                                 lvwDecodeItem(count, 1) = "VR13"
                             End If
                         Case "svid address"
-                            lvwDecodeItem(count, 1) = "0x0" & GetBufferValue(ManhattanSVIDR1RegisterList.ManhattanSVIDR1.SVID_LOCAL_ADDRESS).ToString
+                            lvwDecodeItem(count, 1) = "0x" & Hex(GetBufferValue(ManhattanSVIDR1RegisterList.ManhattanSVIDR1.SVID_LOCAL_ADDRESS)).ToString.PadLeft(2, "0"c)
                         Case "allcall"
                             ' The And is bitwise on the two field values. For single-bit flags it
                             ' is non-zero only when both are set, so it must come before the
