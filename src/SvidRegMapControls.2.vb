@@ -120,6 +120,7 @@ Partial Public Class SvidRegMapControls
 
     Private Sub btnReadAllRegister_Click(sender As System.Object, e As System.EventArgs) Handles btnReadAllRegister.Click
         Dim rtncode As Integer = -2
+        Dim rxIdx As Integer
         Dim regAddr As String = String.Empty
         Dim regDataBin As String = String.Empty
         ' This overwrites any earlier file on the desktop. It is opened outside the Try, so a
@@ -127,20 +128,26 @@ Partial Public Class SvidRegMapControls
         Dim writer As New IO.StreamWriter(FileIO.SpecialDirectories.Desktop & "\Mismatched_Registers.txt")
 
         Try
-            ' This walks addresses 0000–0FFF, always through the 16-bit read, whatever the family
-            ' selection is.
+            ' This walks addresses 0000–0FFF, through the 8-bit or 16-bit read that the family
+            ' selection calls for.
             For i = 0 To 4095
                 ' The busy check runs per address. Any address reached while the flag is orange is
                 ' skipped silently and never logged. With no board, the message box appears once
-                ' for each of the 4096 addresses.
+                ' and the run stops.
                 If MainForm.tssMessage.BackColor <> Color.Orange Then
                     MainForm.tssMessage.BackColor = Color.Orange
                     If UsbOk = True Then
                         ' For example, i = 300 gives address "012C".
-                        rtncode = SvidReadReg16(Bin2Hex(Int2Bin(i, 16)).ToString().PadLeft(4, "0"))
+                        If cboDeviceFamily.SelectedIndex = 0 Or cboDeviceFamily.SelectedIndex = 1 Then
+                            rtncode = SvidReadReg8(Bin2Hex(Int2Bin(i, 16)).ToString().PadLeft(4, "0"))
+                            rxIdx = 4
+                        Else
+                            rtncode = SvidReadReg16(Bin2Hex(Int2Bin(i, 16)).ToString().PadLeft(4, "0"))
+                            rxIdx = 8
+                        End If
                         If rtncode = 0 Then
-                            regAddr = Int2Bin(FpgaRxData(8), 8).Substring(2, 6)
-                            regDataBin = regAddr & Int2Bin(FpgaRxData(9), 8).Substring(0, 2)
+                            regAddr = Int2Bin(FpgaRxData(rxIdx), 8).Substring(2, 6)
+                            regDataBin = regAddr & Int2Bin(FpgaRxData(rxIdx + 1), 8).Substring(0, 2)
                             txtByteData.Text = Bin2Hex(regDataBin)
                             txtByteAddress.Text = Bin2Hex(Int2Bin(i, 16)).ToString().PadLeft(4, "0")
                             ' This is a string comparison, so the stored image must hold the same
@@ -152,11 +159,14 @@ Partial Public Class SvidRegMapControls
                             MainForm.tssMessage.Text = "Ready"
                             MainForm.tssMessage.ForeColor = Color.Black
                         Else
+                            writer.WriteLine("Register " & Hex(i).PadLeft(4, "0") & " could not be read.")
                             MainForm.tssMessage.Text = "Check USB"
                             MainForm.tssMessage.ForeColor = Color.Red
                         End If
                     Else
                         MsgBox("SVID GardeTo board is required", MsgBoxStyle.OkOnly)
+                        MainForm.tssMessage.BackColor = Color.White
+                        Exit For
                     End If
                     MainForm.tssMessage.BackColor = Color.White
                 End If
