@@ -31,7 +31,7 @@ Partial Public Class SvidRegMapControls
             End If
 
         Next
-        performSVIDWrite(trimLockRegister.Address, Bin2Hex(tempRegStr))
+        performSVIDWrite(lockRegister.Address, Bin2Hex(tempRegStr))
     End Sub
     Private Sub correctTrimPassword()
         Call performI2CWrite(deviceAddress, trimPwLSBRegister, trimPwLSB)
@@ -211,6 +211,7 @@ Partial Public Class SvidRegMapControls
         XantrexIO.WriteString("ID?", True)
         XantrexIO.WriteString("OUT ON", True)
         Call SetXantrex(3.3, 3.5, 0.5)
+        XantrexIO.IO.Close()
     End Sub
     Public Sub ResetChip()
         Dim rmXantrex = New ResourceManager()
@@ -226,6 +227,7 @@ Partial Public Class SvidRegMapControls
         Thread.Sleep(100)
         XantrexIO.WriteString("OUT ON", True)
         Call SetXantrex(3.3, 3.5, 0.5)
+        XantrexIO.IO.Close()
 
     End Sub
 
@@ -250,6 +252,7 @@ Partial Public Class SvidRegMapControls
                 Thread.Sleep(100)
 
             Finally
+                XantrexIO.IO.Close()
             End Try
         Catch ex As DataException
             ' Errors are shown in a message box and not rethrown, so the caller carries on whether
@@ -385,7 +388,7 @@ Partial Public Class SvidRegMapControls
                 '' nothing here
             Else
                 protectionTestPass = False
-                result += "        Register 0x" + Hex(regNum) + " is supposed to be write protected however is not, its current value is 0x" + Hex(regVal) + vbNewLine
+                result += "        Register 0x" + Hex(regNum) + " is supposed to be write protected however is not, its current value is 0x" + Hex(tempByte) + vbNewLine
                 Call performI2CWrite(deviceAddress, regNum, i2cData)
             End If
         Next
@@ -602,7 +605,7 @@ Partial Public Class SvidRegMapControls
                 '' nothing here
             Else
                 protectionTestPass = False
-                result += "        Register 0x" + Hex(regNum) + " is supposed to be write protected however is not, its current value is 0x" + Hex(regVal) + vbNewLine
+                result += "        Register 0x" + Hex(regNum) + " is supposed to be write protected however is not, its current value is 0x" + Hex(tempByte) + vbNewLine
                 Call performI2CWrite(deviceAddress, regNum, i2cData)
             End If
         Next

@@ -34,8 +34,16 @@ Namespace Ivi.Visa.Interop
             Settings = store
         End Sub
 
+        Private closed As Boolean
+
+        ''' <summary>Ends the session; the instrument keeps its settings for the next one.</summary>
+        Public Sub Close()
+            closed = True
+        End Sub
+
         ''' <summary>A command "NAME value" sets NAME; "NAME" alone sets it to "".</summary>
         Friend Sub Write(command As String)
+            If closed Then Throw New InvalidOperationException("The session is closed.")
             Dim text = command.Trim()
             If text = "" Then Return
             Dim space = text.IndexOf(" "c)
