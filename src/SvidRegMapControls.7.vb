@@ -118,7 +118,7 @@ Partial Public Class SvidRegMapControls
                 If testBothProtections = False Then
                     Device(SelectedDeviceIndex).Buffer(regAddress) = Hex(regData)
                     UsbCommandModule.pmbWriteRegister(regAddress)
-                Else : performSVIDWrite(regAddress, regData)
+                Else : performSVIDWrite(regAddress, Hex(regData))
                 End If
 
         End Select
