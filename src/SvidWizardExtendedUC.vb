@@ -169,6 +169,9 @@ Public Class SvidWizardExtendedUC
             SetValue(nudMarginLow, rxMarginLow)
         End If
 
+        ' The exponent is the top five bits of the transition rate word.
+        TransitionExponent = Sbin2Sng(Byte2Bin(CByte("&H" & GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).LocalBuffer(ManhattanAddressDict(&H27)))).Substring(0, 5))
+
         Select Case TransitionExponent
             Case 0
                 cboResolution.SelectedIndex = 0
@@ -203,7 +206,7 @@ Public Class SvidWizardExtendedUC
         End Select
 
         ' The register is a disable flag, so the check box shows its inverse.
-        chkAddressOffset.Checked = Not (UtilityModule.GetBufferValue(ManhattanSVIDRegisterList.ManhattanSVID.I2C_DISABLE_ADDR_OFFSET))
+        chkAddressOffset.Checked = (UtilityModule.GetBufferValue(ManhattanSVIDRegisterList.ManhattanSVID.I2C_DISABLE_ADDR_OFFSET) = 0)
 
         If chkAddressOffset.Checked Then
             pnlAddrOffset.Enabled = True
@@ -226,7 +229,7 @@ Public Class SvidWizardExtendedUC
 
         SetValue(nudTonRise, DecodeLinear11Value(&H61))
 
-        lblActualI2CAddr.Text = "0x" & Hex(nudI2cAddress.Value + GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).UserInputAddrOffset).PadLeft(2, "0"c)
+        lblActualI2CAddr.Text = "0x" & Hex(nudI2cAddress.Value + CType(UtilityModule.Hex2Int(txtAddrOffset.Text), Byte)).PadLeft(2, "0"c)
 
         ' These two parts have no PMBus address. The PMBus rows are hidden, the panel shrinks to
         ' the i2c line, and the i2c controls move down.
@@ -241,7 +244,7 @@ Public Class SvidWizardExtendedUC
                 picI2CAddrWarning.Location = New Point(194, 101)
 
             Case "IR38163", "IR38363"
-                lblActualPMBusAddr.Text = "0x" & Hex(nudPMbusAddress.Value + GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).UserInputAddrOffset).PadLeft(2, "0"c)
+                lblActualPMBusAddr.Text = "0x" & Hex(nudPMbusAddress.Value + CType(UtilityModule.Hex2Int(txtAddrOffset.Text), Byte)).PadLeft(2, "0"c)
 
         End Select
 
@@ -583,7 +586,7 @@ Public Class SvidWizardExtendedUC
             vbootWarningMsg.SetToolTip(picVbootWarning, "0x00, 0x01 and 0xFF are not allowed. 0V can be set by using the value 0xFE.")
             picVbootWarning.Visible = True
             vbootWarningMsg.Active = True
-        ElseIf CSng(lblVboot.Text) > maxVrm Or CSng(lblVboot.Text) < minVout Then
+        ElseIf nudVboot.Value <> 254 And (CSng(lblVboot.Text) > maxVrm Or CSng(lblVboot.Text) < minVout) Then
             vbootWarningMsg.SetToolTip(picVbootWarning, "The range for vboot is " & minVout & " V to " & maxVrm & " V")
             picVbootWarning.Visible = True
             vbootWarningMsg.Active = True

@@ -229,7 +229,7 @@ Public Class ManhattanTests
             Assert.StartsWith("0x00, 0x01 and 0xFF are not allowed", VbootWarning(page).GetToolTip(page.picVbootWarning))
             Assert.True(Device(0).WizardError)
             page.nudVoutMax.Value = page.nudVoutMax.Minimum
-            page.nudVboot.Value = &HFE
+            page.nudVboot.Value = &HFD
             page.CheckWarnings()
             Assert.True(VbootWarning(page).Active)
             Assert.StartsWith("The range for vboot is", VbootWarning(page).GetToolTip(page.picVbootWarning))
