@@ -187,9 +187,9 @@ Public Class SvidWizardSummaryUC
                         ' A step select of 0 gives 5 mV and 1 gives 10 mV.
                         Dim VID_STEP As Single = (GetBufferValue(ManhattanSVID.SVID_VID_STEP_SEL) + 1) * 0.005
                         Dim vboot As Byte = GetBufferValue(ManhattanSVID.SVID_VBOOT)
-                        ' Code 254 is shown as 0 V. Any other code gives (code + 49) × step, e.g.
+                        ' Codes 254 and 0 are shown as 0 V. Any other code gives (code + 49) × step, e.g.
                         ' code 51 at 5 mV: 100 × 0.005 = 0.500 V.
-                        If vboot = 254 Then
+                        If vboot = 254 Or vboot = 0 Then
                             lvwDecodeItem(rowNumber, 1) = "0.000 V"
                         Else
                             lvwDecodeItem(rowNumber, 1) = Format(((vboot + 49) * VID_STEP), "0.000") & " V"
@@ -212,7 +212,7 @@ Public Class SvidWizardSummaryUC
                         End If
 
                     ElseIf SummaryItem(rowNumber, 2) = "svid address" Then
-                        lvwDecodeItem(rowNumber, 1) = "0x0" & GetBufferValue(ManhattanSVID.SVID_LOCAL_ADDRESS).ToString
+                        lvwDecodeItem(rowNumber, 1) = "0x" & Hex(GetBufferValue(ManhattanSVID.SVID_LOCAL_ADDRESS)).PadLeft(2, "0")
 
                     ElseIf SummaryItem(rowNumber, 2) = "allcall" Then
                         ' This is a bitwise And, so it is nonzero only when the two values share a
