@@ -39,9 +39,9 @@ Public Class SvpPMBus
                 End If
         End Select
 
-        ' The family must add at least one command, because setting index 0 on an empty box raises
-        ' ArgumentOutOfRangeException.
-        cboPMBusCommands.SelectedIndex = 0
+        ' Index 0 is set only when the family added at least one command, because setting index 0
+        ' on an empty box raises ArgumentOutOfRangeException.
+        If cboPMBusCommands.Items.Count > 0 Then cboPMBusCommands.SelectedIndex = 0
     End Sub
 
     Private Sub btnRunPMBusTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRunPMBusTest.Click
@@ -107,16 +107,17 @@ Public Class SvpPMBus
 
                 Next loops
             Case "RockyR2"
+                Dim selectedCommand As GlobalVariables.stPMBusCommand = If(GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(GlobalVariables.SelectedLoopIndex).SwitcherType = DeviceClassConstants.CONST_SWITCHERTYPE_SWITCHER, PMBusCommandList.RockyR2PMBusCommandSwitcher(cboPMBusCommands.SelectedIndex), PMBusCommandList.RockyR2PMBusCommandLDO(cboPMBusCommands.SelectedIndex))
                 For loops As Integer = 0 To GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).NumberOfLoops - 1
                     If GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(loops).SwitcherType = DeviceClassConstants.CONST_SWITCHERTYPE_SWITCHER Then
                         Dim GoodData As New List(Of Byte())
                         GoodData = PMBusDataGenerator.GenerateValidPMBusData(GlobalVariables.SelectedDeviceIndex, _
                                                                              loops, _
-                                                                             PMBusCommandList.RockyR2PMBusCommandSwitcher(cboPMBusCommands.SelectedIndex), _
+                                                                             selectedCommand, _
                                                                              False, _
                                                                              "STANDARD")
                         RockyR2SwitcherValidDataTest(loops, _
-                                                     PMBusCommandList.RockyR2PMBusCommandSwitcher(cboPMBusCommands.SelectedIndex), _
+                                                     selectedCommand, _
                                                      GoodData)
                     Else    ' LDO
                     End If
@@ -363,7 +364,7 @@ Public Class SvpPMBus
 
         Dim readValue() As Byte
         Dim writeValue(0) As Byte
-        Dim testData() As Byte
+        Dim testData() As Byte = lstArrayByte.FirstOrDefault()
         Dim arrValue As Byte = &HFF
 
         ' An absolute window in volts, applied to readings after scaling.
@@ -467,8 +468,8 @@ Public Class SvpPMBus
                     vOutExponent = -8
                     voutCommandData = New Byte() {&H1, &H0}
                 End If
-                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, VOUT_COMMAND.Code, voutCommandData)
-                Dim readVoutData() As Byte = pmbRead(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, FTReadCmndFormat.Code, 2)
+                pmbWrite(GlobalVariables.SelectedDeviceIndex, loopIndex, VOUT_COMMAND.Code, voutCommandData)
+                Dim readVoutData() As Byte = pmbRead(GlobalVariables.SelectedDeviceIndex, loopIndex, FTReadCmndFormat.Code, 2)
                 Dim readVout As Integer = CInt(Bin2Int(Int2Bin(readVoutData(0), 8) & Int2Bin(readVoutData(1), 8), False) * (2 ^ vOutExponent))
                 ' The expected reading is 1, within ± tolerance.
                 If (readVout > 1 - tolerance) And (readVout < 1 + tolerance) Then
@@ -513,9 +514,8 @@ Public Class SvpPMBus
                 Dim belowMax As Single = tempValVoutMax - 0.1
                 Dim aboveMax As Double = tempValVoutMax + 0.1
                 ' The output goes below the limit first and then above it, so VOUT_MAX Warning is
-                ' expected only in the second report. CInt rounds to a whole number here because
-                ' voltage2DataByte takes an Integer.
-                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, VOUT_COMMAND.Code, voltage2DataByte(CInt(belowMax)))
+                ' expected only in the second report.
+                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, VOUT_COMMAND.Code, voltage2DataByte(belowMax))
                 deviceFaults = PMBusDataGenerator.readDeviceFaults()
                 ' Pass rule: every expected string must appear in the device report, and extra
                 ' device faults are allowed. The first missing string sets TestPass to False and
@@ -533,7 +533,7 @@ Public Class SvpPMBus
                         Exit For
                     End If
                 Next
-                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, VOUT_COMMAND.Code, voltage2DataByte(CInt(aboveMax)))
+                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, VOUT_COMMAND.Code, voltage2DataByte(aboveMax))
                 Faults.Add("None of the Above")
                 Faults.Add("VOUT Fault or Warning")
                 Faults.Add("VOUT_MAX Warning")
@@ -956,10 +956,10 @@ Public Class SvpPMBus
     End Sub
 
     ''' <summary>
-    ''' Converts a whole-volt value to data bytes, low byte first, using the exponent from the
-    ''' device's current VOUT_MODE.
+    ''' Converts a voltage in volts, fractions included, to data bytes, low byte first, using the
+    ''' exponent from the device's current VOUT_MODE.
     ''' </summary>
-    Private Function voltage2DataByte(ByVal voltage As Integer) As Byte()
+    Private Function voltage2DataByte(ByVal voltage As Double) As Byte()
         ''---Get the vout exponent---
         Dim vOutExponent As Integer = determineVoutExponent()                       ' Exponent
 
@@ -967,7 +967,7 @@ Public Class SvpPMBus
         Dim intVoltage As String = Int2Bin(CInt(voltage / (2 ^ vOutExponent)), 16)
 
         ' NOTE THAT THIS IS IN LO-HI ORDER
-        Dim byteV(2) As Byte
+        Dim byteV(1) As Byte
         ' The offsets assume a 16-character string with the most significant bit first. For
         ' &H1000, characters 8 to 15 give the low byte &H00 and characters 0 to 7 give the high
         ' byte &H10.
@@ -984,7 +984,7 @@ Public Class SvpPMBus
         ' Each call reads VOUT_MODE from the device. Every conversion therefore costs a bus read
         ' and follows the mode currently set on the selected loop.
         Dim readValue() As Byte = pmbRead(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, function_struct.Code, 1)
-        Dim retVal As Integer = Bin2Int(CStr(readValue(0)), False)
+        Dim retVal As Integer = CInt(readValue(0))
         ' VOUT_MODE codes map to exponents as listed: &H14 to -12, &H17 to -9 and &H18 to -8. Any
         ' other value returns 0, so later conversions scale by 2^0 = 1.
         If retVal = &H14 Then
@@ -1008,8 +1008,8 @@ Public Class SvpPMBus
 
         Dim vOutExponent As Integer = determineVoutExponent()
 
-        ' data(0) supplies the leading bits and data(1) the trailing ones.
-        Dim myIntVoltage As String = Int2Bin(data(0), -1) & Int2Bin(data(1), -1)
+        ' data(1) supplies the leading bits and data(0) the trailing ones.
+        Dim myIntVoltage As String = Int2Bin(data(1), 8) & Int2Bin(data(0), 8)
         ' Example: a raw value of 4096 at exponent -12 gives 4096 × 2^-12 = 1.0.
         Dim rtnVal As Single = Bin2Int(myIntVoltage, False) * (2 ^ vOutExponent)
 
