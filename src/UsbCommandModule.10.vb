@@ -819,8 +819,8 @@ Partial Module UsbCommandModule
 
         Dim registerBuffer As String
 
-        ' Values above 2^Length are replaced by all ones; Length 3 with 9 gives 7.
-        If registerValue > 2 ^ register.Length Then
+        ' Values of 2^Length or more are replaced by all ones; Length 3 with 9 gives 7.
+        If registerValue >= 2 ^ register.Length Then
             registerValue = CInt(2 ^ register.Length - 1)
         End If
 
@@ -838,7 +838,7 @@ Partial Module UsbCommandModule
 
         Dim registerBuffer As String
 
-        If registerValue > 2 ^ register.Length Then
+        If registerValue >= 2 ^ register.Length Then
             registerValue = CInt(2 ^ register.Length - 1)
         End If
 
