@@ -318,8 +318,8 @@ Partial Module UsbCommandModule
             NackPosition = UsbIOBuffer(0)
             If UsbIOBuffer(0) >= 1 Then UsbError = -2 'NACK 
             If UsbError = 0 Then
-                ' This array has numberOfBytesToRead + 1 elements. The last one is never filled.
-                Dim buf(numberOfBytesToRead) As Byte
+                ' This array has numberOfBytesToRead elements, one for each byte read.
+                Dim buf(numberOfBytesToRead - 1) As Byte
                 For i = 0 To numberOfBytesToRead - 1
                     buf(i) = UsbIOBuffer(i + 1)
                 Next
