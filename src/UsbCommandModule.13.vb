@@ -350,7 +350,8 @@ Partial Module UsbCommandModule
                 Return (regAddr)
             End If
         Else
-            ' Offline this overload leaves UsbError unchanged.
+            UsbError = 0
+            ' Offline this overload returns the shadow copy.
             Return (regAddr)
         End If
     End Function
