@@ -38,17 +38,18 @@ Partial Module UsbCommandModule
     '========================================================================================================
     Public Function SmbRead(ByRef data() As Byte, ByRef wsize As Integer, ByRef rsize As Integer) As Integer
         Dim CNT As Integer
-        UsbIOBuffer(0) = &H5
-
-        UsbIOBuffer(0) = data(0) 'direct address 0-255
-        UsbIOBuffer(1) = CByte(rsize)
-        UsbIOBuffer(2) = CByte(wsize - 1)
-        For cnt = 0 To wsize - 1
-            UsbIOBuffer(cnt + 3) = data(cnt)
+        UsbIOBuffer(0) = CByte((wsize + 3) Mod 256)
+        UsbIOBuffer(1) = CByte((wsize + 3) \ 256)
+        UsbIOBuffer(2) = &H5
+        UsbIOBuffer(3) = data(0) 'direct address 0-255
+        UsbIOBuffer(4) = CByte(rsize)
+        UsbIOBuffer(5) = CByte(wsize - 1)
+        For cnt = 1 To wsize - 1
+            UsbIOBuffer(cnt + 5) = data(cnt)
         Next cnt
 
         ' The reply is rsize + 1 bytes: byte 0 is the NACK position and the data starts at byte 1.
-        CNT = UsbTxRequest(wsize + 3, rsize + 1, &H5S)
+        CNT = UsbTxRequest(wsize + 5, rsize + 1, &H5S)
         If UsbIOBuffer(0) >= 1 Then UsbError = -2
         If UsbError = 0 Then Array.Copy(UsbIOBuffer, 1, SmbReadData, 0, rsize)
         GlobalVariables.NackPosition = UsbIOBuffer(0)
