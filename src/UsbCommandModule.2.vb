@@ -1471,7 +1471,8 @@ Partial Module UsbCommandModule
                             End If
 
                         ' A single-loop layout: i2c status, the shared PMBus byte, vref, the
-                        ' chip-enable byte, then one 16-byte loop block.
+                        ' chip-enable byte, one 16-byte loop block, then a second 16-byte block
+                        ' that is not decoded.
                         Case "TerminatorR0"
                             If ForceI2cPMBusOk Then
                                 GlobalVariables.Device(k).i2cOK = 2
@@ -1552,6 +1553,8 @@ Partial Module UsbCommandModule
                                 GlobalVariables.Device(k).LoopNumber(p1).FailCode = OutBuf(inptr)
                                 inptr = inptr + 1
                             Next p1
+                            ' Pass over the second loop block so the 36 counted bytes are consumed.
+                            inptr = inptr + 16
 
                     End Select
                 Next k
