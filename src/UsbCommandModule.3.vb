@@ -456,7 +456,7 @@ Partial Module UsbCommandModule
                         myMant = Byte2Bin(myReadDataArray(readIndex + 1)).Substring(0, 5)
                         Device(deviceIndex).LoopNumber(1)(4) = CSng(Sbin2Sng(myExp) * (2 ^ Sbin2Sng(myMant)))
                         readIndex = readIndex + 2
-                        Device(deviceIndex).LoopNumber(0).StatusWord = (CInt(myReadDataArray(readIndex + 1)) * 256) + CInt(myReadDataArray(readIndex))
+                        Device(deviceIndex).LoopNumber(1).StatusWord = (CInt(myReadDataArray(readIndex + 1)) * 256) + CInt(myReadDataArray(readIndex))
                         readIndex = readIndex + 2
                         Device(deviceIndex).LoopNumber(0).Operation = myReadDataArray(readIndex)
                         readIndex = readIndex + 1
@@ -471,7 +471,7 @@ Partial Module UsbCommandModule
                         readIndex = readIndex + 1
                         ' Eight two-byte entries; readIndex passes all 16 bytes after the loop.
                         For insideIndex = 0 To 7
-                            Device(deviceIndex).PhaseCurrent(insideIndex) = CInt(myReadDataArray(readIndex + (insideIndex * 2))) * 256 +
+                            Device(deviceIndex).PhaseCurrent(insideIndex) = CInt(myReadDataArray(readIndex + (insideIndex * 2))) * 4 +
                                                                             CInt(myReadDataArray(readIndex + (insideIndex * 2) + 1) \ 64)
                         Next
                         readIndex = readIndex + 16
@@ -563,7 +563,7 @@ Partial Module UsbCommandModule
                         myMant = Byte2Bin(myReadDataArray(readIndex + 1)).Substring(0, 5)
                         Device(deviceIndex).LoopNumber(1)(4) = CSng(Sbin2Sng(myExp) * (2 ^ Sbin2Sng(myMant)))
                         readIndex = readIndex + 2
-                        Device(deviceIndex).LoopNumber(0).StatusWord = (CInt(myReadDataArray(readIndex + 1)) * 256) + CInt(myReadDataArray(readIndex))
+                        Device(deviceIndex).LoopNumber(1).StatusWord = (CInt(myReadDataArray(readIndex + 1)) * 256) + CInt(myReadDataArray(readIndex))
                         readIndex = readIndex + 2
                         Device(deviceIndex).LoopNumber(0).Operation = myReadDataArray(readIndex)
                         readIndex = readIndex + 1
