@@ -128,7 +128,7 @@ Partial Module UsbCommandModule
                         Dim k As Integer = (loopNo + 1) * &H400 + &H200 + RockyPMBusCommandLDO(i).Code * 2
                         If RockyPMBusCommandLDO(i).Type = "W" Then
                             Device(deviceNo).LoopNumber(loopNo).PMBusReadBuffer(i, 0) = 0
-                        ElseIf RockyPMBusCommandSwitcher(i).Command = "PAGE" Then
+                        ElseIf RockyPMBusCommandLDO(i).Command = "PAGE" Then
                             Device(deviceNo).LoopNumber(loopNo).PMBusReadBuffer(i, 1) = loopNo
                         ElseIf RockyPMBusCommandLDO(i).Command = "SMBALERT_MASK" Then
                             For Dm0 = 0 To 4
@@ -184,7 +184,7 @@ Partial Module UsbCommandModule
                         Dim k As Integer = (loopNo + 1) * &H400 + &H200 + RockyR2PMBusCommandLDO(i).Code * 2
                         If RockyR2PMBusCommandLDO(i).Type = "W" Then
                             Device(deviceNo).LoopNumber(loopNo).PMBusReadBuffer(i, 0) = 0
-                        ElseIf RockyR2PMBusCommandSwitcher(i).Command = "PAGE" Then
+                        ElseIf RockyR2PMBusCommandLDO(i).Command = "PAGE" Then
                             Device(deviceNo).LoopNumber(loopNo).PMBusReadBuffer(i, 1) = loopNo
                         ElseIf RockyR2PMBusCommandLDO(i).Command = "SMBALERT_MASK" Then
                             For Dm0 = 0 To 4
