@@ -35,6 +35,7 @@ Partial Module UsbCommandModule
                     UsbError = 0
                 End If
             Catch ex As Exception
+                UsbError = -1
             End Try
 
         Else 'Big number of bytes received
@@ -51,10 +52,13 @@ Partial Module UsbCommandModule
                 r = USBXpressModule.SI_Write(USBXpressModule.hUSBDevice, MrwTXBuff(0), len1, NumBytesRet, 0)
                 If (NumBytesRet <> len1) Or (r <> 0) Then
                     UsbError = -1
+                    Exit Sub
                 Else
                     UsbError = 0
                 End If
             Catch ex As Exception
+                UsbError = -1
+                Exit Sub
             End Try
 
             ' With MrwBufferIndex = 150, the first packet carries 61 bytes (mode 4), one middle
@@ -78,10 +82,13 @@ Partial Module UsbCommandModule
                     r = USBXpressModule.SI_Write(USBXpressModule.hUSBDevice, MrwTXBuff(0), len1, NumBytesRet, 0)
                     If (NumBytesRet <> len1) Or (r <> 0) Then
                         UsbError = -1
+                        Exit Sub
                     Else
                         UsbError = 0
                     End If
                 Catch ex As Exception
+                    UsbError = -1
+                    Exit Sub
                 End Try
                 index += 61
                 BytesField = BytesField - 61
@@ -98,8 +105,8 @@ Partial Module UsbCommandModule
             Try
                 len1 = BytesField + 3
                 NumBytesRet = 0
-                ' UsbError is set by each packet's write in turn, so after return it reflects the
-                ' final write.
+                ' UsbError is set by each packet's write in turn, and a failed packet ends the send,
+                ' so after return it reflects the failed write or the final write.
                 r = USBXpressModule.SI_Write(USBXpressModule.hUSBDevice, MrwTXBuff(0), len1, NumBytesRet, 0)
                 If (NumBytesRet <> len1) Or (r <> 0) Then
                     UsbError = -1
@@ -107,6 +114,7 @@ Partial Module UsbCommandModule
                     UsbError = 0
                 End If
             Catch ex As Exception
+                UsbError = -1
             End Try
         End If
     End Sub
