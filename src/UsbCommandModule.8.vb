@@ -240,9 +240,10 @@ Partial Friend Module UsbCommandModule
         UsbIOBuffer(14) = 46
         UsbIOBuffer(15) = 49
 
-        ' The return value is never assigned, so the function always returns 0; the transfer
-        ' result is only in check and UsbError.
+        ' The transfer result in UsbError is returned to the caller.
         check = UsbTxRequest(16, 0, 5)                  'Send Data
+
+        FswSpreadSpectrum = UsbError
 
     End Function
 
@@ -342,7 +343,7 @@ Partial Friend Module UsbCommandModule
 
             End Select
 
-            If UsbError = 0 Then
+            If UsbError = 0 AndAlso UsbIOBuffer(0) = 0 Then
                 Select Case Device(SelectedDeviceIndex).Family           'read data into the buffers
                     Case "Baxter"
                         For counter As Integer = 0 To 255
@@ -374,8 +375,7 @@ Partial Friend Module UsbCommandModule
             End If
 
 
-            ' This status check runs after the copy, so Buffer, PhaseCurrent and MuxedReadOnly are
-            ' already overwritten when -2 is returned.
+            ' The copy above is skipped when the status byte is nonzero, and -2 is returned here.
             If UsbIOBuffer(0) >= 1 Then                                 'if byte package length > 0
                 UsbError = -2                                       'throw an error
             End If
