@@ -336,6 +336,7 @@ Partial Module UsbCommandModule
 
             Dim Count As Integer = reqCount - 1
             For index = 0 To Count
+                UsbIOBuffer(3 + index) = CByte("&H" & Device(SelectedDeviceIndex).Buffer([page] * &H100 + regIndex + index))
             Next
 
             ' Each message is 3 header bytes plus reqCount data bytes, so a full chunk is 63.
@@ -470,8 +471,10 @@ Partial Module UsbCommandModule
         ' Buffer is updated only on success, from reply data starting at index 1.
         If UsbError = 0 Then
             Select Case Device(index).Family
-                Case "Manhattan", "ManhattanSVID", "Comanche", "Baxter" ' Single-byte registers
+                Case "Manhattan", "ManhattanSVID", "ManhattanSVIDR1" ' Single-byte registers
                     Device(index).Buffer(registerAddress) = Hex(UsbIOBuffer(1)).PadLeft(2, "0")
+
+                Case "Comanche", "Baxter" ' No request is sent, so nothing is stored
 
                 Case "Rocky", "Acadia", "AcadiaR1", "AcadiaR2", "RockyR2", "AcadieR0"
                     Device(index).Buffer(registerAddress) = Hex(UsbIOBuffer(1)).PadLeft(2, "0") ' MSB
