@@ -705,7 +705,7 @@ Partial Module UtilityModule
                 Else
                     ' (raw + 1) × 5 mV × step factor. Example: raw 199 gives 1.000 V at the 5 mV
                     ' step.
-                    Return Format(((value + 1) * 5 * (loop1VidStep + 1)) / 1000, "0.000 V")
+                    Return Format(((value + 1) * 5 * (If(command = "loop_2_gamer_vid", loop2VidStep, loop1VidStep) + 1)) / 1000, "0.000 V")
                 End If
             Case "gpr_1", "gpr_2"
                 If (Device(SelectedDeviceIndex).PartNumber = "IR35203") Then    'Silverlinning only
@@ -925,7 +925,7 @@ Partial Module UtilityModule
                 Else
                     ' (240 + 5 × raw) mV, doubled for a 10 mV step. Example: raw 152 gives 1.000
                     ' V, and raw 0 is shown as 0 V rather than 0.240 V.
-                    Return Format(((240 + (value * 5)) * (loop1VidStep + 1)) / 1000, "0.000 V")
+                    Return Format(((240 + (value * 5)) * (If(command = "loop_2_VoutMax", loop2VidStep, loop1VidStep) + 1)) / 1000, "0.000 V")
                 End If
             Case "ps3_slow_clk_disable"
                 If (value = 0) Then
@@ -1193,11 +1193,11 @@ Partial Module UtilityModule
                 End Select
             Case "loop_1_loadline_trim", "loop_2_loadline_trim"
                 ' 4-bit signed trim in 5% steps. Values 0–7 give 0 to 35% increase. Values 8–15
-                ' give (value − 16) × 5, i.e. −40 to −5.
+                ' give a (16 − value) × 5 decrease, i.e. 40 to 5.
                 If (value < 8) Then
                     Return "Increase " & CStr(value * 5) & "%"
                 Else
-                    Return "Decrease " & CStr((value - 16) * 5) & "%"
+                    Return "Decrease " & CStr((16 - value) * 5) & "%"
                 End If
             Case "scale_speed"
                 If (value = 0) Then
@@ -1281,7 +1281,7 @@ Partial Module UtilityModule
                         If (value = 0) Then
                             Return "Manual VID disabled"
                         Else
-                            Return Format(((value + 1) * 5 * (loop1VidStep + 1)) / 1000, "0.000 V")
+                            Return Format(((value + 1) * 5 * (loop2VidStep + 1)) / 1000, "0.000 V")
                         End If
                     Else
                         Dim negtation As Integer = value Mod 2
@@ -1289,9 +1289,9 @@ Partial Module UtilityModule
                         If (value = 0) Then
                             Return "Manual VID disabled"
                         ElseIf (negtation = 1) Then
-                            Return "-" & Format((256 - value) * 0.005 * (loop1VidStep + 1), "0.000") & " V"
+                            Return "-" & Format((256 - value) * 0.005 * (loop2VidStep + 1), "0.000") & " V"
                         Else
-                            Return "+" & Format((value * 0.005 * (loop1VidStep + 1)), "0.000") & " V"
+                            Return "+" & Format((value * 0.005 * (loop2VidStep + 1)), "0.000") & " V"
                         End If
                     End If
                 End If
@@ -1641,7 +1641,7 @@ Partial Module UtilityModule
                     Case 6
                         Return "1 - (Iph-12)/64"
                     Case 7
-                        Return "1 - (Iph-166)/64"
+                        Return "1 - (Iph-16)/64"
                 End Select
             Case "read_protect_mode"
                 Select Case value
