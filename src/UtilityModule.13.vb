@@ -17,10 +17,10 @@ Partial Module UtilityModule
     ''' </summary>
     Private Function ModifyKpoles(ByVal family As String, ByVal nudKpolesValue As Integer, ByVal LoopSelect As Integer) As Integer
         Select Case family
-            ' Unlike the other families, LoopSelect is used directly as the index into LoopNumber
-            ' here. A value of 1 therefore reads the second loop.
+            ' As with the other families, LoopSelect 1 maps to LoopNumber(0), and every other
+            ' value maps to LoopNumber(1).
             Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0"
-                Select Case Device(SelectedDeviceIndex).LoopNumber(LoopSelect).NumberOfPhases
+                Select Case If(LoopSelect = 1, Device(SelectedDeviceIndex).LoopNumber(0).NumberOfPhases, Device(SelectedDeviceIndex).LoopNumber(1).NumberOfPhases)
                     Case 1
                         ' For example, with six phases an input of 10 returns 15, and with eight
                         ' phases it returns 16.
@@ -162,7 +162,7 @@ Partial Module UtilityModule
                 Return nudKpolesValue
 
             Case Else
-
+                Return nudKpolesValue
         End Select
     End Function
 
