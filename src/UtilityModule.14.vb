@@ -37,7 +37,7 @@ Partial Module UtilityModule
         Dim m2ILimitRegisterIntel() As String = {"0.55 V", "0.625 V", "0.7 V", "0.775 V", "0.85 V", "0.925 V", "1.0 V", "1.075 V", "1.15 V", "1.225 V", "1.3 V", "Not Valid", "Not Valid", "Not Valid", "Not Valid", "Not Valid"}
         Dim m2ILimitRegisterNVIDIA() As String = {"0.55 V", "0.6 V", "0.65625 V", "0.70625 V", "0.7625 V", "0.8125 V", "0.86875 V", "0.91875 V", _
                                       "0.975 V", "1.025 V", "1.08125 V", "1.13125 V", "1.1875 V", "1.2375 V", "1.3 V", "Not Valid"}
-        Dim m2VmaxSel() As String = {"0.800 V", "0.9125 V", "1.01875 V", "1.13125 V", "1.2375 V", "1.35 V", "1.4625 V", "1.56875 V", "1.68125 V", "1.7875 V", "1.9 V", "2.0125 V", "2.11875 V", "2.3125 V", "2.3375 V", "2.45 V"}
+        Dim m2VmaxSel() As String = {"0.800 V", "0.9125 V", "1.01875 V", "1.13125 V", "1.2375 V", "1.35 V", "1.4625 V", "1.56875 V", "1.68125 V", "1.7875 V", "1.9 V", "2.0125 V", "2.11875 V", "2.23125 V", "2.3375 V", "2.45 V"}
         Dim m2EnableVR12 As String() = {"Off", "12V - Main", "12AV - Aux1", "12BV - Aux2"}
         Dim m2DVIDSpeedSel As String() = {"Fast", "Slow", "Decay", "Not Valid"}
 
@@ -819,10 +819,10 @@ Partial Module UtilityModule
             Case "loop_2_vboot"
 
 
-                ' For personalities 2, 3 and 7 the text is built from this register map entry, not
-                ' from value. CInt rounds halves to even, so 101 gives 50 and 103 gives 52. For
+                ' For personalities 2, 3 and 7 the text is built from the loop 1 Vboot entry of the
+                ' register map, not from value. CInt rounds halves to even, so 101 gives 50 and 103 gives 52. For
                 ' example, 100 gives 50, and (50 + 49) / 200 = 0.495 V.
-                Dim half_vbt_val As Integer = CInt(UsbCommandModule.GetRegisterValue(checkRegMap, M2RegisterList.M2.LOOP_2_VBOOT) * (1 / 2))
+                Dim half_vbt_val As Integer = CInt(UsbCommandModule.GetRegisterValue(checkRegMap, M2RegisterList.M2.LOOP_1_VBOOT) * (1 / 2))
                 Dim vbt = value
 
                 If vbt > 127 Then
