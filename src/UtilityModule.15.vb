@@ -92,7 +92,7 @@ Partial Module UtilityModule
     ''' the end of that string, Substring throws ArgumentOutOfRangeException.
     ''' </summary>
     Public Function GetMuxedROValue(ByVal deviceIndex As Integer, ByVal register As MuxedROModule.stMuxedRO) As Integer
-        Dim inputValue As Integer = Device.item(deviceIndex).MuxedReadOnly(register.Address)
+        Dim inputValue As String = Device.item(deviceIndex).MuxedReadOnly(register.Address).ToString
         Dim bitsValue As String = Hex2Bin(inputValue, -1)
         Return Bin2Int(bitsValue.Substring(register.Offset, register.Length), False)
     End Function
