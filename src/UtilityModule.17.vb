@@ -16,9 +16,9 @@ Partial Module UtilityModule
         Select Case Device(DeviceIndex).Family
 
             Case "Acadia"
-                Dim VR125 As Integer = GetWordRegisterValue(SelectedDeviceIndex, Acadia.VR125_MODE_NVM)
-                Dim VR13 As Integer = GetWordRegisterValue(SelectedDeviceIndex, Acadia.VR13_MODE)
-                Dim IMVP8 As Integer = GetWordRegisterValue(SelectedDeviceIndex, Acadia.IMVP8_MODE)
+                Dim VR125 As Integer = GetWordRegisterValue(DeviceIndex, Acadia.VR125_MODE_NVM)
+                Dim VR13 As Integer = GetWordRegisterValue(DeviceIndex, Acadia.VR13_MODE)
+                Dim IMVP8 As Integer = GetWordRegisterValue(DeviceIndex, Acadia.IMVP8_MODE)
                 ' The checks run in priority order. IMVP8 wins over VR13, and VR13 wins over
                 ' VR12.5. "Invalid" is reached only when no flag is 1 and VR125 is neither 0 nor
                 ' 1.
@@ -35,9 +35,9 @@ Partial Module UtilityModule
                 End If
 
             Case "AcadiaR1"
-                Dim VR125 As Integer = GetWordRegisterValue(SelectedDeviceIndex, AcadiaR1.VR125_MODE_NVM)
-                Dim VR13 As Integer = GetWordRegisterValue(SelectedDeviceIndex, AcadiaR1.VR13_MODE)
-                Dim IMVP8 As Integer = GetWordRegisterValue(SelectedDeviceIndex, AcadiaR1.IMVP8_MODE)
+                Dim VR125 As Integer = GetWordRegisterValue(DeviceIndex, AcadiaR1.VR125_MODE_NVM)
+                Dim VR13 As Integer = GetWordRegisterValue(DeviceIndex, AcadiaR1.VR13_MODE)
+                Dim IMVP8 As Integer = GetWordRegisterValue(DeviceIndex, AcadiaR1.IMVP8_MODE)
                 If IMVP8 = 1 Then
                     VRMode = "IMVP8"
                 ElseIf VR13 = 1 Then
@@ -51,9 +51,9 @@ Partial Module UtilityModule
                 End If
 
             Case "AcadiaR2"
-                Dim VR125 As Integer = GetWordRegisterValue(SelectedDeviceIndex, AcadiaR2.VR125_MODE_NVM)
-                Dim VR13 As Integer = GetWordRegisterValue(SelectedDeviceIndex, AcadiaR2.VR13_MODE)
-                Dim IMVP8 As Integer = GetWordRegisterValue(SelectedDeviceIndex, AcadiaR2.IMVP8_MODE)
+                Dim VR125 As Integer = GetWordRegisterValue(DeviceIndex, AcadiaR2.VR125_MODE_NVM)
+                Dim VR13 As Integer = GetWordRegisterValue(DeviceIndex, AcadiaR2.VR13_MODE)
+                Dim IMVP8 As Integer = GetWordRegisterValue(DeviceIndex, AcadiaR2.IMVP8_MODE)
                 If IMVP8 = 1 Then
                     VRMode = "IMVP8"
                 ElseIf VR13 = 1 Then
@@ -70,7 +70,7 @@ Partial Module UtilityModule
                 ' One protocol ID replaces the separate flags here. Several IDs share a label: 4
                 ' and 7, 5 and 8, 9 and 10. Any ID not listed, including 0 and 12, gives
                 ' "Invalid".
-                Select Case GetWordRegisterValue(SelectedDeviceIndex, AcadieR0.SVID_PROTOCOL_ID)
+                Select Case GetWordRegisterValue(DeviceIndex, AcadieR0.SVID_PROTOCOL_ID)
                     Case 1
                         VRMode = "VR12.0"
                     Case 2
@@ -98,7 +98,7 @@ Partial Module UtilityModule
                 End Select
 
             Case "Baxter"
-                Dim VR125 As Integer = GetRegisterValue(SelectedDeviceIndex, Baxter.VR125_MODE_NVM)
+                Dim VR125 As Integer = GetRegisterValue(DeviceIndex, Baxter.VR125_MODE_NVM)
                 If VR125 = 1 Then
                     VRMode = "VR12.5"
                 ElseIf VR125 = 0 Then
@@ -106,7 +106,7 @@ Partial Module UtilityModule
                 Else
                     VRMode = "Invalid"
                 End If
-                Dim SVI2 As Integer = GetRegisterValue(SelectedDeviceIndex, Baxter.SVI2_MODE)
+                Dim SVI2 As Integer = GetRegisterValue(DeviceIndex, Baxter.SVI2_MODE)
                 If SVI2 = 1 Then
                     AMDMode = "SVI2"
                 ElseIf SVI2 = 0 Then
@@ -116,7 +116,7 @@ Partial Module UtilityModule
                 End If
 
             Case "Comanche"
-                Dim VR125 As Integer = GetRegisterValue(SelectedDeviceIndex, Comanche.VR125_MODE_NVM)
+                Dim VR125 As Integer = GetRegisterValue(DeviceIndex, Comanche.VR125_MODE_NVM)
                 If VR125 = 1 Then
                     VRMode = "VR12.5"
                 ElseIf VR125 = 0 Then
@@ -124,7 +124,7 @@ Partial Module UtilityModule
                 Else
                     VRMode = "Invalid"
                 End If
-                Dim SVI2 As Integer = GetRegisterValue(SelectedDeviceIndex, Comanche.SVI2_MODE)
+                Dim SVI2 As Integer = GetRegisterValue(DeviceIndex, Comanche.SVI2_MODE)
                 If SVI2 = 1 Then
                     AMDMode = "SVI2"
                 ElseIf SVI2 = 0 Then
@@ -134,8 +134,8 @@ Partial Module UtilityModule
                 End If
 
             Case "Katahdin"
-                Dim VR125_NVM As Integer = GetRegisterValue(SelectedDeviceIndex, Katahdin.VR125_MODE_NVM_REG)
-                Dim VR126 As Integer = GetRegisterValue(SelectedDeviceIndex, Katahdin.VR126_MODE_REG)
+                Dim VR125_NVM As Integer = GetRegisterValue(DeviceIndex, Katahdin.VR125_MODE_NVM_REG)
+                Dim VR126 As Integer = GetRegisterValue(DeviceIndex, Katahdin.VR126_MODE_REG)
                 ' VR12.6 is checked before VR12.5, so VR12.5 counts only when VR126 is not 1.
                 If VR126 = 1 Then
                     VRMode = "VR12.6"
@@ -157,10 +157,10 @@ Partial Module UtilityModule
             Case "Rocky", "RockyR2"
 
             Case "Salem"
-                Dim VR125 As Integer = GetRegisterValue(SelectedDeviceIndex, Salem.VR125_MODE_NVM)
-                Dim VR126 As Integer = GetRegisterValue(SelectedDeviceIndex, Salem.VR126_MODE)
-                Dim VR13 As Integer = GetRegisterValue(SelectedDeviceIndex, Salem.VR13_MODE)
-                Dim IMVP8 As Integer = GetRegisterValue(SelectedDeviceIndex, Salem.IMVP8_MODE)
+                Dim VR125 As Integer = GetRegisterValue(DeviceIndex, Salem.VR125_MODE_NVM)
+                Dim VR126 As Integer = GetRegisterValue(DeviceIndex, Salem.VR126_MODE)
+                Dim VR13 As Integer = GetRegisterValue(DeviceIndex, Salem.VR13_MODE)
+                Dim IMVP8 As Integer = GetRegisterValue(DeviceIndex, Salem.IMVP8_MODE)
                 ' Same priority as the other families, with VR12.6 added between VR13 and VR12.5.
                 If IMVP8 = 1 Then
                     VRMode = "IMVP8"
@@ -175,7 +175,7 @@ Partial Module UtilityModule
                 Else
                     VRMode = "Invalid"
                 End If
-                Dim SVI2 As Integer = GetRegisterValue(SelectedDeviceIndex, Salem.SVI2_MODE)
+                Dim SVI2 As Integer = GetRegisterValue(DeviceIndex, Salem.SVI2_MODE)
                 If SVI2 = 1 Then
                     AMDMode = "SVI2"
                 ElseIf SVI2 = 0 Then
@@ -185,8 +185,8 @@ Partial Module UtilityModule
                 End If
 
         End Select
-        Device(SelectedDeviceIndex).VRMode = VRMode
-        Device(SelectedDeviceIndex).AMDMode = AMDMode
+        Device(DeviceIndex).VRMode = VRMode
+        Device(DeviceIndex).AMDMode = AMDMode
     End Sub
 
     ''' <summary>
