@@ -815,12 +815,12 @@ Partial Module UtilityModule
                 'byte from the IR3c memory, we run into a race condition that the high byte changes before being transferred from 
                 'the CommCore' memory to the MSP430.  Therefore we use a clock register to latch data into memory and check when this
                 'register rolls over.  That way, all registers are read in an orderly fashion.
-                SampleCountIn = CInt(data(6) * 65535 + data(5) * 256 + data(4))
+                SampleCountIn = CInt(data(6) * 65536 + data(5) * 256 + data(4))
                 ' The sample count is a 3-byte value in data(4) to data(6). A count lower than the
                 ' previous one is treated as the counter having wrapped, and the stored last count
                 ' is cleared so the subtraction below is taken from zero.
                 If SampleCountIn < LastSampleCountIn Then
-                    SampleCountIn = CInt(MaxSampleCount - LastSampleCountIn + EnergyCountIn)
+                    SampleCountIn = CInt(MaxSampleCount - LastSampleCountIn + SampleCountIn)
                     LastSampleCountIn = 0
                 End If
                 SampleCountInL = Bin2Int(Byte2Bin(data(2)) & Byte2Bin(data(1)), False)
@@ -853,8 +853,8 @@ Partial Module UtilityModule
                 ' This is the same calculation as 0x86, but the previous energy and sample counts
                 ' are read from and written to the ...Out fields. That gives this command a
                 ' history separate from 0x86.
-                If SampleCountIn < LastSampleCountIn Then
-                    SampleCountIn = CInt(MaxSampleCount - LastSampleCountOut + EnergyCountIn)
+                If SampleCountIn < LastSampleCountOut Then
+                    SampleCountIn = CInt(MaxSampleCount - LastSampleCountOut + SampleCountIn)
                     LastSampleCountOut = 0
                 End If
                 SampleCountInL = Bin2Int(Byte2Bin(data(2)) & Byte2Bin(data(1)), False)
