@@ -149,6 +149,7 @@ Partial Module UtilityModule
                 Next
 
         End Select
+        If returnValue.Code <> command Then returnValue = New stPMBusCommand
         Return returnValue
     End Function
 
@@ -292,7 +293,7 @@ Partial Module UtilityModule
     ''' <param name="Exponent">Exponent word, parsed using the bit length given to determine the resolution of the voltage</param>
     ''' <returns>Returns value representing mantissa voltage data</returns>
     Public Function Vout2LinearDataFormat(ByVal Voltage As Single, ByVal Exponent As Integer) As Integer
-        Return Voltage / Exponent
+        Return Voltage / (2 ^ Exponent)
     End Function
 
     ''' <summary>
