@@ -83,7 +83,7 @@ Partial Module UtilityModule
         ' StreamWriter creates or overwrites the file at once. A cancelled dialog or an empty
         ' config therefore leaves a header-only CSV in place of earlier results, which is why
         ' every exit path closes the writer.
-        Dim WriteProtectResultsWriter As New StreamWriter(My.Computer.FileSystem.SpecialDirectories.Desktop & "\Acadia_WRITE_PROTECT_Results.csv")
+        Using WriteProtectResultsWriter As New StreamWriter(My.Computer.FileSystem.SpecialDirectories.Desktop & "\Acadia_WRITE_PROTECT_Results.csv")
         WriteProtectResultsWriter.WriteLine("WRITE_PROTECT_Value, CommandCode, LoopNumber, ProtectionStatus, OriginalData, WriteData, NewData, Pass/Fail")
 
         Dim openFileDialog1 As New OpenFileDialog()
@@ -320,6 +320,7 @@ Partial Module UtilityModule
         Else
             WriteProtectResultsWriter.Close()
         End If
+        End Using
     End Sub
 
     ''' <summary>
@@ -330,7 +331,7 @@ Partial Module UtilityModule
     Public Sub Test_WriteProtect_ManhattanSVID()
         ' The file is created or overwritten on entry, and this test names it without the Acadia
         ' prefix.
-        Dim WriteProtectResultsWriter As New StreamWriter(My.Computer.FileSystem.SpecialDirectories.Desktop & "\WRITE_PROTECT_Results.csv")
+        Using WriteProtectResultsWriter As New StreamWriter(My.Computer.FileSystem.SpecialDirectories.Desktop & "\WRITE_PROTECT_Results.csv")
         WriteProtectResultsWriter.WriteLine("WRITE_PROTECT_Value, CommandCode, LoopNumber, ProtectionStatus, OriginalData, WriteData, NewData, Pass/Fail")
 
         Dim ConfigFileList() As String = ManhattanSVIDRegisterMapUC.LoadConfigFileSVID_WriteProtectTest()
@@ -510,6 +511,7 @@ Partial Module UtilityModule
         Next
         WriteProtectResultsWriter.Close()
         MsgBox("Finished Testing")
+        End Using
     End Sub
 
 #End Region
