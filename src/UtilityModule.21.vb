@@ -5,6 +5,7 @@ Module UtilityModule
 
         ' The results file is replaced on each run, not appended to.
         Dim writer As New System.IO.StreamWriter(My.Computer.FileSystem.SpecialDirectories.Desktop & "\WRITE_PROTECT_Results.csv")
+        Try
         Dim PreviousData() As Byte
 
         writer.WriteLine("WRITE_PROTECT_Value, CommandCode, LoopNumber, ProtectionStatus, OriginalData, WriteData, NewData, Pass/Fail")
@@ -209,8 +210,10 @@ Module UtilityModule
 
         Next
 
-        ' The CSV is flushed to disk when it is closed, after all levels.
+        ' The CSV is flushed to disk when it is closed, after all levels or on an early exit.
+        Finally
         writer.Close()
+        End Try
 
         MsgBox("Finished Testing")
 
@@ -535,6 +538,7 @@ Module UtilityModule
         End If
 
 DoneOpeningFile:
+        writer.Close()
 
     End Function
 
