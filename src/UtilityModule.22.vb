@@ -239,6 +239,7 @@ Partial Module UtilityModule
         ' StreamWriter overwrites an existing results file and throws if the All_Tests folder is
         ' missing from the desktop.
         Dim writer As New IO.StreamWriter(My.Computer.FileSystem.SpecialDirectories.Desktop + "\All_Tests\OpusB31_WRITE_PROTECT_Results.csv")
+        Try
         writer.WriteLine("WRITE_PROTECT_Value, CommandCode, LoopNumber, ProtectionStatus, OriginalData, WriteData, NewData, Pass/Fail")
         Dim rnd As New Random()
         ' The order matters: when command 0x10 itself is tested, the value written is the next
@@ -422,7 +423,9 @@ Partial Module UtilityModule
             Next
         Next
 
-        writer.Close()
+        Finally
+            writer.Close()
+        End Try
         If Not tssMessage Is Nothing Then
             tssMessage.Text = "Finished Testing"
         End If
