@@ -222,15 +222,21 @@ Partial Module UtilityModule
     Public Sub UpdateBufferValue(ByVal register As stRegisterList, ByVal registerValue As Integer)
         ' ** Description: Update ringBuffer value of a register.
 
-        If registerValue > (2 ^ register.Length) Then registerValue = CInt(2 ^ register.Length)
+        If registerValue >= (2 ^ register.Length) Then registerValue = CInt(2 ^ register.Length) - 1
+        Dim bufferAddress As Integer = CInt(register.Address)
+        Dim bitOffset As Integer = CInt(register.Offset)
+        If bitOffset > 7 Then
+            bufferAddress += 1
+            bitOffset -= 8
+        End If
         Dim transRegisterValueAsString As String
-        transRegisterValueAsString = Hex2Bin(Device(SelectedDeviceIndex).LocalBuffer(register.Address), -1)
+        transRegisterValueAsString = Hex2Bin(Device(SelectedDeviceIndex).LocalBuffer(bufferAddress), -1)
         ' Splices the new bits in and keeps the characters before Offset and after Offset +
         ' Length. Example: "10110000" with Offset 2, Length 3 and value 5 gives "10" & "101" &
         ' "000".
-        transRegisterValueAsString = transRegisterValueAsString.Substring(0, register.Offset) & Int2Bin(registerValue, register.Length) & transRegisterValueAsString.Substring(register.Offset + register.Length)
+        transRegisterValueAsString = transRegisterValueAsString.Substring(0, bitOffset) & Int2Bin(registerValue, register.Length) & transRegisterValueAsString.Substring(bitOffset + register.Length)
 
-        Device(SelectedDeviceIndex).LocalBuffer(register.Address) = Bin2Hex(transRegisterValueAsString)
+        Device(SelectedDeviceIndex).LocalBuffer(bufferAddress) = Bin2Hex(transRegisterValueAsString)
 
     End Sub
 
@@ -357,6 +363,9 @@ Partial Module UtilityModule
         Catch ex As Exception
             regOrg = "Unknown Organization"
         End Try
+
+        If myNewKey IsNot Nothing Then myNewKey.Close()
+        myRegKey.Close()
 
         Return regOrg
 
