@@ -819,7 +819,7 @@ Partial Module UtilityModule
             Case "loop_1_de_pw"
                 strTemp = ((value + 1) * 40).ToString & " ns"
             Case "loop_1_dutyc_adj"
-                strTemp = Format(100 - (value * 0.00390625), "#0.##%")
+                strTemp = Format(1 - (value * 0.00390625), "#0.##%")
             Case "loop_1_force_off_time"
                 If value = 0 Then strTemp = "Disable" Else strTemp = "Enable"
             Case "loop_2_min_pulse_width"
