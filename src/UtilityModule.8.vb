@@ -796,9 +796,9 @@ Partial Module UtilityModule
                     ' Codes 0-7 are 5% steps, from 0 to 35%.
                     strValue = "Increase " & (value * 5).ToString & "%"
                 Else
-                    ' Codes 8-15 are read as 4-bit two's complement (value - 16), so the figure
-                    ' here is negative: code 12 gives (12 - 16) * 5 = -20.
-                    strValue = "Decrease " & ((value - 16) * 5).ToString & "%"
+                    ' Codes 8-15 are read as 4-bit two's complement (value - 16), and the text
+                    ' shows its magnitude: code 12 gives (16 - 12) * 5 = 20.
+                    strValue = "Decrease " & ((16 - value) * 5).ToString & "%"
                 End If
 
             Case "scale_speed"
