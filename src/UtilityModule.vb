@@ -312,7 +312,7 @@ Partial Module UtilityModule
                         Return returnCommand ' found command so return
                     End If
                 Next
-            Case "AcadiaR1", "AcadiaR2"
+            Case "AcadiaR1", "AcadiaR2", "TerminatorR0"
                 For Each returnCommand In AcadiaPMBusCommandSwitcher
                     If returnCommand.Command = command Then
                         Return returnCommand ' found command so return
@@ -358,6 +358,9 @@ Partial Module UtilityModule
                 Next
         End Select
 
+        If returnCommand.Command <> command Then
+            Return New stPMBusCommand
+        End If
         Return returnCommand
     End Function
 
