@@ -162,6 +162,8 @@ Public Class SvidR1WizardExtendedUC
         End If
 
         ' VOUT TRANSITION RATE
+        ' The exponent is the top five bits of the transition rate word.
+        TransitionExponent = Sbin2Sng(Byte2Bin(CByte("&H" & GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).LocalBuffer(ManhattanAddressDict(&H27)))).Substring(0, 5))
         Select Case TransitionExponent
             Case 0 : cboResolution.SelectedIndex = 0
             Case -1 : cboResolution.SelectedIndex = 1
