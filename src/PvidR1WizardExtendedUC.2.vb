@@ -83,6 +83,8 @@ Partial Public Class PvidR1WizardExtendedUC
 
             ' Exponent 0..-4 selects index 0..4, the same order cboResolution_SelectedIndexChanged
             ' uses for steps 1 down to 0.0625. Any other exponent leaves the selection as it was.
+            ' The exponent is the top five bits of the transition rate word.
+            TransitionExponent = Sbin2Sng(Byte2Bin(CByte("&H" & Device(SelectedDeviceIndex).LocalBuffer(ManhattanAddressDict(39)))).Substring(0, 5))
             Select Case TransitionExponent
                 Case 0
                     cboResolution.SelectedIndex = 0
