@@ -160,9 +160,9 @@ Public Class SvidR1WizardSummaryUC
                             ' "vid" row for a single-bit field.
                             Step1 = (((GetBufferValue(ManhattanSVIDR1RegisterList.ManhattanSVIDR1.SVID_VID_STEP_SEL) + 1) * 0.005))
                             Dim temp As Byte = CByte(GetBufferValue(ManhattanSVIDR1RegisterList.ManhattanSVIDR1.SVID_VBOOT))
-                            ' Code 254 is shown as 0 V. Other codes map to (code + 49) * step,
+                            ' Codes 254 and 0 are shown as 0 V. Other codes map to (code + 49) * step,
                             ' e.g. 51 at 5 mV gives (51 + 49) * 0.005 = 0.500 V.
-                            If temp = 254 Then
+                            If temp = 254 Or temp = 0 Then
                                 lvwDecodeItem(count, 1) = "0.000 V"
                             Else
                                 lvwDecodeItem(count, 1) = Format((temp + 49) * Step1, "0.000") & " V"
