@@ -140,9 +140,9 @@ Public Class PvidWizardSummaryUC
                             ' Step select 0 gives 0.005 V and 1 gives 0.010 V.
                             Dim vdac_step As Single = (GetBufferValue(ManhattanSVID.SVID_VID_STEP_SEL) + 1) * 0.005
                             Dim vboot_value As Integer = GetBufferValue(ManhattanSVID.SVID_VBOOT)
-                            ' Code 254 is shown as 0 V. Other codes give (code + 49) * step, so
+                            ' Codes 254 and 0 are shown as 0 V. Other codes give (code + 49) * step, so
                             ' code 100 at 5 mV is 149 * 0.005 = 0.745 V.
-                            If vboot_value = 254 Then
+                            If vboot_value = 254 Or vboot_value = 0 Then
                                 lvwDecodeItem(arrayindex, 1) = "0.000" & " V"
                             Else
                                 lvwDecodeItem(arrayindex, 1) = Format((vboot_value + 49) * vdac_step, "0.000") & " V"
