@@ -155,7 +155,7 @@ Public Class PvidR1WizardSummaryUC
                         Case Is = "vboot"
                             Dim vidStep As Single = (GetBufferValue(ManhattanSVIDR1RegisterList.ManhattanSVIDR1.SVID_VID_STEP_SEL) + 1) * 0.005
                             Dim result As Integer = GetBufferValue(ManhattanSVIDR1RegisterList.ManhattanSVIDR1.SVID_VBOOT)
-                            If result = 254 Then    'FF is rounded up by 1 to represent infinity
+                            If result = 254 Or result = 0 Then    'FF is rounded up by 1 to represent infinity
                                 lvwDecodeItem(i, 1) = "0.000 V"
                             Else
                                 ' vidStep is (select + 1) * 5 mV. For example, select 0 with a
