@@ -236,6 +236,26 @@ Public Class ManhattanTests
         End Using
     End Sub
 
+    ' The SVID page takes 0xFE, the 0 V code its own warning advises, without a warning, and shows a
+    ' transition rate stored with the 0.25 step at that step, keeping its fraction.
+    <Fact>
+    Public Sub SvidWizardTakesTheZeroVoltVbootCodeAndKeepsTheStoredRateStep()
+        UseDevice("IR38163")
+        Dim address = ManhattanAddressDict(&H27)
+        Dim word = SvidWizard.Linear11Word(2.75, -2)
+        Device(0).Buffer(address) = Hex(word >> 8).PadLeft(2, "0"c)
+        Device(0).Buffer(address + 1) = Hex(word And &HFF).PadLeft(2, "0"c)
+        Using f As New SvidWizard
+            f.Show()
+            Dim page = DirectCast(f.ucExtended, SvidWizardExtendedUC)
+            Assert.Equal(2, page.cboResolution.SelectedIndex)
+            Assert.Equal(2.75D, page.nudTransitionRate.Value)
+            page.nudVboot.Value = &HFE
+            page.CheckWarnings()
+            Assert.False(VbootWarning(page).Active)
+        End Using
+    End Sub
+
     ' R1 Config Checker tile (IR38164 in SVID mode): a reserved high byte that is not 0 is listed
     ' with 00 as its value, and Fix All writes it.
     <Fact>
