@@ -184,6 +184,9 @@ Partial Public Class MeldaraRegisterMapUC
                                 If Not (Check_sum = ckSum) Then
                                     MsgBox("Checksum mismatches. HEX file is corrupted")
                                     inFile.Close()
+                                    Device(SelectedDeviceIndex).InSync = False
+                                    tssSync.BackColor = Color.Yellow
+                                    tssSync.Text = "Off Sync"
                                     Exit Sub
                                 End If
                                 lineTxt = inFile.ReadLine
@@ -414,6 +417,9 @@ Partial Public Class MeldaraRegisterMapUC
                                 If Not (Check_sum = ckSum) Then
                                     MsgBox("Checksum mismatches. HEX file is corrupted")
                                     inFile.Close()
+                                    Device(SelectedDeviceIndex).InSync = False
+                                    tssSync.BackColor = Color.Yellow
+                                    tssSync.Text = "Off Sync"
                                     Exit Sub
                                 End If
                                 lineTxt = inFile.ReadLine
@@ -444,6 +450,9 @@ Partial Public Class MeldaraRegisterMapUC
                 Catch myError As Exception
                     MsgBox("Invalid config file.")
                     If inFile IsNot Nothing Then inFile.Close()
+                    Device(SelectedDeviceIndex).InSync = False
+                    tssSync.BackColor = Color.Yellow
+                    tssSync.Text = "Off Sync"
                     Exit Sub
                 End Try
 
