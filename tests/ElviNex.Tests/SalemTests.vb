@@ -45,6 +45,24 @@ Public Class SalemTests
         Assert.Equal("AMD", Device(0).DeviceMode)
     End Sub
 
+    ' Device Mode tile: VR12.0 only presets the 5mV step, so a 10mV step clicked after it stays; PMBus
+    ' after AMD offers the 5mV and 10mV steps again.
+    <Fact>
+    Public Sub DeviceModeKeepsTheClickedVidStep()
+        UseDevice("IR35201")
+        Using tiles As New SalemDesignToolsUC, f = DirectCast(tiles.ToolForm(0), SalemDeviceMode)
+            f.Show()
+            f.radIntel.Checked = True
+            f.radVRMode1.Checked = True
+            f.radLoop1VIDStep2.Checked = True
+            Assert.True(f.radLoop1VIDStep2.Checked)
+            f.radAMD.Checked = True
+            f.radPMBus.Checked = True
+            Assert.True(f.radLoop1VIDStep2.Visible)
+            Assert.Equal("5mV", f.radLoop1VIDStep1.Text)
+        End Using
+    End Sub
+
     ' PID tile: Apply writes the loop codes into the Salem registers.
     <Fact>
     Public Sub PidToolAppliesTheSalemLoopRegisters()
