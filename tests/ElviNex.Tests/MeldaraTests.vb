@@ -61,6 +61,28 @@ Public Class MeldaraTests
         End Try
     End Sub
 
+    ' Load Config File: a CRC-checked file whose CRC does not match leaves its values in the map, so
+    ' the map is no longer in sync with the device.
+    <Fact>
+    Public Sub ConfigFileWithBadCrcLeavesTheMapOffSync()
+        UseDevice("IR3595")
+        Dim temp = IO.Path.GetTempFileName()
+        Dim path = temp & ".txt"
+        IO.File.WriteAllLines(path, {"//CRC32 = 00000000", "0x20 0x11 0x00", "//"})
+        Try
+            Using host = Hosted(New MeldaraRegisterMapUC)
+                Device(0).InSync = True
+                ' the CRC message is shown
+                Assert.Throws(Of Xunit.Sdk.NullException)(Sub() ChooseFile(Sub() DirectCast(host.Controls(0), MeldaraRegisterMapUC).btnLoadConfigFile.PerformClick(), path))
+            End Using
+            Assert.Equal("11", Device(0).Buffer(&H20))
+            Assert.False(Device(0).InSync)
+        Finally
+            IO.File.Delete(path)
+            IO.File.Delete(temp)
+        End Try
+    End Sub
+
     ' PID tile: Apply writes the loop codes; with Tuning On a changed code goes in at once.
     <Fact>
     Public Sub PidToolAppliesAndTunesTheLoopRegisters()
