@@ -89,7 +89,7 @@ Partial Public Class SalemChecker
         CheckRegisterValue(Salem.LOOP_2_DVID_DELAY, 0, "always set to 0")
         CheckRegisterRange(Salem.LOOP_2_LL_BW, 6, 10, "normal range for load line BW")
         CheckRegisterValue(Salem.LOOP_2_SR_FAST, 0, "set to 10mV/uS")
-        CheckRegisterValue(Salem.LOOP_2_SR_SLOW, 0, "set to 1 for slow rate = 2.5mV/uS")
+        CheckRegisterValue(Salem.LOOP_2_SR_SLOW, 1, "set to 1 for slow rate = 2.5mV/uS")
         CheckRegisterValue(Salem.REDUCE_DVID_SPEED, 0, "0 = do not reduce speed")
         CheckRegisterValue(Salem.CFP_EN, 0, "0 = do not enable CFP")
         CheckRegisterValue(Salem.V3_LOW_EN, 1, "enable 3.3V low fault")
