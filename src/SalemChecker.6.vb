@@ -90,7 +90,7 @@ Partial Public Class SalemChecker
         CheckRegisterValue(SalemRegisterList.Salem.LOOP_2_DVID_DELAY, 0, "always set to 0")
         CheckRegisterRange(SalemRegisterList.Salem.LOOP_2_LL_BW, 6, &HA, "normal range for load line BW")
         CheckRegisterValue(SalemRegisterList.Salem.LOOP_2_SR_FAST, 0, "set to 10mV/uS")
-        CheckRegisterValue(SalemRegisterList.Salem.LOOP_2_SR_SLOW, 0, "set to 1 for slow rate = 2.5mV/uS")
+        CheckRegisterValue(SalemRegisterList.Salem.LOOP_2_SR_SLOW, 1, "set to 1 for slow rate = 2.5mV/uS")
         CheckRegisterValue(SalemRegisterList.Salem.REDUCE_DVID_SPEED, 0, "0 = do not reduce speed")
         CheckRegisterValue(SalemRegisterList.Salem.CFP_EN, 0, "0 = do not enable CFP")
 
