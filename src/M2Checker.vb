@@ -26,8 +26,9 @@ Public Class M2Checker
 
         lvwChecker.Items.Clear()
         For i = 0 To GlobalVariables.TotalCheckerList - 1
-            ' An exception while filling one row is dropped and the loop moves on to the next row.
-            ' That row keeps only the subitems added before the exception.
+            ' If filling one row throws, that row is removed from the list, the error is shown in
+            ' the status bar, and the loop moves on to the next row.
+            item = Nothing
             Try
                 ' The row text is the 1-based position in CheckerList. Both fix handlers subtract
                 ' 1 from it to get the index back, so rows must keep this text and must not be
@@ -53,7 +54,8 @@ Public Class M2Checker
                 ' light gray.
                 item.SubItems(0).BackColor = colors(i Mod 2)
             Catch ex As Exception
-
+                If item IsNot Nothing Then item.Remove()
+                tssMessage.Text = "Entry " & (i + 1).ToString & ": " & ex.Message
             End Try
         Next
     End Sub
