@@ -130,6 +130,66 @@ Public Class SalemTests
         End Using
     End Sub
 
+    ' Checker tile, every profile: loop 1 PID_I is taken from 1Eh to 28h and phase 2 delta up to
+    ' 7, as the notes state.
+    <Theory>
+    <InlineData("radAMD")>
+    <InlineData("radVR125")>
+    <InlineData("radVR13")>
+    <InlineData("radIMVP8S")>
+    <InlineData("radIMVP8DT")>
+    <InlineData("radMPOLVDDVTT")>
+    <InlineData("radMPOLVDDVPP")>
+    <InlineData("radTelecom")>
+    Public Sub CheckerTakesLoop1PidIFrom1EhTo28hAndPhase2DeltaUpTo7(mode As String)
+        UseDevice("IR35201")
+        Using tiles As New SalemUtilitiesUC, f = DirectCast(tiles.ToolForm(0), SalemChecker)
+            f.Show()
+            DirectCast(Find(f, mode), RadioButton).Checked = True
+            UpdateRegisterValue(Salem.LOOP_1_KI, &H20)
+            UpdateRegisterValue(Salem.LOOP_1_PHASE2_DELTA, 7)
+            f.btnCheck.PerformClick()
+            Assert.Null(RowOf(f.lvwChecker, "loop_1_ki"))
+            Assert.Null(RowOf(f.lvwChecker, "loop_1_phase2_delta"))
+            UpdateRegisterValue(Salem.LOOP_1_KI, &H29)
+            f.btnCheck.PerformClick()
+            Assert.NotNull(RowOf(f.lvwChecker, "loop_1_ki"))
+        End Using
+    End Sub
+
+    ' Checker tile: with a 10mV/uS fast slew, loop 2's slow slew of 2.5mV/uS is code 1 (1/4); the
+    ' VR12.5 profile also wants VR13 mode off.
+    <Theory>
+    <InlineData("radVR13")>
+    <InlineData("radVR125")>
+    Public Sub CheckerWantsLoop2SlowSlewOfAQuarter(mode As String)
+        UseDevice("IR35201")
+        Using tiles As New SalemUtilitiesUC, f = DirectCast(tiles.ToolForm(0), SalemChecker)
+            f.Show()
+            DirectCast(Find(f, mode), RadioButton).Checked = True
+            UpdateRegisterValue(Salem.LOOP_2_SR_SLOW, 0)
+            UpdateRegisterValue(Salem.VR13_MODE, If(mode = "radVR13", 1, 0))
+            f.btnCheck.PerformClick()
+            Assert.Equal("1", RowOf(f.lvwChecker, "loop_2_sr_slow").SubItems(4).Text)
+            Assert.Null(RowOf(f.lvwChecker, "vr13_mode"))
+        End Using
+    End Sub
+
+    ' Checker tile, AMD profile without a loadline: Iscale falls back to the 0.8 mOhm constant,
+    ' 1.25 / (0.8184 x 8) x 2048 = 391 (MSB 1, LSB 135), never 0.
+    <Fact>
+    Public Sub CheckerSuggestsIscaleWithoutLoadlineInAmdMode()
+        UseDevice("IR35201")
+        Using tiles As New SalemUtilitiesUC, f = DirectCast(tiles.ToolForm(0), SalemChecker)
+            f.Show()
+            f.radAMD.Checked = True
+            UpdateRegisterValue(Salem.LOOP_1_LL_REG, 0)
+            UpdateRegisterValue(Salem.LOOP_1_ISCALE_LSB, 0)
+            f.btnCheck.PerformClick()
+            Assert.Equal("135", RowOf(f.lvwChecker, "loop_1_iscale_lsb").SubItems(4).Text)
+        End Using
+    End Sub
+
     ' Security tile: write protection of all registers with the lock-forever mode is stored as
     ' section 3 and mode 3, and the reopened tool shows it so.
     <Fact>
