@@ -619,8 +619,8 @@ Public Class SvpPMBus
                 Dim limitValue As Single = getUnsignedValueAccordingToVOUT_MODE(testData)
                 Dim belowLimit As Single = limitValue - 0.1
                 Dim aboveLimit As Single = limitValue + 0.1
-                Dim belowData() As Byte = voltage2DataByte(CInt(belowLimit))
-                Dim aboveData() As Byte = voltage2DataByte(CInt(aboveLimit))
+                Dim belowData() As Byte = voltage2DataByte(belowLimit)
+                Dim aboveData() As Byte = voltage2DataByte(aboveLimit)
                 ' The output is moved below the new limit before the limit is written, so writing
                 ' the limit does not itself raise the warning. Only the later move above the limit
                 ' is expected to report VOUT_OV_WARNING.
@@ -663,8 +663,8 @@ Public Class SvpPMBus
                 Dim limitValue As Single = getUnsignedValueAccordingToVOUT_MODE(testData)
                 Dim belowLimit As Single = limitValue - 0.1
                 Dim aboveLimit As Single = limitValue + 0.1
-                Dim belowData() As Byte = voltage2DataByte(CInt(belowLimit))
-                Dim aboveData() As Byte = voltage2DataByte(CInt(aboveLimit))
+                Dim belowData() As Byte = voltage2DataByte(belowLimit)
+                Dim aboveData() As Byte = voltage2DataByte(aboveLimit)
                 ' Mirror of the over-voltage test: start above the limit, write the limit, then
                 ' move below it and expect VOUT_UV_WARNING.
                 pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, VOUT_COMMAND.Code, aboveData)
