@@ -1023,7 +1023,7 @@ Public Class SvpPMBus
 
         Dim vOutExponent As Integer = determineVoutExponent()
 
-        Dim myIntVoltage As String = Int2Bin(data(0), -1) & Int2Bin(data(1), -1)
+        Dim myIntVoltage As String = Int2Bin(data(1), 8) & Int2Bin(data(0), 8)
         Dim rtnVal As Single
         ' The first character of the bit string is the sign bit.
         Dim sign As Integer = CInt(myIntVoltage.Substring(0, 1))
