@@ -478,10 +478,10 @@ Public Class SvpPMBus
 
             Case &H21
                 Dim voutval As Double = getUnsignedValueAccordingToVOUT_MODE(testData)
-                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, command.Code, testData)
+                pmbWrite(GlobalVariables.SelectedDeviceIndex, loopIndex, command.Code, testData)
                 ' The readback uses the FTReadCmndFormat code rather than the command itself, so
                 ' the check is on the output value, within ± tolerance of what was written.
-                readValue = pmbRead(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, FTReadCmndFormat.Code, 2)
+                readValue = pmbRead(GlobalVariables.SelectedDeviceIndex, loopIndex, FTReadCmndFormat.Code, 2)
                 Dim decData As Single = getUnsignedValueAccordingToVOUT_MODE(readValue)
 
                 If (decData > (voutval) - tolerance) And (decData < (voutval) + tolerance) Then
@@ -494,11 +494,11 @@ Public Class SvpPMBus
                 ' '' read before and after the trim should be positive
 
             Case &H22
-                readValue = pmbRead(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, FTReadCmndFormat.Code, 2)
+                readValue = pmbRead(GlobalVariables.SelectedDeviceIndex, loopIndex, FTReadCmndFormat.Code, 2)
                 Dim voutBefore As Single = getUnsignedValueAccordingToVOUT_MODE(readValue)
                 Dim trimValue As Single = getSignedValueAccordingToVOUT_MODE(testData)
-                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, command.Code, testData)
-                readValue = pmbRead(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, FTReadCmndFormat.Code, 2)
+                pmbWrite(GlobalVariables.SelectedDeviceIndex, loopIndex, command.Code, testData)
+                readValue = pmbRead(GlobalVariables.SelectedDeviceIndex, loopIndex, FTReadCmndFormat.Code, 2)
                 Dim voutAfter As Single = getUnsignedValueAccordingToVOUT_MODE(readValue)
 
                 ' Each of the two readings may be off by up to tolerance, so the window is twice
@@ -509,13 +509,13 @@ Public Class SvpPMBus
                 End If
 
             Case &H24
-                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, command.Code, testData)
+                pmbWrite(GlobalVariables.SelectedDeviceIndex, loopIndex, command.Code, testData)
                 Dim tempValVoutMax As Single = getUnsignedValueAccordingToVOUT_MODE(testData)
                 Dim belowMax As Single = tempValVoutMax - 0.1
                 Dim aboveMax As Double = tempValVoutMax + 0.1
                 ' The output goes below the limit first and then above it, so VOUT_MAX Warning is
                 ' expected only in the second report.
-                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, VOUT_COMMAND.Code, voltage2DataByte(belowMax))
+                pmbWrite(GlobalVariables.SelectedDeviceIndex, loopIndex, VOUT_COMMAND.Code, voltage2DataByte(belowMax))
                 deviceFaults = PMBusDataGenerator.readDeviceFaults()
                 ' Pass rule: every expected string must appear in the device report, and extra
                 ' device faults are allowed. The first missing string sets TestPass to False and
@@ -533,7 +533,7 @@ Public Class SvpPMBus
                         Exit For
                     End If
                 Next
-                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, VOUT_COMMAND.Code, voltage2DataByte(aboveMax))
+                pmbWrite(GlobalVariables.SelectedDeviceIndex, loopIndex, VOUT_COMMAND.Code, voltage2DataByte(aboveMax))
                 Faults.Add("None of the Above")
                 Faults.Add("VOUT Fault or Warning")
                 Faults.Add("VOUT_MAX Warning")
@@ -554,7 +554,7 @@ Public Class SvpPMBus
 
             Case &H25
                 Dim marginValue As Single = getUnsignedValueAccordingToVOUT_MODE(testData)
-                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, command.Code, testData)
+                pmbWrite(GlobalVariables.SelectedDeviceIndex, loopIndex, command.Code, testData)
                 deviceFaults = PMBusDataGenerator.readDeviceFaults()
                 For Each expectedFault As String In Faults
                     Dim found As Boolean = False
@@ -573,8 +573,8 @@ Public Class SvpPMBus
                 ' After the margin level is written, OPERATION is set and the output is read back
                 ' through the FTReadCmndFormat code. The condition is true when the reading falls
                 ' outside marginValue ± tolerance.
-                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, OPERATION.Code, tempValByte)
-                readValue = pmbRead(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, FTReadCmndFormat.Code, 2)
+                pmbWrite(GlobalVariables.SelectedDeviceIndex, loopIndex, OPERATION.Code, tempValByte)
+                readValue = pmbRead(GlobalVariables.SelectedDeviceIndex, loopIndex, FTReadCmndFormat.Code, 2)
                 Dim decData As Single = getUnsignedValueAccordingToVOUT_MODE(readValue)
 
                 If (decData < (marginValue) - tolerance) Or (decData > (marginValue) + tolerance) Then
@@ -582,7 +582,7 @@ Public Class SvpPMBus
 
             Case &H26
                 Dim marginValue As Single = getUnsignedValueAccordingToVOUT_MODE(testData)
-                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, command.Code, testData)
+                pmbWrite(GlobalVariables.SelectedDeviceIndex, loopIndex, command.Code, testData)
                 deviceFaults = PMBusDataGenerator.readDeviceFaults()
                 For Each expectedFault As String In Faults
                     Dim found As Boolean = False
@@ -598,8 +598,8 @@ Public Class SvpPMBus
                     End If
                 Next
                 Dim tempValByte() As Byte = {&H98}
-                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, OPERATION.Code, tempValByte)
-                readValue = pmbRead(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, FTReadCmndFormat.Code, 2)
+                pmbWrite(GlobalVariables.SelectedDeviceIndex, loopIndex, OPERATION.Code, tempValByte)
+                readValue = pmbRead(GlobalVariables.SelectedDeviceIndex, loopIndex, FTReadCmndFormat.Code, 2)
                 Dim decData As Single = getUnsignedValueAccordingToVOUT_MODE(readValue)
 
                 If (decData < (marginValue) - tolerance) Or (decData > (marginValue) + tolerance) Then
@@ -624,8 +624,8 @@ Public Class SvpPMBus
                 ' The output is moved below the new limit before the limit is written, so writing
                 ' the limit does not itself raise the warning. Only the later move above the limit
                 ' is expected to report VOUT_OV_WARNING.
-                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, VOUT_COMMAND.Code, belowData)
-                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, command.Code, testData)
+                pmbWrite(GlobalVariables.SelectedDeviceIndex, loopIndex, VOUT_COMMAND.Code, belowData)
+                pmbWrite(GlobalVariables.SelectedDeviceIndex, loopIndex, command.Code, testData)
                 deviceFaults = PMBusDataGenerator.readDeviceFaults()
                 For Each expectedFault As String In Faults
                     Dim found As Boolean = False
@@ -640,7 +640,7 @@ Public Class SvpPMBus
                         Exit For
                     End If
                 Next
-                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, VOUT_COMMAND.Code, aboveData)
+                pmbWrite(GlobalVariables.SelectedDeviceIndex, loopIndex, VOUT_COMMAND.Code, aboveData)
                 Faults.Add("None of the Above")
                 Faults.Add("VOUT Fault or Warning")
                 Faults.Add("VOUT_OV_WARNING")
@@ -667,8 +667,8 @@ Public Class SvpPMBus
                 Dim aboveData() As Byte = voltage2DataByte(aboveLimit)
                 ' Mirror of the over-voltage test: start above the limit, write the limit, then
                 ' move below it and expect VOUT_UV_WARNING.
-                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, VOUT_COMMAND.Code, aboveData)
-                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, command.Code, testData)
+                pmbWrite(GlobalVariables.SelectedDeviceIndex, loopIndex, VOUT_COMMAND.Code, aboveData)
+                pmbWrite(GlobalVariables.SelectedDeviceIndex, loopIndex, command.Code, testData)
                 deviceFaults = PMBusDataGenerator.readDeviceFaults()
                 For Each expectedFault As String In Faults
                     Dim found As Boolean = False
@@ -683,7 +683,7 @@ Public Class SvpPMBus
                         Exit For
                     End If
                 Next
-                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, VOUT_COMMAND.Code, belowData)
+                pmbWrite(GlobalVariables.SelectedDeviceIndex, loopIndex, VOUT_COMMAND.Code, belowData)
                 Faults.Add("None of the Above")
                 Faults.Add("VOUT Fault or Warning")
                 Faults.Add("VOUT_UV_WARNING")
@@ -711,7 +711,7 @@ Public Class SvpPMBus
                 Dim limitValue As Single = getUnsignedValueAccordingToVOUT_MODE(testData)
                 Dim belowLimit As Single = limitValue - 0.5
                 Dim aboveLimit As Single = limitValue + 0.5
-                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, command.Code, testData)
+                pmbWrite(GlobalVariables.SelectedDeviceIndex, loopIndex, command.Code, testData)
                 deviceFaults = PMBusDataGenerator.readDeviceFaults()
                 For Each expectedFault As String In Faults
                     Dim found As Boolean = False
@@ -759,7 +759,7 @@ Public Class SvpPMBus
                 ' MsgBox is modal, so the test waits until the operator has set the supply. The
                 ' following fault read reflects whatever input was applied before OK was pressed.
                 MsgBox("Please adjust the input voltage to, or slightly above, " & aboveLimit & "V", MsgBoxStyle.OkOnly)
-                pmbWrite(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, command.Code, testData)
+                pmbWrite(GlobalVariables.SelectedDeviceIndex, loopIndex, command.Code, testData)
                 deviceFaults = PMBusDataGenerator.readDeviceFaults()
                 For Each expectedFault As String In Faults
                     Dim found As Boolean = False
@@ -816,7 +816,7 @@ Public Class SvpPMBus
 
             Case &H9A
                 Dim blockMatch As Boolean = True
-                pmbWriteBlock(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, command.Code, testData)
+                pmbWriteBlock(GlobalVariables.SelectedDeviceIndex, loopIndex, command.Code, testData)
                 deviceFaults = PMBusDataGenerator.readDeviceFaults()
                 For Each expectedFault As String In Faults
                     Dim found As Boolean = False
@@ -844,7 +844,7 @@ Public Class SvpPMBus
 
             Case &H9B
                 Dim blockMatch As Boolean = True
-                pmbWriteBlock(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, command.Code, testData)
+                pmbWriteBlock(GlobalVariables.SelectedDeviceIndex, loopIndex, command.Code, testData)
                 deviceFaults = PMBusDataGenerator.readDeviceFaults()
                 For Each expectedFault As String In Faults
                     Dim found As Boolean = False
@@ -869,7 +869,7 @@ Public Class SvpPMBus
 
             Case &H9D
                 Dim blockMatch As Boolean = True
-                pmbWriteBlock(GlobalVariables.SelectedDeviceIndex, GlobalVariables.SelectedLoopIndex, command.Code, testData)
+                pmbWriteBlock(GlobalVariables.SelectedDeviceIndex, loopIndex, command.Code, testData)
                 deviceFaults = PMBusDataGenerator.readDeviceFaults()
                 For Each expectedFault As String In Faults
                     Dim found As Boolean = False
