@@ -4,7 +4,7 @@ Partial Public Class PvidR1WizardExtendedUC
     Inherits System.Windows.Forms.UserControl
 
     Public Sub RestoreSettings()
-        ' Any exception ends the restore without a message, leaving the controls updated only up
+        ' Any exception ends the restore with a message, leaving the controls updated only up
         ' to the step that failed.
         Try
 
@@ -310,7 +310,7 @@ Partial Public Class PvidR1WizardExtendedUC
             SetValue(nudPvidVoltage7, GetBufferValue(ManhattanSVIDR1RegisterList.ManhattanSVIDR1.PVID_V7))
 
         Catch ex As Exception
-
+            MsgBox("Restoring the settings failed: " & ex.Message)
         End Try
 
     End Sub
