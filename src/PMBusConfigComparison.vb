@@ -328,6 +328,7 @@ Public Class PMBusConfigComparison
         SetSMBAlertMaskNumber(SelectedDeviceIndex)
 
         Dim commandNo As Integer = 0
+        If Config1Loaded = False Then deviceCompareSets.Clear()
 
         For loopIndex As Integer = 0 To Device(SelectedDeviceIndex).NumberOfLoops - 1
 
