@@ -77,6 +77,36 @@ Public Class PMBusLoopTests
         File.Delete(config)
     End Sub
 
+    ' The fault report of an AcadiaR1 loop names the STATUS_WORD bit (CML) and the STATUS_CML bit
+    ' behind it, and a later read of a clear status word reports nothing.
+    <Fact>
+    Public Sub AcadiaFaultsNameTheStatusAndItsDetailAndClearWithTheStatus()
+        Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", "0x10:AcadiaR1:0x5A:0x40")
+        OnlineMode = True
+        Assert.True(OpenUsbDevice())
+        Using host As New Form
+            ShowLoopPanel(host, "IR35212R1")
+            pmbWrite(0, 0, &H79, New Byte() {&H40, 0})
+            pmbWrite(0, 0, &H7E, New Byte() {&H40})
+            Assert.Equal(New String() {"CML", "Other Communication Errors"}, PMBusDataGenerator.readDeviceFaults(0, 0))
+            pmbWrite(0, 0, &H79, New Byte() {0, 0})
+            Assert.Empty(PMBusDataGenerator.readDeviceFaults(0, 0))
+        End Using
+    End Sub
+
+    ' PHASE_SHED_CONTROL data packs page (2 bits), phase number (3 bits) and phase type (3 bits):
+    ' every generated value is a different byte.
+    <Fact>
+    Public Sub PhaseShedControlDataGivesEachPagePhaseAndTypeItsOwnByte()
+        Using host As New Form
+            ShowLoopPanel(host, "IR35212R1")
+            Device(0).LoopNumber(0).NumberOfPhases = 2
+            Dim data As List(Of Byte()) = PMBusDataGenerator.GenerateValidPMBusData(0, 0, New stPMBusCommand(&HF3, "PHASE_SHED_CONTROL", "RW", "1"))
+            Assert.Equal(4 * 8 * 2, data.Select(Function(d) d(0)).Distinct().Count())
+            Assert.Equal(4 * 8 * 2, data.Count)
+        End Using
+    End Sub
+
     ' The part alone on the board, its first loop selected, and the loop panel on the shown host.
     Private Shared Function ShowLoopPanel(host As Form, part As String) As PMBusLoopUC
         Device.Clear()
