@@ -152,23 +152,23 @@ Partial Public Class RockyR2Checker
             If loopVoutCommand(index1) >= 0.1 Then
                 ' The high and low hex bytes rejoin to the count (VOUT - 0.1) x 256. Example: VOUT
                 ' 1.2 V gives about 281.6, which rounds to 282 (0x011A).
-                Me.CheckRegisterValue(holderPgOnRegister(index1), CInt("&H" + Hex(((loopVoutCommand(index1) - 0.1) / 0.00390625) \ 256).PadLeft(2, "0") + Hex(((loopVoutCommand(index1) - 0.1) / 0.00390625) Mod 256).PadLeft(2, "0")), "Assert PG at 100mV below VOUT")
+                Me.CheckRegisterValue(holderPgOnRegister(index1), CInt("&H" + Hex(((loopVoutCommand(index1) - 0.1) / 0.00390625) \ 256).PadLeft(2, "0") + Hex(CLng((loopVoutCommand(index1) - 0.1) / 0.00390625) Mod 256).PadLeft(2, "0")), "Assert PG at 100mV below VOUT")
             Else
                 ' Below 100 mV the subtraction would go negative, so the expected value is 0.
                 Me.CheckRegisterValue(holderPgOnRegister(index1), 0, "Assert PG at 100mV below VOUT. VOUT_COMMAND < 100mV.")
             End If
             If loopVoutCommand(index1) >= 0.2 Then
-                Me.CheckRegisterValue(holderPgOffRegister(index1), CInt("&H" + Hex(((loopVoutCommand(index1) - 0.2) / 0.00390625) \ 256).PadLeft(2, "0") + Hex(((loopVoutCommand(index1) - 0.2) / 0.00390625) Mod 256).PadLeft(2, "0")), "De-assert PG at 200mV below VOUT")
+                Me.CheckRegisterValue(holderPgOffRegister(index1), CInt("&H" + Hex(((loopVoutCommand(index1) - 0.2) / 0.00390625) \ 256).PadLeft(2, "0") + Hex(CLng((loopVoutCommand(index1) - 0.2) / 0.00390625) Mod 256).PadLeft(2, "0")), "De-assert PG at 200mV below VOUT")
             Else
                 Me.CheckRegisterValue(holderPgOffRegister(index1), 0, "De-assert PG at 200mV below VOUT. VOUT_COMMAND < 200mV.")
             End If
 
             ' Both bounds are the same word, set at 80% of VOUT in 1/256 V counts. Example: 1.0 V
             ' gives 204.8, which rounds to 205 (0xCD).
-            Me.CheckRegisterRangeSmallerOrEqual(holderUvWarnRegister(index1), CInt("&H" + Hex((loopVoutCommand(index1) * 0.8 / 0.00390625) \ 256).PadLeft(2, "0") + Hex(((loopVoutCommand(index1) * 0.8) / 0.00390625) Mod 256).PadLeft(2, "0")), CInt("&H" + Hex((loopVoutCommand(index1) * 0.8 / 0.00390625) \ 256).PadLeft(2, "0") + Hex(((loopVoutCommand(index1) * 0.8) / 0.00390625) Mod 256).PadLeft(2, "0")), "Suggest VOUT_COMMAND-100mV")
+            Me.CheckRegisterRangeSmallerOrEqual(holderUvWarnRegister(index1), CInt("&H" + Hex((loopVoutCommand(index1) * 0.8 / 0.00390625) \ 256).PadLeft(2, "0") + Hex(CLng((loopVoutCommand(index1) * 0.8) / 0.00390625) Mod 256).PadLeft(2, "0")), CInt("&H" + Hex((loopVoutCommand(index1) * 0.8 / 0.00390625) \ 256).PadLeft(2, "0") + Hex(CLng((loopVoutCommand(index1) * 0.8) / 0.00390625) Mod 256).PadLeft(2, "0")), "Suggest VOUT_COMMAND-100mV")
             If loopVoutCommand(index1) >= 0.4 Then
                 ' Below 400 mV the subtraction would go negative, so the branch below expects 0.
-                Me.CheckRegisterRangeGreaterOrEqual(holderUvFaultRegister(index1), CInt("&H" + Hex(((loopVoutCommand(index1) - 0.4) / 0.00390625) \ 256).PadLeft(2, "0") + Hex(((loopVoutCommand(index1) - 0.4) / 0.00390625) Mod 256).PadLeft(2, "0")), CInt("&H" + Hex(((loopVoutCommand(index1) - 0.4) / 0.00390625) \ 256).PadLeft(2, "0") + Hex(((loopVoutCommand(index1) - 0.4) / 0.00390625) Mod 256).PadLeft(2, "0")), "Suggest VOUT_COMMAND - 400mV MAX")
+                Me.CheckRegisterRangeGreaterOrEqual(holderUvFaultRegister(index1), CInt("&H" + Hex(((loopVoutCommand(index1) - 0.4) / 0.00390625) \ 256).PadLeft(2, "0") + Hex(CLng((loopVoutCommand(index1) - 0.4) / 0.00390625) Mod 256).PadLeft(2, "0")), CInt("&H" + Hex(((loopVoutCommand(index1) - 0.4) / 0.00390625) \ 256).PadLeft(2, "0") + Hex(CLng((loopVoutCommand(index1) - 0.4) / 0.00390625) Mod 256).PadLeft(2, "0")), "Suggest VOUT_COMMAND - 400mV MAX")
             Else
                 Me.CheckRegisterValue(holderUvFaultRegister(index1), 0, "Suggest VOUT_COMMAND - 400mV MAX. VOUT_COMMAND < 400mV.")
             End If
