@@ -102,7 +102,7 @@ Partial Public Class RockyR2Checker
         ' 0.00390625 = 384 = &H180, so high byte "01" and low byte "80" give "0180", which is 384
         ' again. The join equals the count only while the count is below &H10000. The same figure
         ' is passed as both bounds, and the message reads it as a minimum.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_MAX, CInt("&H" & Hex(Math.Round((1.5 * L0_voutCommand / 0.00390625)) \ &H100).PadLeft(2, "0") & Hex((1.5 * L0_voutCommand / 0.00390625) Mod &H100).PadLeft(2, "0")), CInt("&H" & Hex(Math.Round((1.5 * L0_voutCommand / 0.00390625)) \ &H100).PadLeft(2, "0") & Hex((1.5 * L0_voutCommand / 0.00390625) Mod &H100).PadLeft(2, "0")), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_MAX, CInt("&H" & Hex(Math.Round((1.5 * L0_voutCommand / 0.00390625)) \ &H100).PadLeft(2, "0") & Hex(Math.Round(1.5 * L0_voutCommand / 0.00390625) Mod &H100).PadLeft(2, "0")), CInt("&H" & Hex(Math.Round((1.5 * L0_voutCommand / 0.00390625)) \ &H100).PadLeft(2, "0") & Hex(Math.Round(1.5 * L0_voutCommand / 0.00390625) Mod &H100).PadLeft(2, "0")), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
         ' &HE801 to &HE808 carry exponent -3, so they span 1/8 to 8/8, that is 0.125 to 1.
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_TRANSITION_RATE, &HE801, &HE808, "Transition rate for VOUT should be < 1mV/usec")
 
@@ -118,16 +118,16 @@ Partial Public Class RockyR2Checker
         ' LDO as &HB000, so the expected word is not interchangeable between blocks even though
         ' each means no offset.
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_IOUT_CAL_OFFSET, &HE800, "No Offset")
-        ' Same byte split as VOUT_MAX, using VOUT_COMMAND + 0.4 V. Math.Round applies to the
-        ' high-byte path only; Hex rounds the fractional low part itself. Example: 1.0 V gives 1.4
+        ' Same byte split as VOUT_MAX, using VOUT_COMMAND + 0.4 V. Math.Round rounds the value
+        ' behind both bytes. Example: 1.0 V gives 1.4
         ' / 0.00390625 = 358.4, so high byte 1 and low byte 102.4 shown as "66" give "0166", which
         ' is 358.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_FAULT_LIMIT, CInt("&H" & Hex(Math.Round((0.4 + L0_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(((0.4 + L0_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), CInt("&H" & Hex(Math.Round((0.4 + L0_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(((0.4 + L0_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), "Recommend VOUT_COMMAND + 400mV MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_FAULT_LIMIT, CInt("&H" & Hex(Math.Round((0.4 + L0_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(Math.Round((0.4 + L0_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), CInt("&H" & Hex(Math.Round((0.4 + L0_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(Math.Round((0.4 + L0_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), "Recommend VOUT_COMMAND + 400mV MIN")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
         ' Exact match, not a range. The register must equal 1.2 x VOUT_COMMAND in 2^-8 V counts.
         ' Example: 1.0 V gives 307.2, so high byte 1 and low byte 51.2 shown as "33" give "0133",
         ' which is 307. A warn limit one count away from that fails.
-        CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" & Hex(Math.Round((1.2 * L0_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(((1.2 * L0_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), "Recommend 120% of VOUT_COMMAND")
+        CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" & Hex(Math.Round((1.2 * L0_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(Math.Round((1.2 * L0_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), "Recommend 120% of VOUT_COMMAND")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_UV_FAULT_RESPONSE, &H80, "UVP shutdown enabled")
         ' &HC0, where the other fault responses expect &H80. The message ties it to shutting down
         ' with 0 retries.
@@ -184,7 +184,7 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_TRIM, 0, "0 = no trim")
         ' Same 1.5 x VOUT_COMMAND count as L0, taken from L1_voutCommand. Example: 0.8 V gives 1.2
         ' / 0.00390625 = 307.2, which becomes "0133" = 307.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_MAX, CInt("&H" & Hex(Math.Round((1.5 * L1_voutCommand / 0.00390625)) \ &H100).PadLeft(2, "0") & Hex((1.5 * L1_voutCommand / 0.00390625) Mod &H100).PadLeft(2, "0")), CInt("&H" & Hex(Math.Round((1.5 * L1_voutCommand / 0.00390625)) \ &H100).PadLeft(2, "0") & Hex((1.5 * L1_voutCommand / 0.00390625) Mod &H100).PadLeft(2, "0")), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_MAX, CInt("&H" & Hex(Math.Round((1.5 * L1_voutCommand / 0.00390625)) \ &H100).PadLeft(2, "0") & Hex(Math.Round(1.5 * L1_voutCommand / 0.00390625) Mod &H100).PadLeft(2, "0")), CInt("&H" & Hex(Math.Round((1.5 * L1_voutCommand / 0.00390625)) \ &H100).PadLeft(2, "0") & Hex(Math.Round(1.5 * L1_voutCommand / 0.00390625) Mod &H100).PadLeft(2, "0")), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_TRANSITION_RATE, &HE801, &HE808, "Transition rate for VOUT should be < 1mV/usec")
 
         'NOTE the following done to allow for SCALE Values set for 0.5V output.
@@ -196,10 +196,10 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_IOUT_CAL_OFFSET, &HD000, "No Offset")
         ' VOUT_COMMAND + 0.4 V in 2^-8 V counts from L1_voutCommand. The same value is passed as
         ' both bounds.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_FAULT_LIMIT, CInt("&H" & Hex(Math.Round((0.4 + L1_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(((0.4 + L1_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), CInt("&H" & Hex(Math.Round((0.4 + L1_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(((0.4 + L1_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), "Suggest VOUT_COMMAND + 400mV MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_FAULT_LIMIT, CInt("&H" & Hex(Math.Round((0.4 + L1_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(Math.Round((0.4 + L1_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), CInt("&H" & Hex(Math.Round((0.4 + L1_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(Math.Round((0.4 + L1_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), "Suggest VOUT_COMMAND + 400mV MIN")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
         ' Must equal 1.2 x L1_voutCommand in 2^-8 V counts exactly.
-        CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" & Hex(Math.Round((1.2 * L1_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(((1.2 * L1_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), "Recommend 120% of VOUT_COMMAND")
+        CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" & Hex(Math.Round((1.2 * L1_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(Math.Round((1.2 * L1_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), "Recommend 120% of VOUT_COMMAND")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_UV_FAULT_RESPONSE, &H80, "UVP shutdown enabled")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_IOUT_OC_FAULT_RESPONSE, &HC0, "Shut down, 0 retries")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L1_CMD_OT_FAULT_LIMIT, 115, 135, "OT Fault limit usually set between 115C and 135C")
@@ -245,7 +245,7 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_MODE, 24, "-8 exp, 3.95mV LSB")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_TRIM, 0, "0 = no trim")
         ' Same derivation as L0, taken from L2_voutCommand.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_MAX, CInt("&H" & Hex(Math.Round((1.5 * L2_voutCommand / 0.00390625)) \ &H100).PadLeft(2, "0") & Hex((1.5 * L2_voutCommand / 0.00390625) Mod &H100).PadLeft(2, "0")), CInt("&H" & Hex(Math.Round((1.5 * L2_voutCommand / 0.00390625)) \ &H100).PadLeft(2, "0") & Hex((1.5 * L2_voutCommand / 0.00390625) Mod &H100).PadLeft(2, "0")), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_MAX, CInt("&H" & Hex(Math.Round((1.5 * L2_voutCommand / 0.00390625)) \ &H100).PadLeft(2, "0") & Hex(Math.Round(1.5 * L2_voutCommand / 0.00390625) Mod &H100).PadLeft(2, "0")), CInt("&H" & Hex(Math.Round((1.5 * L2_voutCommand / 0.00390625)) \ &H100).PadLeft(2, "0") & Hex(Math.Round(1.5 * L2_voutCommand / 0.00390625) Mod &H100).PadLeft(2, "0")), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_TRANSITION_RATE, &HE801, &HE808, "Transition rate for VOUT should be < 1mV/usec")
 
         'NOTE the following done to allow for SCALE Values set for 0.5V output.
@@ -256,10 +256,10 @@ Partial Public Class RockyR2Checker
         ' Zero with exponent -6, as on L1.
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_IOUT_CAL_OFFSET, &HD000, "No Offset")
         ' Derived from L2_voutCommand; the same value is passed as both bounds.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_FAULT_LIMIT, CInt("&H" & Hex(Math.Round((0.4 + L2_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(((0.4 + L2_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), CInt("&H" & Hex(Math.Round((0.4 + L2_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(((0.4 + L2_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), "Suggest VOUT_COMMAND + 400mV MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_FAULT_LIMIT, CInt("&H" & Hex(Math.Round((0.4 + L2_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(Math.Round((0.4 + L2_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), CInt("&H" & Hex(Math.Round((0.4 + L2_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(Math.Round((0.4 + L2_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), "Suggest VOUT_COMMAND + 400mV MIN")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
         ' Exact match against 1.2 x L2_voutCommand in 2^-8 V counts.
-        CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" & Hex(Math.Round((1.2 * L2_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(((1.2 * L2_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), "Recommend 120% of VOUT_COMMAND")
+        CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" & Hex(Math.Round((1.2 * L2_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(Math.Round((1.2 * L2_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), "Recommend 120% of VOUT_COMMAND")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_UV_FAULT_RESPONSE, &H80, "UVP shutdown enabled")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_IOUT_OC_FAULT_RESPONSE, &HC0, "Shut down, 0 retries")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L2_CMD_OT_FAULT_LIMIT, 115, 135, "OT Fault limit usually set between 115C and 135C")
@@ -304,7 +304,7 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_MODE, 24, "-8 exp, 3.95mV LSB")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_TRIM, 0, "0 = no trim")
         ' Same derivation as L0, taken from L3_voutCommand.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_MAX, CInt("&H" & Hex(Math.Round((1.5 * L3_voutCommand / 0.00390625)) \ &H100).PadLeft(2, "0") & Hex((1.5 * L3_voutCommand / 0.00390625) Mod &H100).PadLeft(2, "0")), CInt("&H" & Hex(Math.Round((1.5 * L3_voutCommand / 0.00390625)) \ &H100).PadLeft(2, "0") & Hex((1.5 * L3_voutCommand / 0.00390625) Mod &H100).PadLeft(2, "0")), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_MAX, CInt("&H" & Hex(Math.Round((1.5 * L3_voutCommand / 0.00390625)) \ &H100).PadLeft(2, "0") & Hex(Math.Round(1.5 * L3_voutCommand / 0.00390625) Mod &H100).PadLeft(2, "0")), CInt("&H" & Hex(Math.Round((1.5 * L3_voutCommand / 0.00390625)) \ &H100).PadLeft(2, "0") & Hex(Math.Round(1.5 * L3_voutCommand / 0.00390625) Mod &H100).PadLeft(2, "0")), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_TRANSITION_RATE, &HE801, &HE808, "Transition rate for VOUT should be < 1mV/usec")
 
         'NOTE the following done to allow for SCALE Values set for 0.5V output.
@@ -315,10 +315,10 @@ Partial Public Class RockyR2Checker
         ' Zero with exponent -6, as on L1 and L2.
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_IOUT_CAL_OFFSET, &HD000, "No Offset")
         ' Derived from L3_voutCommand; the same value is passed as both bounds.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_OV_FAULT_LIMIT, CInt("&H" & Hex(Math.Round((0.4 + L3_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(((0.4 + L3_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), CInt("&H" & Hex(Math.Round((0.4 + L3_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(((0.4 + L3_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), "Suggest VOUT_COMMAND + 400mV MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_OV_FAULT_LIMIT, CInt("&H" & Hex(Math.Round((0.4 + L3_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(Math.Round((0.4 + L3_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), CInt("&H" & Hex(Math.Round((0.4 + L3_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(Math.Round((0.4 + L3_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), "Suggest VOUT_COMMAND + 400mV MIN")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
         ' Exact match against 1.2 x L3_voutCommand in 2^-8 V counts.
-        CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" & Hex(Math.Round((1.2 * L3_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(((1.2 * L3_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), "Recommend 120% of VOUT_COMMAND")
+        CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" & Hex(Math.Round((1.2 * L3_voutCommand) / 0.00390625) \ &H100).PadLeft(2, "0") & Hex(Math.Round((1.2 * L3_voutCommand) / 0.00390625) Mod &H100).PadLeft(2, "0")), "Recommend 120% of VOUT_COMMAND")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_UV_FAULT_RESPONSE, &H80, "UVP shutdown enabled")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_IOUT_OC_FAULT_RESPONSE, &HC0, "Shut down, 0 retries")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L3_CMD_OT_FAULT_LIMIT, 115, 135, "OT Fault limit usually set between 115C and 135C")
