@@ -131,10 +131,10 @@ Partial Public Class RockyR2Checker
         ' exponent fails this exact match.
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_IOUT_CAL_OFFSET, &HD000, "No Offset")
         ' Expected OV fault limit is (L0_voutCommand + 0.4 V) in 2^-8 V units. CLng rounds the
-        ' value behind the high byte, and Hex rounds the low-byte remainder. Example: 1.0 V gives
+        ' value behind both bytes. Example: 1.0 V gives
         ' 358.4, so the high byte is 1 and the low byte is 102.4, which rounds to &H66. The
         ' expected word is &H0166 = 358.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_FAULT_LIMIT, CInt(("&H" & Hex(CLng((0.4 + L0_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(((0.4 + L0_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), CInt(("&H" & Hex(CLng((0.4 + L0_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(((0.4 + L0_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Recommend VOUT_COMMAND + 400mV MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_FAULT_LIMIT, CInt(("&H" & Hex(CLng((0.4 + L0_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng((0.4 + L0_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), CInt(("&H" & Hex(CLng((0.4 + L0_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng((0.4 + L0_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Recommend VOUT_COMMAND + 400mV MIN")
         ' &H80 puts 10 in bits 7:6 and 0 in the retry field of bits 5:3. 128, used in the L0
         ' lines, is the same value.
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
@@ -194,16 +194,16 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_MODE, 24, "-8 exp, 3.95mV LSB")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_TRIM, 0, "0 = no trim")
         ' Same derivation as L0 VOUT_MAX, using L1_voutCommand.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_MAX, CInt(("&H" & Hex(CLng(1.5 * L1_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex((1.5 * L1_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c))), CInt(("&H" & Hex(CLng(1.5 * L1_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex((1.5 * L1_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_MAX, CInt(("&H" & Hex(CLng(1.5 * L1_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng(1.5 * L1_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c))), CInt(("&H" & Hex(CLng(1.5 * L1_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng(1.5 * L1_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_TRANSITION_RATE, &HE801, &HE808, "Transition rate for VOUT should be < 1mV/usec")
         CheckRegisterValues(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_SCALE_LOOP, &HE808, &HE804, "If set to E804, prompt user to verify 2:1 divider on board")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L1_CMD_FREQUENCY_SWITCH, 500, 800, "500KHz to 800KHz")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L1_CMD_VIN_ON, &HF024, &HF028, "normal turn on is 9V to 10V")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L1_CMD_VIN_OFF, &HF020, &HF026, "normal turn off is 8.0V to 9.5V")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_IOUT_CAL_OFFSET, &HD000, "No Offset")
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_FAULT_LIMIT, CInt(("&H" & Hex(CLng((0.4 + L1_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(((0.4 + L1_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), CInt(("&H" & Hex(CLng((0.4 + L1_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(((0.4 + L1_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Suggest VOUT_COMMAND + 400mV MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_FAULT_LIMIT, CInt(("&H" & Hex(CLng((0.4 + L1_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng((0.4 + L1_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), CInt(("&H" & Hex(CLng((0.4 + L1_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng((0.4 + L1_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Suggest VOUT_COMMAND + 400mV MIN")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
-        CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_WARN_LIMIT, CInt(("&H" & Hex(CLng((1.2 * L1_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(((1.2 * L1_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Recommend 120% of VOUT_COMMAND")
+        CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_WARN_LIMIT, CInt(("&H" & Hex(CLng((1.2 * L1_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng((1.2 * L1_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Recommend 120% of VOUT_COMMAND")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_UV_FAULT_RESPONSE, &H80, "UVP shutdown enabled")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_IOUT_OC_FAULT_RESPONSE, &HC0, "Shut down, 0 retries")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L1_CMD_OT_FAULT_LIMIT, 115, 135, "OT Fault limit usually set between 115C and 135C")
@@ -250,16 +250,16 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_MODE, 24, "-8 exp, 3.95mV LSB")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_TRIM, 0, "0 = no trim")
         ' Same derivation as L0 VOUT_MAX, using L2_voutCommand.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_MAX, CInt(("&H" & Hex(CLng(1.5 * L2_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex((1.5 * L2_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c))), CInt(("&H" & Hex(CLng(1.5 * L2_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex((1.5 * L2_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_MAX, CInt(("&H" & Hex(CLng(1.5 * L2_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng(1.5 * L2_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c))), CInt(("&H" & Hex(CLng(1.5 * L2_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng(1.5 * L2_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_TRANSITION_RATE, &HE801, &HE808, "Transition rate for VOUT should be < 1mV/usec")
         CheckRegisterValues(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_SCALE_LOOP, &HE808, &HE804, "If set to E804, prompt user to verify 2:1 divider on board")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L2_CMD_FREQUENCY_SWITCH, 500, 800, "500KHz to 800KHz")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L2_CMD_VIN_ON, &HF024, &HF028, "normal turn on is 9V to 10V")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L2_CMD_VIN_OFF, &HF020, &HF026, "normal turn off is 8.0V to 9.5V")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_IOUT_CAL_OFFSET, &HD000, "No Offset")
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_FAULT_LIMIT, CInt(("&H" & Hex(CLng((0.4 + L2_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(((0.4 + L2_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), CInt(("&H" & Hex(CLng((0.4 + L2_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(((0.4 + L2_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Suggest VOUT_COMMAND + 400mV MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_FAULT_LIMIT, CInt(("&H" & Hex(CLng((0.4 + L2_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng((0.4 + L2_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), CInt(("&H" & Hex(CLng((0.4 + L2_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng((0.4 + L2_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Suggest VOUT_COMMAND + 400mV MIN")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
-        CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_WARN_LIMIT, CInt(("&H" & Hex(CLng((1.2 * L2_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(((1.2 * L2_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Recommend 120% of VOUT_COMMAND")
+        CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_WARN_LIMIT, CInt(("&H" & Hex(CLng((1.2 * L2_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng((1.2 * L2_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Recommend 120% of VOUT_COMMAND")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_UV_FAULT_RESPONSE, &H80, "UVP shutdown enabled")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_IOUT_OC_FAULT_RESPONSE, &HC0, "Shut down, 0 retries")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L2_CMD_OT_FAULT_LIMIT, 115, 135, "OT Fault limit usually set between 115C and 135C")
@@ -306,16 +306,16 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_MODE, 24, "-8 exp, 3.95mV LSB")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_TRIM, &H0, "0 = no trim")
         ' Same derivation as L0 VOUT_MAX, using L3_voutCommand.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_MAX, CInt(("&H" & Hex(CLng(1.5 * L3_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex((1.5 * L3_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c))), CInt(("&H" & Hex(CLng(1.5 * L3_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex((1.5 * L3_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_MAX, CInt(("&H" & Hex(CLng(1.5 * L3_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng(1.5 * L3_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c))), CInt(("&H" & Hex(CLng(1.5 * L3_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng(1.5 * L3_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_TRANSITION_RATE, &HE801, &HE808, "Transition rate for VOUT should be < 1mV/usec")
         CheckRegisterValues(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_SCALE_LOOP, &HE808, &HE804, "If set to E804, prompt user to verify 2:1 divider on board")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L3_CMD_FREQUENCY_SWITCH, 500, 800, "500KHz to 800KHz")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L3_CMD_VIN_ON, &HF024, &HF028, "normal turn on is 9V to 10V")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L3_CMD_VIN_OFF, &HF020, &HF026, "normal turn off is 8.0V to 9.5V")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_IOUT_CAL_OFFSET, &HD000, "No Offset")
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_OV_FAULT_LIMIT, CInt(("&H" & Hex(CLng((0.4 + L3_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(((0.4 + L3_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), CInt(("&H" & Hex(CLng((0.4 + L3_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(((0.4 + L3_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Suggest VOUT_COMMAND + 400mV MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_OV_FAULT_LIMIT, CInt(("&H" & Hex(CLng((0.4 + L3_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng((0.4 + L3_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), CInt(("&H" & Hex(CLng((0.4 + L3_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng((0.4 + L3_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Suggest VOUT_COMMAND + 400mV MIN")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
-        CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_OV_WARN_LIMIT, CInt(("&H" & Hex(CLng((1.2 * L3_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(((1.2 * L3_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Recommend 120% of VOUT_COMMAND")
+        CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_OV_WARN_LIMIT, CInt(("&H" & Hex(CLng((1.2 * L3_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng((1.2 * L3_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c))), "Recommend 120% of VOUT_COMMAND")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_UV_FAULT_RESPONSE, &H80, "UVP shutdown enabled")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_IOUT_OC_FAULT_RESPONSE, &HC0, "Shut down, 0 retries")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L3_CMD_OT_FAULT_LIMIT, 115, 135, "OT Fault limit usually set between 115C and 135C")
