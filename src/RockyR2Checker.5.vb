@@ -105,7 +105,7 @@ Partial Public Class RockyR2Checker
         ' and the hex text is parsed back. Example: 1.0 V gives 1.5 * 256 = 384, which is high
         ' "01" and low "80", so &H0180 = 384. The same code is passed as both bounds, and the
         ' message treats it as a minimum.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_MAX, CInt("&H" + Hex(CLng(1.5 * L0_voutCommand / 0.00390625) \ 256&).PadLeft(2, "0") + Hex((1.5 * L0_voutCommand / 0.00390625) Mod 256&).PadLeft(2, "0")), CInt("&H" + Hex(CLng(1.5 * L0_voutCommand / 0.00390625) \ 256&).PadLeft(2, "0") + Hex((1.5 * L0_voutCommand / 0.00390625) Mod 256&).PadLeft(2, "0")), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_MAX, CInt("&H" + Hex(CLng(1.5 * L0_voutCommand / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(CLng(1.5 * L0_voutCommand / 0.00390625) Mod 256&).PadLeft(2, "0")), CInt("&H" + Hex(CLng(1.5 * L0_voutCommand / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(CLng(1.5 * L0_voutCommand / 0.00390625) Mod 256&).PadLeft(2, "0")), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
         ' These are Linear11 values: a 5-bit signed exponent, then an 11-bit mantissa. &HE801 has
         ' exponent -3 and mantissa 1, so it is 0.125. &HE808 is 8 * 0.125 = 1.0, and that upper
         ' bound is inclusive in the range passed.
@@ -128,7 +128,7 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_IOUT_CAL_OFFSET, &HE800, "No Offset")
         ' Example: 1.0 V gives (0.4 + 1.0) * 256 = 358.4 codes. The high byte is 1, and the low
         ' byte 102.4 is rounded by Hex to &H66, giving &H0166 = 358.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_FAULT_LIMIT, CInt("&H" + Hex(CLng((0.4 + L0_voutCommand) / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(((0.4 + L0_voutCommand) / 0.00390625) Mod 256&).PadLeft(2, "0")), CInt("&H" + Hex(CLng((0.4 + L0_voutCommand) / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(((0.4 + L0_voutCommand) / 0.00390625) Mod 256&).PadLeft(2, "0")), "Recommend VOUT_COMMAND + 400mV MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_FAULT_LIMIT, CInt("&H" + Hex(CLng((0.4 + L0_voutCommand) / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(CLng((0.4 + L0_voutCommand) / 0.00390625) Mod 256&).PadLeft(2, "0")), CInt("&H" + Hex(CLng((0.4 + L0_voutCommand) / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(CLng((0.4 + L0_voutCommand) / 0.00390625) Mod 256&).PadLeft(2, "0")), "Recommend VOUT_COMMAND + 400mV MIN")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
         ' This is an exact match, so the register must equal the rounded code. Example: 1.0 V
         ' gives 1.2 * 256 = 307.2 codes, which becomes &H0133 = 307.
@@ -185,7 +185,7 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_MODE, &H18, "-8 exp, 3.95mV LSB")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_TRIM, &H0, "0 = no trim")
         ' Same volts to 2^-8 V code conversion as L0, using L1_voutCommand.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_MAX, CInt("&H" + Hex(CLng(1.5 * L1_voutCommand / 0.00390625) \ 256&).PadLeft(2, "0") + Hex((1.5 * L1_voutCommand / 0.00390625) Mod 256&).PadLeft(2, "0")), CInt("&H" + Hex(CLng(1.5 * L1_voutCommand / 0.00390625) \ 256&).PadLeft(2, "0") + Hex((1.5 * L1_voutCommand / 0.00390625) Mod 256&).PadLeft(2, "0")), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_MAX, CInt("&H" + Hex(CLng(1.5 * L1_voutCommand / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(CLng(1.5 * L1_voutCommand / 0.00390625) Mod 256&).PadLeft(2, "0")), CInt("&H" + Hex(CLng(1.5 * L1_voutCommand / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(CLng(1.5 * L1_voutCommand / 0.00390625) Mod 256&).PadLeft(2, "0")), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_TRANSITION_RATE, &HE801, &HE808, "Transition rate for VOUT should be < 1mV/usec")
         CheckRegisterValues(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_SCALE_LOOP, &HE808, 59396, "If set to E804, prompt user to verify 2:1 divider on board")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L1_CMD_FREQUENCY_SWITCH, 500, 800, "500KHz to 800KHz")
@@ -193,10 +193,10 @@ Partial Public Class RockyR2Checker
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L1_CMD_VIN_OFF, &HF020, &HF026, "normal turn off is 8.0V to 9.5V")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_IOUT_CAL_OFFSET, &HD000, "No Offset")
         ' Same conversion, with 0.4 V added before scaling.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_FAULT_LIMIT, CInt("&H" + Hex(CLng((0.4 + L1_voutCommand) / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(((0.4 + L1_voutCommand) / 0.00390625) Mod 256&).PadLeft(2, "0")), CInt("&H" + Hex(CLng((0.4 + L1_voutCommand) / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(((0.4 + L1_voutCommand) / 0.00390625) Mod 256&).PadLeft(2, "0")), "Suggest VOUT_COMMAND + 400mV MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_FAULT_LIMIT, CInt("&H" + Hex(CLng((0.4 + L1_voutCommand) / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(CLng((0.4 + L1_voutCommand) / 0.00390625) Mod 256&).PadLeft(2, "0")), CInt("&H" + Hex(CLng((0.4 + L1_voutCommand) / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(CLng((0.4 + L1_voutCommand) / 0.00390625) Mod 256&).PadLeft(2, "0")), "Suggest VOUT_COMMAND + 400mV MIN")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
         ' Exact match against 120% of L1_voutCommand, rounded to whole codes.
-        CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" + Hex(CLng(1.2 * L1_voutCommand / 0.00390625) \ 256&).PadLeft(2, "0") + Hex((1.2 * L1_voutCommand / 0.00390625) Mod 256&).PadLeft(2, "0")), "Recommend 120% of VOUT_COMMAND")
+        CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" + Hex(CLng(1.2 * L1_voutCommand / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(CLng(1.2 * L1_voutCommand / 0.00390625) Mod 256&).PadLeft(2, "0")), "Recommend 120% of VOUT_COMMAND")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_UV_FAULT_RESPONSE, &H80, "UVP shutdown enabled")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_IOUT_OC_FAULT_RESPONSE, &HC0, "Shut down, 0 retries")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L1_CMD_OT_FAULT_LIMIT, 115, 135, "OT Fault limit usually set between 115C and 135C")
@@ -242,7 +242,7 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_MODE, &H18, "-8 exp, 3.95mV LSB")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_TRIM, &H0, "0 = no trim")
         ' Same volts to 2^-8 V code conversion, using L2_voutCommand.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_MAX, CInt("&H" + Hex(CLng(1.5 * L2_voutCommand / 0.00390625) \ 256&).PadLeft(2, "0") + Hex((1.5 * L2_voutCommand / 0.00390625) Mod 256&).PadLeft(2, "0")), CInt("&H" + Hex(CLng(1.5 * L2_voutCommand / 0.00390625) \ 256&).PadLeft(2, "0") + Hex((1.5 * L2_voutCommand / 0.00390625) Mod 256&).PadLeft(2, "0")), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_MAX, CInt("&H" + Hex(CLng(1.5 * L2_voutCommand / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(CLng(1.5 * L2_voutCommand / 0.00390625) Mod 256&).PadLeft(2, "0")), CInt("&H" + Hex(CLng(1.5 * L2_voutCommand / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(CLng(1.5 * L2_voutCommand / 0.00390625) Mod 256&).PadLeft(2, "0")), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_TRANSITION_RATE, &HE801, &HE808, "Transition rate for VOUT should be < 1mV/usec")
         CheckRegisterValues(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_SCALE_LOOP, &HE808, 59396, "If set to E804, prompt user to verify 2:1 divider on board")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L2_CMD_FREQUENCY_SWITCH, 500, 800, "500KHz to 800KHz")
@@ -250,10 +250,10 @@ Partial Public Class RockyR2Checker
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L2_CMD_VIN_OFF, &HF020, &HF026, "normal turn off is 8.0V to 9.5V")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_IOUT_CAL_OFFSET, &HD000, "No Offset")
         ' Same conversion, with 0.4 V added before scaling.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_FAULT_LIMIT, CInt("&H" + Hex(CLng((0.4 + L2_voutCommand) / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(((0.4 + L2_voutCommand) / 0.00390625) Mod 256&).PadLeft(2, "0")), CInt("&H" + Hex(CLng((0.4 + L2_voutCommand) / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(((0.4 + L2_voutCommand) / 0.00390625) Mod 256&).PadLeft(2, "0")), "Suggest VOUT_COMMAND + 400mV MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_FAULT_LIMIT, CInt("&H" + Hex(CLng((0.4 + L2_voutCommand) / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(CLng((0.4 + L2_voutCommand) / 0.00390625) Mod 256&).PadLeft(2, "0")), CInt("&H" + Hex(CLng((0.4 + L2_voutCommand) / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(CLng((0.4 + L2_voutCommand) / 0.00390625) Mod 256&).PadLeft(2, "0")), "Suggest VOUT_COMMAND + 400mV MIN")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
         ' Exact match against 120% of L2_voutCommand, rounded to whole codes.
-        CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" + Hex(CLng(1.2 * L2_voutCommand / 0.00390625) \ 256&).PadLeft(2, "0") + Hex((1.2 * L2_voutCommand / 0.00390625) Mod 256&).PadLeft(2, "0")), "Recommend 120% of VOUT_COMMAND")
+        CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" + Hex(CLng(1.2 * L2_voutCommand / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(CLng(1.2 * L2_voutCommand / 0.00390625) Mod 256&).PadLeft(2, "0")), "Recommend 120% of VOUT_COMMAND")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_UV_FAULT_RESPONSE, &H80, "UVP shutdown enabled")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_IOUT_OC_FAULT_RESPONSE, &HC0, "Shut down, 0 retries")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L2_CMD_OT_FAULT_LIMIT, 115, 135, "OT Fault limit usually set between 115C and 135C")
@@ -271,7 +271,7 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_FINE_CST_ADJ, &HF, "desired for min off time applications")
         ' Uses L3_voutCommand with the same 120% and 2^-8 V arithmetic as the other loops. As with
         ' those, it is an exact match.
-        CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" + Hex(CLng(1.2 * L3_voutCommand / 0.00390625) \ 256&).PadLeft(2, "0") + Hex((1.2 * L3_voutCommand / 0.00390625) Mod 256&).PadLeft(2, "0")), "Recommend 120% of VOUT_COMMAND")
+        CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" + Hex(CLng(1.2 * L3_voutCommand / 0.00390625) \ 256&).PadLeft(2, "0") + Hex(CLng(1.2 * L3_voutCommand / 0.00390625) Mod 256&).PadLeft(2, "0")), "Recommend 120% of VOUT_COMMAND")
         'LDO Checks
         CheckRegisterValue(RockyR2RegisterList.RockyR2.LDO_AAF_EN, &H0, "bypass anti-aliasing filter")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.LDO_IREPORT_DISABLE, &H0, "current reporting enabled")
