@@ -102,10 +102,10 @@ Partial Public Class RockyR2Checker
         ' The expected code is 1.5 × VOUT_COMMAND in 2^-8 V steps, where 0.00390625 V is one step
         ' of the -8 exponent in VOUT_MODE &H18. L0_voutCommand is read here in volts, so it must
         ' hold the loop's set point before this method runs. The high byte comes from CLng(x) \
-        ' 256 and the low byte from x Mod 256. Each byte becomes two hex digits and they are
+        ' 256 and the low byte from CLng(x) Mod 256. Each byte becomes two hex digits and they are
         ' rejoined, which gives x back as a whole number. For 1.0 V: 1.5 / 0.00390625 = 384 =
         ' &H0180. The same value is passed as both bounds.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_MAX, CInt("&H" & Hex(CLng(1.5 * L0_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(1.5 * L0_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"c)), CInt("&H" & Hex(CLng(1.5 * L0_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(1.5 * L0_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"c)), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_MAX, CInt("&H" & Hex(CLng(1.5 * L0_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng(1.5 * L0_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c)), CInt("&H" & Hex(CLng(1.5 * L0_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng(1.5 * L0_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c)), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
         ' &HE801 has exponent -3 and mantissa 1, giving 0.125 mV/µs. &HE808 has mantissa 8, giving
         ' 1.0 mV/µs.
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_TRANSITION_RATE, &HE801, &HE808, "Transition rate for VOUT should be < 1mV/usec")
@@ -126,7 +126,7 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_IOUT_CAL_OFFSET, &HD000, "No Offset")
         ' Same encoding with VOUT_COMMAND + 0.4 V. For 1.0 V: 1.4 / 0.00390625 = 358.4, so the
         ' high byte is 1 and the low byte 102.4 rounds to 102 (&H66). That gives &H0166 = 358.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_FAULT_LIMIT, CInt("&H" & Hex(CLng((0.4 + L0_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex((0.4 + L0_voutCommand) / 0.00390625 Mod 256).PadLeft(2, "0"c)), CInt("&H" & Hex(CLng((0.4 + L0_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex((0.4 + L0_voutCommand) / 0.00390625 Mod 256).PadLeft(2, "0"c)), "Recommend VOUT_COMMAND + 400mV MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_FAULT_LIMIT, CInt("&H" & Hex(CLng((0.4 + L0_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng((0.4 + L0_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c)), CInt("&H" & Hex(CLng((0.4 + L0_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng((0.4 + L0_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c)), "Recommend VOUT_COMMAND + 400mV MIN")
         ' In PMBus fault-response bytes, &H80 has bits 7:6 = 10 (shut down) and all retry bits
         ' zero.
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
@@ -187,7 +187,7 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_MODE, &H18, "-8 exp, 3.95mV LSB")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_TRIM, &H0, "0 = no trim")
         ' Same derivation as the L0 VOUT_MAX check, taken from L1_voutCommand.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_MAX, CInt("&H" & Hex(CLng(1.5 * L1_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(1.5 * L1_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"c)), CInt("&H" & Hex(CLng(1.5 * L1_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(1.5 * L1_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"c)), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_MAX, CInt("&H" & Hex(CLng(1.5 * L1_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng(1.5 * L1_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c)), CInt("&H" & Hex(CLng(1.5 * L1_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng(1.5 * L1_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c)), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
 
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_TRANSITION_RATE, &HE801, &HE808, "Transition rate for VOUT should be < 1mV/usec")
         CheckRegisterValues(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_SCALE_LOOP, &HE808, &HE804, "If set to E804, prompt user to verify 2:1 divider on board")
@@ -196,10 +196,10 @@ Partial Public Class RockyR2Checker
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L1_CMD_VIN_OFF, &HF020, &HF026, "normal turn off is 8.0V to 9.5V")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_IOUT_CAL_OFFSET, &HD000, "No Offset")
         ' Same derivation as the L0 OV fault limit, taken from L1_voutCommand.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_FAULT_LIMIT, CInt("&H" & Hex(CLng((0.4 + L1_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex((0.4 + L1_voutCommand) / 0.00390625 Mod 256).PadLeft(2, "0"c)), CInt("&H" & Hex(CLng((0.4 + L1_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex((0.4 + L1_voutCommand) / 0.00390625 Mod 256).PadLeft(2, "0"c)), "Suggest VOUT_COMMAND + 400mV MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_FAULT_LIMIT, CInt("&H" & Hex(CLng((0.4 + L1_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng((0.4 + L1_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c)), CInt("&H" & Hex(CLng((0.4 + L1_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng((0.4 + L1_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c)), "Suggest VOUT_COMMAND + 400mV MIN")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
         ' Same derivation as the L0 OV warn limit; exact match, from L1_voutCommand.
-        CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" & Hex(CLng(1.2 * L1_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(1.2 * L1_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"c)), "Recommend 120% of VOUT_COMMAND")
+        CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" & Hex(CLng(1.2 * L1_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng(1.2 * L1_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c)), "Recommend 120% of VOUT_COMMAND")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_UV_FAULT_RESPONSE, &H80, "UVP shutdown enabled")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_IOUT_OC_FAULT_RESPONSE, &HC0, "Shut down, 0 retries")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L1_CMD_OT_FAULT_LIMIT, 115, 135, "OT Fault limit usually set between 115C and 135C")
@@ -247,7 +247,7 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_MODE, &H18, "-8 exp, 3.95mV LSB")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_TRIM, &H0, "0 = no trim")
         ' Same derivation as the L0 VOUT_MAX check, taken from L2_voutCommand.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_MAX, CInt("&H" & Hex(CLng(1.5 * L2_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(1.5 * L2_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"c)), CInt("&H" & Hex(CLng(1.5 * L2_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(1.5 * L2_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"c)), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_MAX, CInt("&H" & Hex(CLng(1.5 * L2_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng(1.5 * L2_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c)), CInt("&H" & Hex(CLng(1.5 * L2_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng(1.5 * L2_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c)), "Suggest VOUT_MAX = VOUT_COMMAND *1.5 MIN")
 
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_TRANSITION_RATE, &HE801, &HE808, "Transition rate for VOUT should be < 1mV/usec")
         CheckRegisterValues(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_SCALE_LOOP, &HE808, &HE804, "If set to E804, prompt user to verify 2:1 divider on board")
@@ -256,10 +256,10 @@ Partial Public Class RockyR2Checker
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L2_CMD_VIN_OFF, &HF020, &HF026, "normal turn off is 8.0V to 9.5V")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_IOUT_CAL_OFFSET, &HD000, "No Offset")
         ' Same derivation as the L0 OV fault limit, taken from L2_voutCommand.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_FAULT_LIMIT, CInt("&H" & Hex(CLng((0.4 + L2_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex((0.4 + L2_voutCommand) / 0.00390625 Mod 256).PadLeft(2, "0"c)), CInt("&H" & Hex(CLng((0.4 + L2_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex((0.4 + L2_voutCommand) / 0.00390625 Mod 256).PadLeft(2, "0"c)), "Suggest VOUT_COMMAND + 400mV MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_FAULT_LIMIT, CInt("&H" & Hex(CLng((0.4 + L2_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng((0.4 + L2_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c)), CInt("&H" & Hex(CLng((0.4 + L2_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng((0.4 + L2_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"c)), "Suggest VOUT_COMMAND + 400mV MIN")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
         ' Same derivation as the L0 OV warn limit; exact match, from L2_voutCommand.
-        CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" & Hex(CLng(1.2 * L2_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(1.2 * L2_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"c)), "Recommend 120% of VOUT_COMMAND")
+        CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_WARN_LIMIT, CInt("&H" & Hex(CLng(1.2 * L2_voutCommand / 0.00390625) \ 256).PadLeft(2, "0"c) & Hex(CLng(1.2 * L2_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"c)), "Recommend 120% of VOUT_COMMAND")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_UV_FAULT_RESPONSE, &H80, "UVP shutdown enabled")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_IOUT_OC_FAULT_RESPONSE, &HC0, "Shut down, 0 retries")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L2_CMD_OT_FAULT_LIMIT, 115, 135, "OT Fault limit usually set between 115C and 135C")
