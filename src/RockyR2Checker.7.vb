@@ -149,14 +149,13 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_IOUT_CAL_OFFSET, &HD000, "No Offset")
         ' This is VOUT_COMMAND + 0.4 in 2^-8 counts, built the same way as VOUT_MAX. Example:
         ' L0_voutCommand = 0.6 gives 1.0 / 0.00390625 = 256, so "&H0100". When the count has a
-        ' fraction, only the high byte goes through Round; the low byte is handed to Hex as it
-        ' stands.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_FAULT_LIMIT, "&H" + Hex(ROUND((0.4 + L0_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0") + Hex((0.4 + L0_voutCommand) / 0.00390625 Mod 256).PadLeft(2, "0"), "&H" + Hex(ROUND((0.4 + L0_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0") + Hex((0.4 + L0_voutCommand) / 0.00390625 Mod 256).PadLeft(2, "0"), "Recommend VOUT_COMMAND + 400mV MIN")
+        ' fraction, both bytes come from the rounded count.
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_FAULT_LIMIT, "&H" + Hex(ROUND((0.4 + L0_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0") + Hex(ROUND((0.4 + L0_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"), "&H" + Hex(ROUND((0.4 + L0_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0") + Hex(ROUND((0.4 + L0_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"), "Recommend VOUT_COMMAND + 400mV MIN")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
         ' Unlike VOUT_MAX and the OV fault limit, this one goes through CheckRegisterValue rather
         ' than CheckRegisterRangeGreaterOrEqual. Example: L0_voutCommand = 1.25 gives 1.5 /
         ' 0.00390625 = 384, which is "&H0180".
-        CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_WARN_LIMIT, "&H" + Hex(Round(1.2 * L0_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(1.2 * L0_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"), "Recommend 120% of VOUT_COMMAND")
+        CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_OV_WARN_LIMIT, "&H" + Hex(Round(1.2 * L0_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(Round(1.2 * L0_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"), "Recommend 120% of VOUT_COMMAND")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_VOUT_UV_FAULT_RESPONSE, &H80, "UVP shutdown enabled")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L0_CMD_IOUT_OC_FAULT_RESPONSE, &HC0, "Shut down, 0 retries")
         ' 73h = 115 and 87h = 135, so these bounds are read directly as degrees C, as the note
@@ -235,10 +234,10 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VIN_OFF, &HF010, "normal turn off is 4.00V")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_IOUT_CAL_OFFSET, &HD000, "No Offset")
         ' This uses the same VOUT_COMMAND + 0.4 derivation as loop 0, taken from L1_voutCommand.
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_FAULT_LIMIT, "&H" + Hex(ROUND((0.4 + L1_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0") + Hex((0.4 + L1_voutCommand) / 0.00390625 Mod 256).PadLeft(2, "0"), "&H" + Hex(ROUND((0.4 + L1_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0") + Hex((0.4 + L1_voutCommand) / 0.00390625 Mod 256).PadLeft(2, "0"), "Suggest VOUT_COMMAND + 400mV MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_FAULT_LIMIT, "&H" + Hex(ROUND((0.4 + L1_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0") + Hex(ROUND((0.4 + L1_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"), "&H" + Hex(ROUND((0.4 + L1_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0") + Hex(ROUND((0.4 + L1_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"), "Suggest VOUT_COMMAND + 400mV MIN")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
         ' This is 1.2 × L1_voutCommand in 2^-8 counts, matched the same way as loop 0.
-        CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_WARN_LIMIT, "&H" + Hex(Round(1.2 * L1_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(1.2 * L1_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"), "Recommend 120% of VOUT_COMMAND")
+        CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_OV_WARN_LIMIT, "&H" + Hex(Round(1.2 * L1_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(Round(1.2 * L1_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"), "Recommend 120% of VOUT_COMMAND")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_VOUT_UV_FAULT_RESPONSE, &H80, "UVP shutdown enabled")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L1_CMD_IOUT_OC_FAULT_RESPONSE, &HC0, "Shut down, 0 retries")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L1_CMD_OT_FAULT_LIMIT, &H73, &H87, "OT Fault limit usually set between 115C and 135C")
@@ -307,9 +306,9 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VIN_ON, &HF012, "normal turn on is 4.5V")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VIN_OFF, &HF010, "normal turn off is 4.00V")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_IOUT_CAL_OFFSET, &HD000, "No Offset")
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_FAULT_LIMIT, "&H" + Hex(ROUND((0.4 + L2_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0") + Hex((0.4 + L2_voutCommand) / 0.00390625 Mod 256).PadLeft(2, "0"), "&H" + Hex(ROUND((0.4 + L2_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0") + Hex((0.4 + L2_voutCommand) / 0.00390625 Mod 256).PadLeft(2, "0"), "Suggest VOUT_COMMAND + 400mV MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_FAULT_LIMIT, "&H" + Hex(ROUND((0.4 + L2_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0") + Hex(ROUND((0.4 + L2_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"), "&H" + Hex(ROUND((0.4 + L2_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0") + Hex(ROUND((0.4 + L2_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"), "Suggest VOUT_COMMAND + 400mV MIN")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
-        CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_WARN_LIMIT, "&H" + Hex(Round(1.2 * L2_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(1.2 * L2_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"), "Recommend 120% of VOUT_COMMAND")
+        CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_OV_WARN_LIMIT, "&H" + Hex(Round(1.2 * L2_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(Round(1.2 * L2_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"), "Recommend 120% of VOUT_COMMAND")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_VOUT_UV_FAULT_RESPONSE, &H80, "UVP shutdown enabled")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L2_CMD_IOUT_OC_FAULT_RESPONSE, &HC0, "Shut down, 0 retries")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L2_CMD_OT_FAULT_LIMIT, &H73, &H87, "OT Fault limit usually set between 115C and 135C")
@@ -373,9 +372,9 @@ Partial Public Class RockyR2Checker
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VIN_ON, &HF012, "normal turn on is 4.5V")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VIN_OFF, &HF010, "normal turn off is 4.00V")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_IOUT_CAL_OFFSET, &HD000, "No Offset")
-        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_OV_FAULT_LIMIT, "&H" + Hex(ROUND((0.4 + L3_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0") + Hex((0.4 + L3_voutCommand) / 0.00390625 Mod 256).PadLeft(2, "0"), "&H" + Hex(ROUND((0.4 + L3_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0") + Hex((0.4 + L3_voutCommand) / 0.00390625 Mod 256).PadLeft(2, "0"), "Suggest VOUT_COMMAND + 400mV MIN")
+        CheckRegisterRangeGreaterOrEqual(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_OV_FAULT_LIMIT, "&H" + Hex(ROUND((0.4 + L3_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0") + Hex(ROUND((0.4 + L3_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"), "&H" + Hex(ROUND((0.4 + L3_voutCommand) / 0.00390625) \ 256).PadLeft(2, "0") + Hex(ROUND((0.4 + L3_voutCommand) / 0.00390625) Mod 256).PadLeft(2, "0"), "Suggest VOUT_COMMAND + 400mV MIN")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_OV_FAULT_RESPONSE, &H80, "OVP shutdown enabled")
-        CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_OV_WARN_LIMIT, "&H" + Hex(Round(1.2 * L3_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(1.2 * L3_voutCommand / 0.00390625 Mod 256).PadLeft(2, "0"), "Recommend 120% of VOUT_COMMAND")
+        CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_OV_WARN_LIMIT, "&H" + Hex(Round(1.2 * L3_voutCommand / 0.00390625) \ 256).PadLeft(2, "0") + Hex(Round(1.2 * L3_voutCommand / 0.00390625) Mod 256).PadLeft(2, "0"), "Recommend 120% of VOUT_COMMAND")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_VOUT_UV_FAULT_RESPONSE, &H80, "UVP shutdown enabled")
         CheckRegisterValue(RockyR2RegisterList.RockyR2.L3_CMD_IOUT_OC_FAULT_RESPONSE, &HC0, "Shut down, 0 retries")
         CheckRegisterRange(RockyR2RegisterList.RockyR2.L3_CMD_OT_FAULT_LIMIT, &H73, &H87, "OT Fault limit usually set between 115C and 135C")
