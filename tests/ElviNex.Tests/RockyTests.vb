@@ -291,6 +291,25 @@ Public Class RockyTests
         Assert.Equal(&H40, GetWordRegisterValue(0, RockyR2.PMB_DEVICE_ADDR))
     End Sub
 
+    ' Checker tile: limits that match their commanded voltage exactly (2.6 V + 0.4 V = &H300, 1.4 V
+    ' - 0.4 V = &H100) are not listed.
+    <Fact>
+    Public Sub CheckerAcceptsLimitsOnAWholeHighByte()
+        UseDevice("IRPS5401R2")
+        UpdateWordRegisterValue(0, RockyR2.L0_CMD_VOUT_COMMAND, 666)
+        UpdateWordRegisterValue(0, RockyR2.L0_CMD_VOUT_OV_FAULT_LIMIT, &H300)
+        UpdateWordRegisterValue(0, RockyR2.L1_CMD_VOUT_COMMAND, 359)
+        UpdateWordRegisterValue(0, RockyR2.L1_CMD_VOUT_UV_FAULT_LIMIT, &H100)
+        Using tiles = Hosted(New RockyR2UtilitiesUC)
+            OnDialog(Of RockyR2Checker)(Sub() Click(Find(tiles, "picBox0")),
+                Sub(f)
+                    f.btnCheck.PerformClick()
+                    Assert.Null(RowOf(f.lvwChecker, "L0_" & RockyR2.L0_CMD_VOUT_OV_FAULT_LIMIT.Name))
+                    Assert.Null(RowOf(f.lvwChecker, "L1_" & RockyR2.L1_CMD_VOUT_UV_FAULT_LIMIT.Name))
+                End Sub)
+        End Using
+    End Sub
+
     ' Rocky Device Mode tile: C+D combined and the external driver of switcher A go into their
     ' registers, and the tool shows them again when it opens next.
     <Fact>
