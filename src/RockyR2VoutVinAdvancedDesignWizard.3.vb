@@ -248,7 +248,7 @@ Partial Public Class RockyR2VoutVinAdvancedDesignWizard
                     nudVoutMax(loopIndex).DecimalPlaces = 2
                     nudVoutMarginHigh(loopIndex).DecimalPlaces = 2
                     nudVoutMarginLow(loopIndex).DecimalPlaces = 2
-                    nudVoutOVFaultLimit(loopIndex).DecimalPlaces = 3
+                    nudVoutOVFaultLimit(loopIndex).DecimalPlaces = 2
                     nudVoutOVWarnLimit(loopIndex).DecimalPlaces = 2
                     nudVoutUVFaultLimit(loopIndex).DecimalPlaces = 2
                     nudVoutUVWarnLimit(loopIndex).DecimalPlaces = 2
