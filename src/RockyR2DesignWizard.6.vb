@@ -516,7 +516,7 @@ Partial Public Class RockyR2DesignWizard
         End If
         value16bits = value / 2 ^ exp
         msb = CInt(value16bits) \ 256
-        lsb = value16bits Mod 256
+        lsb = CInt(value16bits) Mod 256
 
         DeviceInDesign.Buffer(pmbusAddress + 1) = Hex(msb).PadLeft(2, "0")
         DeviceInDesign.Buffer(pmbusAddress) = Hex(lsb).PadLeft(2, "0")
