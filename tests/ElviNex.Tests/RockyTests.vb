@@ -121,6 +121,9 @@ Public Class RockyTests
                                               Try
                                                   f.radSWAModeNeg8.Checked = True
                                                   f.chkFollowAutoValuesVout.Checked = True
+                                                  ' above 2 V each warning still comes before its fault
+                                                  f.nudSWAVoutCommand.Value = 3.3D
+                                                  Assert.True(f.nudSWAOvWarnLimit.Value < f.nudSWAOvFaultLimit.Value And f.nudSWAUvFaultLimit.Value < f.nudSWAUvWarnLimit.Value)
                                                   f.nudSWAVoutCommand.Value = 1.2D
                                                   ' auto-generated: faults 0.4 V off the command, margins 10 %, power good 0.1 V below
                                                   Assert.Equal(1.6D, f.nudSWAOvFaultLimit.Value)
