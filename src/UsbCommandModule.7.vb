@@ -264,9 +264,9 @@ Partial Module UsbCommandModule
                             Device(SelectedDeviceIndex).Buffer(i) = Hex(UsbIOBuffer(1 + i)).PadLeft(2, "0")
                         Next
                         For i As Integer = 0 To 7
-                            ' The first byte is the high byte, and only the top two bits of the
-                            ' second are kept. 0x12, 0xC0 gives 18*256 + 3 = 4611.
-                            Device(SelectedDeviceIndex).PhaseCurrent(i) = (CInt(UsbIOBuffer(257 + i * 2)) * 256) + (CInt(UsbIOBuffer(257 + i * 2 + 1)) \ 64)
+                            ' The first byte holds the top eight bits, and the top two bits of the
+                            ' second are the low bits. 0x12, 0xC0 gives 18*4 + 3 = 75.
+                            Device(SelectedDeviceIndex).PhaseCurrent(i) = (CInt(UsbIOBuffer(257 + i * 2)) * 4) + (CInt(UsbIOBuffer(257 + i * 2 + 1)) \ 64)
                         Next
                     Case "Katahdin"
                         For i As Integer = 0 To 255
