@@ -247,7 +247,7 @@ Partial Module UsbCommandModule
                     r = UsbTxRequest(5, 265, 50)
             End Select
 
-            If UsbError = 0 Then
+            If UsbError = 0 AndAlso UsbIOBuffer(0) = 0 Then
                 Select Case Device(SelectedDeviceIndex).Family
                     Case "Baxter"
                         For i As Integer = 0 To 255
@@ -306,8 +306,7 @@ Partial Module UsbCommandModule
                 End Select
             End If
 
-            ' This status check runs after the decode above. Device buffers may already hold data
-            ' from a reply whose status byte is nonzero, and the caller then sees -2.
+            ' The decode above is skipped when the status byte is nonzero, and -2 is returned here.
             If UsbIOBuffer(0) >= 1 Then
                 UsbError = -2
             End If
