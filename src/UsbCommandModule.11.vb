@@ -10,7 +10,7 @@ Partial Module UsbCommandModule
 
     Public Sub UpdateRegisterValue(ByRef configFile() As String, ByVal register As stRegisterList, ByVal registerValue As Integer)
 
-        If registerValue > 2 ^ register.Length Then registerValue = 2 ^ register.Length
+        If registerValue >= 2 ^ register.Length Then registerValue = 2 ^ register.Length - 1
 
         ' Offset counts from the MSB of the 8-bit string. Offset + Length must not exceed 8, or
         ' Substring throws.
@@ -113,7 +113,7 @@ Partial Module UsbCommandModule
         Dim addr As Integer = register.Address - register.Address Mod 2
         Dim strRegisterValue As String = Hex2Bin(Device(index).Buffer(addr + 1)) & Hex2Bin(Device(index).Buffer(addr))
 
-        If registerValue > 2 ^ register.Length Then registerValue = 2 ^ register.Length
+        If registerValue >= 2 ^ register.Length Then registerValue = 2 ^ register.Length - 1
         strRegisterValue = strRegisterValue.Substring(0, register.Offset) & Int2Bin(registerValue, register.Length) & strRegisterValue.Substring(register.Offset + register.Length)
         ' Splitting at 8 assumes each Hex2Bin result is exactly eight characters. The low half
         ' goes back to the even address and the high half to addr+1, mirroring the read order
@@ -129,7 +129,7 @@ Partial Module UsbCommandModule
         Dim addr As Integer = register.Address - register.Address Mod 2
         Dim strRegisterValue As String = Hex2Bin(buffer(addr + 1)) & Hex2Bin(buffer(addr))
 
-        If registerValue > 2 ^ register.Length Then registerValue = 2 ^ register.Length
+        If registerValue >= 2 ^ register.Length Then registerValue = 2 ^ register.Length - 1
         strRegisterValue = strRegisterValue.Substring(0, register.Offset) & Int2Bin(registerValue, register.Length) & strRegisterValue.Substring(register.Offset + register.Length)
         buffer(addr) = Bin2Hex(strRegisterValue.Substring(8, 8))
         buffer(addr + 1) = Bin2Hex(strRegisterValue.Substring(0, 8))
