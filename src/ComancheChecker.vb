@@ -1412,8 +1412,8 @@ Public Class ComancheChecker
     ''' </summary>
     Private Sub UpdateRegisterValue(ByVal register As stRegisterList, ByVal registerValue As Integer)
         Dim tempStr As String
-        If registerValue > (2 ^ register.Length) Then
-            registerValue = 2 ^ register.Length
+        If registerValue >= (2 ^ register.Length) Then
+            registerValue = 2 ^ register.Length - 1
         End If
         tempStr = Hex2Bin(GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).Buffer(register.Address), -1)
         ' Splices the field into the byte's bit string: the text before Offset, then the new
