@@ -296,8 +296,8 @@ Partial Public Class RockyR2DesignWizard
         ' bits outside the field are kept.
         pmbusEvenAddress = register.Address - register.Address Mod 2
         pmbusBin = Hex2Bin(DeviceInDesign.Buffer(pmbusEvenAddress + 1), -1) & Hex2Bin(DeviceInDesign.Buffer(pmbusEvenAddress), -1)
-        If registerValue > 2 ^ register.Length Then
-            registerValue = 2 ^ register.Length
+        If registerValue >= 2 ^ register.Length Then
+            registerValue = 2 ^ register.Length - 1
         End If
         pmbusBin = pmbusBin.Substring(0, register.Offset) & Int2Bin(registerValue, register.Length) & pmbusBin.Substring(register.Offset + register.Length)
         ' Characters 8 to 15 are the low byte and go back to the even address; characters 0 to 7
