@@ -191,6 +191,17 @@ Public Class ProtocolTests
         Next
     End Sub
 
+    ' A TerminatorR0 answers the board poll with 36 bytes, so a device listed after it still
+    ' decodes from its own bytes.
+    <Fact>
+    Public Sub ADevicePolledAfterATerminatorDecodesFromItsOwnBytes()
+        Board("0x1E:TerminatorR0:0x5A;0x08:Baxter:0x47:0x70,0x71", "TERMINATORFPGA", "IR3580")
+        Device(0).i2cAddress = &H1E
+        StatusPoll("GetBoardStatus").Invoke(Nothing, Nothing)
+        Assert.Equal(CByte(2), Device(1).i2cOK)
+        Assert.Equal(CByte(2), Device(1).LoopNumber(1).PMBusOK)
+    End Sub
+
     ' Each part is built in its family, with the family code the status polls send for it, its
     ' loops, default addresses and the size of its register image.
     <Theory>
