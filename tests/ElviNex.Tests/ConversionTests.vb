@@ -83,6 +83,19 @@ Public Class ConversionTests
         Assert.Equal("00", image(0))
     End Sub
 
+    ' A value too large for its field fills the field with ones, from 2^Length on.
+    <Fact>
+    Public Sub ByteFieldsTakeAllOnesFromTwoToTheLength()
+        NewAcadiaR1Device()
+        Dim field As New stRegisterList("f", 1, 2, 3)
+        Device(0).Buffer(1) = "A5"
+        UpdateRegisterValue(field, 8)
+        Assert.Equal("BD", Device(0).Buffer(1))   ' 10 100 101 -> 10 111 101
+        Dim image() As String = {"00", "A5"}
+        UpdateRegisterValue(image, field, 9)
+        Assert.Equal("BD", image(1))
+    End Sub
+
     ' A field of a word image: the odd address is the high byte, a field may cross the byte edge.
     <Fact>
     Public Sub WordFieldsCrossTheByteBoundaryAndKeepTheirNeighbours()
