@@ -1022,12 +1022,12 @@ Partial Module UtilityModule
                         Return "Disable loadline"
                 End Select
             Case "loop_1_loadline_trim", "loop_2_loadline_trim"
-                ' Codes 8 to 15 are negative: (value - 16) * 5 runs from -40 to -5. So code 15
-                ' reads "Decrease -5%", with the sign carried in the number.
+                ' Codes 8 to 15 are negative: (16 - value) * 5 runs from 40 to 5. So code 15
+                ' reads "Decrease 5%", with the sign carried in the word.
                 If value < 8 Then
                     Return "Increase " & (value * 5).ToString & "%"
                 Else
-                    Return "Decrease " & ((value - 16) * 5).ToString & "%"
+                    Return "Decrease " & ((16 - value) * 5).ToString & "%"
                 End If
             Case "scale_speed"
                 If value = 0 Then

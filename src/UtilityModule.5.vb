@@ -837,9 +837,8 @@ Partial Module UtilityModule
                     Return ("Increase " & (value * 5).ToString & "%")
                 Else
                     ' Codes 8 to 15 are negative in four-bit two's complement. Code 8 reads
-                    ' Decrease -40% and code 15 reads Decrease -5%, with the minus sign kept in
-                    ' the text.
-                    Return ("Decrease " & ((value - 16) * 5).ToString & "%")
+                    ' Decrease 40% and code 15 reads Decrease 5%.
+                    Return ("Decrease " & ((16 - value) * 5).ToString & "%")
                 End If
             Case "scale_speed"
                 If (value = 0) Then

@@ -408,9 +408,9 @@ Partial Module UtilityModule
                 sngRcs = (2560 / (1023 * sngRlli * .001 * sngImax))
                 strTemp = Format(value * 100 / sngRcs, "##0.0") & " %"
             Case "loadline_trim"
-                ' Codes 8 to 15 act as 4-bit negatives through value - 16. Code 8 gives -40 and 15
-                ' gives -5, printed with the minus sign after "Decrease".
-                If value < 8 Then strTemp = "Increase " & (value * 5).ToString & "%" Else strTemp = "Decrease " & ((value - 16) * 5).ToString & "%"
+                ' Codes 8 to 15 act as 4-bit negatives through value - 16. Code 8 gives
+                ' "Decrease 40%" and 15 gives "Decrease 5%".
+                If value < 8 Then strTemp = "Increase " & (value * 5).ToString & "%" Else strTemp = "Decrease " & ((16 - value) * 5).ToString & "%"
             Case "loop_1_ll_en"
                 If value = 0 Then strTemp = "Disable" Else strTemp = "Enable"
             Case "loop_1_ll_reg"

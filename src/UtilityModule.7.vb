@@ -349,12 +349,12 @@ Partial Module UtilityModule
                     Case Else : GoTo unsupportedNumber
                 End Select
             Case "loop_1_loadline_trim", "loop_2_loadline_trim"
-                ' 4-bit signed: codes 8 to 15 are -8 to -1, so 8 shows "Decrease -40%" and 15
-                ' shows "Decrease -5%".
+                ' 4-bit signed: codes 8 to 15 are -8 to -1, so 8 shows "Decrease 40%" and 15
+                ' shows "Decrease 5%".
                 If value < 8 Then
                     retVal = "Increase " + (value * 5).ToString + "%"
                 Else
-                    retVal = "Decrease " + ((value - 16) * 5).ToString + "%"
+                    retVal = "Decrease " + ((16 - value) * 5).ToString + "%"
                 End If
             Case "scale_speed"
                 If value = 0 Then retVal = "1.25 us" Else retVal = "10 us"

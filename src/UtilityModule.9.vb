@@ -957,11 +957,11 @@ Partial Module UtilityModule
 
             Case "loop_1_loadline_trim", "loop_2_loadline_trim"
                 ' The result comes in 5% steps. Codes 0 to 7 increase by 0 to 35%. Codes 8 to 15
-                ' compute (value - 16) * 5, which is -40 down to -5.
+                ' decrease by (16 - value) * 5, which is 40 down to 5.
                 If value < 8 Then
                     Return "Increase " & CStr(value * 5) & "%"
                 Else
-                    Return "Decrease " & CStr((value - 16) * 5) & "%"
+                    Return "Decrease " & CStr((16 - value) * 5) & "%"
                 End If
 
             Case "scale_speed"
