@@ -106,8 +106,8 @@ Partial Module UtilityModule
                         Next
                 End Select
 
-            ' Both revisions search all three tables in this order, whatever deviceMode is.
-            Case "AcadiaR1", "AcadiaR2"
+            ' Both revisions and TerminatorR0 search all three tables in this order, whatever deviceMode is.
+            Case "AcadiaR1", "AcadiaR2", "TerminatorR0"
                 For Each iPMBusCommand As stPMBusCommand In PMBusCommandList.AcadiaPMBusCommandSwitcher
                     returnValue = iPMBusCommand
                     If iPMBusCommand.Code = command Then Return returnValue
