@@ -32,6 +32,27 @@ Public Class ConversionTests
         Assert.Equal("-1.500 A", PMBusDecode(&H8C, New Byte() {&HFD, &HFF}))
     End Sub
 
+    ' READ_POUT/READ_PIN: power is energy gained over samples elapsed, each command with its own
+    ' history; the 3-byte sample count may carry into its top byte or wrap past 0xFFFFFF.
+    <Fact>
+    Public Sub PmbusDecodePowerCountsSamplesAcrossTheTopByteAndTheWrap()
+        NewAcadiaR1Device()
+        LastEnergyCountIn = 0 : LastSampleCountIn = &HFF00
+        Assert.Equal("10.000 W", PMBusDecode(&H86, New Byte() {0, &H0, &HA, 0, 0, 0, 1}))
+        LastEnergyCountIn = 0 : LastSampleCountIn = MaxSampleCount - 100
+        Assert.Equal("10.000 W", PMBusDecode(&H86, New Byte() {0, &H0, &HA, 0, 156, 0, 0}))
+        LastEnergyCountOut = 0 : LastSampleCountOut = MaxSampleCount - 100 : LastSampleCountIn = 0
+        Assert.Equal("10.000 W", PMBusDecode(&H87, New Byte() {0, &H0, &HA, 0, 156, 0, 0}))
+    End Sub
+
+    ' A muxed read-only byte is kept as hex text, so a reading with a letter digit decodes too.
+    <Fact>
+    Public Sub MuxedReadOnlyFieldsDecodeFromHexReadings()
+        NewAcadiaR1Device()
+        Device(0).MuxedReadOnly(MuxedROModule.MuxedRO.LOOP_1_PS_MODE.Address) = "B2"
+        Assert.Equal("PS2", DecodeMuxedRO(MuxedROModule.MuxedRO.LOOP_1_PS_MODE))
+    End Sub
+
     ' SVID VID codes: 0 is off, 1 is 250 mV in 5 mV steps or 500 mV in 10 mV steps.
     <Fact>
     Public Sub VidCodesAndVoltagesMapBothWaysAtBothResolutions()
