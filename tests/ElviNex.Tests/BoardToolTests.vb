@@ -1,4 +1,4 @@
-' Board-level tools (issue 6): the I2C/PMBus debugger, the SVID double-frame emulator and the AVS
+' Board-level tools: the I2C/PMBus debugger, the SVID double-frame emulator and the AVS
 ' emulator against the dongle stand-in (stubs/SiUSBXp), the CRC8 calculator and the Manhattan SVID
 ' config-file converter on data and files.
 Public Class BoardToolTests

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Microsoft.Office.Interop
 
-' Excel export (issue 8): a register-map decoder exports its decoded list to an .xlsx (through the
+' Excel export: a register-map decoder exports its decoded list to an .xlsx (through the
 ' Excel stand-in), and the Compare Config window reads such a workbook back.
 Public Class ExcelExportTests
 
