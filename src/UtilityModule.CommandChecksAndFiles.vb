@@ -223,8 +223,8 @@ Partial Module UtilityModule
         ' ** Description: Update ringBuffer value of a register.
 
         If registerValue >= (2 ^ register.Length) Then registerValue = CInt(2 ^ register.Length) - 1
-        Dim bufferAddress As Integer = CInt(register.Address)
-        Dim bitOffset As Integer = CInt(register.Offset)
+        Dim bufferAddress As Integer = register.Address
+        Dim bitOffset As Integer = register.Offset
         If bitOffset > 7 Then
             bufferAddress += 1
             bitOffset -= 8

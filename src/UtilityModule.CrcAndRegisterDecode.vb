@@ -188,7 +188,7 @@ Partial Module UtilityModule
             For byteCount As Integer = 0 To line(i).Length - 1
                 ' Asc must give a value in 0..255 here, or the conversion to Byte overflows.
                 Dim calcByte As Byte = Asc(line(i).Substring(byteCount, 1))
-                Dim tableIndex As Integer = CInt(crc And &HFF) Xor calcByte
+                Dim tableIndex As Integer = (crc And &HFF) Xor calcByte
                 ' This is an unsigned shift right by 8. For example, FFFFFFFF And FFFFFF00 is
                 ' -256, \ 100 gives -1, and the mask leaves 00FFFFFF.
                 crc = ((crc And &HFFFFFF00) \ &H100) And &HFFFFFF    ' use operator >> for Mono
@@ -212,7 +212,7 @@ Partial Module UtilityModule
         Dim tableIndex As Integer
         InitializeCRC32Table()
         For Each calcByte In ConfigByte
-            tableIndex = CInt(crc And &HFF) Xor calcByte
+            tableIndex = (crc And &HFF) Xor calcByte
             crc = ((crc And &HFFFFFF00) \ &H100) And &HFFFFFF    ' use operator >> for Mono
             crc = crc Xor CRC32Table(tableIndex)
         Next
@@ -232,7 +232,7 @@ Partial Module UtilityModule
         Dim tableIndex As Integer
         InitializeCRC32Table()
         For valueIndex As Integer = 0 To length - 1
-            tableIndex = CInt(crc And &HFF) Xor ConfigByte(valueIndex)
+            tableIndex = (crc And &HFF) Xor ConfigByte(valueIndex)
             crc = ((crc And &HFFFFFF00) \ &H100) And &HFFFFFF    ' use operator >> for Mono
             crc = crc Xor CRC32Table(tableIndex)
         Next

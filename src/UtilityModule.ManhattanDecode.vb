@@ -1448,7 +1448,7 @@ Partial Module UtilityModule
             ' 0 turns VGD off. Otherwise it is 4 V plus 0.5 V per step: 3 gives 5.5 V.
             Case "vgd_min"
                 'common for Banff
-                strValue = If(value = 0, "VGD Off", CType((4 + (value / 2)), Double).ToString & " V")
+                strValue = If(value = 0, "VGD Off", (4 + (value / 2)).ToString & " V")
 
             Case "clear_gamer_with_0_v_enable"
                 'common for 35400DC and NVM page defaults

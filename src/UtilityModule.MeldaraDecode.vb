@@ -66,8 +66,8 @@ Partial Module UtilityModule
             Case "interface_mode" : If value = 0 Then retVal = "CMOS" Else retVal = "Open Drain"
             Case "loop_1_d_boost", "loop_2_d_boost" : If value = 0 Then retVal = "" Else retVal = ""
             Case "loop_1_p_boost", "loop_2_p_boost" : retVal = ""
-            Case "loop_1_fc_slope_th", "loop_2_fc_slope_th" : retVal = CInt(value * 12).ToString + "mV/us"
-            Case "loop_1_v_lift", "loop_2_v_lift" : retVal = CInt(2 * value).ToString + " mV"
+            Case "loop_1_fc_slope_th", "loop_2_fc_slope_th" : retVal = (value * 12).ToString + "mV/us"
+            Case "loop_1_v_lift", "loop_2_v_lift" : retVal = (2 * value).ToString + " mV"
             Case "loop_1_diode_brake", "loop_2_diode_brake" : If value = 0 Then retVal = "Disable Diode Braking During Load Release" Else retVal = "Enable Diode Braking During Load Release"
             Case "loop_1_db_duration", "loop_2_db_duration"
                 ' This reassigns value, so it now holds nanoseconds: 625 ns plus 667 ns per
@@ -76,12 +76,12 @@ Partial Module UtilityModule
                 value = 625 + value * 667
                 If value > 1000 Then retVal = Format(value / 1000, "0.000").ToString + " us" Else retVal = value.ToString + " ns"
             ' Code 0 disables the threshold; otherwise 4 mV per step, so 5 shows "20mV".
-            Case "loop_1_err_lth", "loop_2_err_lth" : If value = 0 Then retVal = "Disable" Else retVal = CInt(value * 4).ToString + "mV"
-            Case "loop_1_fc_shape", "loop_2_fc_shape" : retVal = CInt(value * 3).ToString + "%"
+            Case "loop_1_err_lth", "loop_2_err_lth" : If value = 0 Then retVal = "Disable" Else retVal = (value * 4).ToString + "mV"
+            Case "loop_1_fc_shape", "loop_2_fc_shape" : retVal = (value * 3).ToString + "%"
             ' Code 15 is reserved for disabled, so the largest threshold shown is 56 mV at
             ' code 14.
-            Case "loop_1_fc_hth", "loop_2_fc_hth" : If value = 15 Then retVal = "ATA Disabled" Else retVal = CInt(value * 4).ToString + "mV"
-            Case "loop_1_fc_d", "loop_2_fc_d" : retVal = CInt(value * 8).ToString
+            Case "loop_1_fc_hth", "loop_2_fc_hth" : If value = 15 Then retVal = "ATA Disabled" Else retVal = (value * 4).ToString + "mV"
+            Case "loop_1_fc_d", "loop_2_fc_d" : retVal = (value * 8).ToString
             ' Code 0 disables; otherwise 0.25 per step, so 6 shows "1.50".
             Case "loop_1_fc_p", "loop_2_fc_p" : If value = 0 Then retVal = "ATA disabled" Else retVal = Format(value * 0.25, "0.00")
             Case "trunc_en", "loop_1_trunc_en", "loop_2_trunc_en" : If value = 0 Then retVal = "Disable" Else retVal = "Enable"
@@ -94,9 +94,9 @@ Partial Module UtilityModule
             Case "dvid_dalert_mode" : If value = 0 Then retVal = "Disable" Else retVal = "Enable alert on DAC reaches target voltage"
             ' Example: code 0 gives (64 + 63) / 96, shown as "1.323 us".
             Case "loop_1_dvid_bb_delay", "loop_2_dvid_bb_delay" : retVal = Format((((value + 1) * 64) + 63) / 96, "0.000") + " us"
-            Case "loop_1_c", "loop_2_c" : retVal = "Load Capacitance: " + CInt(value * 50).ToString + " uF"
-            Case "loop_1_c_down", "loop_2_c_down" : retVal = CInt(value * 50).ToString + " uF"
-            Case "loop_1_c_up", "loop_2_c_up" : retVal = CInt(value * 50).ToString + " uF"
+            Case "loop_1_c", "loop_2_c" : retVal = "Load Capacitance: " + (value * 50).ToString + " uF"
+            Case "loop_1_c_down", "loop_2_c_down" : retVal = (value * 50).ToString + " uF"
+            Case "loop_1_c_up", "loop_2_c_up" : retVal = (value * 50).ToString + " uF"
             Case "loop_1_ll_bw", "loop_2_ll_bw"
                 ' The 4-character binary form is split: the first two characters are the
                 ' prescale and the last two are the scale.
@@ -141,7 +141,7 @@ Partial Module UtilityModule
             Case "loop_2_ocp_thr" : retVal = (value * 2).ToString + " A"
             Case "loop_1_icc_max", "loop_2_icc_max" : retVal = value.ToString + " A"
             Case "loop_1_icc_max_x2" : If value = 0 Then retVal = "loop_1_icc_max is unaltered" Else retVal = "loop_1_icc_max is doubled"
-            Case "loop_1_slow_iph_max", "loop_2_slow_iph_max" : retVal = CInt(value * 2).ToString + " A"
+            Case "loop_1_slow_iph_max", "loop_2_slow_iph_max" : retVal = (value * 2).ToString + " A"
             Case "oc_en" : If value = 0 Then retVal = "Disable" Else retVal = "Enable"
             Case "individual_mode" : If value = 0 Then retVal = "Both loops react" Else retVal = "Only the faulted loop reacts"
             Case "ocp_mode"
@@ -214,7 +214,7 @@ Partial Module UtilityModule
                     Case 2 : retVal = "CMOS active low"
                     Case 3 : retVal = "CMOS active high"
                 End Select
-            Case "loop_1_v_lift_err_th", "loop_2_v_lift_err_th" : retVal = CInt(value * 8).ToString + " mV"
+            Case "loop_1_v_lift_err_th", "loop_2_v_lift_err_th" : retVal = (value * 8).ToString + " mV"
             Case "ovp_uvp_delay" : If value = 0 Then retVal = "Disable" Else retVal = "Enable"
             Case "disable_vcpu_high_with_no_v12" : If value = 0 Then retVal = "Enable Vcpu High all the time" Else retVal = "Disable Vcpu High when 12V is off"
             Case "v12_high_en", "v12_low_en" : If value = 0 Then retVal = "Disable" Else retVal = "Enable"
@@ -242,7 +242,7 @@ Partial Module UtilityModule
             Case "gpu_second_vid_value_0", "gpu_second_vid_value_1"
                 ' Counts down 6.25 mV per code from 1.55 V, so code 48 gives "1.250 V". Codes
                 ' 248 to 255 show "Off".
-                If value > 247 Then retVal = "Off" Else retVal = Format(((248 - CInt(value)) * 0.00625), "0.000") + " V"
+                If value > 247 Then retVal = "Off" Else retVal = Format(((248 - value) * 0.00625), "0.000") + " V"
             Case "dis_sm_alert" : If value = 0 Then retVal = "Enable SM_ALERT" Else retVal = "Disable SM_ALERT"
             Case "i2c_take_addr_from_ext" : If value = 0.0 Then retVal = "NVM only" Else retVal = "NVM + Ext Resistor"
             Case "i2c_lock" : If value = 0 Then retVal = "Unlock i2c address" Else retVal = "Lock i2c address"

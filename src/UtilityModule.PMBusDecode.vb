@@ -815,12 +815,12 @@ Partial Module UtilityModule
                 'byte from the IR3c memory, we run into a race condition that the high byte changes before being transferred from 
                 'the CommCore' memory to the MSP430.  Therefore we use a clock register to latch data into memory and check when this
                 'register rolls over.  That way, all registers are read in an orderly fashion.
-                SampleCountIn = CInt(data(6) * 65536 + data(5) * 256 + data(4))
+                SampleCountIn = data(6) * 65536 + data(5) * 256 + data(4)
                 ' The sample count is a 3-byte value in data(4) to data(6). A count lower than the
                 ' previous one is treated as the counter having wrapped, and the stored last count
                 ' is cleared so the subtraction below is taken from zero.
                 If SampleCountIn < LastSampleCountIn Then
-                    SampleCountIn = CInt(MaxSampleCount - LastSampleCountIn + SampleCountIn)
+                    SampleCountIn = MaxSampleCount - LastSampleCountIn + SampleCountIn
                     LastSampleCountIn = 0
                 End If
                 SampleCountInL = Bin2Int(Byte2Bin(data(2)) & Byte2Bin(data(1)), False)
@@ -849,12 +849,12 @@ Partial Module UtilityModule
                 'byte from the IR3c memory, we run into a race condition that the high byte changes before being transferred from 
                 'the CommCore' memory to the MSP430.  Therefore we use a clock register to latch data into memory and check when this
                 'register rolls over.  That way, all registers are read in an orderly fashion.
-                SampleCountIn = CInt(Bin2Int(Byte2Bin(data(6)) & Byte2Bin(data(5)) & Byte2Bin(data(4)), False))
+                SampleCountIn = Bin2Int(Byte2Bin(data(6)) & Byte2Bin(data(5)) & Byte2Bin(data(4)), False)
                 ' This is the same calculation as 0x86, but the previous energy and sample counts
                 ' are read from and written to the ...Out fields. That gives this command a
                 ' history separate from 0x86.
                 If SampleCountIn < LastSampleCountOut Then
-                    SampleCountIn = CInt(MaxSampleCount - LastSampleCountOut + SampleCountIn)
+                    SampleCountIn = MaxSampleCount - LastSampleCountOut + SampleCountIn
                     LastSampleCountOut = 0
                 End If
                 SampleCountInL = Bin2Int(Byte2Bin(data(2)) & Byte2Bin(data(1)), False)
@@ -1182,9 +1182,9 @@ Partial Module UtilityModule
                 ' The buckets are about 17.5 counts per 3%. Values 1 to 16 give 0%, 17 to 34 give
                 ' 3%, and so on up to 87 and above for 15%. Zero and negatives go to the mirrored
                 ' table, so 0 to -16 give 0%, -17 gives -3%, and -87 or below gives -15%.
-                Select Case CInt(Bresult)
+                Select Case Bresult
                     Case Is > 0
-                        Select Case CInt(Bresult)
+                        Select Case Bresult
                             Case Is < 17
                                 Message = "0%"
                             Case Is < 35
@@ -1200,7 +1200,7 @@ Partial Module UtilityModule
                         End Select
 
                     Case Else
-                        Select Case CInt(Bresult)
+                        Select Case Bresult
                             Case Is > -17
                                 Message = "0%"
                             Case Is > -35
