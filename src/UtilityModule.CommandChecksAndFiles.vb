@@ -253,7 +253,6 @@ Partial Module UtilityModule
         Dim exponentAsString As String
         Dim mantissa As Single
         Dim exponent As Single
-        Dim output As Single
         Dim tmpString As String
 
         ' Command codes outside 0 to 255 fail in the Byte conversion. A code with no entry in
@@ -271,9 +270,7 @@ Partial Module UtilityModule
         exponentAsString = tmpString.Substring(0, 5)
         mantissa = Sbin2Sng(mantissaAsString)
         exponent = Sbin2Sng(exponentAsString)
-        output = CType(mantissa * (2 ^ exponent), Single)
-
-        Return output
+        Return CType(mantissa * (2 ^ exponent), Single)
 
     End Function
 
@@ -289,7 +286,6 @@ Partial Module UtilityModule
         Dim mantissaAsString As String
         Dim mantissa As Single
         Dim exponent As Single
-        Dim output As Single
 
         If ManhattanAddressDict.ContainsKey(CType(pmbusCommand, Byte)) Then
             Dim baseAddress As Integer = ManhattanAddressDict.Item(CType(pmbusCommand, Byte))
@@ -300,9 +296,7 @@ Partial Module UtilityModule
         mantissaAsString = Byte2Bin(birdValByte2) + Byte2Bin(birdValByte1)
         mantissa = Sbin2Sng(mantissaAsString)
         exponent = -8
-        output = CType(mantissa * (2 ^ exponent), Single)
-
-        Return output
+        Return CType(mantissa * (2 ^ exponent), Single)
 
     End Function
 

@@ -281,7 +281,6 @@ Partial Module UtilityModule
     ''' </summary>
     Public Function DecodeRegisterValue(family As String, command As String, value As Integer, Optional regMap As String() = Nothing) As String
 
-        Dim abort As String
         Dim local_regMap As String()
         If IsNothing(regMap) Then
             local_regMap = Device(SelectedDeviceIndex).Buffer
@@ -291,44 +290,31 @@ Partial Module UtilityModule
         Select Case family
             Case "Acadia"   'Obsolete but force it to return a value here
                 ' Acadia's decoder takes no register map, so local_regMap is not passed.
-                abort = DecodeRegisterValueAcadia(family, command, value)
-                Return abort
+                Return DecodeRegisterValueAcadia(family, command, value)
             Case "AcadiaR1"
-                abort = DecodeRegisterValueAcadiaR1(family, command, value, local_regMap)
-                Return abort
+                Return DecodeRegisterValueAcadiaR1(family, command, value, local_regMap)
             Case "AcadiaR2"
-                abort = DecodeRegisterValueAcadiaR2(family, command, value, local_regMap)
-                Return abort
+                Return DecodeRegisterValueAcadiaR2(family, command, value, local_regMap)
             Case "AcadieR0"
-                abort = DecodeRegisterValueAcadieR0(family, command, value, local_regMap)
-                Return abort
+                Return DecodeRegisterValueAcadieR0(family, command, value, local_regMap)
             Case "Baxter"
-                abort = DecodeRegisterValueBaxter(family, command, value, local_regMap)
-                Return abort
+                Return DecodeRegisterValueBaxter(family, command, value, local_regMap)
             Case "Comanche"
-                abort = DecodeRegisterValueComanche(family, command, value, local_regMap)
-                Return abort
+                Return DecodeRegisterValueComanche(family, command, value, local_regMap)
             Case "Katahdin"
-                abort = DecodeRegisterValueKatahdin(family, command, value, local_regMap)
-                Return abort
+                Return DecodeRegisterValueKatahdin(family, command, value, local_regMap)
             Case "Meldara", "MeldaraB"
-                abort = DecodeRegisterValueMeldara(family, command, value, local_regMap)
-                Return abort
+                Return DecodeRegisterValueMeldara(family, command, value, local_regMap)
             Case "Manhattan", "ManhattanSVID", "ManhattanSVIDR1"
-                abort = DecodeRegisterValueManhattan(family, command, value, local_regMap)
-                Return abort
+                Return DecodeRegisterValueManhattan(family, command, value, local_regMap)
             Case "Rocky"
-                abort = DecodeRegisterValueRocky(family, command, value, local_regMap)
-                Return abort
+                Return DecodeRegisterValueRocky(family, command, value, local_regMap)
             Case "RockyR2"
-                abort = DecodeRegisterValueRockyR2(family, command, value, local_regMap)
-                Return abort
+                Return DecodeRegisterValueRockyR2(family, command, value, local_regMap)
             Case "Salem"
-                abort = DecodeRegisterValueSalem(family, command, value, local_regMap)
-                Return abort
+                Return DecodeRegisterValueSalem(family, command, value, local_regMap)
             Case "M2"
-                abort = DecodeRegisterValueM2(family, command, value, local_regMap)
-                Return abort
+                Return DecodeRegisterValueM2(family, command, value, local_regMap)
             ' A family not listed falls through, and the function returns Nothing.
             Case Else
 
