@@ -247,8 +247,8 @@ Partial Module UtilityModule
     Public Function DecodeLinear11Value(ByVal pmbusCommand As Integer) As Single
         ' ** Description: Decodes a Linear11Value.
 
-        Dim birdValByte1 As Byte
-        Dim birdValByte2 As Byte
+        Dim lowByte As Byte
+        Dim highByte As Byte
         Dim mantissaAsString As String
         Dim exponentAsString As String
         Dim mantissa As Single
@@ -259,12 +259,12 @@ Partial Module UtilityModule
         ' ManhattanAddressDict leaves both bytes at 0.
         If ManhattanAddressDict.ContainsKey(CType(pmbusCommand, Byte)) Then
             Dim baseAddress As Integer = ManhattanAddressDict.Item(CType(pmbusCommand, Byte))
-            birdValByte1 = CByte("&H" + Device(SelectedDeviceIndex).LocalBuffer(baseAddress + 1))
-            birdValByte2 = CByte("&H" + Device(SelectedDeviceIndex).LocalBuffer(baseAddress))
+            lowByte = CByte("&H" + Device(SelectedDeviceIndex).LocalBuffer(baseAddress + 1))
+            highByte = CByte("&H" + Device(SelectedDeviceIndex).LocalBuffer(baseAddress))
         End If
 
         ' The entry at baseAddress supplies the leading 8 bits.
-        tmpString = Byte2Bin(birdValByte2) + Byte2Bin(birdValByte1)
+        tmpString = Byte2Bin(highByte) + Byte2Bin(lowByte)
         ' The first 5 bits are the signed exponent and the last 11 are the signed mantissa.
         mantissaAsString = tmpString.Substring(5)
         exponentAsString = tmpString.Substring(0, 5)
@@ -281,19 +281,19 @@ Partial Module UtilityModule
     Public Function DecodeLinear16Value(ByVal pmbusCommand As Integer) As Single
         ' ** Description: Decodes a Linear16Value.
 
-        Dim birdValByte1 As Byte
-        Dim birdValByte2 As Byte
+        Dim lowByte As Byte
+        Dim highByte As Byte
         Dim mantissaAsString As String
         Dim mantissa As Single
         Dim exponent As Single
 
         If ManhattanAddressDict.ContainsKey(CType(pmbusCommand, Byte)) Then
             Dim baseAddress As Integer = ManhattanAddressDict.Item(CType(pmbusCommand, Byte))
-            birdValByte1 = CByte("&H" + Device(SelectedDeviceIndex).LocalBuffer(baseAddress + 1))
-            birdValByte2 = CByte("&H" + Device(SelectedDeviceIndex).LocalBuffer(baseAddress))
+            lowByte = CByte("&H" + Device(SelectedDeviceIndex).LocalBuffer(baseAddress + 1))
+            highByte = CByte("&H" + Device(SelectedDeviceIndex).LocalBuffer(baseAddress))
         End If
 
-        mantissaAsString = Byte2Bin(birdValByte2) + Byte2Bin(birdValByte1)
+        mantissaAsString = Byte2Bin(highByte) + Byte2Bin(lowByte)
         mantissa = Sbin2Sng(mantissaAsString)
         exponent = -8
         Return CType(mantissa * (2 ^ exponent), Single)

@@ -328,11 +328,11 @@ Partial Module UtilityModule
         ' uppercase A-F. The result is two hex digits, so "CC" masked with "AA" gives "88".
         Dim bit1, bit2 As String
         Dim Decimal1, Decimal2 As Byte
-        Dim DecimalResult As Integer
+        Dim digitIndex As Integer
 
-        For DecimalResult = 1 To 2
+        For digitIndex = 1 To 2
             ' Convert Hex1 to Decimal
-            bit1 = Mid(Hex1, DecimalResult, 1)
+            bit1 = Mid(Hex1, digitIndex, 1)
             If Asc(bit1) > 64 Then
                 Decimal1 = Asc(bit1) - 55
             Else
@@ -340,7 +340,7 @@ Partial Module UtilityModule
             End If
 
             ' Convert Hex2 to Decimal
-            bit2 = Mid(Hex2, DecimalResult, 1)
+            bit2 = Mid(Hex2, digitIndex, 1)
             If Asc(bit2) > 64 Then
                 Decimal2 = Asc(bit2) - 55
             Else
