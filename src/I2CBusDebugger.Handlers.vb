@@ -4,7 +4,7 @@ Imports System.IO
 ''' The debugger's remaining buttons: SMBus alert response, register dump, PMBus compliance
 ''' tests, the group command list, the write-read logger, the Opus PMBus page and the timed test.
 ''' All traffic goes out as raw dongle frames (0x03 write, 0x04 receive, 0x05 write-read, 0x09
-''' multiple transactions) through UsbTxRequest, like the frames in I2CBusDebugger.2.vb.
+''' multiple transactions) through UsbTxRequest, like the frames in I2CBusDebugger.BusTransactions.vb.
 ''' </summary>
 Partial Public Class I2CBusDebugger
 
