@@ -2,7 +2,7 @@ Imports System.Threading
 
 ''' <summary>
 ''' The emulator's raw-frame, GetReg, scan, register-list and DVID buttons. Every SVID frame is
-''' built like the SetVID/SetPS frames in SvidDFEmulator.2.vb: start bits, 4-bit address, 5-bit
+''' built like the SetVID/SetPS frames in SvidDFEmulator.SetCommands.vb: start bits, 4-bit address, 5-bit
 ''' command, 8-bit payload, parity and end bits in FpgaTxFrame bytes 2, 1, 0, sent with
 ''' WriteFpgaFrame, FIFO register 14, speed register 15 and start register 10, and read back
 ''' with ReadFpgaRxData. Each frame returns two bytes: ACK in bits 7:6 of the first, the 8-bit
