@@ -274,11 +274,11 @@ Partial Public Class MainForm
                                             Dim PropValue As Single = CSng(Line.Substring(Line.IndexOf(":") + 2))
                                             deviceProps.Add(registerName, PropValue)
                                         Case "String"
-                                            Dim PropValue As String = CStr(Line.Substring(Line.IndexOf(":") + 2))
+                                            Dim PropValue As String = Line.Substring(Line.IndexOf(":") + 2)
                                             deviceProps.Add(registerName, PropValue)
                                     End Select
                             End Select
-                        Loop Until s.Peek = CInt(Asc("/"))  'Continue reading next register until end of device class
+                        Loop Until s.Peek = Asc("/")  'Continue reading next register until end of device class
                         ' The device is added only after its whole section has been read.
                         ' PartNumber must be present, or the lookup throws.
                         AddDevice(deviceProps.Item("PartNumber"), False)
@@ -467,11 +467,11 @@ Partial Public Class MainForm
                                                 Dim PropValue As Single = CSng(Line.Substring(Line.IndexOf(":") + 2))
                                                 deviceLoopProps.Add(registerName, PropValue)
                                             Case "String"
-                                                Dim PropValue As String = CStr(Line.Substring(Line.IndexOf(":") + 2))
+                                                Dim PropValue As String = Line.Substring(Line.IndexOf(":") + 2)
                                                 deviceLoopProps.Add(registerName, PropValue)
                                         End Select
                                 End Select
-                            Loop Until s.Peek = CInt(Asc("/")) Or s.EndOfStream  'Continue reading next register until end of Loop class
+                            Loop Until s.Peek = Asc("/") Or s.EndOfStream  'Continue reading next register until end of Loop class
                             ' Loop values go onto the loop with the same index on the device just
                             ' added. Read-only properties are not set.
                             For Each prop_kvp As KeyValuePair(Of String, Object) In deviceLoopProps
@@ -580,14 +580,14 @@ Partial Public Class MainForm
                                                 Dim PropValue As Single = CSng(Line.Substring(Line.IndexOf(":") + 2))
                                                 deviceProps.Add(registerName, PropValue)
                                             Case "String"
-                                                Dim PropValue As String = CStr(Line.Substring(Line.IndexOf(":") + 2))
+                                                Dim PropValue As String = Line.Substring(Line.IndexOf(":") + 2)
                                                 deviceProps.Add(registerName, PropValue)
                                         End Select
                                     Catch ex As Exception
 
                                     End Try
                             End Select
-                        Loop Until s.Peek = CInt(Asc("/"))  'Continue reading next register until end of device class
+                        Loop Until s.Peek = Asc("/")  'Continue reading next register until end of device class
                         AddDevice(deviceProps.Item("PartNumber"), False)
                         For Each prop_kvp As KeyValuePair(Of String, Object) In deviceProps
                             prop = deviceClassType.GetProperty(prop_kvp.Key)
@@ -675,7 +675,7 @@ Partial Public Class MainForm
                                                     Dim PropValue As Single = CSng(Line.Substring(Line.IndexOf(":") + 2))
                                                     deviceLoopProps.Add(registerName, PropValue)
                                                 Case "String"
-                                                    Dim PropValue As String = CStr(Line.Substring(Line.IndexOf(":") + 2))
+                                                    Dim PropValue As String = Line.Substring(Line.IndexOf(":") + 2)
                                                     deviceLoopProps.Add(registerName, PropValue)
                                             End Select
                                         Catch ex As Exception
@@ -683,7 +683,7 @@ Partial Public Class MainForm
                                         End Try
 
                                 End Select
-                            Loop Until s.Peek = CInt(Asc("/")) Or s.EndOfStream  'Continue reading next register until end of Loop class
+                            Loop Until s.Peek = Asc("/") Or s.EndOfStream  'Continue reading next register until end of Loop class
                             For Each prop_kvp As KeyValuePair(Of String, Object) In deviceLoopProps
                                 prop = loopClassType.GetProperty(prop_kvp.Key)
                                 If prop IsNot Nothing And prop.CanWrite Then prop.SetValue(Device(Device.Count - 1).LoopNumber(index), prop_kvp.Value, Nothing)
