@@ -204,7 +204,7 @@ Partial Module UsbCommandModule
 
                 ' The cached value is read before the online check, so offline mode returns the
                 ' register map contents without touching the adapter.
-                addr = CInt((SelectedLoopIndex + 1) * 1024 + 512 + command * 2)
+                addr = (SelectedLoopIndex + 1) * 1024 + 512 + command * 2
                 bytValue = "&H" & Device(SelectedDeviceIndex).Buffer(addr)
 
             Case "Manhattan", "ManhattanSVID"
@@ -303,7 +303,7 @@ Partial Module UsbCommandModule
 
             Case "Rocky", "RockyR2", "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
 
-                addr = CInt((LoopIndex + 1) * 1024 + 512 + command * 2)
+                addr = (LoopIndex + 1) * 1024 + 512 + command * 2
                 bytValue = "&H" & Device(SelectedDeviceIndex).Buffer(addr)
 
             Case "Manhattan", "ManhattanSVID"

@@ -219,7 +219,7 @@ PMBUS_2_0:      If command = 0 Then
                     UsbIOBuffer(5) = CByte(GlobalVariables.Device(deviceIndex).LoopNumber(CInt(loopIndex)).PMBusAddress * 2)   '70
                     UsbIOBuffer(6) = &H2
                     UsbIOBuffer(7) = &H0
-                    UsbIOBuffer(8) = CByte(loopIndex)
+                    UsbIOBuffer(8) = loopIndex
                     ' The write uses the write address in both slots, unlike the read, which adds
                     ' 1 here.
                     UsbIOBuffer(9) = CByte(GlobalVariables.Device(deviceIndex).LoopNumber(CInt(loopIndex)).PMBusAddress * 2)  '70
@@ -335,8 +335,8 @@ PMBUS_2_0:      If command = 0 Then
         UsbIOBuffer(1) = &H0
         UsbIOBuffer(2) = &H11
         UsbIOBuffer(3) = CByte(FpgaAddress * 2)
-        UsbIOBuffer(4) = CByte(regAddr)
-        UsbIOBuffer(5) = CByte(regData)
+        UsbIOBuffer(4) = regAddr
+        UsbIOBuffer(5) = regData
         UsbTxRequest(6, 0, &HAS)
         Return UsbError
     End Function
@@ -346,7 +346,7 @@ PMBUS_2_0:      If command = 0 Then
         UsbIOBuffer(1) = &H0
         UsbIOBuffer(2) = &H12
         UsbIOBuffer(3) = CByte(FpgaAddress * 2)
-        UsbIOBuffer(4) = CByte(regAddr)
+        UsbIOBuffer(4) = regAddr
         UsbTxRequest(5, 1, &HAS)
         ' FpgaRxData(0) is replaced by the register value only when the transfer succeeded.
         If UsbError = 0 Then FpgaRxData(0) = UsbIOBuffer(0)
@@ -358,8 +358,8 @@ PMBUS_2_0:      If command = 0 Then
         UsbIOBuffer(1) = &H0
         UsbIOBuffer(2) = &H13
         UsbIOBuffer(3) = CByte(FpgaAddress * 2)
-        UsbIOBuffer(4) = CByte(address)
-        UsbIOBuffer(5) = CByte(loc)
+        UsbIOBuffer(4) = address
+        UsbIOBuffer(5) = loc
         UsbTxRequest(6, 64, &H14S)
         If UsbError = 0 Then Array.Copy(UsbIOBuffer, 0, FpgaRxData, 0, 64)
         Return UsbError
