@@ -239,7 +239,7 @@ Partial Public Class I2CBusDebugger
         UsbTxRequest(4, 0, 5)
     End Sub
 
-    Private Sub I2CTimoutForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub I2CBusDebugger_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Board.UserLevel <> "POWERUSER" Then
             ' The second RemoveAt also uses index 5 because the later tabs shift down, so the
             ' sixth and seventh tabs are removed and at least seven must exist.
@@ -337,7 +337,7 @@ Partial Public Class I2CBusDebugger
         End Get
     End Property
 
-    Private Sub RentalsForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub I2CBusDebugger_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Clearing the field makes the next Instance call build a new form instead of returning
         ' the closed one.
         anInstance = Nothing
