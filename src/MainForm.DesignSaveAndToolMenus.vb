@@ -228,7 +228,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub tsmforcei2cpmbusok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmForceI2cPMBusOk.Click
+    Private Sub tsmForceI2cPMBusOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmForceI2cPMBusOk.Click
         If tsmForceI2cPMBusOk.Checked = True Then
             ForceI2cPMBusOk = True
         Else
@@ -244,7 +244,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub tsmCheckSystemStatus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmEnableTelemetryUpdate.Click
+    Private Sub tsmEnableTelemetryUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmEnableTelemetryUpdate.Click
         If tsmEnableTelemetryUpdate.Checked = True Then
             ' Board status checking and telemetry update are always switched on and off together.
             CheckBoardStatus = True
@@ -305,7 +305,7 @@ Partial Public Class MainForm
         Dim i2cbus = New I2CBusDebugger
         i2cbus.Show()
     End Sub
-    Private Sub tsmSVIDEmulator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmSvidMFEmulator.Click
+    Private Sub tsmSvidMFEmulator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmSvidMFEmulator.Click
         ' This emulator is available only with an SVID002 dongle.
         If DonglePN = "SVID002" Then
             Dim showSvidEmulator = New SvidMFEmulator
@@ -314,7 +314,7 @@ Partial Public Class MainForm
             MsgBox("You need an SVID002 dongle to use this feature.")
         End If
     End Sub
-    Private Sub tsmSviddfEmulator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmSvidDFEmulator.Click
+    Private Sub tsmSvidDFEmulator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmSvidDFEmulator.Click
         If DonglePN = "SVID002" Then
             ' This emulator needs at least one device as well as the dongle.
             If TotalDevice = 0 Then
@@ -331,7 +331,7 @@ Partial Public Class MainForm
         Dim sniffer As New SVIDSniffer
         sniffer.Show()
     End Sub
-    Private Sub tsbfrmAmdSvi2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmAmdSvi2Emulator.Click
+    Private Sub tsmAmdSvi2Emulator_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmAmdSvi2Emulator.Click
 
 
         If DonglePN = "SVID002" Then
