@@ -247,7 +247,7 @@ Partial Public Class AcadiaPIDUC
         ' A segment is added only when both ends lie strictly between the top and bottom frame
         ' lines. Values of 0 Ω or less, and values at or above full scale, are dropped.
         If IsValidToDraw Then
-            BodeGraphPath.AddLine(CSng(XPos1), CSng(yPos1), CSng(XPos2), CSng(yPos2))
+            BodeGraphPath.AddLine(CSng(XPos1), yPos1, CSng(XPos2), yPos2)
         End If
 
         'drawing the other grat
@@ -261,7 +261,7 @@ Partial Public Class AcadiaPIDUC
             yPos2 = CSng(((MaxYGridCount * 0.001) - ZoutGain(xi + 1)) * ZoutGaindBstepsize + marginTop)
             IsValidToDraw = ((yPos1 > marginTop) And (yPos2 > marginTop) And (yPos1 < picZoutPlot.Height - marginBottom) And (yPos2 < (picZoutPlot.Height - marginBottom)))
             If IsValidToDraw Then
-                BodeGraphPath.AddLine(CSng(XPos1), CSng(yPos1), CSng(XPos2), CSng(yPos2))
+                BodeGraphPath.AddLine(CSng(XPos1), yPos1, CSng(XPos2), yPos2)
             End If
 
         Next xi
@@ -337,7 +337,7 @@ Partial Public Class AcadiaPIDUC
         'Previously (YPpos < marginTop), indicated a +60db error sometimes
         IsValidToDraw = ((yPos1 > marginTop) And (yPos2 > marginTop) And (yPos1 < (picZoutPlot.Height - marginBottom)) And (yPos2 < (picZoutPlot.Height - marginBottom)))
         If IsValidToDraw Then
-            BodeGraphPath.AddLine(CSng(XPos1), CSng(yPos1), CSng(XPos2), CSng(yPos2))
+            BodeGraphPath.AddLine(CSng(XPos1), yPos1, CSng(XPos2), yPos2)
         End If
 
         'drawing the other grat
@@ -351,7 +351,7 @@ Partial Public Class AcadiaPIDUC
             yPos2 = (MaxYGridCount * 0.001 - ZoutOL(xi + 1)) * ZoutGaindBstepsize + marginTop
             IsValidToDraw = ((yPos1 > marginTop) And (yPos2 > marginTop) And (yPos1 < (picZoutPlot.Height - marginBottom)) And (yPos2 < (picZoutPlot.Height - marginBottom)))
             If IsValidToDraw Then
-                BodeGraphPath.AddLine(CSng(XPos1), CSng(yPos1), CSng(XPos2), CSng(yPos2))
+                BodeGraphPath.AddLine(CSng(XPos1), yPos1, CSng(XPos2), yPos2)
             Else
 
             End If
