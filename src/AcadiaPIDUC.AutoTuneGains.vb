@@ -16,21 +16,21 @@ Partial Public Class AcadiaPIDUC
         Dim Ro As Single
         Dim NumOfPhases As Integer
 
-        Dim R1e1 As Single
-        Dim C1e1 As Single
-        Dim L1e1 As Single
+        Dim bankCap1 As Single
+        Dim bankEsr1 As Single
+        Dim bankEsl1 As Single
 
-        Dim R1e2 As Single
-        Dim C1e2 As Single
-        Dim L1e2 As Single
+        Dim bankCap2 As Single
+        Dim bankEsr2 As Single
+        Dim bankEsl2 As Single
 
-        Dim R1e3 As Single
-        Dim C1e3 As Single
-        Dim L1e3 As Single
+        Dim bankCap3 As Single
+        Dim bankEsr3 As Single
+        Dim bankEsl3 As Single
 
-        Dim R1e4 As Single
-        Dim C1e4 As Single
-        Dim L1e4 As Single
+        Dim bankCap4 As Single
+        Dim bankEsr4 As Single
+        Dim bankEsl4 As Single
 
         Dim N1 As Single
         Dim N2 As Single
@@ -68,47 +68,47 @@ Partial Public Class AcadiaPIDUC
         ' With N1 zero, these values never reach the impedance, because the N1 <> 0 test below
         ' replaces it.
         If N1 = 0 Then
-            R1e1 = 0.0000000001                                         ' in F
-            L1e1 = 0                                                    ' in H
-            C1e1 = 0                                                    ' in Kohm
+            bankCap1 = 0.0000000001                                         ' in F
+            bankEsl1 = 0                                                    ' in H
+            bankEsr1 = 0                                                    ' in Kohm
         Else
             ' N1 identical parts in parallel multiply the capacitance and divide ESL and ESR.
             ' Example: 10 parts of 22 give 220e-6, and an ESR entry of 3 gives 0.0003.
-            R1e1 = CSng(nudBank1Cap.Value * 0.000001 * N1)                         ' in F
-            L1e1 = CSng(nudBank1ESL.Value * 0.000000000001 / N1)                   ' in H
-            C1e1 = CSng(nudBank1ESR.Value * 0.001 / N1)                            ' in Kohm
+            bankCap1 = CSng(nudBank1Cap.Value * 0.000001 * N1)                         ' in F
+            bankEsl1 = CSng(nudBank1ESL.Value * 0.000000000001 / N1)                   ' in H
+            bankEsr1 = CSng(nudBank1ESR.Value * 0.001 / N1)                            ' in Kohm
         End If
 
         If N2 = 0 Then
-            R1e2 = 0.0000000001                                         ' in F
-            L1e2 = 0                                                    ' in H
-            C1e2 = 0                                                    ' in Kohm
+            bankCap2 = 0.0000000001                                         ' in F
+            bankEsl2 = 0                                                    ' in H
+            bankEsr2 = 0                                                    ' in Kohm
         Else
-            R1e2 = CSng(nudBank2Cap.Value * 0.000001 * N2)                         ' in F
-            L1e2 = CSng(nudBank2ESL.Value * 0.000000000001 / N2)                   ' in H
-            C1e2 = CSng(nudBank2ESR.Value * 0.001 / N2)                            ' in Kohm
+            bankCap2 = CSng(nudBank2Cap.Value * 0.000001 * N2)                         ' in F
+            bankEsl2 = CSng(nudBank2ESL.Value * 0.000000000001 / N2)                   ' in H
+            bankEsr2 = CSng(nudBank2ESR.Value * 0.001 / N2)                            ' in Kohm
         End If
 
 
         If N3 = 0 Then
-            R1e3 = 0.0000000001                                         ' in F
-            L1e3 = 0                                                    ' in H
-            C1e3 = 0                                                    ' in Kohm
+            bankCap3 = 0.0000000001                                         ' in F
+            bankEsl3 = 0                                                    ' in H
+            bankEsr3 = 0                                                    ' in Kohm
         Else
-            R1e3 = CSng(nudBank3Cap.Value * 0.000001 * N3)                         ' in F
-            L1e3 = CSng(nudBank3ESL.Value * 0.000000000001 / N3)                   ' in H
-            C1e3 = CSng(nudBank3ESR.Value * 0.001 / N3)                            ' in Kohm
+            bankCap3 = CSng(nudBank3Cap.Value * 0.000001 * N3)                         ' in F
+            bankEsl3 = CSng(nudBank3ESL.Value * 0.000000000001 / N3)                   ' in H
+            bankEsr3 = CSng(nudBank3ESR.Value * 0.001 / N3)                            ' in Kohm
         End If
 
 
         If N4 = 0 Then
-            R1e4 = 0.0000000001                                         ' in F
-            L1e4 = 0                                                    ' in H
-            C1e4 = 0                                                    ' in Kohm
+            bankCap4 = 0.0000000001                                         ' in F
+            bankEsl4 = 0                                                    ' in H
+            bankEsr4 = 0                                                    ' in Kohm
         Else
-            R1e4 = CSng(nudBank4Cap.Value * 0.000001 * N4)                         ' in F
-            L1e4 = CSng(nudBank4ESL.Value * 0.000000000001 / N4)                   ' in H
-            C1e4 = CSng(nudBank4ESR.Value * 0.001 / N4)                            ' in Kohm
+            bankCap4 = CSng(nudBank4Cap.Value * 0.000001 * N4)                         ' in F
+            bankEsl4 = CSng(nudBank4ESL.Value * 0.000000000001 / N4)                   ' in H
+            bankEsr4 = CSng(nudBank4ESR.Value * 0.001 / N4)                            ' in Kohm
         End If
 
 
@@ -212,16 +212,15 @@ Partial Public Class AcadiaPIDUC
         ' Impedance of all phases together, seen from the switch node.
         htot = New Complex(Rdson + RoMod, w * LoMod)
         If (N1 <> 0) Then
-            ' Series impedance of one bank: C1e1 is used as the resistance, L1e1 as the inductance
-            ' and R1e1 as the capacitance, as assigned above.
-            f5cmp = C1e1 + (s * L1e1) + 1 / (s * R1e1)                  ' z1
+            ' Series impedance of one bank: its ESR, its ESL and its capacitance.
+            f5cmp = bankEsr1 + (s * bankEsl1) + 1 / (s * bankCap1)                  ' z1
         Else
             ' A 1e8 impedance makes an empty bank negligible in the parallel combination below.
             f5cmp = New Complex(100000000, 0)
         End If
 
         If (N2 <> 0) Then
-            f6 = C1e2 + (s * L1e2) + 1 / (s * R1e2)                     ' z2
+            f6 = bankEsr2 + (s * bankEsl2) + 1 / (s * bankCap2)                     ' z2
         Else
             f6 = New Complex(100000000, 0)
         End If
@@ -231,13 +230,13 @@ Partial Public Class AcadiaPIDUC
         Dim Z13 As Complex
         Dim Z111out As Complex
         If (N3 <> 0) Then
-            Z12 = C1e3 + (s * L1e3) + 1 / (s * R1e3)                    ' z3
+            Z12 = bankEsr3 + (s * bankEsl3) + 1 / (s * bankCap3)                    ' z3
         Else
             Z12 = New Complex(100000000, 0)
         End If
 
         If (N4 <> 0) Then
-            Z13 = C1e4 + (s * L1e4) + 1 / (s * R1e4)                    ' z4
+            Z13 = bankEsr4 + (s * bankEsl4) + 1 / (s * bankCap4)                    ' z4
         Else
             Z13 = New Complex(100000000, 0)
         End If
