@@ -300,8 +300,8 @@ Partial Public Class EvsanorPIDUC
         Dim rCirOrCirNomRatio As Double = lqr / (rcir * mosfetDriverPropagationDelay)
         Dim pioVoutOmega As Double = 1 / (ln / rn)
         Dim pioVoutOmegaParallellMosfetDriverReq As Double = 1 / (rCirOrCirNomRatio * mosfetDriverPropagationDelay)
-        Dim mosfetDriverLpf1Gain As Double = 2
-        Dim mosfetDriverLpf1Limit As Double = 1016
+        Dim Kpwm As Double = 2
+        Dim Kadc As Double = 1016
         Dim mosfetDriverTApb As Double = 10 / triangleFreq
         Dim mosfetDriverTAavg As Double = 3 * 10 ^ (-8)
         Dim mosfetDriverTAadc As Double = 1 / (2 * sigFreqSimul)
@@ -314,8 +314,8 @@ Partial Public Class EvsanorPIDUC
         Dim omegaLPF1 As Double = 2 * PI * lpf1
         Dim omegaLPF2 As Double = 2 * PI * lpf2
         Dim iLs As Complex
-        Dim uA0, uA1, uA2, VDriverPrb1, VDriverPrb2, VDriverPrb3 As Complex
-        Dim VDriverPrb As Complex
+        Dim uA0, uA1, uA2, Zbank1, Zbank2, Zbank3 As Complex
+        Dim Zbank4 As Complex
         Dim Vin, Vout0, vOutVd, vOutCs As Complex
         Dim HVddt, HCsdt As Complex
         Dim HCsVd, HCsVin As Complex
@@ -369,29 +369,29 @@ Partial Public Class EvsanorPIDUC
         Dim Hm1dt5 As Complex = (1 / (1 + (s / omegaLPF2)))
         uA0 = New Complex(rq + rcir, w * lqr)
         If capLoc1 <> 0 Then
-            VDriverPrb1 = esr1 + (s * esl1) + (1 / (s * cout1))
+            Zbank1 = esr1 + (s * esl1) + (1 / (s * cout1))
         Else
             ' 1e8 ohm barely loads its parallel partner; if both banks of a pair are empty the
             ' pair is 5e7 ohm.
-            VDriverPrb1 = New Complex(100000000, 0)
+            Zbank1 = New Complex(100000000, 0)
         End If
         If capLoc2 <> 0 Then
-            VDriverPrb2 = esr2 + (s * esl2) + (1 / (s * cout2))
+            Zbank2 = esr2 + (s * esl2) + (1 / (s * cout2))
         Else
-            VDriverPrb2 = New Complex(100000000, 0)
+            Zbank2 = New Complex(100000000, 0)
         End If
         If capLoc3 <> 0 Then
-            VDriverPrb3 = esr3 + (s * esl3) + (1 / (s * cout3))
+            Zbank3 = esr3 + (s * esl3) + (1 / (s * cout3))
         Else
-            VDriverPrb3 = New Complex(100000000, 0)
+            Zbank3 = New Complex(100000000, 0)
         End If
         If capLoc4 <> 0 Then
-            VDriverPrb = esr4 + (s * esl4) + (1 / (s * cout4))
+            Zbank4 = esr4 + (s * esl4) + (1 / (s * cout4))
         Else
-            VDriverPrb = New Complex(100000000, 0)
+            Zbank4 = New Complex(100000000, 0)
         End If
-        Z11 = (VDriverPrb1 * VDriverPrb2) / (VDriverPrb1 + VDriverPrb2)
-        Z21ptr = (VDriverPrb3 * VDriverPrb) / (VDriverPrb3 + VDriverPrb)
+        Z11 = (Zbank1 * Zbank2) / (Zbank1 + Zbank2)
+        Z21ptr = (Zbank3 * Zbank4) / (Zbank3 + Zbank4)
         uA2 = New Complex(rpcb, w * lpcb)
         ' Z22 is the far-node voltage over the switch-node voltage for the ladder uA0, then Z11 to
         ' ground, then uA2, then Z21ptr to ground. Expanding the divider through Z11 || (uA2 +
@@ -417,7 +417,7 @@ Partial Public Class EvsanorPIDUC
         VnomEndPoint = New Complex((Fsw * 1000) / triangleFreq, 0)
         ' Fixed gain 2 * 1016 = 2032 ahead of the delay, the two 10 MHz low-passes, lpf1, lpf2 and
         ' the PID.
-        Gloop = (mosfetDriverLpf1Gain * mosfetDriverLpf1Limit) * Hm1Err * Gvd * Gcs * Hm1dt4 * Hm1dt5 * Hpfdt
+        Gloop = (Kpwm * Kadc) * Hm1Err * Gvd * Gcs * Hm1dt4 * Hm1dt5 * Hpfdt
 
         ' Forward path T * Z22 with T = Gloop * VnomEndPoint * vInVrRip, divided by the loadline
         ' feedback term. With the loadline disabled Gr is zero, so this is just T * Z22.
@@ -543,8 +543,8 @@ Partial Public Class EvsanorPIDUC
         Dim rCirOrCirNomRatio As Double = lqr / (rcir * mosfetDriverPropagationDelay)
         Dim pioVoutOmega As Double = 1 / (lnq / rnq)
         Dim pioVoutOmegaParallellMosfetDriverReq As Double = 1 / (rCirOrCirNomRatio * mosfetDriverPropagationDelay)
-        Dim mosfetDriverLpf1Gain As Double = 2
-        Dim mosfetDriverLpf1Limit As Double = 1016
+        Dim Kpwm As Double = 2
+        Dim Kadc As Double = 1016
         Dim mosfetDriverTApb As Double = 10 / triangleFreq
         Dim mosfetDriverTAavg As Double = 3 * 10 ^ (-8)
         Dim mosfetDriverTAadc As Double = 1 / (2 * sigFreqSimul)
@@ -555,8 +555,8 @@ Partial Public Class EvsanorPIDUC
         Dim omegaLPF1 As Double = 2 * PI * lpf1
         Dim omegaLPF2 As Double = 2 * PI * lpf2
         Dim iLs As Complex
-        Dim uA0, uA1, uA2, VDriverPrb1, VDriverPrb2, VDriverPrb3 As Complex
-        Dim VDriverPrb As Complex
+        Dim uA0, uA1, uA2, Zbank1, Zbank2, Zbank3 As Complex
+        Dim Zbank4 As Complex
         Dim Vin, Vout0, vOutVd, vOutCs As Complex
         Dim HVddt, HCsdt As Complex
         Dim HCsVd, HCsVin As Complex
@@ -604,27 +604,27 @@ Partial Public Class EvsanorPIDUC
         Dim Hm1dt5 As Complex = (1 / (1 + (s / omegaLPF2)))
         uA0 = New Complex(rq + rcir, w * lqr)
         If capLoc1 <> 0 Then
-            VDriverPrb1 = esr1 + (s * esl1) + (1 / (s * cout1))
+            Zbank1 = esr1 + (s * esl1) + (1 / (s * cout1))
         Else
-            VDriverPrb1 = New Complex(100000000, 0)
+            Zbank1 = New Complex(100000000, 0)
         End If
         If capLoc2 <> 0 Then
-            VDriverPrb2 = esr2 + (s * esl2) + (1 / (s * cout2))
+            Zbank2 = esr2 + (s * esl2) + (1 / (s * cout2))
         Else
-            VDriverPrb2 = New Complex(100000000, 0)
+            Zbank2 = New Complex(100000000, 0)
         End If
         If capLoc3 <> 0 Then
-            VDriverPrb3 = esr3 + (s * esl3) + (1 / (s * cout3))
+            Zbank3 = esr3 + (s * esl3) + (1 / (s * cout3))
         Else
-            VDriverPrb3 = New Complex(100000000, 0)
+            Zbank3 = New Complex(100000000, 0)
         End If
         If capLoc4 <> 0 Then
-            VDriverPrb = esr4 + (s * esl4) + (1 / (s * cout4))
+            Zbank4 = esr4 + (s * esl4) + (1 / (s * cout4))
         Else
-            VDriverPrb = New Complex(100000000, 0)
+            Zbank4 = New Complex(100000000, 0)
         End If
-        Z11 = (VDriverPrb1 * VDriverPrb2) / (VDriverPrb1 + VDriverPrb2)
-        Z21ptr = (VDriverPrb3 * VDriverPrb) / (VDriverPrb3 + VDriverPrb)
+        Z11 = (Zbank1 * Zbank2) / (Zbank1 + Zbank2)
+        Z21ptr = (Zbank3 * Zbank4) / (Zbank3 + Zbank4)
         uA2 = New Complex(rpcb, w * lpcb)
         Z22 = (Z11 * Z21ptr) / ((uA2 + Z21ptr) * (uA0 + Z11) + (uA0 * Z11))
         uA1 = (Z11 + uA2 + Z21ptr) / ((uA0 * (Z11 + uA2 + Z21ptr)) + (Z11 * (uA2 + Z21ptr)))
@@ -638,7 +638,7 @@ Partial Public Class EvsanorPIDUC
         Gcs = vDivOmega / (vDivOmega + s)
         Gvd = omegaAdcFlt / (omegaAdcFlt + s)
         VnomEndPoint = New Complex((Fsw * 1000) / triangleFreq, 0)
-        Gloop = (mosfetDriverLpf1Gain * mosfetDriverLpf1Limit) * Hm1Err * Gvd * Gcs * Hm1dt4 * Hm1dt5 * Hpfdt
+        Gloop = (Kpwm * Kadc) * Hm1Err * Gvd * Gcs * Hm1dt4 * Hm1dt5 * Hpfdt
 
         ' Zout calculation
         ZoutOL(index) = CSng(Complex.Abs(Gsr))
