@@ -216,8 +216,7 @@ Partial Public Class AcadiaR2PIDUC
         Dim exp As Single
         Dim mant As Single
         'Fetch data or modify data
-        Dim nudKiValue As Integer = inputKi
-        Dim binaryString = Int2Bin(nudKiValue, 6)
+        Dim binaryString = Int2Bin(inputKi, 6)
         exp = Bin2Int(binaryString.Substring(0, 4), False)
         mant = Bin2Int(binaryString.Substring(4, 2), False)
         'Do calculations
