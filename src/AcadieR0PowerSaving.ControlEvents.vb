@@ -62,7 +62,7 @@ Partial Public Class AcadieR0PowerSaving
 
     Private Sub nudLoop1DeOffAdj_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudLoop1OffTimeAdj.ValueChanged
         ' Each step is 62.5 ns, so a value of 3 shows 187.5 ns.
-        lblLoop1OffTimeAdj.Text = CDbl(nudLoop1OffTimeAdj.Value * 62.5).ToString & " ns"
+        lblLoop1OffTimeAdj.Text = (nudLoop1OffTimeAdj.Value * 62.5).ToString & " ns"
     End Sub
 
     Private Sub nudLoop1DePw_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudLoop1DePw.ValueChanged
@@ -120,7 +120,7 @@ Partial Public Class AcadieR0PowerSaving
 #Region "PS2"
     Private Sub nudLoop2DeOffAdj_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudLoop2OffTimeAdj.ValueChanged
         ' Each step is 62.5 ns, the same as loop 1.
-        lblLoop2OffTimeAdj.Text = CDbl(nudLoop2OffTimeAdj.Value * 62.5).ToString & " ns"
+        lblLoop2OffTimeAdj.Text = (nudLoop2OffTimeAdj.Value * 62.5).ToString & " ns"
     End Sub
 
     Private Sub nudLoop2DePw_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudLoop2DePw.ValueChanged
