@@ -398,10 +398,10 @@ Partial Public Class AcadiaR2Protection
     ''' </summary>
     Private Sub UpdateRegister()
         Dim i2cReturn As Integer
-        Dim lowByte, highBtye As Byte
+        Dim lowByte, highByte As Byte
         Dim vout1MaxPeakAndDcIntVolt, vout2MaxPeakAndDcIntVolt As Single
-        Dim iOutDcCurrentLSBweight As Integer
-        Dim iOutDcCurrent2LSBweight As Integer
+        Dim loop1VoutMode As Integer
+        Dim loop2VoutMode As Integer
         Dim ocpMode, ocpMode2 As Integer
         Dim strPackageConfigHiNibble, strPackageConfig, PartNumber As String
 
@@ -414,25 +414,25 @@ Partial Public Class AcadiaR2Protection
             UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaR2RegisterList.AcadiaR2.L1_CMD_OT_FAULT_LIMIT, trkLoop2MaxTemp.Value)
 
 
-            encodePmbValue(&H46, CSng(nudLoop1OCP.Value), lowByte, highBtye)
-            UpdatePmbRegisterValue(SelectedDeviceIndex, 0, &H46, lowByte, highBtye)
-            encodePmbValue(&H46, CSng(nudLoop2OCP.Value), lowByte, highBtye)
-            UpdatePmbRegisterValue(SelectedDeviceIndex, 1, &H46, lowByte, highBtye)
+            encodePmbValue(&H46, CSng(nudLoop1OCP.Value), lowByte, highByte)
+            UpdatePmbRegisterValue(SelectedDeviceIndex, 0, &H46, lowByte, highByte)
+            encodePmbValue(&H46, CSng(nudLoop2OCP.Value), lowByte, highByte)
+            UpdatePmbRegisterValue(SelectedDeviceIndex, 1, &H46, lowByte, highByte)
 
             ' The trackbar counts quarter volts, so dividing by 4 and encoding with exponent -2
             ' turns the trackbar value back into the mantissa unchanged.
-            encodePmbValue(&H36, CSng(trkVin1Off.Value / 4), lowByte, highBtye)
-            UpdatePmbRegisterValue(SelectedDeviceIndex, 0, &H36, lowByte, highBtye)
-            encodePmbValue(&H36, CSng(trkVin2Off.Value / 4), lowByte, highBtye)
-            UpdatePmbRegisterValue(SelectedDeviceIndex, 1, &H36, lowByte, highBtye)
-            encodePmbValue(&H35, CSng(trkVin1On.Value / 4), lowByte, highBtye)
-            UpdatePmbRegisterValue(SelectedDeviceIndex, 0, &H35, lowByte, highBtye)
-            encodePmbValue(&H35, CSng(trkVin2On.Value / 4), lowByte, highBtye)
-            UpdatePmbRegisterValue(SelectedDeviceIndex, 1, &H35, lowByte, highBtye)
-            encodePmbValue(&H58, CSng(trkVin1UVWarnLimit.Value / 4), lowByte, highBtye)
-            UpdatePmbRegisterValue(SelectedDeviceIndex, 0, &H58, lowByte, highBtye)
-            encodePmbValue(&H58, CSng(trkVin2UVWarnLimit.Value / 4), lowByte, highBtye)
-            UpdatePmbRegisterValue(SelectedDeviceIndex, 1, &H58, lowByte, highBtye)
+            encodePmbValue(&H36, CSng(trkVin1Off.Value / 4), lowByte, highByte)
+            UpdatePmbRegisterValue(SelectedDeviceIndex, 0, &H36, lowByte, highByte)
+            encodePmbValue(&H36, CSng(trkVin2Off.Value / 4), lowByte, highByte)
+            UpdatePmbRegisterValue(SelectedDeviceIndex, 1, &H36, lowByte, highByte)
+            encodePmbValue(&H35, CSng(trkVin1On.Value / 4), lowByte, highByte)
+            UpdatePmbRegisterValue(SelectedDeviceIndex, 0, &H35, lowByte, highByte)
+            encodePmbValue(&H35, CSng(trkVin2On.Value / 4), lowByte, highByte)
+            UpdatePmbRegisterValue(SelectedDeviceIndex, 1, &H35, lowByte, highByte)
+            encodePmbValue(&H58, CSng(trkVin1UVWarnLimit.Value / 4), lowByte, highByte)
+            UpdatePmbRegisterValue(SelectedDeviceIndex, 0, &H58, lowByte, highByte)
+            encodePmbValue(&H58, CSng(trkVin2UVWarnLimit.Value / 4), lowByte, highByte)
+            UpdatePmbRegisterValue(SelectedDeviceIndex, 1, &H58, lowByte, highByte)
 
             ' Only two response codes are offered: 0 for the first entry and 128 for any other.
             If cboVin1OVResponse.SelectedIndex = 0 Then lowByte = 0 Else lowByte = 128
@@ -441,12 +441,12 @@ Partial Public Class AcadiaR2Protection
             UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaR2RegisterList.AcadiaR2.L1_CMD_VIN_OV_FAULT_RESPONSE, lowByte)
 
             ' This trackbar counts 1/16 V, matching the -4 exponent used for 0x55.
-            encodePmbValue(&H55, CSng(trkVin1OVFaultLimit.Value / 16), lowByte, highBtye)
-            UpdatePmbRegisterValue(SelectedDeviceIndex, 0, &H55, lowByte, highBtye)
-            encodePmbValue(&H55, CSng(trkVin2OVFaultLimit.Value / 16), lowByte, highBtye)
-            UpdatePmbRegisterValue(SelectedDeviceIndex, 1, &H55, lowByte, highBtye)
+            encodePmbValue(&H55, CSng(trkVin1OVFaultLimit.Value / 16), lowByte, highByte)
+            UpdatePmbRegisterValue(SelectedDeviceIndex, 0, &H55, lowByte, highByte)
+            encodePmbValue(&H55, CSng(trkVin2OVFaultLimit.Value / 16), lowByte, highByte)
+            UpdatePmbRegisterValue(SelectedDeviceIndex, 1, &H55, lowByte, highByte)
 
-            Dim V18, vout_max As Single
+            Dim voutLimit, voutLimitMantissa As Single
 
             UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaR2RegisterList.AcadiaR2.L0_RELATIVE_OVP_THRESH_EN, cboLoop1RelativeOVPThrEn.SelectedIndex)
 
@@ -461,16 +461,16 @@ Partial Public Class AcadiaR2Protection
                 ' bits of the 0x20 read.
                 vout1MaxPeakAndDcIntVolt = GetPmbRegisterValue(SelectedDeviceIndex, 0, &H8B, True)
 
-                V18 = vout1MaxPeakAndDcIntVolt + (cboLoop1OvpThreshold.SelectedIndex + 1) * 0.05
+                voutLimit = vout1MaxPeakAndDcIntVolt + (cboLoop1OvpThreshold.SelectedIndex + 1) * 0.05
 
-                iOutDcCurrentLSBweight = GetPmbRegisterValue(SelectedDeviceIndex, 0, &H20, False)
+                loop1VoutMode = GetPmbRegisterValue(SelectedDeviceIndex, 0, &H20, False)
 
                 ' Worked example with a -8 exponent: 1.00 V at index 1 gives 1.10 V, which is
                 ' 281.6. The low byte is 26 and the high byte is 1, because \ rounds 281.6 to 282
                 ' before dividing, so 0x011A = 282 is written.
-                vout_max = V18 / (2 ^ (Bin2Int(Int2Bin(iOutDcCurrentLSBweight, 5), True)))
+                voutLimitMantissa = voutLimit / (2 ^ (Bin2Int(Int2Bin(loop1VoutMode, 5), True)))
 
-                UpdatePmbRegisterValue(SelectedDeviceIndex, 0, &H40, CInt(vout_max) Mod 256, CInt(vout_max) \ 256)
+                UpdatePmbRegisterValue(SelectedDeviceIndex, 0, &H40, CInt(voutLimitMantissa) Mod 256, CInt(voutLimitMantissa) \ 256)
 
             End If
 
@@ -482,13 +482,13 @@ Partial Public Class AcadiaR2Protection
 
                 vout2MaxPeakAndDcIntVolt = GetPmbRegisterValue(SelectedDeviceIndex, 1, &H8B, True)
 
-                V18 = vout2MaxPeakAndDcIntVolt + (cboLoop2OvpThreshold.SelectedIndex + 1) * 0.05
+                voutLimit = vout2MaxPeakAndDcIntVolt + (cboLoop2OvpThreshold.SelectedIndex + 1) * 0.05
 
-                iOutDcCurrent2LSBweight = GetPmbRegisterValue(SelectedDeviceIndex, 1, &H20, False)
+                loop2VoutMode = GetPmbRegisterValue(SelectedDeviceIndex, 1, &H20, False)
 
-                vout_max = V18 / (2 ^ (Bin2Int(Int2Bin(iOutDcCurrent2LSBweight, 5), True)))
+                voutLimitMantissa = voutLimit / (2 ^ (Bin2Int(Int2Bin(loop2VoutMode, 5), True)))
 
-                UpdatePmbRegisterValue(SelectedDeviceIndex, 1, &H40, CInt(vout_max) Mod 256, CInt(vout_max) \ 256)
+                UpdatePmbRegisterValue(SelectedDeviceIndex, 1, &H40, CInt(voutLimitMantissa) Mod 256, CInt(voutLimitMantissa) \ 256)
 
             End If
 
@@ -503,16 +503,16 @@ Partial Public Class AcadiaR2Protection
                 ' above. The limit sits 0.05 V per combo step below the
                 ' output voltage.
                 vout1MaxPeakAndDcIntVolt = GetPmbRegisterValue(SelectedDeviceIndex, 0, &H8B, True)
-                iOutDcCurrentLSBweight = GetPmbRegisterValue(SelectedDeviceIndex, 0, &H20, False)
-                V18 = vout1MaxPeakAndDcIntVolt - (cboLoop1UvpThreshold.SelectedIndex + 1) * 0.05
+                loop1VoutMode = GetPmbRegisterValue(SelectedDeviceIndex, 0, &H20, False)
+                voutLimit = vout1MaxPeakAndDcIntVolt - (cboLoop1UvpThreshold.SelectedIndex + 1) * 0.05
 
                 ' A negative threshold cannot be written, so it stops at 0. For example, 0.05 V
                 ' minus two steps gives -0.05 V, which becomes 0.
-                If V18 < 0 Then V18 = 0
+                If voutLimit < 0 Then voutLimit = 0
 
-                vout_max = V18 / (2 ^ (Bin2Int(Int2Bin(iOutDcCurrentLSBweight, 5), True)))
+                voutLimitMantissa = voutLimit / (2 ^ (Bin2Int(Int2Bin(loop1VoutMode, 5), True)))
 
-                UpdatePmbRegisterValue(SelectedDeviceIndex, 0, &H44, CInt(vout_max) Mod 256, CInt(vout_max) \ 256)
+                UpdatePmbRegisterValue(SelectedDeviceIndex, 0, &H44, CInt(voutLimitMantissa) Mod 256, CInt(voutLimitMantissa) \ 256)
 
             End If
 
@@ -525,14 +525,14 @@ Partial Public Class AcadiaR2Protection
                 ' This reads the voltage and exponent the same way as the loop 2 absolute-OVP branch
                 ' above.
                 vout2MaxPeakAndDcIntVolt = GetPmbRegisterValue(SelectedDeviceIndex, 1, &H8B, True)
-                iOutDcCurrent2LSBweight = GetPmbRegisterValue(SelectedDeviceIndex, 1, &H20, False)
-                V18 = vout2MaxPeakAndDcIntVolt - (cboLoop2UvpThreshold.SelectedIndex + 1) * 0.05
+                loop2VoutMode = GetPmbRegisterValue(SelectedDeviceIndex, 1, &H20, False)
+                voutLimit = vout2MaxPeakAndDcIntVolt - (cboLoop2UvpThreshold.SelectedIndex + 1) * 0.05
 
-                If V18 < 0 Then V18 = 0
+                If voutLimit < 0 Then voutLimit = 0
 
-                vout_max = V18 / (2 ^ (Bin2Int(Int2Bin(iOutDcCurrent2LSBweight, 5), True)))
+                voutLimitMantissa = voutLimit / (2 ^ (Bin2Int(Int2Bin(loop2VoutMode, 5), True)))
 
-                UpdatePmbRegisterValue(SelectedDeviceIndex, 1, &H44, CInt(vout_max) Mod 256, CInt(vout_max) \ 256)
+                UpdatePmbRegisterValue(SelectedDeviceIndex, 1, &H44, CInt(voutLimitMantissa) Mod 256, CInt(voutLimitMantissa) \ 256)
 
             End If
 
