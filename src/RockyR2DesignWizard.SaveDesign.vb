@@ -45,7 +45,7 @@ Partial Public Class RockyR2DesignWizard
             Dim ie As Integer = 0
             While ie < p.Length
                 Dim x As Reflection.PropertyInfo
-                x = (CType(p(ie), Reflection.PropertyInfo))
+                x = p(ie)
                 tempName = x.Name
                 ' Each property name is written at most once, even when reflection returns more
                 ' than one property with that name.
@@ -74,7 +74,7 @@ Partial Public Class RockyR2DesignWizard
                         Case Else
                             tempValue = x.GetValue(DeviceInDesign, Nothing)
                             ' A property whose value is Nothing is written as the word Nothing.
-                            sw.WriteLine(tempName & ": " & If(tempValue Is Nothing, "Nothing", CStr(tempValue.ToString())), culture)
+                            sw.WriteLine(tempName & ": " & If(tempValue Is Nothing, "Nothing", tempValue.ToString()), culture)
 
                     End Select
 
@@ -124,7 +124,7 @@ Partial Public Class RockyR2DesignWizard
                             Next
                         Case Else
                             tempValue = x.GetValue(DeviceInDesign.LoopNumber(Index2), Nothing)
-                            sw.WriteLine(tempName & ": " & If(tempValue Is Nothing, "Nothing", CStr(tempValue.ToString())), culture)
+                            sw.WriteLine(tempName & ": " & If(tempValue Is Nothing, "Nothing", tempValue.ToString()), culture)
                     End Select
                 Next
             Next
