@@ -68,7 +68,7 @@ Partial Public Class RockyR2LoopGainUC
             End If
             If i > 0 AndAlso magDB(i - 1) >= 0 AndAlso magDB(i) < 0 Then
                 crossover = CSng(f)
-                phaseMargin = CSng(180 + phaseDeg(i))
+                phaseMargin = 180 + phaseDeg(i)
             End If
         Next
         Return crossover
