@@ -282,12 +282,10 @@ Partial Public Class RockyR2DesignWizard
     ''' </summary>
     Private Function GetBufferValue(ByVal register As stRegisterList) As Integer
         Dim pmbusBin As String
-        Dim pmbusInt As Integer
         Dim pmbusEvenAddress As Integer
         pmbusEvenAddress = register.Address - register.Address Mod 2
         pmbusBin = Hex2Bin(DeviceInDesign.Buffer(pmbusEvenAddress + 1), -1) & Hex2Bin(DeviceInDesign.Buffer(pmbusEvenAddress), -1)
-        pmbusInt = Bin2Int(pmbusBin.Substring(register.Offset, register.Length), False)
-        Return pmbusInt
+        Return Bin2Int(pmbusBin.Substring(register.Offset, register.Length), False)
     End Function
     Private Sub UpdateBufferValue(ByVal register As stRegisterList, ByVal registerValue As Integer)
         Dim pmbusBin As String
