@@ -539,7 +539,7 @@ Partial Public Class RockyR2DesignWizard
         ' The wizard goes to the second tab and shows Next only when the load succeeded.
         If DesignLoaded Then
             StartDesign()
-            tabDesignWizard.SelectedIndex = 1
+            tabDesignWizard.SelectedIndex = TABINDEX_SYSTEMSETTINGS
             btnNext.Visible = True
         End If
     End Sub
@@ -548,7 +548,7 @@ Partial Public Class RockyR2DesignWizard
         LoadSelectedDesign()
         If DesignLoaded Then
             StartDesign()
-            tabDesignWizard.SelectedIndex = 1
+            tabDesignWizard.SelectedIndex = TABINDEX_SYSTEMSETTINGS
             btnNext.Visible = True
         End If
     End Sub
@@ -559,7 +559,7 @@ Partial Public Class RockyR2DesignWizard
         Dim myResponse As MsgBoxResult
 
         ' Closes without asking once the design has been saved or while the first tab is selected.
-        If savedFile Or tabDesignWizard.SelectedIndex = 0 Then
+        If savedFile Or tabDesignWizard.SelectedIndex = TABINDEX_STARTUP Then
             Me.Close()
         Else
             myResponse = MsgBox(myMsg, myStyle)

@@ -68,7 +68,7 @@ Partial Public Class RockyR2DesignWizard
         chkSwitcherLDO.Checked = GetBufferValue(r.LDO_CMD_OPERATION) >= &H80
         chkTrackingMode.Checked = GetBufferValue(r.LDO_TRACK_CONFIG) = 1
         SetValue(nudLDOTargetVout, CSng(GetBufferValue(New stRegisterList("", 1024 * 5 + 512 + 66, 0, 16)) * 2 ^ -9))
-        SetValue(nudLDOTonDelay, DecodeLinear11Value(4, 96))
+        SetValue(nudLDOTonDelay, DecodeLinear11Value(LOOPINDEX_LDO, 96))
         SetValue(nudSWAExtInductor, DeviceInDesign.LoopNumber(0).nudInductor)
         SetValue(nudSWAExtDCR, DeviceInDesign.LoopNumber(0).nudDCR)
         SetValue(nudAddrOffset, DeviceInDesign.UserInputAddrOffset)
@@ -123,7 +123,7 @@ Partial Public Class RockyR2DesignWizard
                     DeviceInDesign.LoopNumber(i).nudIout = maxIout
                 Next
                 UpdateBufferValue(r.LDO_TRACK_CONFIG, If(chkTrackingMode.Checked, 1, 0))
-                EncodeLinear16Value(4, 33, CSng(nudLDOTargetVout.Value))
+                EncodeLinear16Value(LOOPINDEX_LDO, 33, CSng(nudLDOTargetVout.Value))
             Case TABINDEX_OUTSEQUENCING
                 For i As Integer = 0 To 3
                     EncodeLinear11Value(i, 96, CSng(nudTonDelay(i).Value))
@@ -131,7 +131,7 @@ Partial Public Class RockyR2DesignWizard
                     EncodeLinear11Value(i, 100, CSng(nudToffDelay(i).Value))
                     EncodeLinear11Value(i, 101, CSng(nudToffFall(i).Value))
                 Next
-                EncodeLinear11Value(4, 96, CSng(nudLDOTonDelay.Value))
+                EncodeLinear11Value(LOOPINDEX_LDO, 96, CSng(nudLDOTonDelay.Value))
             Case TABINDEX_OTPROTECTION
                 For i As Integer = 0 To 3
                     EncodeLinear11Value(i, 79, CSng(nudOTFaultLimit(i).Value))
