@@ -1,4 +1,4 @@
-' R1 version of PvidWizardExtendedUC.2.vb: the same restore, range, warning and display logic on
+' R1 version of PvidWizardExtendedUC.RestoreAndWarnings.vb: the same restore, range, warning and display logic on
 ' the ManhattanSVIDR1 register list and the R1 part numbers.
 Partial Public Class PvidR1WizardExtendedUC
     Inherits System.Windows.Forms.UserControl
