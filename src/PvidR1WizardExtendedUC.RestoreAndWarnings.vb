@@ -168,7 +168,7 @@ Partial Public Class PvidR1WizardExtendedUC
             Next
 
             'Update the current device i2cAddress and PMBusAddress
-            lblActualI2CAddr.Text = "0x" & Hex(CDec(nudI2cAddress.Value) + CByte(Hex2Int(txtAddrOffset.Text))).PadLeft(2, "0"c)
+            lblActualI2CAddr.Text = "0x" & Hex(nudI2cAddress.Value + CByte(Hex2Int(txtAddrOffset.Text))).PadLeft(2, "0"c)
 
             Select Case Device(SelectedDeviceIndex).PartNumber
 
@@ -185,7 +185,7 @@ Partial Public Class PvidR1WizardExtendedUC
                 Case Else
                     ' The PMBus address is shifted by the same user offset as the I2C address.
                     ' Base 0x20 with offset 3 shows "0x23".
-                    lblActualPMBusAddr.Text = "0x" & Hex(CDec(nudPMbusAddress.Value) + CByte(Hex2Int(txtAddrOffset.Text))).PadLeft(2, "0"c)
+                    lblActualPMBusAddr.Text = "0x" & Hex(nudPMbusAddress.Value + CByte(Hex2Int(txtAddrOffset.Text))).PadLeft(2, "0"c)
 
             End Select
 
