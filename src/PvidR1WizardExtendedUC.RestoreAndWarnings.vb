@@ -444,27 +444,26 @@ Partial Public Class PvidR1WizardExtendedUC
         '- Pop up a warning for user to allow them to know and set the value uner the range.
         '----------------------------------------
 
-        Dim InvalidI2CAddrs() As Integer = {0, 1, 255}
-        ' The I2C address is checked against these Vboot-named limits. 14..119 is 0E->77 in hex,
-        ' and 40, 55, 97 are hex 28, 37, 61, matching the tooltip text.
-        Dim InvalidVbootValues() As Integer = {40, 55, 97}
-        Dim MinVbootAllowed As Integer = 14
-        Dim MaxVbootAllowed As Integer = 119
-        Dim vbootOutOfRange As Boolean = False
+        Dim InvalidVbootCodes() As Integer = {0, 1, 255}
+        ' 14..119 is 0E->77 in hex, and 40, 55, 97 are hex 28, 37, 61, matching the tooltip text.
+        Dim InvalidI2CAddrs() As Integer = {40, 55, 97}
+        Dim MinI2CAllowed As Integer = 14
+        Dim MaxI2CAllowed As Integer = 119
+        Dim i2cOutOfRange As Boolean = False
 
-        If (nudI2cAddress.Value < MinVbootAllowed) Then 'Invalid range.
-            vbootOutOfRange = True
-        ElseIf (nudI2cAddress.Value > MaxVbootAllowed) Then 'Invalid range
-            vbootOutOfRange = True
+        If (nudI2cAddress.Value < MinI2CAllowed) Then 'Invalid range.
+            i2cOutOfRange = True
+        ElseIf (nudI2cAddress.Value > MaxI2CAllowed) Then 'Invalid range
+            i2cOutOfRange = True
         Else
-            vbootOutOfRange = False
+            i2cOutOfRange = False
         End If
 
-        If (InvalidVbootValues.Contains(CInt(nudI2cAddress.Value))) Then
-            vbootOutOfRange = True
+        If (InvalidI2CAddrs.Contains(CInt(nudI2cAddress.Value))) Then
+            i2cOutOfRange = True
         End If
 
-        If (vbootOutOfRange = True) Then
+        If (i2cOutOfRange = True) Then
             i2cAddrWarningMsg.SetToolTip(picI2CAddrWarning, "Valid range for I2C address is 0E->77 except 28,37,61")
             picI2CAddrWarning.Visible = True
             i2cAddrWarningMsg.Active = True
@@ -527,7 +526,7 @@ Partial Public Class PvidR1WizardExtendedUC
 
         ' This checks the Vboot code, not the voltage. 254 is the code for 0 V. The checks below
         ' parse lblVboot.Text with CSng, so the label must hold a number in the current culture.
-        If (InvalidI2CAddrs.Contains(CInt(nudVboot.Value))) Then
+        If (InvalidVbootCodes.Contains(CInt(nudVboot.Value))) Then
             vbootWarningMsg.SetToolTip(picVbootWarning, "0x00, 0x01 and 0xFF are not allowed. 0V can be set by using the value 0xFE.")
             picVbootWarning.Visible = True
             vbootWarningMsg.Active = True
