@@ -5,19 +5,19 @@ Partial Public Class BaxterChecker
     Private Sub btnFixX_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFixX.Click
         Dim i As Integer
         Dim row As Integer
-        Dim vby As ListViewItem
+        Dim item As ListViewItem
 
         ' An orange back colour marks a write in progress. While it is set, a further click does
         ' nothing, and it is reset to white when the write finishes.
         If tssMessage.BackColor <> Color.Orange Then
             tssMessage.BackColor = Color.Orange
             tssMessage.Text = "Wait..."
-            For Each vby In lvwChecker.Items
+            For Each item In lvwChecker.Items
                 ' Only rows toggled to "X" by clicking in the list are written.
-                If vby.SubItems(6).Text = "X" Then
+                If item.SubItems(6).Text = "X" Then
                     ' Column 0 holds the 1-based row number set at load, so subtracting one gives
                     ' the CheckerList index. For example, "3" gives 2.
-                    row = CInt(CDbl(vby.Text) - 1)
+                    row = CInt(CDbl(item.Text) - 1)
                     UpdateRegisterValue(CheckerList(row).Register, CheckerList(row).NewValue)
                 End If
             Next
@@ -49,16 +49,16 @@ Partial Public Class BaxterChecker
     Private Sub btnFixAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFixAll.Click
         Dim i As Integer
         Dim row As Integer
-        Dim vby As ListViewItem
+        Dim item As ListViewItem
 
         If tssMessage.BackColor <> Color.Orange Then
             tssMessage.BackColor = Color.Orange
             tssMessage.Text = "Wait..."
-            For Each vby In lvwChecker.Items
+            For Each item In lvwChecker.Items
                 ' Every row is written except those marked "W", so blank and "X" rows are both
                 ' included.
-                If vby.SubItems(6).Text <> "W" Then
-                    row = CInt(CDbl(vby.Text) - 1)
+                If item.SubItems(6).Text <> "W" Then
+                    row = CInt(CDbl(item.Text) - 1)
                     UpdateRegisterValue(CheckerList(row).Register, CheckerList(row).NewValue)
                 End If
             Next
@@ -108,26 +108,26 @@ Partial Public Class BaxterChecker
     'Initialise values when configuration checker form is opened
     Private Sub ConfigurationChecker_Load(ByVal sender As Object, ByVal e As EventArgs)
         Dim a As Integer
-        Dim newList As ListViewItem
-        Dim x As String
-        Dim y As String
-        Dim z As String
+        Dim newItem As ListViewItem
+        Dim hexAddress As String
+        Dim highBit As String
+        Dim lowBit As String
         Dim backColors() As Color = {Color.White, Color.LightGray}
 
         For a = 0 To (TotalCheckerList - 1)
-            newList = Me.lvwChecker.Items.Add((a + 1).ToString)
-            newList.SubItems.Add(CheckerList(a).Register.Name)
-            x = Hex(CheckerList(a).Register.Address)
+            newItem = Me.lvwChecker.Items.Add((a + 1).ToString)
+            newItem.SubItems.Add(CheckerList(a).Register.Name)
+            hexAddress = Hex(CheckerList(a).Register.Address)
             ' Offset counts from bit 7 down. For example, Offset 2 and Length 3 show as [5:3].
-            y = (7 - (CheckerList(a).Register.Offset)).ToString
-            z = (8 - CheckerList(a).Register.Offset - CheckerList(a).Register.Length).ToString
-            newList.SubItems.Add("x" & x & "[" & y & ":" & z & "]")
-            newList.SubItems.Add(CheckerList(a).Value.ToString)
-            newList.SubItems.Add(CheckerList(a).NewValue.ToString)
-            newList.SubItems.Add(CheckerList(a).Explained)
+            highBit = (7 - (CheckerList(a).Register.Offset)).ToString
+            lowBit = (8 - CheckerList(a).Register.Offset - CheckerList(a).Register.Length).ToString
+            newItem.SubItems.Add("x" & hexAddress & "[" & highBit & ":" & lowBit & "]")
+            newItem.SubItems.Add(CheckerList(a).Value.ToString)
+            newItem.SubItems.Add(CheckerList(a).NewValue.ToString)
+            newItem.SubItems.Add(CheckerList(a).Explained)
             ' Column 6 starts blank, meaning the row is unmarked.
-            newList.SubItems.Add("")
-            newList.SubItems.Item(0).BackColor = backColors(a Mod 2)
+            newItem.SubItems.Add("")
+            newItem.SubItems.Item(0).BackColor = backColors(a Mod 2)
         Next a
     End Sub
 End Class
