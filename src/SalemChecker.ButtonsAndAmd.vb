@@ -33,19 +33,19 @@ Partial Public Class SalemChecker
                 End If
             Next objitem
 
-            Dim trk As Integer
+            Dim writeResult As Integer
             ' The device block is written only when i2cOK equals 2. In any other state the status
             ' reads "Ready" without a device write.
             If (Device(SelectedDeviceIndex).i2cOK = 2) Then
                 ' This is sent once after the loop, so it goes out even when no row was updated.
-                trk = UsbCommandModule.i2cWriteBlockRegister(0, &H100)  ' write chunk0  at 100h
+                writeResult = UsbCommandModule.i2cWriteBlockRegister(0, &H100)  ' write chunk0  at 100h
                 ' 0 means success and -1 is reported as a USB problem. Every other nonzero code is
                 ' reported as a supply or I2C address problem. Red text stays until a later
                 ' success sets it back to black.
-                If trk = 0 Then
+                If writeResult = 0 Then
                     tssMessage.Text = "Ready"
                     tssMessage.ForeColor = Color.Black
-                ElseIf trk = -1 Then
+                ElseIf writeResult = -1 Then
                     tssMessage.Text = "Check USB cable connections"
                     tssMessage.ForeColor = Color.Red
                 Else
@@ -78,13 +78,13 @@ Partial Public Class SalemChecker
                 End If
             Next objitem
 
-            Dim trk As Integer
+            Dim writeResult As Integer
             If (Device(SelectedDeviceIndex).i2cOK = 2) Then
-                trk = UsbCommandModule.i2cWriteBlockRegister(0, &H100)  ' write chunk0  at 100h
-                If trk = 0 Then
+                writeResult = UsbCommandModule.i2cWriteBlockRegister(0, &H100)  ' write chunk0  at 100h
+                If writeResult = 0 Then
                     tssMessage.Text = "Ready"
                     tssMessage.ForeColor = Color.Black
-                ElseIf trk = -1 Then
+                ElseIf writeResult = -1 Then
                     tssMessage.Text = "Check USB cable connections"
                     tssMessage.ForeColor = Color.Red
                 Else

@@ -87,9 +87,9 @@ Partial Public Class SalemChecker
         'check "suggested" vs "recommended" iscale & igain values
 
 
-        Dim Igain As Single
-        Dim tmpSingle As Single
-        Dim tmpInt As Integer
+        Dim Iscale As Single
+        Dim iGainFactor As Single
+        Dim iGainCode As Integer
         Dim Iscale_MSB As Integer
         Dim Iscale_LSB As Integer
         Dim Iripple As Integer
@@ -104,20 +104,20 @@ Partial Public Class SalemChecker
         ' example, OCP register 30 (60), 6 phases and LL register 20 (0.5) give 180, which selects
         ' code 1 and gain 4.
         Iripple = ocp_tH * NumberOfPhases * LL_REG
-        ' tmpInt is the register code and tmpSingle the matching gain: code 2 is gain 8, code 1 is
-        ' gain 4 and code 0 is gain 2. The two must stay paired.
+        ' iGainCode is the register code and iGainFactor the matching gain: code 2 is gain 8,
+        ' code 1 is gain 4 and code 0 is gain 2. The two must stay paired.
         If Iripple < 120 Then 'amp
-            tmpInt = 2
-            tmpSingle = 8
+            iGainCode = 2
+            iGainFactor = 8
         ElseIf Iripple < 240 Then 'amp
-            tmpInt = 1
-            tmpSingle = 4
+            iGainCode = 1
+            iGainFactor = 4
         Else
-            tmpInt = 0
-            tmpSingle = 2
+            iGainCode = 0
+            iGainFactor = 2
         End If
 
-        CheckRegisterValue(Salem.LOOP_1_I_GAIN, tmpInt, "Recommended loop 1 Igain value")
+        CheckRegisterValue(Salem.LOOP_1_I_GAIN, iGainCode, "Recommended loop 1 Igain value")
 
         ' A zero loadline would make the formula below divide by zero, so a fixed per-mode
         ' constant takes the place of 1023 × LL_REG × 0.001. The constants equal 1023 × 0.0008,
@@ -126,26 +126,26 @@ Partial Public Class SalemChecker
             Select Case Mode
                 Case "VR12"
                     ' For example, VR12 with gain 8 gives 1.25 / 6.5472 × 2048 ≈ 391.
-                    Igain = CSng((1.25 / (0.8184000000000001 * tmpSingle)) * 2048)
+                    Iscale = CSng((1.25 / (0.8184000000000001 * iGainFactor)) * 2048)
                 Case "VR125"
-                    Igain = CSng((1.25 / (1.0741500000000002 * tmpSingle)) * 2048)
+                    Iscale = CSng((1.25 / (1.0741500000000002 * iGainFactor)) * 2048)
                 Case "VR13", "IMVP8"
-                    Igain = CSng((1.25 / (1.0230000000000001 * tmpSingle)) * 2048)
+                    Iscale = CSng((1.25 / (1.0230000000000001 * iGainFactor)) * 2048)
                 Case Else
-                    Igain = CSng((1.25 / (0.8184000000000001 * tmpSingle)) * 2048)
+                    Iscale = CSng((1.25 / (0.8184000000000001 * iGainFactor)) * 2048)
             End Select
         Else
             ' With a loadline, the suggested Iscale is 1.25 / (1023 × LL_REG × 0.001 × gain) ×
             ' 2048. For example, LL_REG 0.5 with gain 4 gives 1.25 / 2.046 × 2048 ≈ 1251.
-            Igain = CSng((1.25 / (1023 * LL_REG * 0.001 * tmpSingle)) * 2048)
+            Iscale = CSng((1.25 / (1023 * LL_REG * 0.001 * iGainFactor)) * 2048)
 
         End If
 
         ' Int2Bin gives a 13-character string, so the first 5 characters are the MSB field and the
         ' last 8 the LSB field. For example, 391 splits into MSB 1 and LSB 135 (1 × 256 + 135 =
         ' 391).
-        Iscale_MSB = Bin2Int(Int2Bin(CInt(Igain), 13).Substring(0, 5), False)
-        Iscale_LSB = Bin2Int(Int2Bin(CInt(Igain), 13).Substring(5), False)
+        Iscale_MSB = Bin2Int(Int2Bin(CInt(Iscale), 13).Substring(0, 5), False)
+        Iscale_LSB = Bin2Int(Int2Bin(CInt(Iscale), 13).Substring(5), False)
 
 
         CheckRegisterValue(Salem.LOOP_1_ISCALE_MSB, Iscale_MSB, "Recommended loop 1 Iscale MSB value")
@@ -161,37 +161,37 @@ Partial Public Class SalemChecker
 
         Iripple = ocp_tH * NumberOfPhases * LL_REG
         If Iripple < 120 Then 'amp
-            tmpInt = 2
-            tmpSingle = 8
+            iGainCode = 2
+            iGainFactor = 8
         ElseIf Iripple < 240 Then 'amp
-            tmpInt = 1
-            tmpSingle = 4
+            iGainCode = 1
+            iGainFactor = 4
         Else
-            tmpInt = 0
-            tmpSingle = 2
+            iGainCode = 0
+            iGainFactor = 2
         End If
-        CheckRegisterValue(Salem.LOOP_2_I_GAIN, tmpInt, "Recommended loop 2 Igain value")
+        CheckRegisterValue(Salem.LOOP_2_I_GAIN, iGainCode, "Recommended loop 2 Igain value")
 
 
         If LL_REG = 0 Then 'assume there is no loadline
             Select Case Mode
                 Case "VR12"
-                    Igain = CSng((1.25 / (0.8184000000000001 * tmpSingle)) * 2048)
+                    Iscale = CSng((1.25 / (0.8184000000000001 * iGainFactor)) * 2048)
                 Case "VR125"
-                    Igain = CSng((1.25 / (1.0741500000000002 * tmpSingle)) * 2048)
+                    Iscale = CSng((1.25 / (1.0741500000000002 * iGainFactor)) * 2048)
                 Case "VR13", "IMVP8"
-                    Igain = CSng((1.25 / (1.0230000000000001 * tmpSingle)) * 2048)
+                    Iscale = CSng((1.25 / (1.0230000000000001 * iGainFactor)) * 2048)
                 Case Else
-                    Igain = CSng((1.25 / (0.8184000000000001 * tmpSingle)) * 2048)
+                    Iscale = CSng((1.25 / (0.8184000000000001 * iGainFactor)) * 2048)
 
             End Select
         Else
-            Igain = CSng((1.25 / (1023 * LL_REG * 0.001 * tmpSingle)) * 2048)
+            Iscale = CSng((1.25 / (1023 * LL_REG * 0.001 * iGainFactor)) * 2048)
 
         End If
 
-        Iscale_MSB = Bin2Int(Int2Bin(CInt(Igain), 13).Substring(0, 5), False)
-        Iscale_LSB = Bin2Int(Int2Bin(CInt(Igain), 13).Substring(5), False)
+        Iscale_MSB = Bin2Int(Int2Bin(CInt(Iscale), 13).Substring(0, 5), False)
+        Iscale_LSB = Bin2Int(Int2Bin(CInt(Iscale), 13).Substring(5), False)
 
 
         CheckRegisterValue(Salem.LOOP_2_ISCALE_MSB, Iscale_MSB, "Recommended loop 2 Iscale MSB value")
