@@ -444,7 +444,7 @@ Partial Public Class BaxterPIDUC
         Dim yc As Integer = picBodePlot.Height - yOffset
 
         'Horizontal Lines and text of graph
-        For sectiony = CInt(-5) To CInt(5)
+        For sectiony = -5 To 5
             'Formatting of vertical text
             If sectiony < 0 Then
                 gBode.DrawString(sectiony * 10, shFmtFont, Brushes.Green, 13, yc - 6)
@@ -466,7 +466,7 @@ Partial Public Class BaxterPIDUC
         gBode.ResetTransform()
         yc = picBodePlot.Height - yOffset
 
-        For sectionY = CInt(-5) To CInt(5)
+        For sectionY = -5 To 5
             'Formatting of vertical phase text on the right of graph
             gBode.DrawString(sectionY * (360 \ 10), shFmtFont, Brushes.Magenta, picBodePlot.Width - rightxOffset + 3, yc - 6)
             yc -= sectionHeight
@@ -476,14 +476,14 @@ Partial Public Class BaxterPIDUC
         Dim pixelInc As Integer
         Dim inc As Single = xOff / 3
         Dim xo As Integer = CInt(xOffset + inc)
-        For section = 0 To CInt(1)
+        For section = 0 To 1
             gBode.DrawLine(magLogVerticalgrid, xo, picBodePlot.Height - yOffset, xo, rightyOffset)
             xo += CInt(inc)
         Next
 
-        For section = 0 To CInt(2)
+        For section = 0 To 2
             sectionStartPos = CInt(xOffset + CInt(inc * section))
-            For logValue = CInt(2) To CInt(9)
+            For logValue = 2 To 9
                 ' Minor lines sit at log10(2..9) of a decade; with a 200 px decade, the line for 2
                 ' is 60 px in.
                 pixelInc = CInt(System.Math.Log10(logValue) * inc)
@@ -496,7 +496,7 @@ Partial Public Class BaxterPIDUC
         Dim ypArray = CInt(picBodePlot.Height - yOffset + 5)
 
         'X axis below of graph
-        For i = CInt(0) To CInt(2)
+        For i = 0 To 2
             ' The axis spans three decades from 1 kHz, labelled 1K, 10K and 100K, with 1M at the
             ' right edge.
             gBode.DrawString(Math.Pow(10, i) & "K", shFmtFont, Brushes.Black, xpArray, ypArray)
@@ -512,7 +512,7 @@ Partial Public Class BaxterPIDUC
         Dim startLinePoint As Point = New Point(startPoint.X, startPoint.Y - sectionHeight)
         Dim endLinePoint = New Point(endPoint.X, startPoint.Y - sectionHeight)
 
-        For JCount = 1 To CInt(9)
+        For JCount = 1 To 9
             ' The fifth line is the middle of the plot, which is 0 dB and 0°.
             If JCount = 5 Then
                 gBode.DrawLine(magHorizontalLineZero, startLinePoint, endLinePoint)
@@ -550,7 +550,7 @@ Partial Public Class BaxterPIDUC
         Dim rightyOffset As Single = 20
         Dim h = picBodePlot.Height - (rightyOffset + yOffset) 'Height of graph area'
         Dim w = picBodePlot.Width - (xOffset + rightxOffset) 'Width of graph area'
-        Dim pixelInc1 = CSng(w / 270)
+        Dim pixelInc1 = w / 270
 
         ' Generate grid coordinates on x-axis for three decades (90 divisions each)
         Dim xGridCoordinate() As Integer
@@ -564,12 +564,12 @@ Partial Public Class BaxterPIDUC
 
         'Initialize the frequency gridlines
         Dim i = 0
-        For j = 0 To CInt(2)
+        For j = 0 To 2
             'Display grids between Decade
             SectionStartPos = xOffset + Math.Round(SectionWidth * j)
             xGridCoordinate(i) = SectionStartPos
             i += 1
-            For k = 1 To CInt(89)
+            For k = 1 To 89
                 ' Example: k = 10 is twice the decade start, so it sits log10(2) ≈ 30% across the
                 ' section.
                 xGridCoordinate(i) = SectionStartPos + Math.Round(System.Math.Log10(1 + k / 10) * SectionWidth)
@@ -581,14 +581,14 @@ Partial Public Class BaxterPIDUC
         ' Calculating offset on y-axis for every 1dB change
         Dim pixelIncMag As Single = h / 100
         ' Graph x-axis coordinate initialization
-        Dim x1 As Single = xGridCoordinate(CInt(0))
-        Dim x2 As Single = xGridCoordinate(CInt(1))
+        Dim x1 As Single = xGridCoordinate(0)
+        Dim x2 As Single = xGridCoordinate(1)
         Dim y1 As Single
         ' 50 dB maps to the top edge and −50 dB to the bottom. With h = 300, 0 dB lands 150 px
         ' below the top.
-        y1 = CSng(((50 - bodeGain(CInt(0))) * pixelIncMag)) + rightyOffset
+        y1 = ((50 - bodeGain(0)) * pixelIncMag) + rightyOffset
         Dim Y2 As Single
-        Y2 = CSng(((50 - bodeGain(CInt(1))) * pixelIncMag)) + rightyOffset
+        Y2 = ((50 - bodeGain(1)) * pixelIncMag) + rightyOffset
 
         ' Drawing the gain curve
 
@@ -605,7 +605,7 @@ Partial Public Class BaxterPIDUC
             x1 = xGridCoordinate(i)
             x2 = xGridCoordinate(i + 1)
             y1 = Y2
-            Y2 = CSng(((50 - bodeGain(i + 1)) * pixelIncMag)) + rightyOffset
+            Y2 = ((50 - bodeGain(i + 1)) * pixelIncMag) + rightyOffset
             autoScroll1 = y1 > rightyOffset And Y2 > rightyOffset And y1 < (picBodePlot.Height - yOffset) And Y2 < (picBodePlot.Height - yOffset)
             If autoScroll1 Then
                 GainGrphPath.AddLine(x1, y1, x2, Y2)
@@ -623,11 +623,11 @@ Partial Public Class BaxterPIDUC
 
         pixelIncMag = h / 360
         ' Graph x-axis coordinate initialization
-        x1 = xGridCoordinate(CInt(0))
-        x2 = xGridCoordinate(CInt(1))
+        x1 = xGridCoordinate(0)
+        x2 = xGridCoordinate(1)
         ' Graph y-axis coordinate initialization
-        y1 = CSng(((180 - bodePhase(CInt(0))) * pixelIncMag)) + rightyOffset
-        Y2 = CSng(((180 - bodePhase(CInt(1))) * pixelIncMag)) + rightyOffset
+        y1 = ((180 - bodePhase(0)) * pixelIncMag) + rightyOffset
+        Y2 = ((180 - bodePhase(1)) * pixelIncMag) + rightyOffset
         ' Drawing phase curve.
         Dim PhaseGrphPath As New Drawing2D.GraphicsPath
         ' Phase segments are dropped only when an end lies above the top edge.
@@ -639,7 +639,7 @@ Partial Public Class BaxterPIDUC
             x1 = xGridCoordinate(i)
             x2 = xGridCoordinate(i + 1)
             y1 = Y2
-            Y2 = CSng(((180 - bodePhase(i + 1)) * pixelIncMag)) + rightyOffset
+            Y2 = ((180 - bodePhase(i + 1)) * pixelIncMag) + rightyOffset
             If y1 > rightyOffset And Y2 > rightyOffset Then
                 PhaseGrphPath.AddLine(x1, y1, x2, Y2)
             End If

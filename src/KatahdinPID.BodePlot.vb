@@ -67,7 +67,7 @@ Partial Public Class KatahdinPID
 
         'adds rotated rt-hand-axis label
         gBode.RotateTransform(90)
-        gBode.TranslateTransform(CInt(picBodePlot.Width - 10), topIndent + CInt(vHgt / 2), Drawing2D.MatrixOrder.Append)
+        gBode.TranslateTransform(picBodePlot.Width - 10, topIndent + CInt(vHgt / 2), Drawing2D.MatrixOrder.Append)
         gBode.DrawString("Phase (deg)", axisFont, Brushes.Magenta, 0, 0, s)
         gBode.ResetTransform()
         yCurlocation = picBodePlot.Height - bottomIndent
@@ -106,7 +106,7 @@ Partial Public Class KatahdinPID
             gBode.DrawString(10 ^ xIndx & "K", axisFont, Brushes.Black, curXpt, yCurlocation)
             curXpt += hSpacing - 3
         Next
-        gBode.DrawString("Freq (Hz)", fontSize11, Brushes.Black, leftIndent + CInt(hWdth / 2) - 20, CInt(yCurlocation + 10))
+        gBode.DrawString("Freq (Hz)", fontSize11, Brushes.Black, leftIndent + CInt(hWdth / 2) - 20, yCurlocation + 10)
 
         'draws horizontal grid lines
         Dim starboardbottom, portboardbottom As Point, starboardTop, portboardTop As Point

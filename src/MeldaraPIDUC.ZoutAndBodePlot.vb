@@ -299,7 +299,7 @@ Partial Public Class MeldaraPIDUC
             Else
                 gBode.DrawString(count * 10, YFont, Brushes.Green, 17, tempY - 6)
             End If
-            tempY = CInt(tempY - VerticalInterval)
+            tempY = tempY - VerticalInterval
         Next
 
 
@@ -324,7 +324,7 @@ Partial Public Class MeldaraPIDUC
 
             '2nd Y axis gradations
             gBode.DrawString(count * 36, YFont, Brushes.Magenta, picBodePlot.Width - rtMargin + 3, tempY - 6)
-            tempY = CInt(tempY - VerticalInterval)
+            tempY = tempY - VerticalInterval
         Next
 
         'drawing decade major lines
@@ -334,7 +334,7 @@ Partial Public Class MeldaraPIDUC
         For i = 0 To 1
 
             gBode.DrawLine(pGridPen, X, picBodePlot.Height - tpMargin, X, btmMargin)
-            X = CInt(X + CInt(curpos))
+            X = X + CInt(curpos)
 
         Next
 
@@ -347,7 +347,7 @@ Partial Public Class MeldaraPIDUC
 
                 ' Minor lines sit at 2 to 9 times the decade start, placed at log10(j) of the
                 ' decade width.
-                X = CInt(localX + CInt((Math.Log10(j) * curpos)))
+                X = localX + CInt((Math.Log10(j) * curpos))
                 gBode.DrawLine(pHertzPen, X, picBodePlot.Height - tpMargin, X, btmMargin)
 
             Next
@@ -361,7 +361,7 @@ Partial Public Class MeldaraPIDUC
         For i = 0 To 2 'decides the frequency scale
 
             gBode.DrawString((10 ^ i) & "K", YFont, Brushes.Black, tempY, y)
-            tempY = CInt(tempY + (AxisHInterval - 3))
+            tempY = tempY + (AxisHInterval - 3)
 
         Next
 
@@ -447,8 +447,8 @@ Partial Public Class MeldaraPIDUC
         x2 = point(1)
 
         ' +50 dB maps to the top border and -50 dB to the bottom, so 0 dB lands at mid-height.
-        y1 = CSng(((50 - bodeGain(0)) * unitPerDbY)) + btmMargin
-        y2 = CSng(((50 - bodeGain(1)) * unitPerDbY)) + btmMargin
+        y1 = ((50 - bodeGain(0)) * unitPerDbY) + btmMargin
+        y2 = ((50 - bodeGain(1)) * unitPerDbY) + btmMargin
 
 
         myGraph = New GraphicsPath()
@@ -464,7 +464,7 @@ Partial Public Class MeldaraPIDUC
             ' Each segment starts at the previous end point, so only one new value is read per
             ' step.
             y1 = y2
-            y2 = CSng(((50 - bodeGain(i + 1)) * unitPerDbY)) + btmMargin
+            y2 = ((50 - bodeGain(i + 1)) * unitPerDbY) + btmMargin
 
             bExecute = (y1 > btmMargin And y2 > btmMargin And y1 < picBodePlot.Height - tpMargin And y2 < picBodePlot.Height - tpMargin)
             If bExecute Then myGraph.AddLine(x1, y1, x2, y2)
@@ -481,8 +481,8 @@ Partial Public Class MeldaraPIDUC
         x1 = point(0)
         x2 = point(1)
 
-        y1 = CSng(((180 - bodePhase(0)) * unitPerDegreeY)) + btmMargin
-        y2 = CSng(((180 - bodePhase(1)) * unitPerDegreeY)) + btmMargin
+        y1 = ((180 - bodePhase(0)) * unitPerDegreeY) + btmMargin
+        y2 = ((180 - bodePhase(1)) * unitPerDegreeY) + btmMargin
 
         myGraph1 = New GraphicsPath()
         ' Phase segments are dropped only when they reach above the top border.
@@ -493,7 +493,7 @@ Partial Public Class MeldaraPIDUC
             x1 = point(i)
             x2 = point(i + 1)
             y1 = y2
-            y2 = CSng(((180 - bodePhase(i + 1)) * unitPerDegreeY)) + btmMargin
+            y2 = ((180 - bodePhase(i + 1)) * unitPerDegreeY) + btmMargin
             If y1 > btmMargin And y2 > btmMargin Then myGraph1.AddLine(x1, y1, x2, y2)
 
         Next
