@@ -507,7 +507,6 @@ Partial Public Class SvidRegMapControls
     ''' numTrys of 0 or less skips the wrong tries. It ends by writing 15 to register 43.
     ''' </summary>
     Private Function testPwTrys(ByVal numTrys As Int32, ByVal userRegs As List(Of Int32), ByVal trimRegs As List(Of Int32), ByVal cnfgRegs As List(Of Int32)) As String
-        Dim result As String = ""
         Dim desc1 As String = ""
         Dim desc2 As String = ""
         Dim desc3 As String = ""
@@ -548,8 +547,7 @@ Partial Public Class SvidRegMapControls
         acadiaI2CWriteDataToInitial()
         performWrite(deviceAddress, 43, 15)
 
-        result = desc1 + vbCrLf + desc2 + vbCrLf + desc3 + vbCrLf
-        Return result
+        Return desc1 + vbCrLf + desc2 + vbCrLf + desc3 + vbCrLf
 
     End Function
 #End Region

@@ -285,8 +285,7 @@ Partial Public Class SvidRegMapControls
         deviceFamily = cboDeviceFamily.Text
         ' The text box is read as hex by prefixing "&H", so "2A" becomes 42. Text that is not hex
         ' makes CInt throw.
-        Dim temp As String = "&H" & txtDeviceAddress.Text
-        deviceAddress = CInt(temp)
+        deviceAddress = CInt("&H" & txtDeviceAddress.Text)
         protType = cboProtectionType.SelectedIndex
 
         ' A family name not listed here leaves every list and register field as an earlier run set
