@@ -334,7 +334,7 @@ Partial Public Class AcadiaPIDUC
 
         'Calculate all of the Closed Loop Open Loop Gains
         GfbDelay = New Complex(Math.Cos(w * Gm_50), -Math.Sin(w * Gm_50))
-        Vout_Div_D = New Complex(CSng(1 / Vout), 0)
+        Vout_Div_D = New Complex(1 / Vout, 0)
         Z_Vicv = Wcs / (Wcs + s)
         Haccv_Delay = Wlpf / (Wlpf + s)
 
@@ -554,7 +554,7 @@ Partial Public Class AcadiaPIDUC
 
         'Calculate all of the Closed Loop Open Loop Gains
         GfbDelay = New Complex(Math.Cos(w * Gm_50), -Math.Sin(w * Gm_50))
-        Vout_Div_D = New Complex(CSng(1 / Vout), 0)
+        Vout_Div_D = New Complex(1 / Vout, 0)
         Z_Vicv = Wcs / (Wcs + s)
         Haccv_Delay = Wlpf / (Wlpf + s)
 

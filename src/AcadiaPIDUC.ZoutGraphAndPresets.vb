@@ -194,7 +194,7 @@ Partial Public Class AcadiaPIDUC
 
         yAxisLength = picZoutPlot.Height - (marginTop + marginBottom)
         xAxisLength = picZoutPlot.Width - (marginLeft + marginRight)
-        XSubGridSpacing = CSng(xAxisLength / 270)
+        XSubGridSpacing = xAxisLength / 270
 
         XMajorGrid = xAxisLength / 3
 
@@ -292,7 +292,7 @@ Partial Public Class AcadiaPIDUC
 
         yAxisLength = picZoutPlot.Height - (marginTop + marginBottom)
         xAxisLength = picZoutPlot.Width - (marginLeft + marginRight)
-        XSubGridSpacing = CSng(xAxisLength / 270)
+        XSubGridSpacing = xAxisLength / 270
 
         XMajorGrid = xAxisLength / 3
         Dim Rippleed As Boolean = False

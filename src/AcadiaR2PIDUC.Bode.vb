@@ -420,8 +420,8 @@ Partial Public Class AcadiaR2PIDUC
         Vin = CSng(nudVin.Value)
         Vout = CSng(nudVout.Value)
         d = Vout / Vin
-        Rhs = CDbl(hsMosfet(cboHsMosfet.SelectedIndex).Rds * 0.001)
-        Rls = CDbl(lsMosfet(cboLsMosfet.SelectedIndex).Rds * 0.001)
+        Rhs = hsMosfet(cboHsMosfet.SelectedIndex).Rds * 0.001
+        Rls = lsMosfet(cboLsMosfet.SelectedIndex).Rds * 0.001
         ' Duty-weighted MOSFET on-resistance shared by the phases. Example: 12 V to 1.2 V gives d
         ' = 0.1; 5 mΩ high side and 1 mΩ low side give 1.4 mΩ, or 0.35 mΩ over 4 phases. Vin and
         ' numberOfPhases must be nonzero.
@@ -619,8 +619,8 @@ Partial Public Class AcadiaR2PIDUC
         Vin = CSng(nudVin.Value)
         Vout = CSng(nudVout.Value)
         d = Vout / Vin
-        Rhs = CDbl(hsMosfet(cboHsMosfet.SelectedIndex).Rds * 0.001)
-        Rls = CDbl(lsMosfet(cboLsMosfet.SelectedIndex).Rds * 0.001)
+        Rhs = hsMosfet(cboHsMosfet.SelectedIndex).Rds * 0.001
+        Rls = lsMosfet(cboLsMosfet.SelectedIndex).Rds * 0.001
         Rd = (d * Rhs + (1 - d) * Rls) / Qn
 
         lp_ind = Lm / Qn

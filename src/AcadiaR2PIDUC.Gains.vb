@@ -31,7 +31,7 @@ Partial Public Class AcadiaR2PIDUC
                         CalculateKdAT()
                         CalculateKpole1AT()
                         CalculateKpole2AT()
-                        txtCoutAT.Text = Format(CDec(nudBank1Cap.Value * nudBank1Quantity.Value + nudBank2Cap.Value * nudBank2Quantity.Value + nudBank3Cap.Value * nudBank3Quantity.Value + nudBank4Cap.Value * nudBank4Quantity.Value), "")
+                        txtCoutAT.Text = Format(nudBank1Cap.Value * nudBank1Quantity.Value + nudBank2Cap.Value * nudBank2Quantity.Value + nudBank3Cap.Value * nudBank3Quantity.Value + nudBank4Cap.Value * nudBank4Quantity.Value, "")
                         ' Resonance is 1/(2π√(LC)), with L in nH and C in µF. For example, 100 nH
                         ' and 1000 µF give LC = 1e-10 and about 15915.2 Hz.
                         txtFoAT.Text = Format(1 / (2 * PI * Sqrt(txtLoutAT.Text * 0.000000001 * txtCoutAT.Text * 0.000001)), "##0.0")

@@ -390,8 +390,8 @@ Partial Public Class AcadiaR2PIDUC
     Private Sub btnLoadFromModelAT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadFromModelAT.Click
         ' Fsw is shown divided by 1000 and loadline multiplied by 1000. For example, Fsw 500000
         ' shows as "500".
-        txtFswAT.Text = CStr(CSng(Fsw / 1000))
-        txtLoadlineAT.Text = CStr(CSng(loadline * 1000))
+        txtFswAT.Text = CStr(Fsw / 1000)
+        txtLoadlineAT.Text = CStr(loadline * 1000)
         txtNumOfPhasesAT.Text = CStr(numberOfPhases)
 
         'Inductor
@@ -479,7 +479,7 @@ Partial Public Class AcadiaR2PIDUC
 
         ' Sums the four banks in farads and shows the result in µF. Example: one 220 µF bank plus
         ' three empty banks shows about 220.0003.
-        txtCoutAT.Text = CStr(CSng((Bank1CoutData + Bank2CoutData + Bank3CoutData + Bank4CoutData) * 1000000.0F))
+        txtCoutAT.Text = CStr((Bank1CoutData + Bank2CoutData + Bank3CoutData + Bank4CoutData) * 1000000.0F)
         ' The auto-tune compensator fields start from the current compensator controls on this
         ' page.
         SetValue(nudKpAT, CSng(nudKp.Value))

@@ -41,20 +41,20 @@ Private Sub btnWriteToModelAT_Click(sender As System.Object, e As System.EventAr
             ' 1500 kHz the half is 750 = 2*256 + 238, so the high byte is 8 + 2 = 10 and the low
             ' byte is 238. Odd values cannot be sent exactly in this range.
             temp2 = 8 + (switchFreq \ 512)
-            temp1 = CInt((switchFreq \ 2) Mod 256)
+            temp1 = (switchFreq \ 2) Mod 256
         Else
             ' Up to 1023 the value is sent unscaled. For 1000 kHz the high byte is 3 and the low
             ' byte is 232.
             temp2 = switchFreq \ 256
-            temp1 = CInt(switchFreq Mod 256)
+            temp1 = switchFreq Mod 256
         End If
 
         ' temp1 is the low byte and temp2 the high byte of the word.
         errorCode = pmbWriteWord(pmbusAddress, PMBusCommandConst.cmdFREQUENCY_SWITCH, temp1, temp2)
         If errorCode = 0 Then
             ' The text is in kHz, while the model and Fsw hold Hz.
-            Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(_loopNumber).SwitchFrequency = CDbl(txtFswAT.Text * 1000)
-            Fsw = CDbl(txtFswAT.Text * 1000)
+            Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(_loopNumber).SwitchFrequency = txtFswAT.Text * 1000
+            Fsw = txtFswAT.Text * 1000
             lblFsw.Text = "Fsw : " & Format(CInt(txtFswAT.Text), "0 KHz")
         Else
             errorMsg = "PMBus Write to FREQUENCY_SWITCH failed." & Environment.NewLine
@@ -79,8 +79,8 @@ Private Sub btnWriteToModelAT_Click(sender As System.Object, e As System.EventAr
 
         If errorCode = 0 Then
             ' The text is in mΩ, while the model and loadline hold ohms.
-            Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(_loopNumber).VoutDroop = CDbl(txtLoadlineAT.Text / 1000.0)
-            loadline = CDbl(txtLoadlineAT.Text / 1000.0)
+            Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(_loopNumber).VoutDroop = txtLoadlineAT.Text / 1000.0
+            loadline = txtLoadlineAT.Text / 1000.0
             lblLoadline.Text = "Loadline : " & Format(CSng(txtLoadlineAT.Text), "0.0 mΩ")
         Else
             errorMsg &= "PMBus Write to VOUT_DROOP failed."
@@ -96,10 +96,10 @@ Private Sub btnWriteToModelAT_Click(sender As System.Object, e As System.EventAr
         ' Choosing No here still goes on to the I2C section.
         Dim result = MsgBox("No PMBus Connection. Update model values for Switching Frequency & Loadline?", MsgBoxStyle.YesNoCancel)
         If result = MsgBoxResult.Yes Then
-            Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(_loopNumber).SwitchFrequency = CDbl(txtFswAT.Text * 1000)
-            Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(_loopNumber).VoutDroop = CDbl(txtLoadlineAT.Text / 1000.0)
-            Fsw = CDbl(txtFswAT.Text * 1000)
-            loadline = CDbl(txtLoadlineAT.Text / 1000.0)
+            Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(_loopNumber).SwitchFrequency = txtFswAT.Text * 1000
+            Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(_loopNumber).VoutDroop = txtLoadlineAT.Text / 1000.0
+            Fsw = txtFswAT.Text * 1000
+            loadline = txtLoadlineAT.Text / 1000.0
             lblFsw.Text = "Fsw : " & Format(CInt(txtFswAT.Text), "0 KHz")
             lblLoadline.Text = "Loadline : " & Format(CSng(txtLoadlineAT.Text), "0.0 mΩ")
         ElseIf result = MsgBoxResult.No Then

@@ -72,9 +72,9 @@ Partial Public Class BaxterRegisterMapUC
         ' less than the frame count.
         i = WriteFpgaFrame(3)
         Threading.Thread.Sleep(5)
-        i += WriteFpgaReg(CInt(&HE), 2)
+        i += WriteFpgaReg(&HE, 2)
         Threading.Thread.Sleep(5)
-        i += WriteFpgaReg(CInt(&HA), 1)
+        i += WriteFpgaReg(&HA, 1)
         Threading.Thread.Sleep(5)
         i += ReadFpgaRxData()
 
@@ -191,9 +191,9 @@ Partial Public Class BaxterRegisterMapUC
 
         i = WriteFpgaFrame(4)
         Threading.Thread.Sleep(5)
-        i += WriteFpgaReg(CInt(&HE), 3)
+        i += WriteFpgaReg(&HE, 3)
         Threading.Thread.Sleep(5)
-        i += WriteFpgaReg(CInt(&HA), 1)
+        i += WriteFpgaReg(&HA, 1)
         Threading.Thread.Sleep(5)
         i += ReadFpgaRxData()
 

@@ -1025,7 +1025,7 @@ Public Class ComancheChecker
         Dim loop1Ocp As Integer
         'for loop1
         vmax1 = CDbl(UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedDeviceIndex, ComancheRegisterList.Comanche.LOOP_1_OCP_THR) * 2)
-        loopLoadline1 = CDbl(UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedDeviceIndex, ComancheRegisterList.Comanche.LOOP_1_LL_REG) * 0.025)
+        loopLoadline1 = UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedDeviceIndex, ComancheRegisterList.Comanche.LOOP_1_LL_REG) * 0.025
         ' Loop 1 load figure = OCP threshold register * 2 * loop 1 phase count * LL_REG * 0.025.
         ' Example: OCP_THR 30, 6 phases and LL_REG 32 give 60 * 6 * 0.8 = 288, which falls in the
         ' top band. A zero phase count or zero loadline gives 0 and so lands in the first band.
@@ -1056,7 +1056,7 @@ Public Class ComancheChecker
         ' is 0.05 instead of 0.025, so the same register value means twice the resistance. With no
         ' loop 2 phases the product is 0 and Igain 2 is expected.
         vmax2 = CDbl(UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedDeviceIndex, ComancheRegisterList.Comanche.LOOP_2_OCP_THR) * 2)
-        loopLoadline2 = CDbl(UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedDeviceIndex, ComancheRegisterList.Comanche.LOOP_2_LL_REG) * 0.05)   'Loadline 2 is binary 40 for 2.0 mOhm
+        loopLoadline2 = UsbCommandModule.GetRegisterValue(GlobalVariables.SelectedDeviceIndex, ComancheRegisterList.Comanche.LOOP_2_LL_REG) * 0.05   'Loadline 2 is binary 40 for 2.0 mOhm
         numberOfPhases1 = GlobalVariables.Device(GlobalVariables.SelectedDeviceIndex).LoopNumber(1).NumberOfPhases
         totalLoad2 = vmax2 * numberOfPhases1 * loopLoadline2
         iGain = 0

@@ -132,27 +132,27 @@ Partial Public Class EvsanorPIDUC
         Rphase = Routup
 
         Dim Fci As Double
-        Fci = CDbl(24 * (10 ^ 6))   '24MHz
+        Fci = 24 * (10 ^ 6)   '24MHz
 
         Dim Fs As Double
         Fs = Fci
 
         Dim Fcd As Double
-        Fcd = CDbl(96 * (10 ^ 6))   '96MHz
+        Fcd = 96 * (10 ^ 6)   '96MHz
         Dim Wcd As Double
         Wcd = 2 * Math.PI * Fcd
 
         Dim Fcu As Double
-        Fcu = CDbl(10 * (10 ^ 6))   '10MHz
+        Fcu = 10 * (10 ^ 6)   '10MHz
         Dim Wcu As Double
         Wcu = 2 * Math.PI * Fcu
 
         Dim Fvp As Double
         ' Already in rad/s (2*pi*kHz*1000) and compared directly with s.
-        Fvp = CDbl(2 * Math.PI * AvpBW * (10 ^ 3))
+        Fvp = 2 * Math.PI * AvpBW * (10 ^ 3)
 
         Dim Flp1 As Double
-        Flp1 = CDbl(1 * (10 ^ 6))  '1 MHz
+        Flp1 = 1 * (10 ^ 6)  '1 MHz
 
         Dim Wofse As Double
         Wofse = 2 * Math.PI * Flp1   'rad/seg

@@ -217,8 +217,8 @@ Public Class KatahdinATA
         Dim BorderLeft As Single = 1
         Dim BorderRight As Single = 2
 
-        Dim intCenterGridHeight As Single = CSng(picUndershootThreshold.Height - (BorderRight + BorderLeft))
-        Dim intCenterGridWidth As Single = CSng(picUndershootThreshold.Width - (BorderTop + BorderBottom))
+        Dim intCenterGridHeight As Single = picUndershootThreshold.Height - (BorderRight + BorderLeft)
+        Dim intCenterGridWidth As Single = picUndershootThreshold.Width - (BorderTop + BorderBottom)
 
         Dim HorizontalStep As Single = intCenterGridHeight / 15
 
@@ -258,8 +258,8 @@ Public Class KatahdinATA
         Dim BorderLeft As Single = 2
         Dim BorderRight As Single = 2
 
-        Dim intCenterGridHeight As Single = CSng(picUndershootSlope.Height - (BorderRight + BorderLeft))
-        Dim intCenterGridWidth As Single = CSng(picUndershootSlope.Width - (BorderTop + BorderBottom))
+        Dim intCenterGridHeight As Single = picUndershootSlope.Height - (BorderRight + BorderLeft)
+        Dim intCenterGridWidth As Single = picUndershootSlope.Width - (BorderTop + BorderBottom)
 
         Dim HorizontalStep As Single = intCenterGridHeight / 14
 
@@ -297,8 +297,8 @@ Public Class KatahdinATA
         Dim BorderLeft As Single = 2
         Dim BorderRight As Single = 1
 
-        Dim intCenterGridHeight As Single = CSng(picOvershootThreshold.Height - (BorderRight + BorderLeft))
-        Dim intCenterGridWidth As Single = CSng(picOvershootThreshold.Width - (BorderTop + BorderBottom))
+        Dim intCenterGridHeight As Single = picOvershootThreshold.Height - (BorderRight + BorderLeft)
+        Dim intCenterGridWidth As Single = picOvershootThreshold.Width - (BorderTop + BorderBottom)
 
         Dim HorizontalStep As Single = intCenterGridHeight / 16
 

@@ -103,10 +103,10 @@ Public Class KatahdinDeviceMode
     ''' </summary>
     Private Function TranslateVIDOffsetToValue(ByVal inputValue As Integer) As Integer
 
-        If inputValue <= CInt(0) Then
-            TranslateVIDOffsetToValue = CInt((inputValue + CInt(35)) / CInt(5) + CInt(8))
+        If inputValue <= 0 Then
+            TranslateVIDOffsetToValue = CInt((inputValue + 35) / 5 + 8)
         Else
-            TranslateVIDOffsetToValue = CInt(inputValue / CInt(5) - CInt(1))
+            TranslateVIDOffsetToValue = CInt(inputValue / 5 - 1)
         End If
     End Function
 
@@ -117,10 +117,10 @@ Public Class KatahdinDeviceMode
     Private Function TranslateValueToVIDOffset(ByVal inputValue As Integer) As Integer
 
         Select Case inputValue
-            Case CInt(0) To CInt(7)
-                TranslateValueToVIDOffset = CInt((inputValue + CInt(1)) * CInt(5))
+            Case 0 To 7
+                TranslateValueToVIDOffset = CInt((inputValue + 1) * 5)
             Case Else
-                TranslateValueToVIDOffset = CInt(-CInt(35) + (inputValue - CInt(8)) * 5)
+                TranslateValueToVIDOffset = CInt(-35 + (inputValue - 8) * 5)
         End Select
     End Function
 

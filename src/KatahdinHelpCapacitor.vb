@@ -72,7 +72,7 @@ Public Class KatahdinHelpCapacitor
     Private Sub ListView1_click(sender As System.Object, e As System.EventArgs) Handles ListView1.Click, ListView1.SelectedIndexChanged
         If ListView1.SelectedItems.Count > 0 Then
             tssMessage.Text = "Click a Bank button to transfer the capacitor values to GUI"
-            Dim myListViewdetails As ListViewItem = CType(ListView1.SelectedItems(0), ListViewItem)
+            Dim myListViewdetails As ListViewItem = ListView1.SelectedItems(0)
             ' The subitem indexes follow the column order Type, Capacitance uF, ESR mΩ, ESL pH;
             ' the "MLCC 1206" row gives 47, 2 and 60.
             lvwCap = CSng(myListViewdetails.SubItems(1).Text)

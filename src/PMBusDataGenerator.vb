@@ -949,7 +949,7 @@ Module PMBusDataGenerator
                 Next
 
                 For thisByte = 0 To 4
-                    returnData.RemoveAt(CInt(thisByte))
+                    returnData.RemoveAt(thisByte)
                 Next
 
                 returnData.RemoveAt(255)

@@ -241,7 +241,7 @@ Partial Public Class RockyR2DesignWizard
                 Dim sOff As Series = chtOSToff.Series.Add(names(i))
                 sOff.ChartType = SeriesChartType.Line
                 sOff.Points.AddXY(0, vout) : sOff.Points.AddXY(nudToffDelay(i).Value, vout) : sOff.Points.AddXY(nudToffDelay(i).Value + nudToffFall(i).Value, 0)
-                toffXMax = CSng(Math.Max(toffXMax, nudToffDelay(i).Value + nudToffFall(i).Value))
+                toffXMax = Math.Max(toffXMax, nudToffDelay(i).Value + nudToffFall(i).Value)
             End If
             lblLoopOS(i).Text = names(i) & ": " & tonDelay.ToString & " + " & tonRise.ToString & " ms"
         Next

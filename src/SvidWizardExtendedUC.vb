@@ -670,7 +670,7 @@ Public Class SvidWizardExtendedUC
 
         Dim e2 = CType(e, KeyPressEventArgs)
 
-        If e2.KeyChar = CType(ChrW(Keys.Enter), Char) Then
+        If e2.KeyChar = ChrW(Keys.Enter) Then
             CheckWarnings()
         End If
 

@@ -388,7 +388,7 @@ Partial Module UsbCommandModule
                                 readIndex = readIndex + 1
                                 Device(deviceIndex).LoopNumber(0)(1) = CSng(myReadDataArray(readIndex) / 16)
                                 readIndex = readIndex + 1
-                                Device(deviceIndex).LoopNumber(0)(2) = CSng(((CInt(myReadDataArray(readIndex) * 256)) + CInt(myReadDataArray(readIndex + 1))) / 64)
+                                Device(deviceIndex).LoopNumber(0)(2) = CSng(((myReadDataArray(readIndex) * 256) + CInt(myReadDataArray(readIndex + 1))) / 64)
                                 readIndex = readIndex + 2
                                 Device(deviceIndex).LoopNumber(0)(3) = CSng(myReadDataArray(readIndex) / 4)
                                 readIndex = readIndex + 1
@@ -472,7 +472,7 @@ Partial Module UsbCommandModule
                         ' Eight two-byte entries; readIndex passes all 16 bytes after the loop.
                         For insideIndex = 0 To 7
                             Device(deviceIndex).PhaseCurrent(insideIndex) = CInt(myReadDataArray(readIndex + (insideIndex * 2))) * 4 +
-                                                                            CInt(myReadDataArray(readIndex + (insideIndex * 2) + 1) \ 64)
+                                                                            (myReadDataArray(readIndex + (insideIndex * 2) + 1) \ 64)
                         Next
                         readIndex = readIndex + 16
                         ' The upper four bits give loop 1's power state and the lowest two bits
@@ -502,7 +502,7 @@ Partial Module UsbCommandModule
                             ' 12, so with (2) = 1.2 and (3) = 20, (1) = 1.2 * 20 / 12 = 2.0. (0),
                             ' (2) and (3) must be set before this line.
                             If Device(deviceIndex).LoopNumber(1)(0) > 5 Then
-                                Device(deviceIndex).LoopNumber(1)(1) = CSng(Device(deviceIndex).LoopNumber(1)(2) * Device(deviceIndex).LoopNumber(1)(3) / Device(deviceIndex).LoopNumber(1)(0))
+                                Device(deviceIndex).LoopNumber(1)(1) = Device(deviceIndex).LoopNumber(1)(2) * Device(deviceIndex).LoopNumber(1)(3) / Device(deviceIndex).LoopNumber(1)(0)
                             Else
                                 Device(deviceIndex).LoopNumber(1)(1) = CSng(0)
                             End If
@@ -1129,7 +1129,7 @@ Partial Module UsbCommandModule
                         readIndex = readIndex + 1
                         ' Most-significant byte first, scaled by 1/2048: bytes 8, 0 give 2048 /
                         ' 2048 = 1.0.
-                        Device(deviceIndex).LoopNumber(0)(2) = CSng(((CInt(myReadDataArray(readIndex) * 256) + CInt(myReadDataArray(readIndex + 1))) / 2048))
+                        Device(deviceIndex).LoopNumber(0)(2) = CSng((((myReadDataArray(readIndex) * 256) + CInt(myReadDataArray(readIndex + 1))) / 2048))
                         readIndex = readIndex + 2
                         If Device(SelectedDeviceIndex).NumberOfLoops = 2 Then
                             Device(deviceIndex).LoopNumber(1)(2) = CSng(myReadDataArray(readIndex) / 64)

@@ -46,7 +46,7 @@ Module UtilityModule
                                 ' with Exit For overrides it.
                                 For i As Integer = 0 To WriteProtectValues.Count - 1
                                     If WriteProtectValues(i) = WriteProtectValue And i <> WriteProtectValues.Count - 1 Then
-                                        WriteBuffSent = {CByte(WriteProtectValues(i + 1))}
+                                        WriteBuffSent = {WriteProtectValues(i + 1)}
                                         Exit For
                                     Else
                                         WriteBuffSent = {CByte(&H80)}
@@ -332,7 +332,7 @@ Module UtilityModule
                                         ' and &H0 writes &H80.
                                         If WriteProtectValues(i) = WriteProtectValue And i <> WriteProtectValues.Count - 1 Then
                                             'get i+1(unlock) value from the list
-                                            WriteBuffSent = {CByte(WriteProtectValues(i + 1))}
+                                            WriteBuffSent = {WriteProtectValues(i + 1)}
                                             Exit For
                                         Else
                                             WriteBuffSent = {CByte(&H80)}
