@@ -4,7 +4,7 @@ Public Class AcadiaR1DeviceStatus
     Dim lvwVoltage As FlickerFreeListView
     Dim lvwFault As FlickerFreeListView
 
-    Private Sub AcadiaDeviceStatus_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub AcadiaR1DeviceStatus_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Call AddlvwCurrent()
         Call AddlvwVoltage()

@@ -7,7 +7,7 @@ Public Class AcadiaR1MicFileSelector
         End Get
     End Property
 
-    Private Sub AcadiaMicFileSelector_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub AcadiaR1MicFileSelector_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The list must hold at least one entry, or setting index 0 throws.
         cboConfigSelector.SelectedIndex = 0
     End Sub

@@ -17,7 +17,7 @@ Public Class AcadiaR2DeviceStatus
     ''' </summary>
     Dim lvwCurrent, lvwVoltage, lvwFault As FlickerFreeListView
 
-    Private Sub AcadiaDeviceStatus_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AcadiaR2DeviceStatus_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AddlvwCurrent()
         AddlvwVoltage() ' base voltage
         AddlvwFault()

@@ -11,7 +11,7 @@ Public Class AcadiaR2MicFileSelector
         End Get
     End Property
 
-    Private Sub AcadiaMicFileSelector_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AcadiaR2MicFileSelector_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The combo must already hold at least one item, or setting index 0 throws.
         cboConfigSelector.SelectedIndex = 0
     End Sub

@@ -4,7 +4,7 @@ Partial Public Class AcadieR0DeviceStatus
     Private lvwVoltage As FlickerFreeListView
     Private lvwCurrent As FlickerFreeListView
     Private lvwFault As FlickerFreeListView
-    Private Sub AcadiaDeviceStatus_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub AcadieR0DeviceStatus_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         ' The lists are built here in code, and they must exist before the timer starts because
         ' every tick writes into them by row index.
         AddlvwCurrent()

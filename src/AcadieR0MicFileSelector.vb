@@ -7,7 +7,7 @@ Public Class AcadieR0MicFileSelector
         End Get
     End Property
 
-    Private Sub AcadiaMicFileSelector_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AcadieR0MicFileSelector_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Throws unless the list already holds an item.
         cboConfigSelector.SelectedIndex = 0
     End Sub

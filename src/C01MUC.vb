@@ -115,7 +115,7 @@ Public Class C01MUC
         End If
     End Sub
 
-    Private Sub C01UC_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub C01MUC_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 

@@ -162,7 +162,7 @@ Public Class C26UC
         End If
     End Sub
 
-    Private Sub C25UC_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub C26UC_Load(sender As Object, e As EventArgs) Handles Me.Load
         AppendRegularText(txtHelp, "This is a command that is used to set the output voltage when the Operation command is set to Margin Low. The exponent is set by VOUT_MODE." & vbNewLine)
         AppendRegularText(txtHelp, "During startup and shutdown the output voltage ramps up and ramps down to and from the voltage defined by VOUT_MARGIN_Low in a time defined by (VOUT_MARGIN_Low*TON_RISE)/VOUT_COMMAND and (VOUT_MARGIN_Low*TOFF_FALL)/VOUT_COMMAND respectively. However, if this command is issued when the output is up and in steady state, the time to transition to the new commanded voltage (provided the OPERATION command is set to Margin Low) is dictated by VOUT_TRANSITION_RATE." & vbNewLine)
         AppendRegularText(txtHelp, "VOUT_MARGIN_Low is inactivated upon the negative going edge of the ENABLE pin. Upon an ensuing positive going edge on ENABLE the output will ramp to the OTP VBOOT value, and await a new VOUT_COMMAND or MARGIN command." & vbNewLine)

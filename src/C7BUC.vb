@@ -126,7 +126,7 @@ Public Class C7BUC
 
 #Region "Events"
 
-    Private Sub C78UC_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub C7BUC_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         '******************************************************************************************
         '* Purpose: Helps User on how to use the User Control
         '* Input  : None

@@ -123,7 +123,7 @@ Public Class C7CUC
         End If
     End Sub
 
-    Private Sub C78UC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub C7CUC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim helpmessage As String = _
               "Assuming that the fault or warning condition that causes a " & _
               "STATUS_INPUT bit to be set disappears, the individual bit " & _

@@ -129,7 +129,7 @@ Public Class C7EUC
     End Sub
 
 
-    Private Sub C78UC_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub C7EUC_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         AppendRegularText(txtHelp, "Assuming that the fault or warning condition " & _
                                    "that causes a STATUS_CML bit to be set disappears, the individual bit " & _
                                    "clearing mechanism can be used to clear that bit. For instance, if " & _

@@ -57,7 +57,7 @@ return1:
 return2:
     End Sub
 
-    Private Sub C8DUC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub C8EUC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         txtHelp.Clear()
         AppendRegularText(txtHelp, "The READ_TEMPERATURE_2 command returns the measured  temperature, in degrees C, with a resolution of 1 C. The two data bytes are formatted in the 11 Bit Linear Data format.")
         txtHelp.ReadOnly = True

@@ -53,7 +53,7 @@ return1:
     ''' <summary>
     ''' The help text comes only from CustomizeUC.
     ''' </summary>
-    Private Sub C8DUC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub C94UC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 End Class

@@ -71,7 +71,7 @@ Public Class C9DUC
 
     End Sub
 
-    Private Sub C8DUC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub C9DUC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         txtHelp.Clear()
 
         AppendRegularText(txtHelp, "The MFR_DATE command is used to either set or read the date the device was manufactured.")

@@ -40,7 +40,7 @@ Public Class CADUC
 
     End Sub
 
-    Private Sub C9AUC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CADUC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         txtHelp.Clear()
         AppendRegularText(txtHelp, "The IC_DEVICE_ID command is used to read the part number of the device controller IC. IC_DEVICE_ID is typically only set once, at the time of manufacture, and is read only.")
         txtHelp.ReadOnly = True

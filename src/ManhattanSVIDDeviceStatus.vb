@@ -3,7 +3,7 @@ Public Class ManhattanSVIDDeviceStatus
     Dim lvwVoltage As FlickerFreeListView
     Dim lvwFault As FlickerFreeListView
 
-    Private Sub AcadiaDeviceStatus_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ManhattanSVIDDeviceStatus_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AddlvwVoltage()
 
         AddlvwFault()

@@ -40,7 +40,7 @@ Public Class ManhattanSVIDDeviceUC
 
 
     End Sub
-    Private Sub ManhattanDeviceUC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ManhattanSVIDDeviceUC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
     Private Sub UpdateDeviceModel()

@@ -5,7 +5,7 @@ Public Class ManhattanSVIDR1DeviceStatus
     Dim lvwVoltage As FlickerFreeListView
     Dim lvwFault As FlickerFreeListView
 
-    Private Sub AcadiaDeviceStatus_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ManhattanSVIDR1DeviceStatus_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         AddlvwVoltage()
         AddlvwFault()

@@ -698,7 +698,7 @@ Public Class ManhattanSVIDRegMapNonPMBusUC
 
 #End Region
 
-    Private Sub ManhattanRegisterMapPolUC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ManhattanSVIDRegMapNonPMBusUC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AddControls()
 
     End Sub
