@@ -46,7 +46,7 @@ Public Class AcadiaDeviceUC
     ''' <summary>
     ''' Runs on a click of a tab header, so clicking the current tab refreshes it again.
     ''' </summary>
-    Private Sub tbcMain_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tbcDeviceUC.Click
+    Private Sub tbcDeviceUC_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tbcDeviceUC.Click
         Select Case tbcDeviceUC.SelectedTab.Name
             Case "tabRegisterMap"
                 ucRegisterMap.RefreshRegMap()

@@ -13,7 +13,7 @@ Public Class AcadiaPIDHelpCapacitor
     ''' Copies the cached row into bank 1 only when a row is selected. The other three handlers do
     ''' the same for banks 2 to 4.
     ''' </summary>
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles btnBank1.Click
+    Private Sub btnBank1_Click(sender As System.Object, e As System.EventArgs) Handles btnBank1.Click
         If Not myCaller Is Nothing Then
             If ListView1.SelectedItems.Count > 0 Then
                 Call SetValue(myCaller.nudBank1Cap, lvwCap)
@@ -27,7 +27,7 @@ Public Class AcadiaPIDHelpCapacitor
         End If
     End Sub
 
-    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles btnBank2.Click
+    Private Sub btnBank2_Click(sender As System.Object, e As System.EventArgs) Handles btnBank2.Click
         If Not myCaller Is Nothing Then
             If ListView1.SelectedItems.Count > 0 Then
                 Call SetValue(myCaller.nudBank2Cap, lvwCap)
@@ -40,7 +40,7 @@ Public Class AcadiaPIDHelpCapacitor
         End If
     End Sub
 
-    Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles btnBank3.Click
+    Private Sub btnBank3_Click(sender As System.Object, e As System.EventArgs) Handles btnBank3.Click
         If Not myCaller Is Nothing Then
             If ListView1.SelectedItems.Count > 0 Then
                 Call SetValue(myCaller.nudBank3Cap, lvwCap)
@@ -53,7 +53,7 @@ Public Class AcadiaPIDHelpCapacitor
         End If
     End Sub
 
-    Private Sub Button4_Click(sender As System.Object, e As System.EventArgs) Handles btnBank4.Click
+    Private Sub btnBank4_Click(sender As System.Object, e As System.EventArgs) Handles btnBank4.Click
         If Not myCaller Is Nothing Then
             If ListView1.SelectedItems.Count > 0 Then
                 Call SetValue(myCaller.nudBank4Cap, lvwCap)

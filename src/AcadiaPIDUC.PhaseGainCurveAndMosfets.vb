@@ -704,7 +704,7 @@ Partial Public Class AcadiaPIDUC
             cboHsMosfet.SelectedIndex = cboLsMosfet.SelectedIndex
         End If
     End Sub
-    Private Sub picZout_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picZoutPlot.Paint
+    Private Sub picZoutPlot_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picZoutPlot.Paint
         MyBase.OnPaint(e)
         ' Antialiasing is set before any drawing so that the grid and every curve are smoothed.
         e.Graphics.SmoothingMode = SmoothingMode.AntiAlias

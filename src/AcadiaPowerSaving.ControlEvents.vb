@@ -59,12 +59,12 @@ Partial Public Class AcadiaPowerSaving
         lblLoop1Phase7Delta.Text = ((tkbLoop1Phase1Thresh.Value + tkbLoop1Phase2Delta.Value + tkbLoop1Phase3Delta.Value + tkbLoop1Phase4Delta.Value + tkbLoop1Phase5Delta.Value + tkbLoop1Phase6Delta.Value + tkbLoop1Phase7Delta.Value) * 2).ToString + " A"
     End Sub
 
-    Private Sub nudDeOffAdj_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLoop1OffTimeAdj.ValueChanged
+    Private Sub nudLoop1OffTimeAdj_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLoop1OffTimeAdj.ValueChanged
         ' Each step is 62.5 ns. For example, 4 gives 250 ns.
         lblLoop1OffTimeAdj.Text = (CType(nudLoop1OffTimeAdj.Value, Double) * 62.5).ToString + " ns"
     End Sub
 
-    Private Sub nudDePw_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLoop1DePw.ValueChanged
+    Private Sub nudLoop1DePw_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLoop1DePw.ValueChanged
         Dim slope As Single
         Dim deGain As Single
         Dim deGain4bit As String
@@ -91,12 +91,12 @@ Partial Public Class AcadiaPowerSaving
         lblLoop1DePw.Text = Format(deGain, "0.00") + " ns"
     End Sub
 
-    Private Sub nudDeThresh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLoop1DeThresh.ValueChanged
+    Private Sub nudLoop1DeThresh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLoop1DeThresh.ValueChanged
         ' Each step is 3 mV. For example, 10 gives 30 mV.
         lblLoop1DeThresh.Text = (nudLoop1DeThresh.Value * 3).ToString + " mV"
     End Sub
 
-    Private Sub nudLeTh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLoop1LeTh.ValueChanged
+    Private Sub nudLoop1LeTh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLoop1LeTh.ValueChanged
         ' Code 15 is reserved for disabled. Other codes map to (n + 2) * 4 mV, so 0 gives 8 mV and
         ' 14 gives 64 mV.
         If nudLoop1LeTh.Value = 15 Then
@@ -106,7 +106,7 @@ Partial Public Class AcadiaPowerSaving
         End If
     End Sub
 
-    Private Sub nudNiThresh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLoop1NiThresh.ValueChanged
+    Private Sub nudLoop1NiThresh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLoop1NiThresh.ValueChanged
         ' Each step is 0.25 A. For example, 6 gives 1.5 A.
         lblLoop1NiThresh.Text = (CType(nudLoop1NiThresh.Value, Double) * 0.25).ToString + " A"
     End Sub
@@ -134,7 +134,7 @@ Partial Public Class AcadiaPowerSaving
         lblLoop2Phase3Delta.Text = ((tkbLoop2Phase1Thresh.Value + tkbLoop2Phase2Delta.Value + tkbLoop2Phase3Delta.Value) * 2).ToString + " A"
     End Sub
 
-    Private Sub nudLoop2DeOffAdj_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLoop2OffTimeAdj.ValueChanged
+    Private Sub nudLoop2OffTimeAdj_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLoop2OffTimeAdj.ValueChanged
         lblLoop2OffTimeAdj.Text = (CType(nudLoop2OffTimeAdj.Value, Double) * 62.5).ToString + " ns"
     End Sub
 

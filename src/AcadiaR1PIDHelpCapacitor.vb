@@ -9,7 +9,7 @@ Public Class AcadiaR1PIDHelpCapacitor
     ''' </summary>
     Dim lvwCap, lvwESR, lvwESL As Single
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnBank1.Click
+    Private Sub btnBank1_Click(sender As Object, e As EventArgs) Handles btnBank1.Click
         '***********************
         ' Button click to put the caps into the GUI.  If you click too fast you could be in trouble, but relax
         ' It should be fine.
@@ -29,7 +29,7 @@ Public Class AcadiaR1PIDHelpCapacitor
         End If
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles btnBank2.Click
+    Private Sub btnBank2_Click(sender As Object, e As EventArgs) Handles btnBank2.Click
         '***********************
         ' Button click to put the caps into the GUI.  If you click too fast you could be in trouble, but relax
         ' It should be fine.
@@ -46,7 +46,7 @@ Public Class AcadiaR1PIDHelpCapacitor
         End If
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles btnBank3.Click
+    Private Sub btnBank3_Click(sender As Object, e As EventArgs) Handles btnBank3.Click
         '***********************
         ' Button click to put the caps into the GUI.  If you click too fast you could be in trouble, but relax
         ' It should be fine.
@@ -63,7 +63,7 @@ Public Class AcadiaR1PIDHelpCapacitor
         End If
     End Sub
 
-    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles btnBank4.Click
+    Private Sub btnBank4_Click(sender As Object, e As EventArgs) Handles btnBank4.Click
         '***********************
         ' Button click to put the caps into the GUI.  If you click too fast you could be in trouble, but relax
         ' It should be fine.

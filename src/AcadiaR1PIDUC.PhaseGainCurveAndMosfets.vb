@@ -796,7 +796,7 @@ Partial Public Class AcadiaR1PIDUC
     ''' Anti-aliasing must be set before any drawing to affect it. The grid is drawn first, so the
     ''' curves are painted over it.
     ''' </summary>
-    Private Sub picZout_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picZoutPlot.Paint
+    Private Sub picZoutPlot_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picZoutPlot.Paint
         MyBase.OnPaint(e)
         e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
         DrawZoutGridLines(e.Graphics)

@@ -681,7 +681,7 @@ Partial Public Class AcadiaR2PIDUC
     ''' Drawing happens on every repaint of the plot box. Nothing here caches the image, so any data
     ''' the drawing routines read must be ready before the box is shown or invalidated.
     ''' </summary>
-    Private Sub picZout_Paint(sender As Object, e As PaintEventArgs) Handles picZoutPlot.Paint
+    Private Sub picZoutPlot_Paint(sender As Object, e As PaintEventArgs) Handles picZoutPlot.Paint
         MyBase.OnPaint(e)
 
         ' Set before any drawing call so the grid and both curves are all antialiased.

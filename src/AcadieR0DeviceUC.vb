@@ -26,7 +26,7 @@ Public Class AcadieR0DeviceUC
     ''' <summary>
     ''' Runs on a click of a tab header; the register map is refreshed from the device image.
     ''' </summary>
-    Private Sub tbcMain_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tbcAcadieR0DeviceUC.Click
+    Private Sub tbcAcadieR0DeviceUC_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tbcAcadieR0DeviceUC.Click
         Dim tbcTemp As TabControl = sender
         Select Case tbcTemp.SelectedTab.Name
             Case "tabRegisterMap"

@@ -757,7 +757,7 @@ Partial Public Class AcadieR0PIDUC
         End If
     End Sub
 
-    Private Sub picZout_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picZoutPlot.Paint
+    Private Sub picZoutPlot_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picZoutPlot.Paint
         MyBase.OnPaint(e)
         ' Antialiasing is set before any drawing. The grid is drawn first so the curves land on
         ' top of it.

@@ -60,7 +60,7 @@ Partial Public Class AcadieR0PowerSaving
 
 #Region "Decrementers"
 
-    Private Sub nudLoop1DeOffAdj_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudLoop1OffTimeAdj.ValueChanged
+    Private Sub nudLoop1OffTimeAdj_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudLoop1OffTimeAdj.ValueChanged
         ' Each step is 62.5 ns, so a value of 3 shows 187.5 ns.
         lblLoop1OffTimeAdj.Text = (nudLoop1OffTimeAdj.Value * 62.5).ToString & " ns"
     End Sub
@@ -118,7 +118,7 @@ Partial Public Class AcadieR0PowerSaving
 #End Region
 
 #Region "PS2"
-    Private Sub nudLoop2DeOffAdj_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudLoop2OffTimeAdj.ValueChanged
+    Private Sub nudLoop2OffTimeAdj_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudLoop2OffTimeAdj.ValueChanged
         ' Each step is 62.5 ns, the same as loop 1.
         lblLoop2OffTimeAdj.Text = (nudLoop2OffTimeAdj.Value * 62.5).ToString & " ns"
     End Sub

@@ -443,12 +443,12 @@ Partial Public Class AcadieR0Protection
         End If
     End Sub
 
-    Private Sub nudVauxUVFaultOn_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudVauxUVOnThr.ValueChanged
+    Private Sub nudVauxUVOnThr_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudVauxUVOnThr.ValueChanged
         ' Each step is 1/32 V, so 96 displays as 3.000 V.
         lblVauxUVOnThr.Text = Format(CDbl(nudVauxUVOnThr.Value) * 0.03125, "0.000") & " V"
     End Sub
 
-    Private Sub nudVauxUVFaultOff_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudVauxUVOffThr.ValueChanged
+    Private Sub nudVauxUVOffThr_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudVauxUVOffThr.ValueChanged
         lblVauxUVOffThr.Text = Format(CDbl(nudVauxUVOffThr.Value) * 0.03125, "0.000") & " V"
     End Sub
 

@@ -28,7 +28,7 @@ Public Class BaxterDeviceUC
     ''' Runs on a click of a tab header, so clicking the current tab refreshes again; SelectTab in
     ''' the constructor does not raise it, hence the separate UpdateDeviceModel call there.
     ''' </summary>
-    Private Sub tbcMain_Click(ByVal sender As Object, e As EventArgs) Handles tbcBaxterDeviceUC.Click
+    Private Sub tbcBaxterDeviceUC_Click(ByVal sender As Object, e As EventArgs) Handles tbcBaxterDeviceUC.Click
         'check which tab
         Dim tbcTemp As TabControl = sender
         ' Matched against the designer Name strings, so renaming a tab page silently skips its

@@ -655,7 +655,7 @@ Partial Public Class BaxterPIDUC
 
     End Sub 'cboLsMosfet_SelectedIndexChanged
 
-    Private Sub picZout_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picZoutPlot.Paint
+    Private Sub picZoutPlot_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picZoutPlot.Paint
 
         MyBase.OnPaint(e)
         ' Set before any drawing call so that the grid and every curve share the same smoothing.
@@ -670,6 +670,6 @@ Partial Public Class BaxterPIDUC
         'Draw the Maximum filter load current curve
         DrawZoutLCCurve(e.Graphics)
 
-    End Sub 'picZout_Paint
+    End Sub 'picZoutPlot_Paint
 
 End Class 'BaxterPIDUC

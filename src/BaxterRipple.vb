@@ -1,6 +1,6 @@
 Public Class BaxterRipple
 
-    Private Sub btnCapacitor1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalculate.Click
+    Private Sub btnCalculate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalculate.Click
 
         Dim CapOutside, CapInside As Double
         Dim CapESR, CapESL As Double

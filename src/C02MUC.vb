@@ -25,7 +25,7 @@ Public Class C02MUC
 
     End Sub
 
-    Private Sub comboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboOnOffConfigSetting.SelectedIndexChanged
+    Private Sub cboOnOffConfigSetting_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboOnOffConfigSetting.SelectedIndexChanged
         ' Every setting but start when power present enables the stop mode box, as setBitString
         ' needs it for them. The box has one item, so index 0 is hard stop.
         If cboOnOffConfigSetting.SelectedIndex = 1 Or cboOnOffConfigSetting.SelectedIndex = 2 Or cboOnOffConfigSetting.SelectedIndex = 3 Then

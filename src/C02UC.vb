@@ -43,7 +43,7 @@ Public Class C02UC
 
     End Sub
 
-    Private Sub comboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboOnOffConfigSetting.SelectedIndexChanged
+    Private Sub cboOnOffConfigSetting_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboOnOffConfigSetting.SelectedIndexChanged
 
         ' Stop mode is selectable for every mode but start when power present, as setBitString
         ' needs it for them. When it has no selection yet it defaults to Hard Stop, so a later

@@ -220,7 +220,7 @@ Public Class C24UC
 
     End Sub
     
-    Private Sub nudVout_LostFocus1(sender As Object, e As System.EventArgs) Handles nudVoutMax.LostFocus
+    Private Sub nudVoutMax_LostFocus(sender As Object, e As System.EventArgs) Handles nudVoutMax.LostFocus
         ' Controls(1) is the edit box. When the user clears the text, Value keeps its old number,
         ' so 0 is set to match.
         If nudVoutMax.Controls(1).Text = "" Then

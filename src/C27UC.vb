@@ -339,7 +339,7 @@ Public Class C27UC
 
     End Sub
 
-    Private Sub nudVout_LostFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudTransitionRate.LostFocus
+    Private Sub nudTransitionRate_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudTransitionRate.LostFocus
 
         ' Controls(1) is the control's text entry part. If it has been cleared, the value is set
         ' back to 0 so the text and Value agree.

@@ -151,7 +151,7 @@ Public Class C28UC
         txtHelp.ReadOnly = True
     End Sub
 
-    Private Sub nudVout_LostFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudVoutDroop.LostFocus
+    Private Sub nudVoutDroop_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudVoutDroop.LostFocus
         ' Resets an emptied entry box to 0 so the text and Value agree.
         If nudVoutDroop.Controls.Item(1).Text = "" Then
             SetValue(nudVoutDroop, 0)

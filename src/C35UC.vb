@@ -201,7 +201,7 @@ Public Class C35UC
 
     End Sub
 
-    Private Sub nudVout_LostFocus1(sender As Object, e As EventArgs) Handles nudVinOn.LostFocus
+    Private Sub nudVinOn_LostFocus(sender As Object, e As EventArgs) Handles nudVinOn.LostFocus
         ' Controls(1) is the edit box. Emptying it does not change Value, so forcing 0 keeps the
         ' shown text and Value in step.
         If nudVinOn.Controls(1).Text = "" Then

@@ -180,7 +180,7 @@ Public Class C36UC
 
     End Sub
 
-    Private Sub nudVout_LostFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudVinOff.LostFocus
+    Private Sub nudVinOff_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudVinOff.LostFocus
         ' Controls.Item(1) is the spinner's edit box; an emptied box is set back to 0 instead of
         ' staying blank.
         If (nudVinOff.Controls.Item(1).Text = "") Then SetValue(nudVinOff, 0)

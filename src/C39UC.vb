@@ -306,7 +306,7 @@ Public Class C39UC
 
     End Sub
 
-    Private Sub nudVout_LostFocus1(sender As Object, e As EventArgs) Handles nudIoutCalOffset.LostFocus
+    Private Sub nudIoutCalOffset_LostFocus(sender As Object, e As EventArgs) Handles nudIoutCalOffset.LostFocus
         ' An emptied entry becomes 0, which lies inside every range set in CustomizeUC.
         If nudIoutCalOffset.Controls(1).Text = "" Then
             SetValue(nudIoutCalOffset, 0)

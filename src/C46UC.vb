@@ -354,7 +354,7 @@ Public Class C46UC
         txtHelp.ReadOnly = True
     End Sub
 
-    Private Sub nudVout_LostFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudIoutOCFaultLimit.LostFocus
+    Private Sub nudIoutOCFaultLimit_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudIoutOCFaultLimit.LostFocus
         ' Controls(1) is the box's text field. Clearing it leaves Value unchanged, so resetting to
         ' 0 keeps the shown text and Value in agreement.
         If nudIoutOCFaultLimit.Controls(1).Text = "" Then

@@ -324,7 +324,7 @@ Public Class C4AUC
 
     End Sub
 
-    Private Sub nudVout_LostFocus1(sender As Object, e As EventArgs) Handles nudIoutOCWarnLimit.LostFocus
+    Private Sub nudIoutOCWarnLimit_LostFocus(sender As Object, e As EventArgs) Handles nudIoutOCWarnLimit.LostFocus
         ' If the typed text is left blank, the field is set to 0 on losing focus, so Value and the
         ' displayed text agree.
         If nudIoutOCWarnLimit.Controls(1).Text = "" Then

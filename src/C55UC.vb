@@ -242,7 +242,7 @@ Public Class C55UC
         txtHelp.ReadOnly = True
     End Sub
 
-    Private Sub nudVout_LostFocus1(sender As System.Object, e As System.EventArgs) Handles nudVinOVFaultLimit.LostFocus
+    Private Sub nudVinOVFaultLimit_LostFocus(sender As System.Object, e As System.EventArgs) Handles nudVinOVFaultLimit.LostFocus
         ' An emptied entry is set to 0 so the box never stays blank after focus leaves it.
         If nudVinOVFaultLimit.Controls(1).Text = "" Then
             SetValue(nudVinOVFaultLimit, 0)

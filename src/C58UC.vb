@@ -164,7 +164,7 @@ Public Class C58UC
     End Sub
 #End Region
 
-    Private Sub nudVout_LostFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudVinUVWarnLimit.LostFocus
+    Private Sub nudVinUVWarnLimit_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudVinUVWarnLimit.LostFocus
         ' An emptied edit box leaves Value unchanged, so it is forced to 0.
         If nudVinUVWarnLimit.Controls(1).Text = "" Then SetValue(nudVinUVWarnLimit, 0)
     End Sub

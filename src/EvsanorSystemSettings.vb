@@ -418,7 +418,7 @@ Public Class EvsanorSystemSettings
     ''' This is the counterpart of the loop 1 handler. It copies this value back to loop 1 so the
     ''' shared PMBus address never differs between the boxes.
     ''' </summary>
-    Private Sub nudLop2PMBus_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLoop2PMBus.ValueChanged
+    Private Sub nudLoop2PMBus_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLoop2PMBus.ValueChanged
         If nudLoop2PMBus.Value = 0 Then
             lblLoop2Off.Visible = True
         Else

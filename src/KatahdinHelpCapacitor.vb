@@ -26,7 +26,7 @@ Public Class KatahdinHelpCapacitor
         End If
     End Sub
 
-    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles btnBank2.Click
+    Private Sub btnBank2_Click(sender As System.Object, e As System.EventArgs) Handles btnBank2.Click
         If Not myCaller Is Nothing Then
             If ListView1.SelectedItems.Count > 0 Then
                 SetValue(myCaller.nudBank2Cap, lvwCap)
@@ -39,7 +39,7 @@ Public Class KatahdinHelpCapacitor
         End If
     End Sub
 
-    Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles btnBank3.Click
+    Private Sub btnBank3_Click(sender As System.Object, e As System.EventArgs) Handles btnBank3.Click
         If Not myCaller Is Nothing Then
             If ListView1.SelectedItems.Count > 0 Then
                 SetValue(myCaller.nudBank3Cap, lvwCap)
@@ -52,7 +52,7 @@ Public Class KatahdinHelpCapacitor
         End If
     End Sub
 
-    Private Sub Button4_Click(sender As System.Object, e As System.EventArgs) Handles btnBank4.Click
+    Private Sub btnBank4_Click(sender As System.Object, e As System.EventArgs) Handles btnBank4.Click
         If Not myCaller Is Nothing Then
             If ListView1.SelectedItems.Count > 0 Then
                 SetValue(myCaller.nudBank4Cap, lvwCap)

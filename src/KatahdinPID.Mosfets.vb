@@ -629,7 +629,7 @@ Partial Public Class KatahdinPID
 #End Region
 
 #Region "Control Event Handlers"
-    Private Sub chkEnableLPF2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkBypassPole2.CheckedChanged
+    Private Sub chkBypassPole2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkBypassPole2.CheckedChanged
         ' The second-pole gain and its label are editable only while the box is checked.
         If chkBypassPole2.Checked Then
             nudKpole2.Enabled = True

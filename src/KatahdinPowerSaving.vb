@@ -61,7 +61,7 @@ Public Class KatahdinPowerSaving
         KatahdinHelpNi.Show()
     End Sub
 
-    Private Sub nudDeOffAdj_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudOffTimeAdj.ValueChanged
+    Private Sub nudOffTimeAdj_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudOffTimeAdj.ValueChanged
         ' The maximum of 15 gives 900 ns.
         lblDeOffAdj.Text = (nudOffTimeAdj.Value * 60).ToString & " ns"  '60ns resolution
     End Sub

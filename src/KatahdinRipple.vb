@@ -1,5 +1,5 @@
 Public Class KatahdinRipple
-    Private Sub btnCapacitor1_Click(sender As System.Object, e As System.EventArgs) Handles btnCalculate.Click
+    Private Sub btnCalculate_Click(sender As System.Object, e As System.EventArgs) Handles btnCalculate.Click
 
         Dim Cout, CinsideSocket, RmlcCapOutside, LesrCapOutside, Ls, IloadMAX, ILoadStep As Double
 

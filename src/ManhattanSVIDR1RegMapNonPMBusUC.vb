@@ -56,11 +56,11 @@ Public Class ManhattanSVIDR1RegMapNonPMBusUC
         ToolTip1.SetToolTip(btnCompareConfig, "Compare a config file with the device's MTP user area")
     End Sub
 
-    Private Sub btnSaveConfigFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveConfig.Click
+    Private Sub btnSaveConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveConfig.Click
         ManhattanSVIDRegisterMapUC.SaveConfigFile(ManhattanSVIDR1RegisterMapUC.SVIDR1Layout(), recentlyLoadedRegMap)
     End Sub
 
-    Private Sub btnLoadConfigFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadConfig.Click
+    Private Sub btnLoadConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadConfig.Click
         ManhattanSVIDRegisterMapUC.LoadConfigFile(ManhattanSVIDR1RegisterMapUC.SVIDR1Layout(), recentlyLoadedRegMap)
     End Sub
 

@@ -20,7 +20,7 @@ Public Class ManhattanSVIDRegMapNonPMBusUC
     Private recentlyLoadedRegMap As String
 
 #Region "Write Config File"
-    Private Sub btnSaveConfigFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveConfig.Click
+    Private Sub btnSaveConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveConfig.Click
         SaveConfigFileSVID()
     End Sub
     ''' <summary>
@@ -203,7 +203,7 @@ Public Class ManhattanSVIDRegMapNonPMBusUC
 
 #Region "Read Config File"
 
-    Private Sub btnLoadConfigFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadConfig.Click
+    Private Sub btnLoadConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadConfig.Click
         LoadConfigFileSVID()
 
         'Check FCCM bit after loading config file

@@ -28,7 +28,7 @@ Public Class MeldaraIBMPVID
     '***********************
     '* High VID Change
     '***********************
-    Private Sub nudPvid2_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles nudPvidHigh.ValueChanged
+    Private Sub nudPvidHigh_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles nudPvidHigh.ValueChanged
 
         ' Check to see if high VID reached against low VID, do not allow it to go further.
         ' This will automatically increase the low VID.

@@ -608,7 +608,7 @@ Partial Public Class MeldaraPIDUC
 
 #End Region
 
-    Private Sub picZout_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picZoutPlot.Paint
+    Private Sub picZoutPlot_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picZoutPlot.Paint
 
         ' Make base call
         MyBase.OnPaint(e)

@@ -89,7 +89,7 @@ Public Class RockyATBTests
 
     End Sub
     '----------------------------------------------------------------------
-    Private Sub lvwCoreBuses_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwControlBuses.DoubleClick
+    Private Sub lvwControlBuses_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwControlBuses.DoubleClick
         Dim SelectedItem As ListViewItem
         Dim index As Integer
 
@@ -361,7 +361,7 @@ Public Class RockyATBTests
 
     ''' <summary>
     ''' Columns are register bit, Reset value and analog core name. Blank rows at positions 8, 17
-    ''' and 26 separate the four registers. The index arithmetic in lvwCoreBuses_DoubleClick and
+    ''' and 26 separate the four registers. The index arithmetic in lvwControlBuses_DoubleClick and
     ''' UpdateControlBusesRegister depends on these exact positions.
     ''' </summary>
     Private CoreBuses(,) As String = {{"analog_test_ctrl_a[7]", "0", ""}, {"analog_test_ctrl_a[6]", "0", ""}, {"analog_test_ctrl_a[5]", "0", "d2a_lsc_fscal_bypass"}, {"analog_test_ctrl_a[4]", "0", "d2a_irs_bg_ref_enb"}, _

@@ -7,7 +7,7 @@ Public Class RockyCNFGProgramWarning
     ''' Hides both buttons so programming can't be started twice; Exit appears only after
     ''' ProgramCnfg returns.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
+    Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         Dim results As Boolean = False
         lblWarning.Visible = False
         txtLog.Visible = True
@@ -77,7 +77,7 @@ Public Class RockyCNFGProgramWarning
 
     End Function
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.Close()
     End Sub
 

@@ -167,7 +167,7 @@ Partial Public Class RockyR2DesignWizard
         End If
     End Sub
 
-    Private Sub btnRecomLCTable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRecomLCINT.Click
+    Private Sub btnRecomLCINT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRecomLCINT.Click
         ' This is a modeless single instance. A table the user closes is disposed, so a new one is
         ' built; an open one is only brought to the front.
         If RecomLCTableInt Is Nothing OrElse RecomLCTableInt.IsDisposed Then

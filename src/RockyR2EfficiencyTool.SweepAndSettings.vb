@@ -535,7 +535,7 @@ foundPivot:
         End If
     End Sub
 
-    Private Sub chkDisableLDO_CheckedChanged(sender As Object, e As EventArgs) Handles chkEnableLDO.CheckedChanged
+    Private Sub chkEnableLDO_CheckedChanged(sender As Object, e As EventArgs) Handles chkEnableLDO.CheckedChanged
         If chkEnableLDO.Checked = True Then
             grpLDO.Enabled = True
             sectionDisabled(CONST_LDO) = False
@@ -545,7 +545,7 @@ foundPivot:
         End If
     End Sub
 
-    Private Sub chkInternal5V_CheckedChanged(sender As Object, e As EventArgs) Handles chkExternal5V.CheckedChanged
+    Private Sub chkExternal5V_CheckedChanged(sender As Object, e As EventArgs) Handles chkExternal5V.CheckedChanged
         ' With an external 5 V supply, Vsupply is held at 5 and locked.
         If chkExternal5V.Checked = True Then
             nudVsupply.SetValue(5)
@@ -555,7 +555,7 @@ foundPivot:
         End If
     End Sub
 
-    Private Sub chkDisableSWA_CheckedChanged(sender As Object, e As EventArgs) Handles chkEnableSWA.CheckedChanged
+    Private Sub chkEnableSWA_CheckedChanged(sender As Object, e As EventArgs) Handles chkEnableSWA.CheckedChanged
         If chkEnableSWA.Checked = True Then
             grpSWA.Enabled = True
             sectionDisabled(CONST_SWITCHER_A) = False

@@ -350,7 +350,7 @@ Public Class RockyR2MultipleConfigFileGenerator
 
     End Sub
 
-    Private Sub nudNoImages_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudProgMax.ValueChanged
+    Private Sub nudProgMax_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudProgMax.ValueChanged
 
         Me.Text = "Rocky MIC File Generator"
         Panel1.Controls.Clear()

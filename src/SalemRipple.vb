@@ -1,5 +1,5 @@
 Public Class SalemRipple
-    Private Sub btnCapacitor1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalculate.Click
+    Private Sub btnCalculate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalculate.Click
         'Vout overshoot calculation
         Dim dblCcap As Double = RPLnudCapOutside.Value * 1.0E-06 'in Farad
         Dim dblCin As Double = RPLnudCapInside.Value * 1.0E-06 'in Farad

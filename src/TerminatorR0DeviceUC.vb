@@ -14,7 +14,7 @@ Public Class TerminatorR0DeviceUC
         tabRegisterMap.Controls.Add(ucRegisterMap)
     End Sub
 
-    Private Sub tbcMain_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tbcTerminatorR0DeviceUC.Click
+    Private Sub tbcTerminatorR0DeviceUC_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tbcTerminatorR0DeviceUC.Click
         If tbcTerminatorR0DeviceUC.SelectedTab Is tabRegisterMap Then
             ucRegisterMap.RefreshRegMap()
             ucRegisterMap.AddRegTreeNode()
