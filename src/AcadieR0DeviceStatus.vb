@@ -310,7 +310,7 @@ Partial Public Class AcadieR0DeviceStatus
         lvwFault.Items(0).UseItemStyleForSubItems = False
         ' Column 1 + i holds loop i.
         For i = 0 To 1
-            If (Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &HFFFFFFFF) Then
+            If (Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &H80) Then
                 lvwFault.Items(0).SubItems(1 + i).BackColor = Color.Coral
             Else
                 lvwFault.Items(0).SubItems(1 + i).BackColor = Color.White
@@ -320,7 +320,7 @@ Partial Public Class AcadieR0DeviceStatus
         'Show and refresh OCP of both loop
         lvwFault.Items(1).UseItemStyleForSubItems = False
         For i = 0 To 1
-            If (Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &HFFFFFFFF) Then
+            If (Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &H40) Then
                 lvwFault.Items(1).SubItems(1 + i).BackColor = Color.Coral
             Else
                 lvwFault.Items(1).SubItems(1 + i).BackColor = Color.White
@@ -330,7 +330,7 @@ Partial Public Class AcadieR0DeviceStatus
         'Show and refresh OVP of both loop
         lvwFault.Items(2).UseItemStyleForSubItems = False
         For i = 0 To 1
-            If (Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &HFFFFFFFF) Then
+            If (Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &H20) Then
                 lvwFault.Items(2).SubItems(1 + i).BackColor = Color.Coral
             Else
                 lvwFault.Items(2).SubItems(1 + i).BackColor = Color.White
@@ -340,7 +340,7 @@ Partial Public Class AcadieR0DeviceStatus
         'Show and refresh UVP of both loop
         lvwFault.Items(3).UseItemStyleForSubItems = False
         For i = 0 To 1
-            If (Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &HFFFFFFFF) Then
+            If (Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &H10) Then
                 lvwFault.Items(3).SubItems(1 + i).BackColor = Color.Coral
             Else
                 lvwFault.Items(3).SubItems(1 + i).BackColor = Color.White
@@ -351,7 +351,7 @@ Partial Public Class AcadieR0DeviceStatus
         'Show and refresh Vin Status of both loop
         lvwFault.Items(4).UseItemStyleForSubItems = False
         For i = 0 To 1
-            If (Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &HFFFFFFFF) Then
+            If (Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &H8) Then
                 lvwFault.Items(4).SubItems(1 + i).BackColor = Color.Coral
             Else
                 lvwFault.Items(4).SubItems(1 + i).BackColor = Color.White
@@ -362,7 +362,7 @@ Partial Public Class AcadieR0DeviceStatus
         'Show and refresh Vcc Status of both loop
         lvwFault.Items(5).UseItemStyleForSubItems = False
         For i = 0 To 1
-            If (Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &HFFFFFFFF) Then
+            If (Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &H4) Then
                 lvwFault.Items(5).SubItems(1 + i).BackColor = Color.Coral
             Else
                 lvwFault.Items(5).SubItems(1 + i).BackColor = Color.White
