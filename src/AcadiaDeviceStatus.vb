@@ -322,7 +322,7 @@ Public Class AcadiaDeviceStatus
 
         ' sindex 0 and 1 map to the Loop 1 and Loop 2 columns, which are sub-items 1 and 2.
         For sindex = 0 To 1
-            If (((Device(SelectedDeviceIndex).LoopNumber(sindex).FailCode) And &HFFFFFFFF) <> 0) Then
+            If (((Device(SelectedDeviceIndex).LoopNumber(sindex).FailCode) And &H80) <> 0) Then
                 lvwFault.Items(0).SubItems(1 + sindex).BackColor = Color.Coral
             Else
                 lvwFault.Items(0).SubItems(1 + sindex).BackColor = Color.White
@@ -330,7 +330,7 @@ Public Class AcadiaDeviceStatus
         Next
 
         For sindex = 0 To 1
-            If (((Device(SelectedDeviceIndex).LoopNumber(sindex).FailCode) And &HFFFFFFFF) <> 0) Then
+            If (((Device(SelectedDeviceIndex).LoopNumber(sindex).FailCode) And &H40) <> 0) Then
                 lvwFault.Items(1).SubItems(1 + sindex).BackColor = Color.Coral
             Else
                 lvwFault.Items(1).SubItems(1 + sindex).BackColor = Color.White
@@ -338,7 +338,7 @@ Public Class AcadiaDeviceStatus
         Next
 
         For sindex = 0 To 1
-            If (((Device(SelectedDeviceIndex).LoopNumber(sindex).FailCode) And &HFFFFFFFF) <> 0) Then
+            If (((Device(SelectedDeviceIndex).LoopNumber(sindex).FailCode) And &H20) <> 0) Then
                 lvwFault.Items(2).SubItems(1 + sindex).BackColor = Color.Coral
             Else
                 lvwFault.Items(2).SubItems(1 + sindex).BackColor = Color.White
@@ -346,7 +346,7 @@ Public Class AcadiaDeviceStatus
         Next
 
         For sindex = 0 To 1
-            If (((Device(SelectedDeviceIndex).LoopNumber(sindex).FailCode) And &HFFFFFFFF) <> 0) Then
+            If (((Device(SelectedDeviceIndex).LoopNumber(sindex).FailCode) And &H10) <> 0) Then
                 lvwFault.Items(3).SubItems(1 + sindex).BackColor = Color.Coral
             Else
                 lvwFault.Items(3).SubItems(1 + sindex).BackColor = Color.White
@@ -356,7 +356,7 @@ Public Class AcadiaDeviceStatus
             lvwFault.Update()
         Next
         For sindex = 0 To 1
-            If (((Device(SelectedDeviceIndex).LoopNumber(sindex).FailCode) And &HFFFFFFFF) <> 0) Then
+            If (((Device(SelectedDeviceIndex).LoopNumber(sindex).FailCode) And &H8) <> 0) Then
                 lvwFault.Items(4).SubItems(1 + sindex).BackColor = Color.Coral
             Else
                 lvwFault.Items(4).SubItems(1 + sindex).BackColor = Color.White
@@ -365,7 +365,7 @@ Public Class AcadiaDeviceStatus
         Next
 
         For sindex = 0 To 1
-            If (((Device(SelectedDeviceIndex).LoopNumber(sindex).FailCode) And &HFFFFFFFF) <> 0) Then
+            If (((Device(SelectedDeviceIndex).LoopNumber(sindex).FailCode) And &H4) <> 0) Then
                 lvwFault.Items(5).SubItems(1 + sindex).BackColor = Color.Coral
             Else
                 lvwFault.Items(5).SubItems(1 + sindex).BackColor = Color.White

@@ -317,7 +317,7 @@ Public Class AcadiaR1DeviceStatus
     Private Sub UpdateFault()
         Dim i As Integer
         For i = 0 To 1
-            If Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &HFFFFFF <> 0 Then
+            If (Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &H80) <> 0 Then
                 lvwFault.Items(0).SubItems(1 + i).BackColor = Color.Coral
             Else
                 lvwFault.Items(0).SubItems(1 + i).BackColor = Color.White
@@ -325,7 +325,7 @@ Public Class AcadiaR1DeviceStatus
 
         Next
         For i = 0 To 1
-            If Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &HFFFFFF <> 0 Then
+            If (Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &H40) <> 0 Then
                 lvwFault.Items(1).SubItems(1 + i).BackColor = Color.Coral
             Else
                 lvwFault.Items(1).SubItems(1 + i).BackColor = Color.White
@@ -333,7 +333,7 @@ Public Class AcadiaR1DeviceStatus
 
         Next
         For i = 0 To 1
-            If Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &HFFFFFF <> 0 Then
+            If (Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &H20) <> 0 Then
                 lvwFault.Items(2).SubItems(1 + i).BackColor = Color.Coral
             Else
                 lvwFault.Items(2).SubItems(1 + i).BackColor = Color.White
@@ -341,7 +341,7 @@ Public Class AcadiaR1DeviceStatus
 
         Next
         For i = 0 To 1
-            If Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &HFFFFFF <> 0 Then
+            If (Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &H10) <> 0 Then
                 lvwFault.Items(3).SubItems(1 + i).BackColor = Color.Coral
             Else
                 lvwFault.Items(3).SubItems(1 + i).BackColor = Color.White
@@ -351,7 +351,7 @@ Public Class AcadiaR1DeviceStatus
 
         Next
         For i = 0 To 1
-            If Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &HFFFFFF <> 0 Then
+            If (Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &H8) <> 0 Then
                 lvwFault.Items(4).SubItems(1 + i).BackColor = Color.Coral
             Else
                 lvwFault.Items(4).SubItems(1 + i).BackColor = Color.White
@@ -359,7 +359,7 @@ Public Class AcadiaR1DeviceStatus
             lvwFault.Update()
         Next
         For i = 0 To 1
-            If Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &HFFFFFF <> 0 Then
+            If (Device(SelectedDeviceIndex).LoopNumber(i).FailCode And &H4) <> 0 Then
                 lvwFault.Items(5).SubItems(1 + i).BackColor = Color.Coral
             Else
                 lvwFault.Items(5).SubItems(1 + i).BackColor = Color.White

@@ -261,4 +261,26 @@ Public Class AcadiaTests
         End Using
     End Sub
 
+    ' Device Status tile: a loop that reports only an over-temperature fault (fail code bit 7)
+    ' marks only the OTP row of its column.
+    <Fact>
+    Public Sub DeviceStatusMarksOnlyTheFaultReported()
+        UseDevice("IR35212")
+        Device(0).LoopNumber(0).PMBusOK = 2 : Device(0).LoopNumber(1).PMBusOK = 2
+        Device(0).LoopNumber(0).FailCode = &H80
+        Using host = Hosted(New AcadiaUtilitiesUC)
+            Dim tiles = DirectCast(host.Controls(0), AcadiaUtilitiesUC)
+            OnDialog(Of AcadiaDeviceStatus)(Sub() Click(tiles.PicBox(1)),
+                Sub(f)
+                    GetType(AcadiaDeviceStatus).GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
+                    Dim faults = DirectCast(Find(f, "lvwFault"), ListView)
+                    Assert.Equal(Drawing.Color.Coral, faults.Items(0).SubItems(1).BackColor)
+                    For row = 1 To 5
+                        Assert.Equal(Drawing.Color.White, faults.Items(row).SubItems(1).BackColor)
+                    Next
+                    Assert.Equal(Drawing.Color.White, faults.Items(0).SubItems(2).BackColor)
+                End Sub)
+        End Using
+    End Sub
+
 End Class
