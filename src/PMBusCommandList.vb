@@ -1089,9 +1089,9 @@ Friend Module PMBusCommandList
 
     ''' <summary>
     ''' Evsanor's 73 commands in name order, with WRITE_PROTECT last. Evsanor has the same code set
-    ''' as Acadia but longer block lengths: 3 for MFR_ID, MFR_DATE and the two USER_DATA entries,
-    ''' and 2 for IC_DEVICE_ID and IC_DEVICE_REV. An entry copied from an Acadia list needs its
-    ''' length changed.
+    ''' as Acadia but longer block lengths: 3 for MFR_ID, MFR_MODEL, MFR_REVISION, MFR_DATE and the
+    ''' two USER_DATA entries, and 2 for IC_DEVICE_ID and IC_DEVICE_REV. An entry copied from an
+    ''' Acadia list needs its length changed.
     ''' </summary>
     Public EvsanorPMBusCommandSwitcherSorted() As GlobalVariables.stPMBusCommand = { _
             New GlobalVariables.stPMBusCommand(&H19, "CAPABILITY", "R", 1), _
@@ -1108,8 +1108,8 @@ Friend Module PMBusCommandList
             New GlobalVariables.stPMBusCommand(&H9D, "MFR_DATE", "B", 3), _
             New GlobalVariables.stPMBusCommand(&HD6, "MFR_I2C_ADDRESS", "RW", 1), _
             New GlobalVariables.stPMBusCommand(&H99, "MFR_ID", "B", 3), _
-            New GlobalVariables.stPMBusCommand(&H9A, "MFR_MODEL", "B", 2), _
-            New GlobalVariables.stPMBusCommand(&H9B, "MFR_REVISION", "B", 2), _
+            New GlobalVariables.stPMBusCommand(&H9A, "MFR_MODEL", "B", 3), _
+            New GlobalVariables.stPMBusCommand(&H9B, "MFR_REVISION", "B", 3), _
             New GlobalVariables.stPMBusCommand(&H2, "ON_OFF_CONFIG", "RW", 1), _
             New GlobalVariables.stPMBusCommand(&H1, "OPERATION", "RW", 1), _
             New GlobalVariables.stPMBusCommand(&H4F, "OT_FAULT_LIMIT", "RW", 2), _

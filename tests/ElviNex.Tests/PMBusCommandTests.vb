@@ -187,6 +187,24 @@ Public Class PMBusCommandTests
         End Using
     End Sub
 
+    ' Evsanor's MFR_MODEL is a 3-byte block: the A-Z list shows the bytes last read, as the 123
+    ' list does.
+    <Fact>
+    Public Sub EvsanorMfrModelShowsTheReadBlockInTheSortedList()
+        Using host As New Form
+            Dim c As C01MUC = ShowCommand(Of C01MUC)(host, "OPERATION")
+            Dim uc As PMBusCommandUC = DirectCast(c.Parent, PMBusCommandUC)
+            Device(0) = New DeviceClass("IR35221", False)
+            Dim index As Integer = CommandName2Index(0, 0, "MFR_MODEL")
+            For i As Integer = 0 To 2
+                Device(0).LoopNumber(0).PMBusReadBuffer(index, i + 2) = &H12 * (i + 1)
+            Next
+            uc.LoadPMBusCommandSorted("Evsanor Switcher")
+            uc.SetPMBusCommand("MFR_MODEL")
+            Assert.Equal("362412", uc.Controls.OfType(Of C9AUC)().Single(Function(x) x.Visible).txtMFRModel.Text)
+        End Using
+    End Sub
+
     ' A cleared mask field is left out of the write; the other masks are still written.
     <Fact>
     Public Sub SmbalertMaskWritesTheOtherMasksWhenOneIsCleared()
