@@ -110,7 +110,7 @@ Partial Public Class PMBusLoopUC
                                             Device(SelectedDeviceIndex).Buffer(writeIndex + tempStructPMBusCommand.NumberOfBytes - 1 - i) = Hex(value).PadLeft(2, "0")
                                         End If
                                     Case "ManhattanSVIDR1"
-                                        If UsbCommandModule.ManhattanAddressDict.ContainsKey(tempStructPMBusCommand.Code) Then
+                                        If UsbCommandModule.ManhattanSVIDR1AddressDict.ContainsKey(tempStructPMBusCommand.Code) Then
                                             writeIndex = UsbCommandModule.ManhattanSVIDR1AddressDict(tempStructPMBusCommand.Code)
                                             Device(SelectedDeviceIndex).Buffer(writeIndex + tempStructPMBusCommand.NumberOfBytes - 1 - i) = Hex(value).PadLeft(2, "0")
                                         End If

@@ -77,6 +77,23 @@ Public Class PMBusLoopTests
         File.Delete(config)
     End Sub
 
+    ' ManhattanSVIDR1's MFR_MODEL and MFR_REVISION blocks load, and save back, in full.
+    <Fact>
+    Public Sub ManhattanSvidR1BlocksLoadWhole()
+        Dim config As String = Path.GetTempFileName(), saved As String = Path.GetTempFileName()
+        File.WriteAllLines(config, {"9A MFR_MODEL 03563412", "9B MFR_REVISION 03030201"})
+        OpenUsbDevice()
+        Using host As New Form
+            Dim panel = ShowLoopPanel(host, "IR38163R1")
+            Assert.Empty(PMBusCommandTests.MessagesDuring(Sub() LoadConfig(panel, config)))
+            panel.SavePMBusConfigPMBS(saved)
+        End Using
+        Assert.Contains("9A MFR_MODEL 03563412", File.ReadAllLines(saved))
+        Assert.Contains("9B MFR_REVISION 03030201", File.ReadAllLines(saved))
+        File.Delete(config)
+        File.Delete(saved)
+    End Sub
+
     ' The fault report of an AcadiaR1 loop names the STATUS_WORD bit (CML) and the STATUS_CML bit
     ' behind it, and a later read of a clear status word reports nothing.
     <Fact>
