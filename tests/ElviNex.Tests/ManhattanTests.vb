@@ -256,6 +256,23 @@ Public Class ManhattanTests
         End Using
     End Sub
 
+    ' The R1 SVID page shows a transition rate stored with the 0.25 step at that step, keeping its
+    ' fraction.
+    <Fact>
+    Public Sub R1SvidWizardKeepsTheStoredRateStep()
+        UseDevice("IR38164")
+        Dim address = ManhattanAddressDict(&H27)
+        Dim word = SvidWizard.Linear11Word(2.75, -2)
+        Device(0).Buffer(address) = Hex(word >> 8).PadLeft(2, "0"c)
+        Device(0).Buffer(address + 1) = Hex(word And &HFF).PadLeft(2, "0"c)
+        Using f As New SvidR1Wizard
+            f.Show()
+            Dim page = DirectCast(f.ucExtended, SvidR1WizardExtendedUC)
+            Assert.Equal(2, page.cboResolution.SelectedIndex)
+            Assert.Equal(2.75D, page.nudTransitionRate.Value)
+        End Using
+    End Sub
+
     ' R1 Config Checker tile (IR38164 in SVID mode): a reserved high byte that is not 0 is listed
     ' with 00 as its value, and Fix All writes it.
     <Fact>
