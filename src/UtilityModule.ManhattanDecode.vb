@@ -11,7 +11,7 @@ Partial Module UtilityModule
         'Added support for new Manhattan REV1.2
 
         Dim strValue As String
-        Dim fStep As Single
+        Dim fStep As Single = 0.005
         ' iTemp, iTemp2 and fTemp hold the split fields and the intermediate result for the ll_bw
         ' and de_pw cases only.
         Dim iTemp As Integer

@@ -530,6 +530,16 @@ Public Class ManhattanTests
         End Try
     End Sub
 
+    ' The decoder reads Vout Max and the VID and Vout offsets in 5 mV VID steps: Vout Max code 151
+    ' is 1 V, VID offset code 7 is 40 mV and Vout offset code 255 is one step down.
+    <Fact>
+    Public Sub DecoderShowsVoutMaxAndOffsetsInVidSteps()
+        UseDevice("IR38163")
+        Assert.Equal("1 V", DecodeRegisterValue("ManhattanSVID", "loop_1_VoutMax", 151))
+        Assert.Equal("40 mV", DecodeRegisterValue("ManhattanSVID", "loop_1_vid_offset", 7))
+        Assert.Equal("-5 mV", DecodeRegisterValue("ManhattanSVID", "loop_1_vout_offset", 255))
+    End Sub
+
     Private Shared Function PerformClick(b As Button) As Object
         b.PerformClick()
         Return Nothing
