@@ -62,20 +62,24 @@ Partial Public Class MeldaraRegisterMapUC
             Dim iscale_MSB As Integer
             Dim iscale_LSB As Integer
 
-            ISCALE = 1.25 / (1023 * RDSon * 0.001 * KiGain) * 2 ^ 11 * ISense_Scale
+            ' With no loadline (LL_REG 0) there is no Iscale to compute, so the Iscale registers
+            ' are left as they are.
+            If RDSon > 0 Then
+                ISCALE = 1.25 / (1023 * RDSon * 0.001 * KiGain) * 2 ^ 11 * ISense_Scale
 
-            ' ISCALE is a 13-bit field: the top 5 bits go to the MSB register and the low 8 bits
-            ' to the LSB. A value of 625 gives MSB 2 and LSB 113.
-            iscale_MSB = Bin2Int(Int2Bin(ISCALE, 13).Substring(0, 5), False)
-            iscale_LSB = Bin2Int(Int2Bin(ISCALE, 13).Substring(5), False)
+                ' ISCALE is a 13-bit field: the top 5 bits go to the MSB register and the low 8 bits
+                ' to the LSB. A value of 625 gives MSB 2 and LSB 113.
+                iscale_MSB = Bin2Int(Int2Bin(ISCALE, 13).Substring(0, 5), False)
+                iscale_LSB = Bin2Int(Int2Bin(ISCALE, 13).Substring(5), False)
 
-            UpdateRegisterValue(Meldara.LOOP_1_ISCALE_MSB, iscale_MSB)
-            lblRegisterMap(Meldara.LOOP_1_ISCALE_MSB.Address).Text = Device(SelectedDeviceIndex).Buffer(Meldara.LOOP_1_ISCALE_MSB.Address)
-            lblRegisterMap(Meldara.LOOP_1_ISCALE_MSB.Address).BackColor = Color.YellowGreen
+                UpdateRegisterValue(Meldara.LOOP_1_ISCALE_MSB, iscale_MSB)
+                lblRegisterMap(Meldara.LOOP_1_ISCALE_MSB.Address).Text = Device(SelectedDeviceIndex).Buffer(Meldara.LOOP_1_ISCALE_MSB.Address)
+                lblRegisterMap(Meldara.LOOP_1_ISCALE_MSB.Address).BackColor = Color.YellowGreen
 
-            UpdateRegisterValue(Meldara.LOOP_1_ISCALE_LSB, iscale_LSB)
-            lblRegisterMap(Meldara.LOOP_1_ISCALE_LSB.Address).Text = Device(SelectedDeviceIndex).Buffer(Meldara.LOOP_1_ISCALE_LSB.Address)
-            lblRegisterMap(Meldara.LOOP_1_ISCALE_LSB.Address).BackColor = Color.YellowGreen
+                UpdateRegisterValue(Meldara.LOOP_1_ISCALE_LSB, iscale_LSB)
+                lblRegisterMap(Meldara.LOOP_1_ISCALE_LSB.Address).Text = Device(SelectedDeviceIndex).Buffer(Meldara.LOOP_1_ISCALE_LSB.Address)
+                lblRegisterMap(Meldara.LOOP_1_ISCALE_LSB.Address).BackColor = Color.YellowGreen
+            End If
 
             If Device(SelectedDeviceIndex).NumberOfLoops = 2 Then
 
@@ -107,18 +111,20 @@ Partial Public Class MeldaraRegisterMapUC
 
                 'IScale_MSB & ISCALE_LSB
                 '-------------------------
-                ISCALE = 1.25 / (1023 * RDSon * 0.001 * KiGain) * 2 ^ 11
-                iscale_MSB = Bin2Int(Int2Bin(ISCALE, 13).Substring(0, 5), False)
-                iscale_LSB = Bin2Int(Int2Bin(ISCALE, 13).Substring(5), False)
+                If RDSon > 0 Then
+                    ISCALE = 1.25 / (1023 * RDSon * 0.001 * KiGain) * 2 ^ 11
+                    iscale_MSB = Bin2Int(Int2Bin(ISCALE, 13).Substring(0, 5), False)
+                    iscale_LSB = Bin2Int(Int2Bin(ISCALE, 13).Substring(5), False)
 
-                UpdateRegisterValue(Meldara.LOOP_2_ISCALE_MSB, iscale_MSB)
-                lblRegisterMap(Meldara.LOOP_2_ISCALE_MSB.Address).Text = Device(SelectedDeviceIndex).Buffer(Meldara.LOOP_2_ISCALE_MSB.Address)
-                lblRegisterMap(Meldara.LOOP_2_ISCALE_MSB.Address).BackColor = Color.YellowGreen
+                    UpdateRegisterValue(Meldara.LOOP_2_ISCALE_MSB, iscale_MSB)
+                    lblRegisterMap(Meldara.LOOP_2_ISCALE_MSB.Address).Text = Device(SelectedDeviceIndex).Buffer(Meldara.LOOP_2_ISCALE_MSB.Address)
+                    lblRegisterMap(Meldara.LOOP_2_ISCALE_MSB.Address).BackColor = Color.YellowGreen
 
 
-                UpdateRegisterValue(Meldara.LOOP_2_ISCALE_LSB, iscale_LSB)
-                lblRegisterMap(Meldara.LOOP_2_ISCALE_LSB.Address).Text = Device(SelectedDeviceIndex).Buffer(Meldara.LOOP_2_ISCALE_LSB.Address)
-                lblRegisterMap(Meldara.LOOP_2_ISCALE_LSB.Address).BackColor = Color.YellowGreen
+                    UpdateRegisterValue(Meldara.LOOP_2_ISCALE_LSB, iscale_LSB)
+                    lblRegisterMap(Meldara.LOOP_2_ISCALE_LSB.Address).Text = Device(SelectedDeviceIndex).Buffer(Meldara.LOOP_2_ISCALE_LSB.Address)
+                    lblRegisterMap(Meldara.LOOP_2_ISCALE_LSB.Address).BackColor = Color.YellowGreen
+                End If
 
             End If
 

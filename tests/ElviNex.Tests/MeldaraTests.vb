@@ -32,6 +32,23 @@ Public Class MeldaraTests
         Assert.Equal(313, GetRegisterValue(0, Meldara.LOOP_1_ISCALE_MSB) * 256 + GetRegisterValue(0, Meldara.LOOP_1_ISCALE_LSB))
     End Sub
 
+    ' Iscale & Igain with no loadline on either loop (LL_REG 0): there is no Iscale to compute, so
+    ' the gain is set, the Iscale registers keep their value and the map is free for the next job.
+    <Fact>
+    Public Sub IscaleWithoutLoadlineSetsOnlyTheGain()
+        UseDevice("IR3595")
+        UpdateRegisterValue(Meldara.LOOP_1_LL_REG, 0)
+        UpdateRegisterValue(Meldara.LOOP_2_LL_REG, 0)
+        UpdateRegisterValue(Meldara.LOOP_1_ISCALE_LSB, 7)
+        Using host = Hosted(New MeldaraRegisterMapUC)
+            Dim map = DirectCast(host.Controls(0), MeldaraRegisterMapUC)
+            map.btnIscale.PerformClick()
+            Assert.Equal(System.Drawing.Color.White, map.tssMessage.BackColor)
+        End Using
+        Assert.Equal(2, GetRegisterValue(0, Meldara.LOOP_1_I_GAIN))
+        Assert.Equal(7, GetRegisterValue(0, Meldara.LOOP_1_ISCALE_LSB))
+    End Sub
+
     ' Save Config File then Load Config File (3-column file): a user-level load brings back the user
     ' and manufacturer MTP registers and leaves the trim registers as they are.
     <Fact>
