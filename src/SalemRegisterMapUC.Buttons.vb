@@ -300,8 +300,11 @@ Partial Public Class SalemRegisterMapUC
         End If
         Dim ISCALE As Single = 1.25 / (1023 * RDSon * 0.001 * KiGain) * 2 ^ 11
         UpdateRegisterValue(gainReg, iGain)
-        UpdateRegisterValue(msbReg, Bin2Int(Int2Bin(ISCALE, 13).Substring(0, 5), False))
-        UpdateRegisterValue(lsbReg, Bin2Int(Int2Bin(ISCALE, 13).Substring(5), False))
+        ' With no loadline (LL_REG 0) there is no Iscale to compute, so its registers stay.
+        If RDSon > 0 Then
+            UpdateRegisterValue(msbReg, Bin2Int(Int2Bin(ISCALE, 13).Substring(0, 5), False))
+            UpdateRegisterValue(lsbReg, Bin2Int(Int2Bin(ISCALE, 13).Substring(5), False))
+        End If
         For Each r As stRegisterList In {gainReg, msbReg, lsbReg}
             lblRegisterMap(r.Address).Text = Device(SelectedDeviceIndex).Buffer(r.Address)
             lblRegisterMap(r.Address).BackColor = Color.YellowGreen

@@ -26,6 +26,23 @@ Public Class SalemTests
         End Using
     End Sub
 
+    ' Iscale & Igain with no loadline on either loop (LL_REG 0): there is no Iscale to compute, so
+    ' the gain is set, the Iscale registers keep their value and the map is free for the next job.
+    <Fact>
+    Public Sub IscaleWithoutLoadlineSetsOnlyTheGain()
+        UseDevice("IR35201")
+        UpdateRegisterValue(Salem.LOOP_1_LL_REG, 0)
+        UpdateRegisterValue(Salem.LOOP_2_LL_REG, 0)
+        UpdateRegisterValue(Salem.LOOP_1_ISCALE_LSB, 7)
+        Using host = Hosted(New SalemRegisterMapUC)
+            Dim map = DirectCast(host.Controls(0), SalemRegisterMapUC)
+            map.btnIscale.PerformClick()
+            Assert.Equal(System.Drawing.Color.White, map.tssMessage.BackColor)
+        End Using
+        Assert.Equal(2, GetRegisterValue(0, Salem.LOOP_1_I_GAIN))
+        Assert.Equal(7, GetRegisterValue(0, Salem.LOOP_1_ISCALE_LSB))
+    End Sub
+
     ' Device Mode tile: AMD offers SVI2 only and keeps the first VID step, whatever step loop 1 had;
     ' the mode read back from the registers is AMD.
     <Fact>
