@@ -176,13 +176,16 @@ Partial Public Class MeldaraChecker
             End If
 
             CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_2_I_GAIN, IgainL1, "Recommended loop 2 Igain value")
-            lRegisterFloat = (1.25 / (1023 * RslopeL2 * 0.001 * Igain_factorL2)) * 2048
-            lRegisterBinary = Int2Bin(lRegisterFloat, 13)
-            iscale_high = Bin2Int(lRegisterBinary.Substring(0, 5), False)
-            iscale_low = Bin2Int(lRegisterBinary.Substring(5), False)
+            ' As for loop 1, no loadline means no Iscale to suggest.
+            If RslopeL2 <> 0 Then
+                lRegisterFloat = (1.25 / (1023 * RslopeL2 * 0.001 * Igain_factorL2)) * 2048
+                lRegisterBinary = Int2Bin(lRegisterFloat, 13)
+                iscale_high = Bin2Int(lRegisterBinary.Substring(0, 5), False)
+                iscale_low = Bin2Int(lRegisterBinary.Substring(5), False)
 
-            CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_2_ISCALE_MSB, iscale_high, "Recommended loop 2 Iscale MSB value")
-            CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_2_ISCALE_LSB, iscale_low, "Recommended loop 2 Iscale LSB value")
+                CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_2_ISCALE_MSB, iscale_high, "Recommended loop 2 Iscale MSB value")
+                CheckRegisterValue(MeldaraRegisterList.Meldara.LOOP_2_ISCALE_LSB, iscale_low, "Recommended loop 2 Iscale LSB value")
+            End If
         End If
     End Sub
 #End Region

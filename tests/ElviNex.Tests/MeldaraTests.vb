@@ -180,7 +180,8 @@ Public Class MeldaraTests
     End Sub
 
     ' Checker tile: the active-phase register holds the phase count minus one, and with no loadline
-    ' (LL_REG 0) there is no Iscale to suggest, so the check still lists its rows.
+    ' (LL_REG 0, loop 1 or, on a B part, loop 2) there is no Iscale to suggest, so the check still
+    ' lists its rows.
     <Fact>
     Public Sub CheckerSuggestsPhasesMinusOneAndSkipsIscaleWithoutLoadline()
         UseDevice("IR3595")
@@ -191,6 +192,14 @@ Public Class MeldaraTests
             f.Show()
             f.btnCheck.PerformClick()
             Assert.Equal("3", RowOf(f.lvwChecker, Meldara.LOOP_1_P_ACTIVE_REGISTER.Name).SubItems(4).Text)
+        End Using
+        UseDevice("IR3595B")
+        UpdateRegisterValue(MeldaraB.LOOP_2_LL_REG, 0)
+        UpdateRegisterValue(MeldaraB.LOOP_2_I_GAIN, 0)
+        Using tiles As New MeldaraUtilitiesUC, f = DirectCast(tiles.ToolForm(0), MeldaraChecker)
+            f.Show()
+            f.btnCheck.PerformClick()
+            Assert.Equal("2", RowOf(f.lvwChecker, MeldaraB.LOOP_2_I_GAIN.Name).SubItems(4).Text)
         End Using
     End Sub
 
