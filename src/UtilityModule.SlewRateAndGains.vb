@@ -93,7 +93,8 @@ Partial Module UtilityModule
     ''' <summary>
     ''' Lowers a proportional gain by a step that grows with the phase count of the chosen loop,
     ''' then raises any negative result to 0. A phase count outside 1 to 8, including 0, matches no
-    ''' case, so only that floor applies. The "Manhattan" variants and "Rocky" skip both steps.
+    ''' case, so only that floor applies. The "Manhattan" variants, "Rocky" and "RockyR2" skip both
+    ''' steps.
     ''' </summary>
     Private Function ModifyKp(ByVal family As String, ByVal nudKpValue As Integer, ByVal LoopSelect As Integer) As Integer
         Select Case family
@@ -293,10 +294,9 @@ Partial Module UtilityModule
             ' negative.
             Case "Manhattan", "ManhattanSVID", "ManhattanSVIDR1"
                 Return nudKpValue
-            ' Only "Rocky" is listed here. "RockyR2", which FastSlewRate accepts, matches no case
-            ' in this Select and the function returns 0, the Integer default, as does any unlisted
-            ' family.
-            Case "Rocky"
+            ' Both Rocky families, as in FastSlewRate. Any unlisted family matches no case in this
+            ' Select and the function returns 0, the Integer default.
+            Case "Rocky", "RockyR2"
                 Return nudKpValue
             Case "Salem"
                 Dim PHASESNUMBER As Integer
@@ -527,9 +527,8 @@ Partial Module UtilityModule
             ' Kd is returned unchanged and unfloored for these families.
             Case "Manhattan", "ManhattanSVID", "ManhattanSVIDR1"
                 Return nudKdValue
-            ' Only "Rocky" is listed. "RockyR2" and any unlisted family fall out of the Select and
-            ' get 0.
-            Case "Rocky"
+            ' Both Rocky families. Any unlisted family falls out of the Select and gets 0.
+            Case "Rocky", "RockyR2"
                 Return nudKdValue
             Case "Salem"
                 Dim PHASESNUMBER As Integer
