@@ -405,15 +405,23 @@ Partial Friend Module UsbCommandModule
                 Case "Baxter"
 
                     ' Each 5-byte packet writes one register byte through &HD1: the register
-                    ' number, then its value parsed from the hex string in Buffer.
+                    ' number, then its value parsed from the hex string in Buffer. The packet
+                    ' count is one byte, so the read-only GPR_2_RO at 255 is left out.
                     Address = Device(SelectedDeviceIndex).LoopNumber(0).PMBusAddress * 2
-                    For counter As Integer = 0 To 255                          'write all data from the buffers
+                    For counter As Integer = 0 To 254                          'write all data from the buffers
                         UsbIOBuffer(5 + (counter * 5)) = Address
                         UsbIOBuffer(6 + (counter * 5)) = 3
                         UsbIOBuffer(7 + (counter * 5)) = &HD1
                         UsbIOBuffer(8 + (counter * 5)) = counter
                         UsbIOBuffer(9 + (counter * 5)) = CByte("&H" & Device(SelectedDeviceIndex).Buffer(counter))
                     Next
+                    ' 5 header bytes + 255*5 = 1280 bytes sent, so the package length is 1278.
+                    UsbIOBuffer(0) = 1278 Mod 256
+                    UsbIOBuffer(1) = 1278 \ 256
+                    UsbIOBuffer(2) = 9
+                    UsbIOBuffer(3) = 0
+                    UsbIOBuffer(4) = 255
+                    receiveLength = UsbTxRequest(1280, 1, 200)
 
                 Case "Salem"
 

@@ -134,6 +134,17 @@ Public Class ProtocolTests
         Assert.Equal("47", Device(0).Buffer(&HFB))
     End Sub
 
+    ' A Baxter image written through its PMBus address (D1 reg,data per register) reaches the chip.
+    <Fact>
+    Public Sub APMBusWriteAllSendsTheImageOfABaxter()
+        Board("0x08:Baxter:0x47:0x70,0x71", "IR3580")
+        Device(0).Buffer(&H40) = "3C"
+        Device(0).Buffer(&HF0) = "A5"
+        Assert.Equal(0, pmbWriteAllRegister())
+        Assert.Equal(CByte(&H3C), I2cReadReg(&H8, &H40))
+        Assert.Equal(CByte(&HA5), I2cReadReg(&H8, &HF0))
+    End Sub
+
     ' The paged families write and read their image in whole pages: what the image holds reaches
     ' the chip's page and comes back into an emptied image.
     <Fact>
