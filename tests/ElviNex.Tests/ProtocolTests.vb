@@ -84,6 +84,16 @@ Public Class ProtocolTests
         Assert.Equal("77", Device(0).Buffer(&H31))
     End Sub
 
+    ' A field of an 8-bit family is decoded from the image of the device asked for, not the
+    ' selected one's.
+    <Fact>
+    Public Sub AnEightBitFieldIsDecodedFromItsOwnDevice()
+        Board("0x08:Baxter:0x47:0x70,0x71", "IR3580", "IR3580")
+        Device(0).Buffer(59) = "00"
+        Device(1).Buffer(59) = "2D"
+        Assert.Equal(45, GetRegisterValue(1, BaxterRegisterList.Baxter.LOOP_1_KP))
+    End Sub
+
     ' The 16-bit families write a whole word at a 16-bit address (Acadia with D0, Rocky with D1),
     ' rounded down to the even address, and D0 lo,hi reads the pair back.
     <Fact>
