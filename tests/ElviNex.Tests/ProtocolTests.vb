@@ -223,6 +223,25 @@ Public Class ProtocolTests
         Assert.Equal(CByte(2), Device(1).LoopNumber(1).PMBusOK)
     End Sub
 
+    ' The board poll's pre-bias check of an AcadiaR2: a loop 1 in soft-start state 4 whose
+    ' calibrated VID equals its boot voltage (both 0 here) leaves the warning for the main window.
+    <Fact>
+    Public Sub APreBiasOvpOfAnAcadiaR2IsKeptForTheWarning()
+        Board("0x10:AcadiaR2:0x5A:0x40,0x41", "IR35209R2")
+        Device(0).i2cOK = 2
+        UpdateWordRegisterValue(0, AcadiaR2RegisterList.AcadiaR2.L0_SEL_SVID_OR_PMBUS, 0)
+        UpdateWordRegisterValue(0, AcadiaR2RegisterList.AcadiaR2.L0_SVID_VBOOT, 0)
+        Assert.Equal(0, i2cWriteReg(&H10, &HFF, 4))
+        Assert.Equal(0, i2cWriteReg(&H10, &H67, 4))
+        AcadiaPreBiasWarningShown = False
+        Try
+            StatusPoll("CalranexRequest").Invoke(Nothing, Nothing)
+            Assert.StartsWith("Device 0 Loop 1: Pre-bias OVP detected.", CalranexPrebiasError)
+        Finally
+            CalranexPrebiasError = ""
+        End Try
+    End Sub
+
     ' Each part is built in its family, with the family code the status polls send for it, its
     ' loops, default addresses and the size of its register image.
     <Theory>
