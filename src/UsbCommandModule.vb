@@ -71,20 +71,19 @@ Partial Module UsbCommandModule
                             ' DTB_DATA_OUT is read only after the selector write, so the order of
                             ' these steps matters.
                             UpdateWordRegisterValue(deviceIndex, AcadiaR2.IR_DEBUG_LOCK, 0)
-                            L0state = L0state + WriteWordDirect(AcadiaR2.IR_DEBUG_LOCK.Address)
+                            L0state = L0state + WriteWordDirect(deviceIndex, AcadiaR2.IR_DEBUG_LOCK.Address)
                             UpdateWordRegisterValue(deviceIndex, AcadiaR2.DTB_ENABLE, 1)
                             UpdateWordRegisterValue(deviceIndex, AcadiaR2.DTB_DATA_SEL, 13)
                             ' WriteWordDirect sends the two cached bytes at DTB_ENABLE's address,
-                            ' so the cached values must already be updated. It addresses
-                            ' Device(SelectedDeviceIndex), not deviceIndex.
-                            L0state = L0state + WriteWordDirect(AcadiaR2.DTB_ENABLE.Address)
+                            ' so the cached values must already be updated.
+                            L0state = L0state + WriteWordDirect(deviceIndex, AcadiaR2.DTB_ENABLE.Address)
                             ReadWordDirect(deviceIndex, AcadiaR2.DTB_DATA_OUT)
                             ' Only the first character of the 8-wide binary string from selector
                             ' 13 is kept; it becomes the top bit of the 9-bit calibration code.
                             Dim HighBit As String = Int2Bin(GetWordRegisterValue(deviceIndex, AcadiaR2.DTB_DATA_OUT), 8).Substring(0, 1)
                             UpdateWordRegisterValue(deviceIndex, AcadiaR2.DTB_ENABLE, 1)
                             UpdateWordRegisterValue(deviceIndex, AcadiaR2.DTB_DATA_SEL, 14)
-                            L0state = L0state + WriteWordDirect(AcadiaR2.DTB_ENABLE.Address)
+                            L0state = L0state + WriteWordDirect(deviceIndex, AcadiaR2.DTB_ENABLE.Address)
                             ReadWordDirect(deviceIndex, AcadiaR2.DTB_DATA_OUT)
                             Dim LowBits As String = Int2Bin(GetWordRegisterValue(deviceIndex, AcadiaR2.DTB_DATA_OUT), 8)
                             Dim VIDStepSize As Single = 0.005
@@ -138,15 +137,15 @@ Partial Module UsbCommandModule
                             ' Same sequence as loop 1, using test bus selectors 29 and 30 and the
                             ' L1 registers; return codes still accumulate in L0state.
                             UpdateWordRegisterValue(deviceIndex, AcadiaR2.IR_DEBUG_LOCK, 0)
-                            L0state = L0state + WriteWordDirect(AcadiaR2.IR_DEBUG_LOCK.Address)
+                            L0state = L0state + WriteWordDirect(deviceIndex, AcadiaR2.IR_DEBUG_LOCK.Address)
                             UpdateWordRegisterValue(deviceIndex, AcadiaR2.DTB_ENABLE, 1)
                             UpdateWordRegisterValue(deviceIndex, AcadiaR2.DTB_DATA_SEL, 29)
-                            L0state = L0state + WriteWordDirect(AcadiaR2.DTB_ENABLE.Address)
+                            L0state = L0state + WriteWordDirect(deviceIndex, AcadiaR2.DTB_ENABLE.Address)
                             ReadWordDirect(deviceIndex, AcadiaR2.DTB_DATA_OUT)
                             Dim HighBit As String = Int2Bin(GetWordRegisterValue(deviceIndex, AcadiaR2.DTB_DATA_OUT), 8).Substring(0, 1)
                             UpdateWordRegisterValue(deviceIndex, AcadiaR2.DTB_ENABLE, 1)
                             UpdateWordRegisterValue(deviceIndex, AcadiaR2.DTB_DATA_SEL, 30)
-                            L0state = L0state + WriteWordDirect(AcadiaR2.DTB_ENABLE.Address)
+                            L0state = L0state + WriteWordDirect(deviceIndex, AcadiaR2.DTB_ENABLE.Address)
                             ReadWordDirect(deviceIndex, AcadiaR2.DTB_DATA_OUT)
                             Dim LowBits As String = Int2Bin(GetWordRegisterValue(deviceIndex, AcadiaR2.DTB_DATA_OUT), 8)
                             Dim VIDStepSize As Single = 0.005
@@ -235,11 +234,11 @@ Partial Module UsbCommandModule
         Return UsbError
     End Function
     ''' <summary>
-    ''' Writes the two cached bytes at regAddress and regAddress + 1 to Device(SelectedDeviceIndex),
+    ''' Writes the two cached bytes at regAddress and regAddress + 1 to Device(deviceIndex),
     ''' after selecting the page as ReadWordDirect does. The cache must hold hex strings, or CByte
     ''' throws to the caller.
     ''' </summary>
-    Public Function WriteWordDirect(ByVal regAddress As Integer) As Integer
+    Public Function WriteWordDirect(ByVal deviceIndex As Integer, ByVal regAddress As Integer) As Integer
 
         Dim i2cRegAddress As Integer
         Dim invalidI2c As Integer
@@ -250,7 +249,7 @@ Partial Module UsbCommandModule
         'set page byte
         If Not i2cRegAddress = &HFF Then
             UsbIOBuffer(0) = &H5 : UsbIOBuffer(1) = 0 : UsbIOBuffer(2) = 3
-            UsbIOBuffer(3) = Device(SelectedDeviceIndex).i2cAddress * 2 : UsbIOBuffer(4) = 2 : UsbIOBuffer(5) = &HFF
+            UsbIOBuffer(3) = Device(deviceIndex).i2cAddress * 2 : UsbIOBuffer(4) = 2 : UsbIOBuffer(5) = &HFF
             UsbIOBuffer(6) = i2cRegPage
             invalidI2c = UsbTxRequest(7, 1, 5)
             If UsbIOBuffer(0) >= 1 Then
@@ -262,10 +261,10 @@ Partial Module UsbCommandModule
         End If
 
         UsbIOBuffer(0) = 6 : UsbIOBuffer(1) = 0 : UsbIOBuffer(2) = 3
-        UsbIOBuffer(3) = Device(SelectedDeviceIndex).i2cAddress * 2 : UsbIOBuffer(4) = 3 : UsbIOBuffer(5) = i2cRegAddress
+        UsbIOBuffer(3) = Device(deviceIndex).i2cAddress * 2 : UsbIOBuffer(4) = 3 : UsbIOBuffer(5) = i2cRegAddress
         ' Low byte first, the same order ReadWordDirect stores them in.
-        UsbIOBuffer(6) = CByte("&H" & Device(SelectedDeviceIndex).Buffer(regAddress))
-        UsbIOBuffer(7) = CByte("&H" & Device(SelectedDeviceIndex).Buffer(regAddress + 1))
+        UsbIOBuffer(6) = CByte("&H" & Device(deviceIndex).Buffer(regAddress))
+        UsbIOBuffer(7) = CByte("&H" & Device(deviceIndex).Buffer(regAddress + 1))
         invalidI2c = UsbTxRxFast(8, 1, 5)
         If UsbIOBuffer(0) >= 1 Then UsbError = -2
         Return UsbError

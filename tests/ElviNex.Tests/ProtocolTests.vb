@@ -225,18 +225,22 @@ Public Class ProtocolTests
 
     ' The board poll's pre-bias check of an AcadiaR2: a loop 1 in soft-start state 4 whose
     ' calibrated VID equals its boot voltage (both 0 here) leaves the warning for the main window.
+    ' The test bus is driven on the checked chip, not on the selected device's.
     <Fact>
     Public Sub APreBiasOvpOfAnAcadiaR2IsKeptForTheWarning()
-        Board("0x10:AcadiaR2:0x5A:0x40,0x41", "IR35209R2")
-        Device(0).i2cOK = 2
-        UpdateWordRegisterValue(0, AcadiaR2RegisterList.AcadiaR2.L0_SEL_SVID_OR_PMBUS, 0)
-        UpdateWordRegisterValue(0, AcadiaR2RegisterList.AcadiaR2.L0_SVID_VBOOT, 0)
-        Assert.Equal(0, i2cWriteReg(&H10, &HFF, 4))
-        Assert.Equal(0, i2cWriteReg(&H10, &H67, 4))
+        Board("0x10:AcadiaR2:0x5A:0x40,0x41;0x12:AcadiaR2:0x5A:0x42,0x43", "IR35209R2", "IR35209R2")
+        Device(1).i2cAddress = &H12
+        Device(1).i2cOK = 2
+        UpdateWordRegisterValue(1, AcadiaR2RegisterList.AcadiaR2.L0_SEL_SVID_OR_PMBUS, 0)
+        UpdateWordRegisterValue(1, AcadiaR2RegisterList.AcadiaR2.L0_SVID_VBOOT, 0)
+        Assert.Equal(0, i2cWriteReg(&H12, &HFF, 4))
+        Assert.Equal(0, i2cWriteReg(&H12, &H67, 4))
         AcadiaPreBiasWarningShown = False
         Try
             StatusPoll("CalranexRequest").Invoke(Nothing, Nothing)
-            Assert.StartsWith("Device 0 Loop 1: Pre-bias OVP detected.", CalranexPrebiasError)
+            Assert.StartsWith("Device 1 Loop 1: Pre-bias OVP detected.", CalranexPrebiasError)
+            Assert.Equal(CByte(&H8E), PagedByte(&H12, &H8C))
+            Assert.Equal(CByte(0), PagedByte(&H10, &H8C))
         Finally
             CalranexPrebiasError = ""
         End Try
