@@ -215,7 +215,7 @@ Partial Public Class MainForm
                                         Case "Acadia", "AcadiaR1", "AcadiaR2", "AcadieR0", "Evsanor"
                                             Dim tmpDesignBuffer(192 * 16 - 1) As String
                                             Dim k As Integer = 0
-                                            For i As Integer = 0 To 16 * 2 * 8 - 1
+                                            For i As Integer = 0 To 192 - 1
                                                 Line = s.ReadLine
                                                 For j = 0 To 16 - 1
                                                     tmpDesignBuffer(k) = Line.Substring(j * 3, 2)

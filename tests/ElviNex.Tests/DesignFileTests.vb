@@ -65,4 +65,26 @@ Public Class DesignFileTests
         End Using
         File.Delete(designFile)
     End Sub
+
+    ' A version 3 design file holds an Acadia image as 192 rows of 16 bytes, as Save Board Design
+    ' writes it: the device opens with its whole image.
+    <Fact>
+    Public Sub AVersion3AcadiaDesignOpensWithItsWholeImage()
+        Dim designFile As String = Path.GetTempFileName()
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim rows = Enumerable.Repeat(String.Join(" ", Enumerable.Repeat("00", 16)), 191).ToList()
+        rows.Add(String.Join(" ", Enumerable.Repeat("00", 15)) & " 5A")
+        File.WriteAllLines(designFile, {"// IXLAVO GardeTo Design File - Version 3", "Board : Test", "//", "// DeviceClass",
+                                        "Family: Acadia", "PartNumber: IR35212", "i2cAddress: 16", "Buffer:"}.Concat(rows).Concat(
+                                       {"// LoopClass1", "LoopText: Loop A", "// LoopClass2", "LoopText: Loop B"}))
+        Using f As New MainForm
+            f.Show()
+            Assert.Empty(PMBusCommandTests.MessagesDuring(Sub() GetType(MainForm).GetMethod("LoadDesignFile", flags).Invoke(f, {designFile})))
+            Assert.Equal(1, TotalDevice)
+            Assert.Equal("5A", Device(0).Buffer(&HBFF))
+            Assert.Equal("Loop B", Device(0).LoopNumber(1).LoopText)
+            f.Text = f.Text.Replace("*", "")
+        End Using
+        File.Delete(designFile)
+    End Sub
 End Class
