@@ -261,10 +261,9 @@ Partial Public Class MainForm
             If FloatingStatus IsNot Nothing Then
                 If tsmShowFloatingStatus.Checked Then
                     ShowFloatingStatus = True
-                    ' And evaluates both sides, so SelectedNode must not be Nothing here. Level 0
-                    ' is the top node, so the window is shown only when a lower node is selected.
-                    ' The flag is still set when the window is not shown.
-                    If FloatingStatus.DeviceStatusAdded = True And trvDeviceMgr.SelectedNode.Level <> 0 Then
+                    ' Level 0 is the top node, so the window is shown only when a lower node is
+                    ' selected. The flag is still set when the window is not shown.
+                    If FloatingStatus.DeviceStatusAdded = True AndAlso trvDeviceMgr.SelectedNode IsNot Nothing AndAlso trvDeviceMgr.SelectedNode.Level <> 0 Then
                         FloatingStatus.Show()
                         FloatingStatus.EnableTimer()
                     End If
