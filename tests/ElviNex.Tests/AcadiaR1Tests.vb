@@ -192,22 +192,7 @@ Public Class AcadiaR1Tests
     ' marks only the OTP row of its column.
     <Fact>
     Public Sub DeviceStatusMarksOnlyTheFaultReported()
-        UseDevice("IR35212R1")
-        Device(0).LoopNumber(0).PMBusOK = 2 : Device(0).LoopNumber(1).PMBusOK = 2
-        Device(0).LoopNumber(0).FailCode = &H80
-        Using host = Hosted(New AcadiaR1UtilitiesUC)
-            Dim tiles = DirectCast(host.Controls(0), AcadiaR1UtilitiesUC)
-            OnDialog(Of AcadiaR1DeviceStatus)(Sub() Click(tiles.PicBox(1)),
-                Sub(f)
-                    GetType(AcadiaR1DeviceStatus).GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
-                    Dim faults = DirectCast(Find(f, "lvwFault"), ListView)
-                    Assert.Equal(Drawing.Color.Coral, faults.Items(0).SubItems(1).BackColor)
-                    For row = 1 To 5
-                        Assert.Equal(Drawing.Color.White, faults.Items(row).SubItems(1).BackColor)
-                    Next
-                    Assert.Equal(Drawing.Color.White, faults.Items(0).SubItems(2).BackColor)
-                End Sub)
-        End Using
+        AcadiaTests.DeviceStatusMarksOnlyOtp(Of AcadiaR1DeviceStatus)("IR35212R1", Function() New AcadiaR1UtilitiesUC)
     End Sub
 
 End Class

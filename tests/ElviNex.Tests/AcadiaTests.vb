@@ -265,14 +265,20 @@ Public Class AcadiaTests
     ' marks only the OTP row of its column.
     <Fact>
     Public Sub DeviceStatusMarksOnlyTheFaultReported()
-        UseDevice("IR35212")
+        DeviceStatusMarksOnlyOtp(Of AcadiaDeviceStatus)("IR35212", Function() New AcadiaUtilitiesUC)
+    End Sub
+
+    ' The Device Status tile (tile 1) of an Acadia-family part, on a loop 1 that reports only an
+    ' over-temperature fault: the status window of type T marks the OTP row of loop 1 alone.
+    Friend Shared Sub DeviceStatusMarksOnlyOtp(Of T As Form)(part As String, utilities As Func(Of AcadiaDesignToolsUC))
+        UseDevice(part)
         Device(0).LoopNumber(0).PMBusOK = 2 : Device(0).LoopNumber(1).PMBusOK = 2
         Device(0).LoopNumber(0).FailCode = &H80
-        Using host = Hosted(New AcadiaUtilitiesUC)
-            Dim tiles = DirectCast(host.Controls(0), AcadiaUtilitiesUC)
-            OnDialog(Of AcadiaDeviceStatus)(Sub() Click(tiles.PicBox(1)),
+        Using host = Hosted(utilities())
+            Dim tiles = DirectCast(host.Controls(0), AcadiaDesignToolsUC)
+            OnDialog(Of T)(Sub() Click(tiles.PicBox(1)),
                 Sub(f)
-                    GetType(AcadiaDeviceStatus).GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
+                    GetType(T).GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
                     Dim faults = DirectCast(Find(f, "lvwFault"), ListView)
                     Assert.Equal(Drawing.Color.Coral, faults.Items(0).SubItems(1).BackColor)
                     For row = 1 To 5

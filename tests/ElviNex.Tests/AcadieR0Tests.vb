@@ -238,22 +238,7 @@ Public Class AcadieR0Tests
     ' marks only the OTP row of its column.
     <Fact>
     Public Sub DeviceStatusMarksOnlyTheFaultReported()
-        UseDevice("XDPE11280AR0")
-        Device(0).LoopNumber(0).PMBusOK = 2 : Device(0).LoopNumber(1).PMBusOK = 2
-        Device(0).LoopNumber(0).FailCode = &H80
-        Using host = Hosted(New AcadieR0UtilitiesUC)
-            Dim tiles = DirectCast(host.Controls(0), AcadieR0UtilitiesUC)
-            OnDialog(Of AcadieR0DeviceStatus)(Sub() Click(tiles.PicBox(1)),
-                Sub(f)
-                    GetType(AcadieR0DeviceStatus).GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
-                    Dim faults = DirectCast(Find(f, "lvwFault"), ListView)
-                    Assert.Equal(Drawing.Color.Coral, faults.Items(0).SubItems(1).BackColor)
-                    For row = 1 To 5
-                        Assert.Equal(Drawing.Color.White, faults.Items(row).SubItems(1).BackColor)
-                    Next
-                    Assert.Equal(Drawing.Color.White, faults.Items(0).SubItems(2).BackColor)
-                End Sub)
-        End Using
+        AcadiaTests.DeviceStatusMarksOnlyOtp(Of AcadieR0DeviceStatus)("XDPE11280AR0", Function() New AcadieR0UtilitiesUC)
     End Sub
 
     ' PID tile: the loop 2 panel puts a changed Kp code into loop 2's register of the image.
