@@ -317,8 +317,9 @@ Partial Public Class AcadiaR2Protection
     End Sub
 
     ''' <summary>
-    ''' Copies the current control state into the summary labels. Every combo read here must have a
-    ''' selection: SelectedItem is Nothing otherwise, and ToString throws.
+    ''' Copies the current control state into the summary labels. Every combo read through
+    ''' SelectedItem must have a selection: SelectedItem is Nothing otherwise, and ToString throws.
+    ''' The OCP mode combos may have none (an unlisted code) and show their empty text.
     ''' </summary>
     Private Sub UpdateSummary()
         lblL1RelativeUVPThrEn.Text = cboLoop1RelativeUVPThrEn.SelectedItem.ToString
@@ -360,8 +361,8 @@ Partial Public Class AcadiaR2Protection
         lblL2ICCMax.Text = nudLoop2IccMax.Value & " A"
         lblL1OCP.Text = nudLoop1OCP.Value & " A"
         lblL2OCP.Text = nudLoop2OCP.Value & " A"
-        lblL1OCPMode.Text = cboLoop1OCPMode.SelectedItem.ToString
-        lblL2OCPMode.Text = cboLoop2OCPMode.SelectedItem.ToString
+        lblL1OCPMode.Text = cboLoop1OCPMode.Text
+        lblL2OCPMode.Text = cboLoop2OCPMode.Text
         lblL1PhaseCurrentLimit.Text = nudLoop1PhaseCurrentLimit.Value & " A"
         lblL2PhaseCurrentLimit.Text = nudLoop2PhaseCurrentLimit.Value & " A"
 
@@ -540,8 +541,8 @@ Partial Public Class AcadiaR2Protection
             UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaR2RegisterList.AcadiaR2.FIXED_OVP_THRESH, cboFixedOVPThreshold.SelectedIndex)
 
 
-            ' The three entries map to 192, 248 and 240. If nothing is selected, ocpMode keeps its
-            ' default of 0 and 0 is written.
+            ' The three entries map to 192, 248 and 240. If nothing is selected, the code already
+            ' in the register is written back.
             Select Case cboLoop1OCPMode.SelectedIndex()
                 Case 0
                     ocpMode = 192
@@ -549,6 +550,8 @@ Partial Public Class AcadiaR2Protection
                     ocpMode = 248
                 Case 2
                     ocpMode = 240
+                Case Else
+                    ocpMode = GetWordRegisterValue(SelectedDeviceIndex, AcadiaR2RegisterList.AcadiaR2.L0_CMD_IOUT_OC_FAULT_RESPONSE)
             End Select
 
             UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaR2RegisterList.AcadiaR2.L0_CMD_IOUT_OC_FAULT_RESPONSE, ocpMode)
@@ -561,6 +564,8 @@ Partial Public Class AcadiaR2Protection
                     ocpMode2 = 248
                 Case 2
                     ocpMode2 = 240
+                Case Else
+                    ocpMode2 = GetWordRegisterValue(SelectedDeviceIndex, AcadiaR2RegisterList.AcadiaR2.L1_CMD_IOUT_OC_FAULT_RESPONSE)
             End Select
 
             UpdateWordRegisterValue(SelectedDeviceIndex, AcadiaR2RegisterList.AcadiaR2.L1_CMD_IOUT_OC_FAULT_RESPONSE, ocpMode2)

@@ -113,10 +113,12 @@ Public Class AcadiaR2Tests
 
     ' Protection tile: Vin On (quarter volts on the slider) is stored as its PMBus value and shown
     ' again after Apply; the over-temperature warning goes into its register; the top phase
-    ' current limit, 127.5 A, means off and is stored as 255.
+    ' current limit, 127.5 A, means off and is stored as 255. An OC response code the mode combo
+    ' does not list (0xC8) opens with no mode shown and is written back unchanged.
     <Fact>
     Public Sub ProtectionStoresVinOnAndTheTemperatureWarning()
         AddPart("IR35215R2", 0)
+        UpdateWordRegisterValue(0, AcadiaR2.L0_CMD_IOUT_OC_FAULT_RESPONSE, &HC8)
         Using host = Hosted(New AcadiaR2DesignToolsUC)
             Dim tiles = DirectCast(host.Controls(0), AcadiaR2DesignToolsUC)
             OnDialog(Of AcadiaR2Protection)(Sub() Click(tiles.PicBox(4)),
@@ -124,12 +126,14 @@ Public Class AcadiaR2Tests
                     f.trkVin1On.Value = 38
                     f.nudLoop2PhaseCurrentLimit.Value = 127.5D
                     Assert.Equal("Disabled", f.lblLoop2PhaseCurrentLimit.Text)
+                    Assert.Equal("", f.lblL1OCPMode.Text)
                     f.trkLoop1OvtpThresh.Value = f.trkLoop1OvtpThresh.Minimum + 1
                     f.btnApply.PerformClick()
                     Assert.Equal(38, f.trkVin1On.Value)
                     Assert.Equal(9.5, GetPmbRegisterValue(0, 0, &H35, False))
                     Assert.Equal(f.trkLoop1OvtpThresh.Minimum + 1, GetWordRegisterValue(0, AcadiaR2.L0_CMD_OT_WARN_LIMIT))
                     Assert.Equal(255, GetWordRegisterValue(0, AcadiaR2.L1_PHASE_CURRENT_LIMIT))
+                    Assert.Equal(&HC8, GetWordRegisterValue(0, AcadiaR2.L0_CMD_IOUT_OC_FAULT_RESPONSE))
                 End Sub)
         End Using
     End Sub
