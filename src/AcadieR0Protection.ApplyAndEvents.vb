@@ -147,8 +147,8 @@ Partial Public Class AcadieR0Protection
             UpdateWordRegisterValue(SelectedDeviceIndex, AcadieR0RegisterList.AcadieR0.FIXED_OVP_THRESH, cboFixedOVPThreshold.SelectedIndex)
 
 
-            ' The three entries map to 192, 248 and 240. If nothing is selected, ocpMode keeps its
-            ' default of 0 and 0 is written.
+            ' The three entries map to 192, 248 and 240. If nothing is selected, the code already
+            ' in the register is written back.
             Select Case cboLoop1OCPMode.SelectedIndex()
                 Case 0
                     ocpMode = 192
@@ -156,6 +156,8 @@ Partial Public Class AcadieR0Protection
                     ocpMode = 248
                 Case 2
                     ocpMode = 240
+                Case Else
+                    ocpMode = GetWordRegisterValue(SelectedDeviceIndex, AcadieR0RegisterList.AcadieR0.L0_CMD_IOUT_OC_FAULT_RESPONSE)
             End Select
 
             UpdateWordRegisterValue(SelectedDeviceIndex, AcadieR0RegisterList.AcadieR0.L0_CMD_IOUT_OC_FAULT_RESPONSE, ocpMode)
@@ -168,6 +170,8 @@ Partial Public Class AcadieR0Protection
                     ocpMode2 = 248
                 Case 2
                     ocpMode2 = 240
+                Case Else
+                    ocpMode2 = GetWordRegisterValue(SelectedDeviceIndex, AcadieR0RegisterList.AcadieR0.L1_CMD_IOUT_OC_FAULT_RESPONSE)
             End Select
 
             UpdateWordRegisterValue(SelectedDeviceIndex, AcadieR0RegisterList.AcadieR0.L1_CMD_IOUT_OC_FAULT_RESPONSE, ocpMode2)

@@ -326,8 +326,9 @@ Partial Public Class AcadieR0Protection
     End Sub
 
     ''' <summary>
-    ''' Copies the current control state into the summary labels. Every combo read here must have a
-    ''' selection: SelectedItem is Nothing otherwise, and ToString throws.
+    ''' Copies the current control state into the summary labels. Every combo read through
+    ''' SelectedItem must have a selection: SelectedItem is Nothing otherwise, and ToString throws.
+    ''' The OCP mode combos may have none (an unlisted code) and show their empty text.
     ''' </summary>
     Private Sub UpdateSummary()
         lblL1RelativeUVPThrEn.Text = cboLoop1ReltiveUVPThrEn.SelectedItem.ToString
@@ -369,8 +370,8 @@ Partial Public Class AcadieR0Protection
         lblL2ICCMax.Text = nudLoop2IccMax.Value & " A"
         lblL1OCP.Text = nudLoop1OCP.Value & " A"
         lblL2OCP.Text = nudLoop2OCP.Value & " A"
-        lblL1OCPMode.Text = cboLoop1OCPMode.SelectedItem.ToString
-        lblL2OCPMode.Text = cboLoop2OCPMode.SelectedItem.ToString
+        lblL1OCPMode.Text = cboLoop1OCPMode.Text
+        lblL2OCPMode.Text = cboLoop2OCPMode.Text
         lblL1PhaseCurrentLimit.Text = nudLoop1PhaseCurrentLimit.Value & " A"
         lblL2PhaseCurrentLimit.Text = nudLoop2PhaseCurrentLimit.Value & " A"
 

@@ -234,6 +234,23 @@ Public Class AcadieR0Tests
         Assert.Equal(255, GetWordRegisterValue(0, AcadieR0.L1_PHASE_CURRENT_LIMIT))
     End Sub
 
+    ' Protection tile: an OC response code the mode combo does not list (0xC8, shut down after one
+    ' retry) opens with no mode shown and is written back unchanged.
+    <Fact>
+    Public Sub ProtectionKeepsAnUnlistedOcResponse()
+        UseDevice("XDPE11280AR0")
+        UpdateWordRegisterValue(0, AcadieR0.L0_CMD_IOUT_OC_FAULT_RESPONSE, &HC8)
+        Using host = Hosted(New AcadieR0DesignToolsUC)
+            Dim tiles = DirectCast(host.Controls(0), AcadieR0DesignToolsUC)
+            OnDialog(Of AcadieR0Protection)(Sub() Click(tiles.PicBox(4)),
+                Sub(f)
+                    Assert.Equal("", f.lblL1OCPMode.Text)
+                    f.btnApply.PerformClick()
+                End Sub)
+        End Using
+        Assert.Equal(&HC8, GetWordRegisterValue(0, AcadieR0.L0_CMD_IOUT_OC_FAULT_RESPONSE))
+    End Sub
+
     ' Device Status tile: a loop that reports only an over-temperature fault (fail code bit 7)
     ' marks only the OTP row of its column.
     <Fact>
