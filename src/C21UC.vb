@@ -427,8 +427,9 @@ Public Class C21UC
 
         Result = Bin2Hex(Int2Bin(MantissaInt, 16))
 
-        RetVal(0) = Result.Substring(0, 2)
-        RetVal(1) = Result.Substring(2, 2)
+        ' Low byte first, as UpdateUC and LinearDataFormat2Value take it: 0.5 V gives {&H80, &H00}.
+        RetVal(0) = CByte("&H" & Result.Substring(2, 2))
+        RetVal(1) = CByte("&H" & Result.Substring(0, 2))
 
         Return RetVal
     End Function

@@ -53,6 +53,10 @@ Public Class PMBusCommandTests
             c.nudVout.Value = 0
             c.btnRead.PerformClick()
             Assert.Equal(1.5D, c.nudVout.Value)
+            ' The encoder gives the low byte first, as the decoder takes it: 1.75 V is 0x01C0.
+            Dim bytes As Byte() = c.Value2LinearDataFormat(1.75, "Manhattan")
+            Assert.Equal(New Byte() {&HC0, 1}, bytes)
+            Assert.Equal(1.75F, c.LinearDataFormat2Value(bytes(0), bytes(1), "Manhattan"))
         End Using
     End Sub
 
