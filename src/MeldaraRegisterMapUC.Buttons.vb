@@ -164,9 +164,8 @@ Partial Public Class MeldaraRegisterMapUC
 
         Dim pmBusResult As Integer
         Dim address As Integer
-        ' The address box is hex, so "1A" gives 26. Text that is not hex makes CInt throw, and a
-        ' value above FF falls outside the 256 labels.
-        address = CInt("&H" + txtRegisterAddress.Text)
+        ' The address box is hex, so "1A" gives 26. Text that is not hex does nothing.
+        If Not Integer.TryParse(txtRegisterAddress.Text, Globalization.NumberStyles.HexNumber, Nothing, address) Then Exit Sub
 
         ' i2cWriteRegister is passed only the address, so the value is put in Buffer first.
         lblRegisterMap(address).Text = txtRegisterData.Text
@@ -232,7 +231,7 @@ Partial Public Class MeldaraRegisterMapUC
     Private Sub btnReadRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReadRegister.Click
         Dim pmBusResult As Integer
         Dim address As Integer
-        address = CInt("&H" + txtRegisterAddress.Text)
+        If Not Integer.TryParse(txtRegisterAddress.Text, Globalization.NumberStyles.HexNumber, Nothing, address) Then Exit Sub
 
 
         If tssMessage.BackColor <> Color.Orange Then

@@ -17,6 +17,11 @@ Public Class MeldaraTests
             map.txtRegisterAddress.Text = Hex(Meldara.LOOP_1_KP.Address)
             map.btnReadRegister.PerformClick()
             Assert.Equal(Device(0).Buffer(Meldara.LOOP_1_KP.Address), map.txtRegisterData.Text)
+            ' An address that is not hex does nothing.
+            map.txtRegisterAddress.Text = "G1"
+            map.btnWriteRegister.PerformClick()
+            map.btnReadRegister.PerformClick()
+            Assert.Equal(27, GetRegisterValue(0, Meldara.LOOP_1_KP))
         End Using
     End Sub
 
