@@ -188,7 +188,7 @@ Public Class ManhattanSVIDR1DeviceStatus
         ' Only low byte of the STATUS_WORD is device dependent
         ' refer to fail bit definition in DeviceStatus.xml
         If Device(SelectedDeviceIndex).LoopNumber(0).FailCode And &H80 Then
-            ' Vout undervoltage fault
+            ' OT fault
             lvwFault.Items(0).SubItems(1).BackColor = Color.Coral
         Else
 
@@ -213,7 +213,7 @@ Public Class ManhattanSVIDR1DeviceStatus
 
 
         If Device(SelectedDeviceIndex).LoopNumber(0).FailCode And &H10 Then
-            ' OT fault
+            ' Vout undervoltage fault
             lvwFault.Items(3).SubItems(1).BackColor = Color.Coral
         Else
 
