@@ -164,7 +164,7 @@ Partial Module UsbCommandModule
             ' Vout values use the full 16 bits as the mantissa. The exponent is taken from command
             ' 32 of the same loop, cut to 5 bits.
             strBinary = Byte2Bin(bytBuffer(1)) & Byte2Bin(bytBuffer(0))
-            strInteger = Bin2Int(Int2Bin(GetPmbRegisterValue(SelectedDeviceIndex, loopIndex, 32), 5), True)
+            strInteger = Bin2Int(Int2Bin(GetPmbRegisterValue(deviceIndex, loopIndex, 32), 5), True)
             sngResult = Sbin2Sng(strBinary) * 2 ^ strInteger
         Else
             ' This is the PMBus LINEAR11 layout. The mantissa is the low 3 bits of the high byte
@@ -185,8 +185,8 @@ Partial Module UsbCommandModule
         registerAddress = (loopIndex + 1) * 1024 + 512 + registerAddress * 2
 
         ' PadLeft keeps two hex digits so that the readers always get eight bits per entry.
-        Device(SelectedDeviceIndex).Buffer(registerAddress) = Hex(lowByte).PadLeft(2, "0")
-        Device(SelectedDeviceIndex).Buffer(registerAddress + 1) = Hex(highByte).PadLeft(2, "0")
+        Device(deviceIndex).Buffer(registerAddress) = Hex(lowByte).PadLeft(2, "0")
+        Device(deviceIndex).Buffer(registerAddress + 1) = Hex(highByte).PadLeft(2, "0")
 
 
 

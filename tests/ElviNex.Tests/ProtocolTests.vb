@@ -94,6 +94,17 @@ Public Class ProtocolTests
         Assert.Equal(45, GetRegisterValue(1, BaxterRegisterList.Baxter.LOOP_1_KP))
     End Sub
 
+    ' A PMBus word is kept in the image of the device asked for, and a Vout word is scaled by
+    ' that device's VOUT_MODE, not the selected one's.
+    <Fact>
+    Public Sub AVoutWordIsKeptAndScaledInItsOwnDevice()
+        Board("0x10:Acadia:0x5A:0x40", "IR35212", "IR35212")
+        UpdatePmbRegisterValue(0, 0, &H20, &H18, 0)
+        UpdatePmbRegisterValue(1, 0, &H20, &H17, 0)
+        UpdatePmbRegisterValue(1, 0, &H21, 0, 2)
+        Assert.Equal(1.0, GetPmbRegisterValue(1, 0, &H21, True), 3)
+    End Sub
+
     ' The 16-bit families write a whole word at a 16-bit address (Acadia with D0, Rocky with D1),
     ' rounded down to the even address, and D0 lo,hi reads the pair back.
     <Fact>
