@@ -149,6 +149,8 @@ Partial Public Class PMBusLoopUC
             ' check below still runs.
             MsgBox(ex.Message, MsgBoxStyle.Critical, fileDialog.SafeFileName & " could not be loaded")
 
+        Finally
+            inputReader.Close()
         End Try
         ' The tool switches to offline mode only when at least one loop has PMBusOK = 2.
         Dim pmbusLoaded As Boolean = False

@@ -38,6 +38,7 @@ Public Class PMBusLoopTests
             panel.btnReadOnce.PerformClick()
             panel.SavePMBusConfigPMBS(again)
             Assert.Equal(File.ReadAllText(saved), File.ReadAllText(again))
+            panel.SavePMBusConfigPMBS(saved) ' over the file it was loaded from
         End Using
         File.Delete(saved)
         File.Delete(again)
@@ -63,7 +64,8 @@ Public Class PMBusLoopTests
         File.Delete(config)
     End Sub
 
-    ' PAGE runs from 0 to the loop count - 1: PAGE 02 on a two-loop part is refused as too high.
+    ' PAGE runs from 0 to the loop count - 1: PAGE 02 on a two-loop part is refused as too high,
+    ' and the file, mended, loads.
     <Fact>
     Public Sub LoadConfigRefusesAPagePastTheLastLoop()
         Dim config As String = Path.GetTempFileName()
@@ -73,6 +75,8 @@ Public Class PMBusLoopTests
             Dim panel = ShowLoopPanel(host, "IR35212R1")
             Dim load As Action = Sub() LoadConfig(panel, config)
             Assert.Contains("PAGE setting is set higher than available loops", PMBusCommandTests.MessagesDuring(load).Single())
+            File.WriteAllLines(config, {"00 PAGE 01", "21 VOUT_COMMAND 3412"})
+            Assert.Empty(PMBusCommandTests.MessagesDuring(load))
         End Using
         File.Delete(config)
     End Sub
