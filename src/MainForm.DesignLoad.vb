@@ -298,14 +298,11 @@ Partial Public Class MainForm
                             Do
                                 Line = s.ReadLine
                                 ' Reaching the end of the file or the next device before the loop
-                                ' section stops the load here. The devices read so far stay, and
-                                ' the title and status panels are not rebuilt.
+                                ' section stops reading here. The devices read so far stay, the
+                                ' title and status panels are rebuilt below and the error is shown.
                                 If s.EndOfStream Or Line.Contains("DeviceClass") Then
                                     errMsg = errMsg & "This design file does not contain a " & loopName & " for " & "Device" & Device.Count & Environment.NewLine
-                                    s.Close()
-                                    Timer1.Start()
-                                    StartUsbTimer()
-                                    Exit Sub
+                                    Exit While
                                 End If
                             Loop Until Line.Contains(loopName)
                             Do
@@ -600,10 +597,7 @@ Partial Public Class MainForm
                                 Line = s.ReadLine
                                 If s.EndOfStream Or Line.Contains("DeviceClass") Then
                                     errMsg = errMsg & "This design file does not contain a " & loopName & " for " & "Device" & Device.Count & Environment.NewLine
-                                    s.Close()
-                                    Timer1.Start()
-                                    StartUsbTimer()
-                                    Exit Sub
+                                    Exit While
                                 End If
                             Loop Until Line.Contains(loopName)
                             Do
@@ -692,7 +686,7 @@ Partial Public Class MainForm
                         Next index  'end of loop class
                     End While  'end of device class
                     ' Sets back the culture saved before the switch, once every device has been
-                    ' read.
+                    ' read or a loop section is missing.
                     If foreignCultureFlag Then Thread.CurrentThread.CurrentCulture = currentCulture
                 Case Else
                     ' An unsupported version reads nothing more, so the rebuild below works from
@@ -753,6 +747,7 @@ Partial Public Class MainForm
         pnlBoardStatus.Show()
         CurrentPanel = pnlBoardStatus
         ActivePanel = "Board Status"
+        If errMsg <> "" Then MsgBox(errMsg, MsgBoxStyle.Information)
         ' Polling restarts only after the device list, tree and panels are consistent again.
         Timer1.Start()
         StartUsbTimer()

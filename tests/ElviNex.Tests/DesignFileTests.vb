@@ -87,4 +87,30 @@ Public Class DesignFileTests
         End Using
         File.Delete(designFile)
     End Sub
+
+    ' A version 4 design whose device lacks its loop section tells so, shows a status panel for
+    ' each device it did read and leaves the program's culture as it was, whatever culture the
+    ' file names.
+    <Fact>
+    Public Sub ABrokenVersion4DesignTellsItsErrorAndKeepsTheCulture()
+        Dim designFile As String = Path.GetTempFileName()
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim culture As CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
+        Dim head = {"// IXLAVO GardeTo Design File - Version 4", "// Culture de-DE,", "Board : Test", "//", "// DeviceClass", "PartNumber: IR38060"}
+        Try
+            Using f As New MainForm
+                f.Show()
+                File.WriteAllLines(designFile, head.Concat({"i2cAddress: 16", "//"}))
+                Dim shown = PMBusCommandTests.MessagesDuring(Sub() GetType(MainForm).GetMethod("LoadDesignFile", flags).Invoke(f, {designFile}))
+                Assert.Contains(shown, Function(m) m.Contains("does not contain a LoopClass1"))
+                Assert.Single(AllControls(f).OfType(Of DeviceStatusUC)())
+                Assert.Equal("en-US", Threading.Thread.CurrentThread.CurrentCulture.Name)
+                f.Text = f.Text.Replace("*", "")
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        File.Delete(designFile)
+    End Sub
 End Class
