@@ -697,6 +697,7 @@ Partial Public Class MainForm
             ' Line holds the last line read, which is the one that failed to parse. If opening the
             ' file failed, Line and s are still Nothing.
             MsgBox("Reading """ & designFile & """ error on line: " & Line)
+            If foreignCultureFlag Then Thread.CurrentThread.CurrentCulture = currentCulture
             If s IsNot Nothing Then s.Close()
             Timer1.Start()
             StartUsbTimer()

@@ -88,9 +88,9 @@ Public Class DesignFileTests
         File.Delete(designFile)
     End Sub
 
-    ' A version 4 design whose device lacks its loop section tells so, shows a status panel for
-    ' each device it did read and leaves the program's culture as it was, whatever culture the
-    ' file names.
+    ' A version 4 design whose device lacks its loop section, or has a line that cannot be read,
+    ' tells so, shows a status panel for each device it did read and leaves the program's
+    ' culture as it was, whatever culture the file names.
     <Fact>
     Public Sub ABrokenVersion4DesignTellsItsErrorAndKeepsTheCulture()
         Dim designFile As String = Path.GetTempFileName()
@@ -105,6 +105,10 @@ Public Class DesignFileTests
                 Dim shown = PMBusCommandTests.MessagesDuring(Sub() GetType(MainForm).GetMethod("LoadDesignFile", flags).Invoke(f, {designFile}))
                 Assert.Contains(shown, Function(m) m.Contains("does not contain a LoopClass1"))
                 Assert.Single(AllControls(f).OfType(Of DeviceStatusUC)())
+                Assert.Equal("en-US", Threading.Thread.CurrentThread.CurrentCulture.Name)
+                File.WriteAllLines(designFile, head.Concat({"Junk", "//"}))
+                shown = PMBusCommandTests.MessagesDuring(Sub() GetType(MainForm).GetMethod("LoadDesignFile", flags).Invoke(f, {designFile}))
+                Assert.Contains(shown, Function(m) m.Contains("error on line: Junk"))
                 Assert.Equal("en-US", Threading.Thread.CurrentThread.CurrentCulture.Name)
                 f.Text = f.Text.Replace("*", "")
             End Using
