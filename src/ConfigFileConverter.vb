@@ -354,6 +354,10 @@ Public Class ConfigFileConverter
                     Case "Salem"
                     Case "TerminatorR0"
                 End Select
+                If chosenRegisterList Is Nothing Then
+                    MsgBox("Error: Conversion to " & currentDeviceFamily & " is not supported.", vbCritical)
+                    Exit Sub
+                End If
                 If TargetConfigFile IsNot Nothing Then TargetConfigFile = CType(TargetConfigFile.Clone, String()) ' the family defaults stay unchanged
 
                 Select Case sourceDeviceFamily

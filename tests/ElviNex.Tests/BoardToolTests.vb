@@ -180,6 +180,25 @@ Public Class BoardToolTests
         Assert.Equal(256, ConvertAcadia(Enumerable.Repeat("00", 3072).ToArray(), "ManhattanSVID").Length)
     End Sub
 
+    ' The converter says so, and writes nothing, when the target is a listed family it has no
+    ' register list for (Rocky).
+    <Fact>
+    Public Sub ConfigFileConverterReportsAnUnsupportedTarget()
+        Dim temp = IO.Path.GetTempFileName()
+        Dim source = temp & ".txt", converted = temp & "-Rocky.txt"
+        Try
+            IO.File.WriteAllLines(source, Enumerable.Range(0, 3072).Select(Function(a) Hex(a).PadLeft(4, "0"c) & " 00 FF"))
+            Using f As New ConfigFileConverter
+                f.Show()
+                f.cboTargetFamily.SelectedItem = "Rocky"
+                Assert.Contains("not supported", ChooseFiles(Sub() f.btnConvert.PerformClick(), source, converted))
+                Assert.False(IO.File.Exists(converted))
+            End Using
+        Finally
+            IO.File.Delete(source) : IO.File.Delete(temp)
+        End Try
+    End Sub
+
     ' Converts an Acadia image to targetFamily with the toolbar's converter, the files chosen in its
     ' dialogs, and returns the lines of the converted file.
     Private Shared Function ConvertAcadia(image As String(), targetFamily As String) As String()
@@ -191,7 +210,7 @@ Public Class BoardToolTests
                 f.Show()
                 f.cboSourceFamily.SelectedItem = "Acadia"
                 f.cboTargetFamily.SelectedItem = targetFamily
-                ChooseFiles(Sub() f.btnConvert.PerformClick(), source, converted)
+                Assert.Null(ChooseFiles(Sub() f.btnConvert.PerformClick(), source, converted))
             End Using
             Return IO.File.ReadAllLines(converted)
         Finally
@@ -324,15 +343,15 @@ Public Class BoardToolTests
     End Sub
 
     ' Answers the file dialogs open shows, one name each in turn, and skips through the
-    ' converter's new-register dialog; a message box fails the test.
-    Private Shared Sub ChooseFiles(open As Action, ParamArray names As String())
+    ' converter's new-register dialog; returns the text of the message box it closed, if any.
+    Private Shared Function ChooseFiles(open As Action, ParamArray names As String()) As String
         Dim answered As Integer = 0
         Dim message As String = Nothing
         Using poll As New Timer With {.Interval = 50}
             AddHandler poll.Tick, Sub(sender, e)
                                       For Each dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToList()
                                           If dialog.GetType().Name.Contains("MessageBox") Then
-                                              message = String.Join(" ", AllControls(dialog).Select(Function(c) c.Text))
+                                              message = CStr(dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog))
                                               dialog.Close()
                                               Exit For
                                           End If
@@ -356,7 +375,7 @@ Public Class BoardToolTests
             open()
         End Using
         Assert.Equal(names.Length, answered)
-        Assert.Null(message)
-    End Sub
+        Return message
+    End Function
 
 End Class
