@@ -224,7 +224,7 @@ Public Class ConfigFileConverter
                 MsgBox("The config file is corrupted!", vbCritical)
                 Exit Sub
             Finally
-                rdConfigFile.Close()
+                If rdConfigFile IsNot Nothing Then rdConfigFile.Close()
             End Try
 
             Dim openFileDialog2 As New SaveFileDialog()

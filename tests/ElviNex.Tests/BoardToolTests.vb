@@ -181,9 +181,9 @@ Public Class BoardToolTests
     End Sub
 
     ' The converter says so, and writes nothing, when the target is a listed family it has no
-    ' register list for (Rocky).
+    ' register list for (Rocky) or when the chosen file cannot be opened (held by another process).
     <Fact>
-    Public Sub ConfigFileConverterReportsAnUnsupportedTarget()
+    Public Sub ConfigFileConverterReportsAnUnsupportedTargetAndAFileItCannotOpen()
         Dim temp = IO.Path.GetTempFileName()
         Dim source = temp & ".txt", converted = temp & "-Rocky.txt"
         Try
@@ -193,6 +193,9 @@ Public Class BoardToolTests
                 f.cboTargetFamily.SelectedItem = "Rocky"
                 Assert.Contains("not supported", ChooseFiles(Sub() f.btnConvert.PerformClick(), source, converted))
                 Assert.False(IO.File.Exists(converted))
+                Using New IO.FileStream(source, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None)
+                    Assert.Contains("corrupted", ChooseFiles(Sub() f.btnConvert.PerformClick(), source))
+                End Using
             End Using
         Finally
             IO.File.Delete(source) : IO.File.Delete(temp)
