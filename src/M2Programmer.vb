@@ -20,25 +20,31 @@ Public Class M2Programmer
         tssMessage.Text = "Programming..."
         tssMessage.BackColor = Orange
         ' Address lock is cleared and the memory clock enabled before the NVM_I and NVM_W writes
-        ' below.
+        ' below, which are sent only while every write before them succeeded.
         UpdateRegisterValue(M2.ADDRESS_LOCK, 0)
-        returnValue = i2cWriteRegister(M2.ADDRESS_LOCK.Address)
+        returnValue = returnValue Or i2cWriteRegister(M2.ADDRESS_LOCK.Address)
 
         UpdateRegisterValue(M2.NVM_CLOCK_EN, 1)
-        returnValue = i2cWriteRegister(M2.NVM_CLOCK_EN.Address)
+        returnValue = returnValue Or i2cWriteRegister(M2.NVM_CLOCK_EN.Address)
         'NVM Programming
         Device(SelectedDeviceIndex).Buffer(M2.NVM_I.Address) = "01"
 
-        returnValue = i2cWriteRegister(M2.NVM_I.Address)
+        If returnValue = 0 Then returnValue = i2cWriteRegister(M2.NVM_I.Address)
         ' Each programming write waits one second on the UI thread, so the window does not respond
         ' meanwhile.
         System.Threading.Thread.Sleep(1000)
         Device(SelectedDeviceIndex).Buffer(M2.NVM_W.Address) = "20"
 
-        returnValue = i2cWriteRegister(M2.NVM_W.Address)
+        If returnValue = 0 Then returnValue = i2cWriteRegister(M2.NVM_W.Address)
         System.Threading.Thread.Sleep(1000)
         tssMessage.BackColor = White
-        tssMessage.Text = "Ready"
+        If returnValue = 0 Then
+            tssMessage.Text = "Ready"
+            tssMessage.ForeColor = Black
+        Else
+            tssMessage.Text = "Check device 3.3V and i2c connections"
+            tssMessage.ForeColor = Red
+        End If
     End Sub
 
 End Class

@@ -40,4 +40,23 @@ Public Class M2Tests
         Assert.Equal(132, GetRegisterValue(0, M2.LOOP_1_ICC_MAX))
     End Sub
 
+    ' NVM programmer: when the chip does not acknowledge (none at the device's address 0x08, only a
+    ' Manhattan at 0x10), Write NVM reports it instead of Ready.
+    <Fact>
+    Public Sub ProgrammerReportsAWriteTheChipDoesNotAcknowledge()
+        UseDevice("IR3541")
+        Try
+            Assert.True(DongleTests.OpenDongleWithManhattan())
+            Using f As New M2Programmer
+                f.Show()
+                f.btnWriteNVM.PerformClick()
+                Assert.Equal("Check device 3.3V and i2c connections", f.tssMessage.Text)
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("SIUSBXP_CHIPS", Nothing)
+            OpenUsbDevice()
+            OnlineMode = False
+        End Try
+    End Sub
+
 End Class
