@@ -102,11 +102,12 @@ Partial Module UsbCommandModule
                                     If temp = 1 Then
                                         ' Code 1 maps to the base, which is 0.5 V with step select
                                         ' 1 and 0.25 V otherwise, and each further code adds one
-                                        ' step. Example: vidcode 101 with step select 1 gives 100
-                                        ' × 0.01 + 0.5 = 1.5 V. Code 0 leaves L0VidBoot at 0.
-                                        L0VidBoot = ((vidcode - 1) * (VIDStepSize)) + 0.5
+                                        ' step, rounded to 10 mV as the calibration. Example:
+                                        ' vidcode 101 with step select 1 gives 100 × 0.01 + 0.5 =
+                                        ' 1.5 V. Code 0 leaves L0VidBoot at 0.
+                                        L0VidBoot = Math.Round((((vidcode - 1) * (VIDStepSize)) + 0.5) * 100) / 100
                                     Else
-                                        L0VidBoot = ((vidcode - 1) * (VIDStepSize)) + 0.25
+                                        L0VidBoot = Math.Round((((vidcode - 1) * (VIDStepSize)) + 0.25) * 100) / 100
                                     End If
                                 End If
                             Else
@@ -120,8 +121,8 @@ Partial Module UsbCommandModule
                                 ' exponent -9 gives 1.00 V.
                                 L0VidBoot = Math.Round(base_volt * (2 ^ vout_mode) * 100) / 100
                             End If
-                            ' This is an exact Single comparison, so both sides need matching
-                            ' rounding to compare equal; the SVID boot value is not rounded here.
+                            ' This is an exact Single comparison, so both sides are rounded to
+                            ' 10 mV the same way.
                             If L0VidCal = L0VidBoot Then
                                 warning = "Device " + deviceIndex.ToString + " Loop 1: Pre-bias OVP detected.  Please inspect your board before proceeding." + vbCrLf
                             End If
@@ -160,9 +161,9 @@ Partial Module UsbCommandModule
                                 Dim vidcode As Integer = GetWordRegisterValue(deviceIndex, AcadiaR2.L1_SVID_VBOOT)
                                 If vidcode <> 0 Then
                                     If temp = 1 Then
-                                        L1VidBoot = ((vidcode - 1) * (VIDStepSize)) + 0.5
+                                        L1VidBoot = Math.Round((((vidcode - 1) * (VIDStepSize)) + 0.5) * 100) / 100
                                     Else
-                                        L1VidBoot = ((vidcode - 1) * (VIDStepSize)) + 0.25
+                                        L1VidBoot = Math.Round((((vidcode - 1) * (VIDStepSize)) + 0.25) * 100) / 100
                                     End If
                                 End If
                             Else

@@ -235,7 +235,7 @@ Public Class ProtocolTests
     End Sub
 
     ' The board poll's pre-bias check of an AcadiaR2: a loop 1 in soft-start state 4 whose
-    ' calibrated VID equals its boot voltage (both 0 here) leaves the warning for the main window.
+    ' calibrated VID equals its boot voltage (0, then 0.33 V) leaves the warning for the main window.
     ' The test bus is driven on the checked chip, not on the selected device's.
     <Fact>
     Public Sub APreBiasOvpOfAnAcadiaR2IsKeptForTheWarning()
@@ -252,6 +252,14 @@ Public Class ProtocolTests
             Assert.StartsWith("Device 1 Loop 1: Pre-bias OVP detected.", CalranexPrebiasError)
             Assert.Equal(CByte(&H8E), PagedByte(&H12, &H8C))
             Assert.Equal(CByte(0), PagedByte(&H10, &H8C))
+            ' Boot code 17 at 5 mV steps and calibration code 66 are both 0.33 V.
+            UpdateWordRegisterValue(1, AcadiaR2RegisterList.AcadiaR2.L0_SVID_VID_STEP_SEL, 0)
+            UpdateWordRegisterValue(1, AcadiaR2RegisterList.AcadiaR2.L0_SVID_VBOOT, 17)
+            Assert.Equal(0, i2cWriteReg(&H12, &HFF, 0))
+            Assert.Equal(0, i2cWriteReg(&H12, &H71, 66))
+            CalranexPrebiasError = ""
+            StatusPoll("CalranexRequest").Invoke(Nothing, Nothing)
+            Assert.StartsWith("Device 1 Loop 1: Pre-bias OVP detected.", CalranexPrebiasError)
         Finally
             CalranexPrebiasError = ""
         End Try
