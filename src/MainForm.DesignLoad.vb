@@ -341,97 +341,97 @@ Partial Public Class MainForm
                                                 Next
                                             Else
                                                 ' For a non-empty row the text itself is not parsed.
-                                                ' The slots take register values from the device at
-                                                ' SelectedDeviceIndex, chosen by family and by loop
-                                                ' index 0 or 1.
+                                                ' The slots take register values from the device
+                                                ' being loaded, whose image is already applied,
+                                                ' chosen by family and by loop index 0 or 1.
                                                 Select Case deviceName
                                                     Case "Comanche"
                                                         If index = 0 Then
-                                                            tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(SelectedDeviceIndex, ComancheRegisterList.Comanche.LOOP_1_FC_P)
-                                                            tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(SelectedDeviceIndex, ComancheRegisterList.Comanche.LOOP_1_FC_D)
-                                                            tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(SelectedDeviceIndex, ComancheRegisterList.Comanche.LOOP_1_FC_HTH)
-                                                            tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(SelectedDeviceIndex, ComancheRegisterList.Comanche.LOOP_1_ERR_LTH)
-                                                            tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(SelectedDeviceIndex, ComancheRegisterList.Comanche.LOOP_1_FC_SHAPE)
-                                                            tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(SelectedDeviceIndex, ComancheRegisterList.Comanche.LOOP_1_DIODE_BRAKE)
+                                                            tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(Device.Count - 1, ComancheRegisterList.Comanche.LOOP_1_FC_P)
+                                                            tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(Device.Count - 1, ComancheRegisterList.Comanche.LOOP_1_FC_D)
+                                                            tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(Device.Count - 1, ComancheRegisterList.Comanche.LOOP_1_FC_HTH)
+                                                            tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(Device.Count - 1, ComancheRegisterList.Comanche.LOOP_1_ERR_LTH)
+                                                            tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(Device.Count - 1, ComancheRegisterList.Comanche.LOOP_1_FC_SHAPE)
+                                                            tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(Device.Count - 1, ComancheRegisterList.Comanche.LOOP_1_DIODE_BRAKE)
                                                         ElseIf index = 1 Then
-                                                            tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(SelectedDeviceIndex, ComancheRegisterList.Comanche.LOOP_2_FC_P)
-                                                            tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(SelectedDeviceIndex, ComancheRegisterList.Comanche.LOOP_2_FC_D)
-                                                            tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(SelectedDeviceIndex, ComancheRegisterList.Comanche.LOOP_2_FC_HTH)
-                                                            tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(SelectedDeviceIndex, ComancheRegisterList.Comanche.LOOP_2_ERR_LTH)
-                                                            tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(SelectedDeviceIndex, ComancheRegisterList.Comanche.LOOP_2_FC_SHAPE)
-                                                            tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(SelectedDeviceIndex, ComancheRegisterList.Comanche.LOOP_2_DIODE_BRAKE)
+                                                            tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(Device.Count - 1, ComancheRegisterList.Comanche.LOOP_2_FC_P)
+                                                            tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(Device.Count - 1, ComancheRegisterList.Comanche.LOOP_2_FC_D)
+                                                            tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(Device.Count - 1, ComancheRegisterList.Comanche.LOOP_2_FC_HTH)
+                                                            tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(Device.Count - 1, ComancheRegisterList.Comanche.LOOP_2_ERR_LTH)
+                                                            tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(Device.Count - 1, ComancheRegisterList.Comanche.LOOP_2_FC_SHAPE)
+                                                            tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(Device.Count - 1, ComancheRegisterList.Comanche.LOOP_2_DIODE_BRAKE)
                                                         End If
                                                     Case "Baxter"
                                                         If index = 0 Then
-                                                            tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(SelectedDeviceIndex, BaxterRegisterList.Baxter.LOOP_1_FC_P)
-                                                            tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(SelectedDeviceIndex, BaxterRegisterList.Baxter.LOOP_1_FC_D)
-                                                            tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(SelectedDeviceIndex, BaxterRegisterList.Baxter.LOOP_1_FC_HTH)
-                                                            tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(SelectedDeviceIndex, BaxterRegisterList.Baxter.LOOP_1_ERR_LTH)
-                                                            tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(SelectedDeviceIndex, BaxterRegisterList.Baxter.LOOP_1_FC_SHAPE)
-                                                            tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(SelectedDeviceIndex, BaxterRegisterList.Baxter.LOOP_1_DIODE_BRAKE)
+                                                            tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(Device.Count - 1, BaxterRegisterList.Baxter.LOOP_1_FC_P)
+                                                            tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(Device.Count - 1, BaxterRegisterList.Baxter.LOOP_1_FC_D)
+                                                            tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(Device.Count - 1, BaxterRegisterList.Baxter.LOOP_1_FC_HTH)
+                                                            tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(Device.Count - 1, BaxterRegisterList.Baxter.LOOP_1_ERR_LTH)
+                                                            tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(Device.Count - 1, BaxterRegisterList.Baxter.LOOP_1_FC_SHAPE)
+                                                            tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(Device.Count - 1, BaxterRegisterList.Baxter.LOOP_1_DIODE_BRAKE)
                                                         ElseIf index = 1 Then
-                                                            tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(SelectedDeviceIndex, BaxterRegisterList.Baxter.LOOP_2_FC_P)
-                                                            tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(SelectedDeviceIndex, BaxterRegisterList.Baxter.LOOP_2_FC_D)
-                                                            tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(SelectedDeviceIndex, BaxterRegisterList.Baxter.LOOP_2_FC_HTH)
-                                                            tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(SelectedDeviceIndex, BaxterRegisterList.Baxter.LOOP_2_ERR_LTH)
-                                                            tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(SelectedDeviceIndex, BaxterRegisterList.Baxter.LOOP_2_FC_SHAPE)
-                                                            tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(SelectedDeviceIndex, BaxterRegisterList.Baxter.LOOP_2_DIODE_BRAKE)
+                                                            tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(Device.Count - 1, BaxterRegisterList.Baxter.LOOP_2_FC_P)
+                                                            tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(Device.Count - 1, BaxterRegisterList.Baxter.LOOP_2_FC_D)
+                                                            tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(Device.Count - 1, BaxterRegisterList.Baxter.LOOP_2_FC_HTH)
+                                                            tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(Device.Count - 1, BaxterRegisterList.Baxter.LOOP_2_ERR_LTH)
+                                                            tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(Device.Count - 1, BaxterRegisterList.Baxter.LOOP_2_FC_SHAPE)
+                                                            tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(Device.Count - 1, BaxterRegisterList.Baxter.LOOP_2_DIODE_BRAKE)
                                                         End If
                                                     Case "Salem"
                                                         If index = 0 Then
-                                                            tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_1_FC_P)
-                                                            tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_1_FC_D)
-                                                            tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_1_FC_HTH)
-                                                            tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_1_ERR_LTH)
-                                                            tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_1_FC_SHAPE)
-                                                            tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_1_DIODE_BRAKE)
+                                                            tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(Device.Count - 1, SalemRegisterList.Salem.LOOP_1_FC_P)
+                                                            tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(Device.Count - 1, SalemRegisterList.Salem.LOOP_1_FC_D)
+                                                            tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(Device.Count - 1, SalemRegisterList.Salem.LOOP_1_FC_HTH)
+                                                            tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(Device.Count - 1, SalemRegisterList.Salem.LOOP_1_ERR_LTH)
+                                                            tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(Device.Count - 1, SalemRegisterList.Salem.LOOP_1_FC_SHAPE)
+                                                            tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(Device.Count - 1, SalemRegisterList.Salem.LOOP_1_DIODE_BRAKE)
                                                         ElseIf index = 1 Then
-                                                            tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_2_FC_P)
-                                                            tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_2_FC_D)
-                                                            tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_2_FC_HTH)
-                                                            tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_2_ERR_LTH)
-                                                            tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_2_FC_SHAPE)
-                                                            tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(SelectedDeviceIndex, SalemRegisterList.Salem.LOOP_2_DIODE_BRAKE)
+                                                            tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(Device.Count - 1, SalemRegisterList.Salem.LOOP_2_FC_P)
+                                                            tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(Device.Count - 1, SalemRegisterList.Salem.LOOP_2_FC_D)
+                                                            tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(Device.Count - 1, SalemRegisterList.Salem.LOOP_2_FC_HTH)
+                                                            tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(Device.Count - 1, SalemRegisterList.Salem.LOOP_2_ERR_LTH)
+                                                            tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(Device.Count - 1, SalemRegisterList.Salem.LOOP_2_FC_SHAPE)
+                                                            tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(Device.Count - 1, SalemRegisterList.Salem.LOOP_2_DIODE_BRAKE)
                                                         End If
                                                     Case "Katahdin"
-                                                        tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(SelectedDeviceIndex, KatahdinRegisterList.Katahdin.LOOP_1_P_BOOST)
-                                                        tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(SelectedDeviceIndex, KatahdinRegisterList.Katahdin.LOOP_1_D_BOOST)
-                                                        tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(SelectedDeviceIndex, KatahdinRegisterList.Katahdin.LOOP_1_FC_HTH)
-                                                        tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(SelectedDeviceIndex, KatahdinRegisterList.Katahdin.LOOP_1_ERR_LTH)
-                                                        tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(SelectedDeviceIndex, KatahdinRegisterList.Katahdin.LOOP_1_FC_SHAPE)
-                                                        tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(SelectedDeviceIndex, KatahdinRegisterList.Katahdin.LOOP_1_DIODE_BRAKE)
+                                                        tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(Device.Count - 1, KatahdinRegisterList.Katahdin.LOOP_1_P_BOOST)
+                                                        tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(Device.Count - 1, KatahdinRegisterList.Katahdin.LOOP_1_D_BOOST)
+                                                        tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(Device.Count - 1, KatahdinRegisterList.Katahdin.LOOP_1_FC_HTH)
+                                                        tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(Device.Count - 1, KatahdinRegisterList.Katahdin.LOOP_1_ERR_LTH)
+                                                        tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(Device.Count - 1, KatahdinRegisterList.Katahdin.LOOP_1_FC_SHAPE)
+                                                        tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(Device.Count - 1, KatahdinRegisterList.Katahdin.LOOP_1_DIODE_BRAKE)
                                                     Case "Meldara"
                                                         If index = 0 Then
-                                                            tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_1_P_BOOST)
-                                                            tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_1_D_BOOST)
-                                                            tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_1_FC_HTH)
-                                                            tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_1_ERR_LTH)
-                                                            tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_1_FC_SHAPE)
-                                                            tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_1_DIODE_BRAKE)
+                                                            tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(Device.Count - 1, MeldaraRegisterList.Meldara.LOOP_1_P_BOOST)
+                                                            tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(Device.Count - 1, MeldaraRegisterList.Meldara.LOOP_1_D_BOOST)
+                                                            tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(Device.Count - 1, MeldaraRegisterList.Meldara.LOOP_1_FC_HTH)
+                                                            tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(Device.Count - 1, MeldaraRegisterList.Meldara.LOOP_1_ERR_LTH)
+                                                            tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(Device.Count - 1, MeldaraRegisterList.Meldara.LOOP_1_FC_SHAPE)
+                                                            tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(Device.Count - 1, MeldaraRegisterList.Meldara.LOOP_1_DIODE_BRAKE)
                                                         ElseIf index = 1 Then
-                                                            tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_2_P_BOOST)
-                                                            tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_2_D_BOOST)
-                                                            tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_2_FC_HTH)
-                                                            tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_2_ERR_LTH)
-                                                            tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_2_FC_SHAPE)
-                                                            tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(SelectedDeviceIndex, MeldaraRegisterList.Meldara.LOOP_2_DIODE_BRAKE)
+                                                            tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(Device.Count - 1, MeldaraRegisterList.Meldara.LOOP_2_P_BOOST)
+                                                            tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(Device.Count - 1, MeldaraRegisterList.Meldara.LOOP_2_D_BOOST)
+                                                            tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(Device.Count - 1, MeldaraRegisterList.Meldara.LOOP_2_FC_HTH)
+                                                            tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(Device.Count - 1, MeldaraRegisterList.Meldara.LOOP_2_ERR_LTH)
+                                                            tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(Device.Count - 1, MeldaraRegisterList.Meldara.LOOP_2_FC_SHAPE)
+                                                            tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(Device.Count - 1, MeldaraRegisterList.Meldara.LOOP_2_DIODE_BRAKE)
                                                         End If
 
                                                     Case "MeldaraB"
                                                         If index = 0 Then
-                                                            tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_1_P_BOOST)
-                                                            tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_1_D_BOOST)
-                                                            tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_1_FC_HTH)
-                                                            tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_1_ERR_LTH)
-                                                            tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_1_FC_SHAPE)
-                                                            tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_1_DIODE_BRAKE)
+                                                            tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(Device.Count - 1, MeldaraBRegisterList.MeldaraB.LOOP_1_P_BOOST)
+                                                            tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(Device.Count - 1, MeldaraBRegisterList.MeldaraB.LOOP_1_D_BOOST)
+                                                            tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(Device.Count - 1, MeldaraBRegisterList.MeldaraB.LOOP_1_FC_HTH)
+                                                            tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(Device.Count - 1, MeldaraBRegisterList.MeldaraB.LOOP_1_ERR_LTH)
+                                                            tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(Device.Count - 1, MeldaraBRegisterList.MeldaraB.LOOP_1_FC_SHAPE)
+                                                            tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(Device.Count - 1, MeldaraBRegisterList.MeldaraB.LOOP_1_DIODE_BRAKE)
                                                         ElseIf index = 1 Then
-                                                            tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_2_P_BOOST)
-                                                            tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_2_D_BOOST)
-                                                            tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_2_FC_HTH)
-                                                            tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_2_ERR_LTH)
-                                                            tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_2_FC_SHAPE)
-                                                            tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(SelectedDeviceIndex, MeldaraBRegisterList.MeldaraB.LOOP_2_DIODE_BRAKE)
+                                                            tmpDesignBuffer(i * 6 + 0) = GetRegisterValue(Device.Count - 1, MeldaraBRegisterList.MeldaraB.LOOP_2_P_BOOST)
+                                                            tmpDesignBuffer(i * 6 + 1) = GetRegisterValue(Device.Count - 1, MeldaraBRegisterList.MeldaraB.LOOP_2_D_BOOST)
+                                                            tmpDesignBuffer(i * 6 + 2) = GetRegisterValue(Device.Count - 1, MeldaraBRegisterList.MeldaraB.LOOP_2_FC_HTH)
+                                                            tmpDesignBuffer(i * 6 + 3) = GetRegisterValue(Device.Count - 1, MeldaraBRegisterList.MeldaraB.LOOP_2_ERR_LTH)
+                                                            tmpDesignBuffer(i * 6 + 4) = GetRegisterValue(Device.Count - 1, MeldaraBRegisterList.MeldaraB.LOOP_2_FC_SHAPE)
+                                                            tmpDesignBuffer(i * 6 + 5) = GetRegisterValue(Device.Count - 1, MeldaraBRegisterList.MeldaraB.LOOP_2_DIODE_BRAKE)
                                                         End If
                                                     ' These families store zeros for every non-empty
                                                     ' row.

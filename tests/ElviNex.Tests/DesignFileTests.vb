@@ -67,22 +67,29 @@ Public Class DesignFileTests
     End Sub
 
     ' A version 3 design file holds an Acadia image as 192 rows of 16 bytes, as Save Board Design
-    ' writes it: the device opens with its whole image.
+    ' writes it: the device opens with its whole image. A preset row of the Baxter after it takes
+    ' the Baxter's own registers.
     <Fact>
     Public Sub AVersion3AcadiaDesignOpensWithItsWholeImage()
         Dim designFile As String = Path.GetTempFileName()
         Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
         Dim rows = Enumerable.Repeat(String.Join(" ", Enumerable.Repeat("00", 16)), 191).ToList()
         rows.Add(String.Join(" ", Enumerable.Repeat("00", 15)) & " 5A")
+        Dim baxter = Enumerable.Repeat(String.Join(" ", Enumerable.Repeat("5A", 16)), 16)
         File.WriteAllLines(designFile, {"// IXLAVO GardeTo Design File - Version 3", "Board : Test", "//", "// DeviceClass",
                                         "Family: Acadia", "PartNumber: IR35212", "i2cAddress: 16", "Buffer:"}.Concat(rows).Concat(
-                                       {"// LoopClass1", "LoopText: Loop A", "// LoopClass2", "LoopText: Loop B"}))
+                                       {"// LoopClass1", "LoopText: Loop A", "// LoopClass2", "LoopText: Loop B",
+                                        "// DeviceClass", "Family: Baxter", "PartNumber: IR3580", "i2cAddress: 8", "Buffer:"}).Concat(baxter).Concat(
+                                       {"// LoopClass1", "PresetATA:", "1 2 3 4 5 6"}).Concat(Enumerable.Repeat("   ", 9)).Concat(
+                                       {"// LoopClass2", "LoopText: Loop B"}))
         Using f As New MainForm
             f.Show()
             Assert.Empty(PMBusCommandTests.MessagesDuring(Sub() GetType(MainForm).GetMethod("LoadDesignFile", flags).Invoke(f, {designFile})))
-            Assert.Equal(1, TotalDevice)
+            Assert.Equal(2, TotalDevice)
             Assert.Equal("5A", Device(0).Buffer(&HBFF))
             Assert.Equal("Loop B", Device(0).LoopNumber(1).LoopText)
+            Assert.Equal(GetRegisterValue(1, BaxterRegisterList.Baxter.LOOP_1_FC_P), Device(1).LoopNumber(0).PresetATAs(0).P)
+            Assert.NotEqual(0, Device(1).LoopNumber(0).PresetATAs(0).P)
             f.Text = f.Text.Replace("*", "")
         End Using
         File.Delete(designFile)
